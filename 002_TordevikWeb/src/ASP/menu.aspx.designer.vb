@@ -1,0 +1,9 @@
+Option Strict On
+Option Explicit On
+
+
+Imports Tordevik.Web
+Namespace Global.ASP
+Partial Public Class admin_menu_menu_aspx
+End Class
+End Namespace

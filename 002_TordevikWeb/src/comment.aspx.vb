@@ -1,0 +1,7 @@
+Imports System.Data.OleDb
+Imports Tordevik.Web.Manage.Model
+
+Partial Public Class comment
+    Inherits System.Web.UI.Page
+
+End Class
