@@ -5,7 +5,7 @@ Namespace Global.ASP
 ''' string resource, so it holds no server controls.
 ''' </summary>
 Public Class admin_container_aspx
-    Inherits System.Web.UI.Page
+    Inherits Tordevik.Web.Manage.Base
     Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean

@@ -1,0 +1,18 @@
+Namespace Manage.UserControls.Widgets.product
+
+    ''' <summary>~/admin/UserControls/Widgets/product/widget.ascx: the product's name and version, and its copyright (the site assembly's attributes).</summary>
+    Public Class widget
+        Inherits Tordevik.Web.Manage.UserControl.Widget
+
+        Protected WithEvents LabelEdition As Label
+        Protected WithEvents LabelCopyRight As Label
+
+        Public Overrides Sub InitData()
+            Dim product As Reflection.Assembly = GetType(widget).Assembly
+            LabelEdition.Text = Server.HtmlEncode(product.GetCustomAttribute(Of Reflection.AssemblyProductAttribute)().Product & " " & product.GetName().Version.ToString())
+            LabelCopyRight.Text = Server.HtmlEncode(product.GetCustomAttribute(Of Reflection.AssemblyCopyrightAttribute)().Copyright)
+        End Sub
+
+    End Class
+
+End Namespace

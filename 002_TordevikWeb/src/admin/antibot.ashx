@@ -1,0 +1,1 @@
+<%@ WebHandler Language="VB" Class="Tordevik.Web.Manage.antibot" %>
