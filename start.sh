@@ -1,0 +1,110 @@
+#!/usr/bin/env bash
+# Builds the project, assembles the site into $TORDEVIK_OUT (default out/) and serves it on
+# http://127.0.0.1:$PORT/ (default 8080): nginx in front of fastcgi-mono-server4 on port PORT+1000.
+# "./start.sh stop" ends both. A site keeps its data folder and web.config (where the installer
+# saves the database) from one start to the next; remove the out folder for a new site.
+set -euo pipefail
+cd "$(dirname "$0")"
+ROOT=$PWD
+PORT=${PORT:-8080}
+OUT=${TORDEVIK_OUT:-$ROOT/out}
+SITE=$OUT/site
+DATA=$OUT/data
+export TORDEVIK_SA_PASSWORD=${TORDEVIK_SA_PASSWORD:-Sa-Pass-1}
+
+stop() {
+    for name in nginx fastcgi; do
+        if [ -f "$OUT/$name.pid" ]; then
+            kill "$(cat "$OUT/$name.pid")" 2>/dev/null || true
+            rm -f "$OUT/$name.pid"
+        fi
+    done
+}
+
+if [ "${1:-}" = stop ]; then
+    stop
+    exit 0
+fi
+stop
+
+missing=()
+for package in mono-devel mono-fastcgi-server4 nginx-light; do
+    dpkg -s "$package" >/dev/null 2>&1 || missing+=("$package")
+done
+if [ ${#missing[@]} -gt 0 ]; then
+    apt-get update
+    DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends "${missing[@]}"
+fi
+
+dotnet build 002_TordevikWeb/tests/TordevikWeb.Tests.vbproj
+dotnet build 002_TordevikWeb/build/Precompile.vbproj
+
+# The site's own files: everything in the folder but code, projects, build output and the
+# markup of the compiled pages (they are served from bin/ through the .compiled files).
+copy_files() {
+    (cd "$1" && find . -type f ! -path './bin/*' ! -path './obj/*' ! -path './ASP/*' \
+        ! -name '*.vb' ! -name '*.cs' ! -name '*.*proj' ! -name web.config \
+        ! -iname '*.aspx' ! -iname '*.ascx' ! -iname '*.master' -print0) |
+        (cd "$1" && xargs -0 -r cp --parents -t "$2")
+}
+
+rm -rf "$SITE/bin"
+mkdir -p "$SITE/bin" "$SITE/install" "$OUT/nginx"
+cp 002_TordevikWeb/src/bin/Debug/*.dll 002_TordevikWeb/src/bin/Debug/*.pdb "$SITE/bin/"
+copy_files 002_TordevikWeb/src "$SITE"
+copy_files 001_TordevikInstall/src "$SITE/install"
+printf '<?xml version="1.0"?>\n<precompiledApp version="2" updatable="false"/>\n' > "$SITE/PrecompiledApp.config"
+mono 002_TordevikWeb/build/bin/Debug/Precompile.exe "$SITE"
+
+# This machine's web.config: the product's, with the SQL Server stand-in registered and named.
+if [ ! -d "$DATA" ] || [ ! -f "$SITE/web.config" ]; then
+    mkdir -p "$DATA"
+    sed -e 's|key="SqlServerProviderName" value="[^"]*"|key="SqlServerProviderName" value="Tordevik.Stubs.SqlServer"|' \
+        -e "s|<appSettings>|<appSettings>\n    <add key=\"SqlServerStandIn.DataFolder\" value=\"$DATA\" />\n    <add key=\"SqlServerStandIn.SaPassword\" value=\"$TORDEVIK_SA_PASSWORD\" />|" \
+        -e 's|</configuration>|  <system.data>\n    <DbProviderFactories>\n      <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs" />\n    </DbProviderFactories>\n  </system.data>\n</configuration>|' \
+        002_TordevikWeb/src/web.config > "$SITE/web.config"
+fi
+
+cat > "$OUT/nginx/nginx.conf" <<EOF
+user root root;
+worker_processes 1;
+pid $OUT/nginx.pid;
+error_log $OUT/nginx/error.log;
+events { worker_connections 256; }
+http {
+    access_log $OUT/nginx/access.log;
+    client_body_temp_path $OUT/nginx/body;
+    fastcgi_temp_path $OUT/nginx/fastcgi;
+    proxy_temp_path $OUT/nginx/proxy;
+    uwsgi_temp_path $OUT/nginx/uwsgi;
+    scgi_temp_path $OUT/nginx/scgi;
+    client_max_body_size 64m;
+    server {
+        listen 127.0.0.1:$PORT;
+        root $SITE;
+        location / {
+            include /etc/nginx/fastcgi_params;
+            fastcgi_param PATH_INFO "";
+            fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
+            fastcgi_param HTTP_HOST \$host:\$server_port;
+            fastcgi_pass 127.0.0.1:$((PORT + 1000));
+        }
+    }
+}
+EOF
+
+MONO_IOMAP=all setsid fastcgi-mono-server4 /applications=/:"$SITE"/ /socket=tcp:127.0.0.1:$((PORT + 1000)) \
+    >"$OUT/fastcgi.log" 2>&1 </dev/null &
+echo $! > "$OUT/fastcgi.pid"
+nginx -e "$OUT/nginx/error.log" -c "$OUT/nginx/nginx.conf"
+
+for _ in $(seq 120); do
+    code=$(curl -s -o /dev/null -w '%{http_code}' --max-time 60 "http://127.0.0.1:$PORT/" || true)
+    case $code in
+        000|502|503|504) sleep 1 ;;
+        *) echo "Site: http://127.0.0.1:$PORT/"; exit 0 ;;
+    esac
+done
+echo "The site did not answer on http://127.0.0.1:$PORT/ (see $OUT/fastcgi.log)" >&2
+stop
+exit 1
