@@ -16,6 +16,12 @@ Namespace Manage
             Return New LiteralControl()
         End Function
 
+        ''' <summary>Shows the outcome of the page's work on ~/admin/Dialog/message.aspx, with a link back to
+        ''' <paramref name="backUrl"/> (relative to this page).</summary>
+        Protected Sub ShowMessage(ByVal title As String, ByVal message As String, ByVal backUrl As String)
+            Response.Redirect("~/admin/Dialog/message.aspx?title=" & Server.UrlEncode(title) & "&message=" & Server.UrlEncode(message) & "&url=" & Server.UrlEncode(ResolveUrl(backUrl)))
+        End Sub
+
     End Class
 
     ''' <summary>Base of the admin master pages; see <see cref="Base"/> for the string resource.</summary>
