@@ -2,7 +2,9 @@
 # Builds, starts the site on 127.0.0.1:$TEST_PORT (default 8090) with a fresh data folder, runs the
 # tests against it, stops it and exits with the tests' status. Last line: "N passed, N failed".
 cd "$(dirname "$0")"
+# Its own folder beside out/site and out/data of ./start.sh, so that both can run at once.
 export TORDEVIK_OUT=$PWD/out/test
+export TORDEVIK_SITE_DIR=$TORDEVIK_OUT/site
 export TORDEVIK_SA_PASSWORD=${TORDEVIK_SA_PASSWORD:-Sa-Pass-1}
 export PORT=${TEST_PORT:-8090}
 export TORDEVIK_URL=http://127.0.0.1:$PORT/
