@@ -28,7 +28,7 @@ fi
 stop
 
 missing=()
-for package in mono-devel mono-fastcgi-server4 nginx-light; do
+for package in mono-devel mono-fastcgi-server4 nginx-light curl; do
     dpkg -s "$package" >/dev/null 2>&1 || missing+=("$package")
 done
 if [ ${#missing[@]} -gt 0 ]; then
