@@ -24,6 +24,9 @@ namespace Tordevik.Install
 {
     public class install : System.Web.UI.Page
     {
+        // The compiled page's static markup (its string resource) is not in this source.
+        protected new object ReadStringResource() { return null; }
+        protected new LiteralControl CreateResourceBasedLiteralControl(int offset, int size, bool fAsciiOnly) { return new LiteralControl(); }
         protected int step
         {
             get { return (int)ViewState["step"]; }
@@ -371,7 +374,7 @@ namespace Tordevik.Install
             sqlfiles.ForEach(@file =>
             {
                 string currentfilepath = HttpRuntime.AppDomainAppPath;
-                currentfilepath = Path.Combine(currentfilepath, string.Format("install\\sql\\sqlserver\\{0}", file));
+                currentfilepath = Path.Combine(currentfilepath, "install", "sql", "sqlserver", file);
                 string sqlstring = FileHelper.ReadFile(currentfilepath);
                 string[] temp = Regex.Split(sqlstring, @"\s+GO\s+", RegexOptions.Multiline);
                 sqls.AddRange(temp);
@@ -435,7 +438,6 @@ namespace Tordevik.Install
             site.TemplatePath = this.site_templatePath;
             site.VirtualPath = this.site_path;
             Sites sites = new Sites();
-            OleDbConnection.ReleaseObjectPool();
             SqlConnection.ClearAllPools();
             sites.DeleteSite();
             site = sites.CreateSite(site);
