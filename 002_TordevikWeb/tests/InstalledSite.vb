@@ -1,0 +1,73 @@
+''' <summary>The tests that need an installed site: they share one <see cref="InstalledSite"/>.</summary>
+<CollectionDefinition("site")>
+Public Class SiteCollection
+    Implements ICollectionFixture(Of InstalledSite)
+End Class
+
+''' <summary>
+''' Installs the started site once through /install/setup.aspx, as a person does: the folder check,
+''' the database (first with a wrong sa password, whose page is kept, then with the right one and a
+''' new database user), then the administrator and the site title.
+''' </summary>
+Public Class InstalledSite
+
+    Public Const SetupPath As String = "install/setup.aspx"
+    Public Const Catalog As String = "tordevik"
+    Public Const DbUser As String = "tordevik_web"
+    Public Const SiteTitle As String = "Tordevik test site"
+
+    Public ReadOnly Property AdminName As String = "admin"
+    Public ReadOnly Property AdminPassword As String = "Admin-Pass-1"
+    ''' <summary>The folder of the started site (env TORDEVIK_SITE_DIR, else out/site).</summary>
+    Public ReadOnly Property SiteDir As String = If(Environment.GetEnvironmentVariable("TORDEVIK_SITE_DIR"),
+        IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../out/site")))
+    ''' <summary>The page that a wrong sa password gave at step 2.</summary>
+    Public ReadOnly Property WrongPasswordPage As String
+    ''' <summary>The page that ended the install.</summary>
+    Public ReadOnly Property InstalledPage As String
+
+    Public Sub New()
+        Dim saPassword = If(Environment.GetEnvironmentVariable("TORDEVIK_SA_PASSWORD"), "Sa-Pass-1")
+        Dim client As New SiteClient()
+        client.Get(SetupPath)
+        client.PostBack(SetupPath, Nothing, "btnNext0")
+        client.PostBack(SetupPath, Nothing, "Button1")
+        WrongPasswordPage = client.PostBack(SetupPath, DatabaseFields("not-" & saPassword), "Button2")
+        Assert.Equal(3, StepOf(client.PostBack(SetupPath, DatabaseFields(saPassword), "Button2")))
+        InstalledPage = client.PostBack(SetupPath, New Dictionary(Of String, String) From {
+            {"admin_username", AdminName}, {"admin_password", AdminPassword}, {"site_title", SiteTitle}, {"site_domain", "/"}}, "Button3")
+        Assert.Equal(4, StepOf(InstalledPage))
+    End Sub
+
+    Private Shared Function DatabaseFields(saPassword As String) As Dictionary(Of String, String)
+        Return New Dictionary(Of String, String) From {
+            {"db_server", "(local)"}, {"db_manager_userid", "sa"}, {"db_manager_password", saPassword},
+            {"db_initial_catalog", Catalog}, {"db_userid", DbUser}, {"db_password", "Db-Pass-1"}, {"db_createdb", "True"}}
+    End Function
+
+    ''' <summary>The installer's step that a page shows: its menu marks the current step "onclick".</summary>
+    Public Shared Function StepOf(html As String) As Integer
+        Dim steps = Text.RegularExpressions.Regex.Matches(html, "(onclick)?""><a >[^<]*</a>")
+        Return steps.Cast(Of Text.RegularExpressions.Match)().ToList().FindIndex(Function(m) m.Groups(1).Success)
+    End Function
+
+    ''' <summary>The site's web.config as it is now.</summary>
+    Public Function WebConfig() As Xml.Linq.XDocument
+        Return Xml.Linq.XDocument.Load(IO.Path.Combine(SiteDir, "web.config"))
+    End Function
+
+    ''' <summary>The first value that a query (parameters @p0, @p1, ...) gives on the installed database,
+    ''' read from the SQL Server stand-in's file for it.</summary>
+    Public Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim folder = WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, Catalog & ".db") & ";Read Only=True"),
+              cmd As New Mono.Data.Sqlite.SqliteCommand(sql, conn)
+            conn.Open()
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+End Class
