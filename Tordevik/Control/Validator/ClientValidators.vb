@@ -32,9 +32,13 @@ Namespace Tordevik.Control.Validator
     Public Class InputNumberClientValidator
         Inherits ClientValidator
 
-        Protected Friend Overrides Function Check(value As String, container As ValidatorContainer) As Boolean
+        Friend Shared Function IsWholeNumber(value As String) As Boolean
             Dim number As Integer
             Return System.Text.RegularExpressions.Regex.IsMatch(value, "\A-?[0-9]+\z") AndAlso Integer.TryParse(value, number)
+        End Function
+
+        Protected Friend Overrides Function Check(value As String, container As ValidatorContainer) As Boolean
+            Return IsWholeNumber(value)
         End Function
 
         Protected Friend Overrides Function ClientRule(container As ValidatorContainer) As Dictionary(Of String, Object)
@@ -46,10 +50,12 @@ Namespace Tordevik.Control.Validator
     Public Class InputDecimalClientValidator
         Inherits ClientValidator
 
-        Friend Const DecimalPattern As String = "\A-?[0-9]+(\.[0-9]+)?\z"
+        Friend Shared Function IsDecimal(value As String) As Boolean
+            Return System.Text.RegularExpressions.Regex.IsMatch(value, "\A-?[0-9]+(\.[0-9]+)?\z")
+        End Function
 
         Protected Friend Overrides Function Check(value As String, container As ValidatorContainer) As Boolean
-            Return System.Text.RegularExpressions.Regex.IsMatch(value, DecimalPattern)
+            Return IsDecimal(value)
         End Function
 
         Protected Friend Overrides Function ClientRule(container As ValidatorContainer) As Dictionary(Of String, Object)
@@ -57,21 +63,37 @@ Namespace Tordevik.Control.Validator
         End Function
     End Class
 
-    ''' <summary>A decimal number from MinValue to MaxValue, both included.</summary>
+    ''' <summary>A whole number from MinValue to MaxValue, both included.</summary>
     Public Class NumberRangeClientValidator
         Inherits ClientValidator
 
-        Public Property MinValue As Double
-        Public Property MaxValue As Double
+        Public Property MinValue As Integer
+        Public Property MaxValue As Integer
 
         Protected Friend Overrides Function Check(value As String, container As ValidatorContainer) As Boolean
-            If Not System.Text.RegularExpressions.Regex.IsMatch(value, InputDecimalClientValidator.DecimalPattern) Then Return False
-            Dim number As Double = Double.Parse(value, Globalization.CultureInfo.InvariantCulture)
-            Return number >= MinValue AndAlso number <= MaxValue
+            Return InputNumberClientValidator.IsWholeNumber(value) AndAlso CInt(value) >= MinValue AndAlso CInt(value) <= MaxValue
         End Function
 
         Protected Friend Overrides Function ClientRule(container As ValidatorContainer) As Dictionary(Of String, Object)
-            Return New Dictionary(Of String, Object) From {{"t", "range"}, {"min", MinValue}, {"max", MaxValue}}
+            Return New Dictionary(Of String, Object) From {{"t", "range"}, {"whole", True}, {"min", MinValue}, {"max", MaxValue}}
+        End Function
+    End Class
+
+    ''' <summary>A decimal number from MinValue to MaxValue, both included.</summary>
+    Public Class DecimalRangeClientValidator
+        Inherits ClientValidator
+
+        Public Property MinValue As Decimal
+        Public Property MaxValue As Decimal
+
+        Protected Friend Overrides Function Check(value As String, container As ValidatorContainer) As Boolean
+            Return InputDecimalClientValidator.IsDecimal(value) AndAlso
+                Decimal.Parse(value, Globalization.CultureInfo.InvariantCulture) >= MinValue AndAlso
+                Decimal.Parse(value, Globalization.CultureInfo.InvariantCulture) <= MaxValue
+        End Function
+
+        Protected Friend Overrides Function ClientRule(container As ValidatorContainer) As Dictionary(Of String, Object)
+            Return New Dictionary(Of String, Object) From {{"t", "range"}, {"whole", False}, {"min", MinValue}, {"max", MaxValue}}
         End Function
     End Class
 

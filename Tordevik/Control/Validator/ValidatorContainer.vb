@@ -111,7 +111,7 @@ function TordevikRule(r, value, input) {
         case 'string': return value.length >= r.lo && value.length <= r.up && (!r.re || new RegExp('^(?:' + r.re + ')$').test(value));
         case 'number': return /^-?\d+$/.test(value) && Math.abs(value) <= 2147483647;
         case 'decimal': return decimal.test(value);
-        case 'range': return decimal.test(value) && +value >= r.min && +value <= r.max;
+        case 'range': return (r.whole ? /^-?\d+$/ : decimal).test(value) && +value >= r.min && +value <= r.max;
         case 'compare': f = document.getElementById(r.dest); return !f || value == f.value;
         case 'dropdown': return input.selectedIndex > 0;
         case 'custom': f = window[r.fn]; return typeof f != 'function' || f(value) !== false;
