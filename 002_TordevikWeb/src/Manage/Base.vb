@@ -16,6 +16,25 @@ Namespace Manage
             Return New LiteralControl()
         End Function
 
+        ''' <summary>The user signed in for this session.</summary>
+        Protected Property CurrentUser As Tordevik.MembershipModule.Entity.UserInfo
+
+        ''' <summary>
+        ''' Sends a visitor who has not signed in to the sign-in page, and a user whose roles do not hold
+        ''' the page's right (its row in the admin menu) to the message page.
+        ''' </summary>
+        Protected Overrides Sub OnInit(ByVal e As EventArgs)
+            If Not TypeOf Me Is login Then
+                CurrentUser = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
+                If CurrentUser Is Nothing Then
+                    Response.Redirect("~/admin/login.aspx")
+                ElseIf Not New Tordevik.MembershipModule.BLL.Modules().HasRight(CurrentUser.UserId, AppRelativeVirtualPath.Replace("~/admin/", "")) Then
+                    ShowMessage("没有权限", "您所在的用户组没有打开此页的权限。", "~/admin/desktop.aspx")
+                End If
+            End If
+            MyBase.OnInit(e)
+        End Sub
+
         ''' <summary>Shows the outcome of the page's work on ~/admin/Dialog/message.aspx, with a link back to
         ''' <paramref name="backUrl"/> (relative to this page).</summary>
         Protected Sub ShowMessage(ByVal title As String, ByVal message As String, ByVal backUrl As String)

@@ -17,3 +17,16 @@ CREATE TABLE [tordevik_Sites] (
     [ReleaseConfig] ntext NOT NULL
 )
 GO
+-- CMS columns and special topics of the sites (counted on the admin desktop)
+CREATE TABLE [tordevik_Columns] (
+    [ColumnId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SiteId] int NOT NULL,
+    [ColumnName] nvarchar(100) NOT NULL
+)
+GO
+CREATE TABLE [tordevik_Specials] (
+    [SpecialId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SiteId] int NOT NULL,
+    [SpecialName] nvarchar(100) NOT NULL
+)
+GO

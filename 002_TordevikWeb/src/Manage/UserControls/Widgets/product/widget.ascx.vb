@@ -9,8 +9,8 @@ Namespace Manage.UserControls.Widgets.product
 
         Public Overrides Sub InitData()
             Dim product As Reflection.Assembly = GetType(widget).Assembly
-            LabelEdition.Text = Server.HtmlEncode(product.GetCustomAttribute(Of Reflection.AssemblyProductAttribute)().Product & " " & product.GetName().Version.ToString())
-            LabelCopyRight.Text = Server.HtmlEncode(product.GetCustomAttribute(Of Reflection.AssemblyCopyrightAttribute)().Copyright)
+            LabelEdition.Text = Server.HtmlEncode(Reflection.CustomAttributeExtensions.GetCustomAttribute(Of Reflection.AssemblyProductAttribute)(product).Product & " " & product.GetName().Version.ToString())
+            LabelCopyRight.Text = Server.HtmlEncode(Reflection.CustomAttributeExtensions.GetCustomAttribute(Of Reflection.AssemblyCopyrightAttribute)(product).Copyright)
         End Sub
 
     End Class
