@@ -96,6 +96,7 @@ Namespace Wuqi.Webdiyer
                     writer.RenderBeginTag(HtmlTextWriterTag.Span)
                     writer.Write(index)
                     writer.RenderEndTag()
+                    writer.Write(" ")
                 Else
                     RenderLink(writer, index, index.ToString())
                 End If
