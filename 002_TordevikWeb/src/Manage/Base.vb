@@ -55,6 +55,17 @@ Namespace Manage
             Return New LiteralControl()
         End Function
 
+        ''' <summary>The master page of this one, kept app-relative: Mono resolves a relative path from the
+        ''' requested page's folder rather than from this master page's.</summary>
+        Public Shadows Property MasterPageFile As String
+            Get
+                Return MyBase.MasterPageFile
+            End Get
+            Set(ByVal value As String)
+                MyBase.MasterPageFile = VirtualPathUtility.Combine(AppRelativeTemplateSourceDirectory, value)
+            End Set
+        End Property
+
     End Class
 
     ''' <summary>Base of the admin user controls; see <see cref="Base"/> for the string resource.</summary>

@@ -228,9 +228,10 @@ INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOr
     (18, N'注册参数设置', N'Settings/registersetting.aspx', 7, 1, 1, 'a24bcb40-4268-5f13-ba8e-551ad7442f3a'),
     (18, N'用户积分参数设置', N'Settings/scoressetting.aspx', 8, 1, 1, 'd5bafd41-23e8-5377-a34e-74a4408c4ab7'),
     (18, N'设置积分', N'Settings/updatescoresetting.aspx', 9, 0, 1, 'ed21e667-7e96-5aaa-9a79-3f0fc5c5bb1d'),
-    (18, N'许可证管理', N'Licence/licenceinfo.aspx', 10, 1, 1, '7f6a975b-b67b-54ec-b325-8cd306122aca'),
-    (18, N'申请许可证', N'Licence/requisitionlicence.aspx', 11, 0, 1, 'fa260028-4461-5638-84f5-6cbf6b899f90'),
-    (18, N'申请许可证申请码', N'Licence/requisitionnumber.aspx', 12, 0, 1, '4cee4508-0d89-5a0d-8923-e510ff3a285e');
+    (18, N'编辑Widget选项', N'Widget/config.aspx', 10, 0, 1, '92ccbdbb-0384-5088-9a48-490831caf75b'),
+    (18, N'许可证管理', N'Licence/licenceinfo.aspx', 11, 1, 1, '7f6a975b-b67b-54ec-b325-8cd306122aca'),
+    (18, N'申请许可证', N'Licence/requisitionlicence.aspx', 12, 0, 1, 'fa260028-4461-5638-84f5-6cbf6b899f90'),
+    (18, N'申请许可证申请码', N'Licence/requisitionnumber.aspx', 13, 0, 1, '4cee4508-0d89-5a0d-8923-e510ff3a285e');
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES
     (19, N'后台菜单管理', N'Menu/adminmenulist.aspx', 1, 1, 1, '99c15952-b6eb-5084-9b75-305972b7da9b'),
     (19, N'前台菜单管理', N'Menu/usermenulist.aspx', 2, 1, 1, '1e91eb02-be46-5846-985d-bbce807760f8'),
