@@ -1,0 +1,128 @@
+Imports System.Drawing
+Imports System.Net
+Imports System.Text.RegularExpressions
+Imports Tordevik.Web.Manage
+
+''' <summary>
+''' The admin's sign-in (admin/login.aspx with the code drawn by admin/antibot.ashx, read from the image)
+''' and shell: the frame, the menu tree, the desktop's widgets, sign-out, and the rights check.
+''' </summary>
+<Collection("site")>
+Public Class ShellTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub AdministratorSignsInWorksInTheFrameAndSignsOut()
+        Dim client As New SiteClient()
+        SignIn(client, site.AdminName, site.AdminPassword, Function(code) code)
+        Assert.EndsWith("/admin/default.aspx", client.LastUrl)
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_UserLogs WHERE UserName = @p0 AND IsManage = 1 AND Result = 1", site.AdminName))
+
+        Assert.Contains(">" & site.AdminName & "</span>", client.Get("admin/top.aspx"))
+        Dim tree = client.Get("admin/left.aspx")
+        Dim entry = Regex.Match(tree, "javascript:go\(&#39;([^&]+)&#39;")
+        Assert.True(entry.Success)
+        client.Get("admin/" & entry.Groups(1).Value)
+        Assert.EndsWith("/admin/" & entry.Groups(1).Value, client.LastUrl)
+        Assert.NotEqual(HttpStatusCode.InternalServerError, client.LastStatus)
+
+        Dim desktop = client.Get("admin/desktop.aspx")
+        Assert.Matches("会员数\s*</td>\s*<td>\s*(&nbsp;)+" & site.Scalar("SELECT COUNT(*) FROM tordevik_Users").ToString() & "\s*</td>", desktop)
+        Assert.Matches(">站内信 <a href=""/admin/Widget/config.aspx\?name=PrivateMessage"">", desktop)
+        Assert.Matches("HyperLinkNotRead"" href=""PrivateMessage/messagelist.aspx"">0</a>", desktop)
+        Assert.Contains("Tordevik CMS 1.0.0.0", desktop)
+
+        client.Get("admin/logout.aspx")
+        Assert.EndsWith("/admin/login.aspx", client.LastUrl)
+        client.Get("admin/desktop.aspx")
+        Assert.EndsWith("/admin/login.aspx", client.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub WrongCodeAndWrongPasswordAreRefused()
+        Dim client As New SiteClient()
+        Assert.Contains(">验证码不正确<", SignIn(client, site.AdminName, site.AdminPassword, Function(code) StrReverse(code) & "x"))
+        Assert.Contains(">用户名或密码不正确<", SignIn(client, site.AdminName, "not-" & site.AdminPassword, Function(code) code))
+        Assert.EndsWith("/admin/login.aspx", client.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub UserWithoutTheRightGetsTheMessagePage()
+        Dim client As New SiteClient()
+        Dim name = CreateUserInNoRole("Editor-Pass-1")
+        SignIn(client, name, "Editor-Pass-1", Function(code) code)
+        Assert.EndsWith("/admin/default.aspx", client.LastUrl)
+        Assert.DoesNotContain("javascript:go(", client.Get("admin/left.aspx"))
+        Dim html = client.Get("admin/Widget/config.aspx?name=PrivateMessage")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Assert.Contains("<h1>没有权限</h1>", html)
+    End Sub
+
+    ''' <summary>A user in no role, made through the business layer in an application domain set up with the
+    ''' site's settings for its database (appSettings, connection string, the SQL Server stand-in).</summary>
+    Private Function CreateUserInNoRole(password As String) As String
+        Dim web = site.WebConfig().Root
+        Dim config = <configuration>
+                         <%= web.Element("appSettings") %>
+                         <%= web.Element("connectionStrings") %>
+                         <system.data><DbProviderFactories>
+                             <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs"/>
+                         </DbProviderFactories></system.data>
+                     </configuration>
+        Dim file = IO.Path.GetTempFileName()
+        config.Save(file)
+        Dim domain = AppDomain.CreateDomain("site", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = file})
+        Try
+            domain.SetData("name", "editor" & Guid.NewGuid().ToString("N").Substring(0, 8))
+            domain.SetData("password", password)
+            domain.DoCallBack(AddressOf CreateUser)
+            Return CStr(domain.GetData("name"))
+        Finally
+            AppDomain.Unload(domain)
+            IO.File.Delete(file)
+        End Try
+    End Function
+
+    Private Shared Sub CreateUser()
+        Dim name = CStr(AppDomain.CurrentDomain.GetData("name"))
+        Dim status As Tordevik.MembershipModule.UserCreateUpdateStatus
+        Call New Tordevik.MembershipModule.BLL.Users().CreateUser(name, CStr(AppDomain.CurrentDomain.GetData("password")), name & "@example.com", "q", "a", True, "127.0.0.1", status)
+        If status <> Tordevik.MembershipModule.UserCreateUpdateStatus.Created Then Throw New InvalidOperationException(status.ToString())
+    End Sub
+
+    ''' <summary>Signs in on admin/login.aspx with the code read from the drawn image, as <paramref name="typed"/> types it.</summary>
+    Private Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
+        client.Get("admin/login.aspx")
+        Dim code = typed(ReadCode(client.GetBytes("admin/antibot.ashx")))
+        Return client.PostBack("admin/login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}}, "submit")
+    End Function
+
+    ''' <summary>Reads the code as a person would: each character is the one that, drawn in the code's font at
+    ''' its place, looks most like the image there.</summary>
+    Private Shared Function ReadCode(png As Byte()) As String
+        Const Candidates = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
+        Using image As New Bitmap(New IO.MemoryStream(png)), font As New Font(antibot.FontName, antibot.FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
+            Return String.Concat(Enumerable.Range(0, antibot.CodeLength).Select(Function(i) Candidates.OrderBy(Function(c) Difference(image, font, c, antibot.Left + i * antibot.Step)).First()))
+        End Using
+    End Function
+
+    Private Shared Function Difference(image As Bitmap, font As Font, c As Char, x As Integer) As Integer
+        Using glyph As New Bitmap(image.Width, image.Height), g = Graphics.FromImage(glyph)
+            g.Clear(Color.White)
+            g.DrawString(c, font, Brushes.Black, x, 2)
+            Dim sum = 0
+            For px = x To Math.Min(x + antibot.Step, image.Width) - 1
+                For py = 0 To image.Height - 1
+                    sum += Math.Abs(CInt(image.GetPixel(px, py).G) - glyph.GetPixel(px, py).G)
+                Next
+            Next
+            Return sum
+        End Using
+    End Function
+
+End Class
