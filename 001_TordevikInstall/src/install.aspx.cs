@@ -413,11 +413,14 @@ namespace Tordevik.Install
         }
         private void SaveDbConfig()
         {
-            Configuration config = WebConfigurationManager.OpenWebConfiguration("/");
-            config.ConnectionStrings.ConnectionStrings.Remove("tordevik");
-            config.ConnectionStrings.ConnectionStrings.Add(new ConnectionStringSettings("tordevik", genDBConfigString()));
-            config.AppSettings.Settings.Remove("notInstall");
-            config.Save(ConfigurationSaveMode.Modified);
+            // Mono's Configuration.Save writes the file anew, losing sections such as system.data: edit the two settings in place.
+            string path = Server.MapPath("~/web.config");
+            System.Xml.XmlDocument config = new System.Xml.XmlDocument();
+            config.Load(path);
+            ((System.Xml.XmlElement)config.SelectSingleNode("/configuration/connectionStrings/add[@name='tordevik']")).SetAttribute("connectionString", genDBConfigString());
+            System.Xml.XmlNode notInstall = config.SelectSingleNode("/configuration/appSettings/add[@key='notInstall']");
+            notInstall.ParentNode.RemoveChild(notInstall);
+            config.Save(path);
             ConfigurationManager.RefreshSection("ConnectionStrings");
         }
         private void SaveSiteInfo()

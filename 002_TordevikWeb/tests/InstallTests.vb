@@ -29,7 +29,7 @@ Public Class InstallTests
     <Fact>
     Public Sub SetupRefusesOnceInstalled()
         Dim html = New SiteClient().Get(InstalledSite.SetupPath)
-        Assert.Contains("安装模式已禁用", html)
+        Assert.Contains(InstalledSite.Refusal, html)
         Assert.Equal(-1, InstalledSite.StepOf(html))
     End Sub
 

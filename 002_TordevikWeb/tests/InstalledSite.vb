@@ -15,6 +15,8 @@ Public Class InstalledSite
     Public Const Catalog As String = "tordevik"
     Public Const DbUser As String = "tordevik_web"
     Public Const SiteTitle As String = "Tordevik test site"
+    ''' <summary>What the installer says once the site is installed.</summary>
+    Public Const Refusal As String = "安装模式已禁用"
 
     Public ReadOnly Property AdminName As String = "admin"
     Public ReadOnly Property AdminPassword As String = "Admin-Pass-1"
@@ -34,6 +36,12 @@ Public Class InstalledSite
         client.PostBack(SetupPath, Nothing, "Button1")
         WrongPasswordPage = client.PostBack(SetupPath, DatabaseFields("not-" & saPassword), "Button2")
         Assert.Equal(3, StepOf(client.PostBack(SetupPath, DatabaseFields(saPassword), "Button2")))
+        ' Saving web.config restarts the site, and Mono loses a request that comes while it restarts:
+        ' like a person filling in the next step, go on once the site answers again (now refusing a new install).
+        For attempt = 1 To 60
+            Threading.Thread.Sleep(500)
+            If New SiteClient().Get(SetupPath).Contains(Refusal) Then Exit For
+        Next
         InstalledPage = client.PostBack(SetupPath, New Dictionary(Of String, String) From {
             {"admin_username", AdminName}, {"admin_password", AdminPassword}, {"site_title", SiteTitle}, {"site_domain", "/"}}, "Button3")
         Assert.Equal(4, StepOf(InstalledPage))
