@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' One browser session on the started site: keeps its cookies and, for each page it got, the hidden
 ''' fields and the names of the form's inputs, so that a test posts the page back as a browser does.
