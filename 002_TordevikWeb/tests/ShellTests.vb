@@ -1,8 +1,3 @@
-Imports System.Drawing
-Imports System.Net
-Imports System.Text.RegularExpressions
-Imports Tordevik.Web.Manage
-
 ''' <summary>
 ''' The admin's sign-in (admin/login.aspx with the code drawn by admin/antibot.ashx, read from the image)
 ''' and shell: the frame, the menu tree, the desktop's widgets, sign-out, and the rights check.
@@ -18,10 +13,12 @@ Public Class ShellTests
 
     <Fact>
     Public Sub AdministratorSignsInWorksInTheFrameAndSignsOut()
+        Const SignIns = "SELECT COUNT(*) FROM tordevik_UserLogs WHERE UserName = @p0 AND IsManage = 1 AND Result = 1"
         Dim client As New SiteClient()
+        Dim signedInBefore = CLng(site.Scalar(SignIns, site.AdminName))
         SignIn(client, site.AdminName, site.AdminPassword, Function(code) code)
         Assert.EndsWith("/admin/default.aspx", client.LastUrl)
-        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_UserLogs WHERE UserName = @p0 AND IsManage = 1 AND Result = 1", site.AdminName))
+        Assert.Equal(signedInBefore + 1, site.Scalar(SignIns, site.AdminName))
 
         Assert.Contains(">" & site.AdminName & "</span>", client.Get("admin/top.aspx"))
         Dim tree = client.Get("admin/left.aspx")
@@ -106,17 +103,17 @@ Public Class ShellTests
     ''' its place, looks most like the image there.</summary>
     Private Shared Function ReadCode(png As Byte()) As String
         Const Candidates = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
-        Using image As New Bitmap(New IO.MemoryStream(png)), font As New Font(antibot.FontName, antibot.FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
-            Return String.Concat(Enumerable.Range(0, antibot.CodeLength).Select(Function(i) Candidates.OrderBy(Function(c) Difference(image, font, c, antibot.Left + i * antibot.Step)).First()))
+        Using image As New Drawing.Bitmap(New IO.MemoryStream(png)), font As New Drawing.Font(Manage.antibot.FontName, Manage.antibot.FontSize, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Pixel)
+            Return String.Concat(Enumerable.Range(0, Manage.antibot.CodeLength).Select(Function(i) Candidates.OrderBy(Function(c) Difference(image, font, c, Manage.antibot.Left + i * Manage.antibot.Step)).First()))
         End Using
     End Function
 
-    Private Shared Function Difference(image As Bitmap, font As Font, c As Char, x As Integer) As Integer
-        Using glyph As New Bitmap(image.Width, image.Height), g = Graphics.FromImage(glyph)
-            g.Clear(Color.White)
-            g.DrawString(c, font, Brushes.Black, x, 2)
+    Private Shared Function Difference(image As Drawing.Bitmap, font As Drawing.Font, c As Char, x As Integer) As Integer
+        Using glyph As New Drawing.Bitmap(image.Width, image.Height), g = Drawing.Graphics.FromImage(glyph)
+            g.Clear(Drawing.Color.White)
+            g.DrawString(c, font, Drawing.Brushes.Black, x, Manage.antibot.Top)
             Dim sum = 0
-            For px = x To Math.Min(x + antibot.Step, image.Width) - 1
+            For px = x To Math.Min(x + Manage.antibot.Step, image.Width) - 1
                 For py = 0 To image.Height - 1
                     sum += Math.Abs(CInt(image.GetPixel(px, py).G) - glyph.GetPixel(px, py).G)
                 Next

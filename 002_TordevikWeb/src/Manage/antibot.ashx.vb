@@ -9,10 +9,11 @@ Namespace Manage
 
         Public Const SessionKey As String = "Tordevik.AntiBotCode"
         Public Const CodeLength As Integer = 4
-        ''' <summary>The code's font (DejaVu Sans, bold, in pixels), the left of its first character and the step to the next.</summary>
+        ''' <summary>The code's font (DejaVu Sans, bold, in pixels), the place of its first character and the step to the next.</summary>
         Public Const FontName As String = "DejaVu Sans"
         Public Const FontSize As Single = 20
         Public Const Left As Integer = 4
+        Public Const Top As Integer = 2
         Public Const [Step] As Integer = 20
 
         Public ReadOnly Property IsReusable As Boolean Implements IHttpHandler.IsReusable
@@ -28,7 +29,7 @@ Namespace Manage
                   font As New Drawing.Font(FontName, FontSize, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Pixel), png As New IO.MemoryStream()
                 g.Clear(Drawing.Color.White)
                 For i As Integer = 0 To code.Length - 1
-                    g.DrawString(code(i), font, Drawing.Brushes.Black, Left + i * [Step], 2)
+                    g.DrawString(code(i), font, Drawing.Brushes.Black, Left + i * [Step], Top)
                 Next
                 image.Save(png, Drawing.Imaging.ImageFormat.Png)
                 context.Response.ContentType = "image/png"
