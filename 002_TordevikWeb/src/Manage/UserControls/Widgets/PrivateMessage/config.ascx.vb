@@ -29,7 +29,9 @@ Namespace Manage.UserControls.Widgets.PrivateMessage
 
         Protected Sub btnSave_Click1(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Call New Tordevik.DAL.WidgetBll().Update(WidgetName, title.Text, CInt(radOpt.SelectedValue), CInt(txtShowCount.Text))
+            Dim showCount As Integer
+            Integer.TryParse(txtShowCount.Text, showCount) ' its validator lets an empty count pass: none shown
+            Call New Tordevik.DAL.WidgetBll().Update(WidgetName, title.Text, CInt(radOpt.SelectedValue), showCount)
             showMessage.InnerText = "保存成功"
         End Sub
 
