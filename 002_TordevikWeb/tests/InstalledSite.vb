@@ -59,6 +59,13 @@ Public Class InstalledSite
         Return steps.Cast(Of Text.RegularExpressions.Match)().ToList().FindIndex(Function(m) m.Groups(1).Success)
     End Function
 
+    ''' <summary>A browser session in which the administrator has signed in on admin/login.aspx.</summary>
+    Public Function AdminClient() As SiteClient
+        Dim client As New SiteClient()
+        ShellTests.SignIn(client, AdminName, AdminPassword, Function(code) code)
+        Return client
+    End Function
+
     ''' <summary>The site's web.config as it is now.</summary>
     Public Function WebConfig() As Xml.Linq.XDocument
         Return Xml.Linq.XDocument.Load(IO.Path.Combine(SiteDir, "web.config"))

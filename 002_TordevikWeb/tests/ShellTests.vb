@@ -93,7 +93,7 @@ Public Class ShellTests
     End Sub
 
     ''' <summary>Signs in on admin/login.aspx with the code read from the drawn image, as <paramref name="typed"/> types it.</summary>
-    Private Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
+    Public Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
         client.Get("admin/login.aspx")
         Dim code = typed(ReadCode(client.GetBytes("admin/antibot.ashx")))
         Return client.PostBack("admin/login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}}, "submit")

@@ -24,7 +24,7 @@ Namespace Manage
         ''' the page's right (its row in the admin menu) to the message page.
         ''' </summary>
         Protected Overrides Sub OnInit(ByVal e As EventArgs)
-            If Not TypeOf Me Is login Then
+            If Not TypeOf Me Is login AndAlso Not TypeOf Me Is Dialog.message Then
                 CurrentUser = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
                 If CurrentUser Is Nothing Then
                     Response.Redirect("~/admin/login.aspx")

@@ -2,24 +2,15 @@ Namespace Manage.Dialog
     ''' <summary>
     ''' ~/admin/Dialog/message.aspx: shows the outcome that a page sends here with Base.ShowMessage
     ''' (query string title, message and url, the link back, which must be relative). Visitors who
-    ''' have not signed in see it too, so it inherits Page rather than Base, and shadows the two
-    ''' members that read the missing string resource as Base does.
+    ''' have not signed in see it too: Base does not send them to sign in here.
     ''' </summary>
     Public Class message
-        Inherits System.Web.UI.Page
+        Inherits Tordevik.Web.Manage.Base
 
         Protected WithEvents icon As HtmlGenericControl
         Protected WithEvents LiteralTitle As Literal
         Protected WithEvents LiteralMessage As Literal
         Protected WithEvents HyperLinkBack As HyperLink
-
-        Protected Shadows Function ReadStringResource() As Object
-            Return Nothing
-        End Function
-
-        Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
-            Return New LiteralControl()
-        End Function
 
         Private Sub message_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
             LiteralTitle.Text = Server.HtmlEncode(Request.QueryString("title"))
