@@ -1,7 +1,57 @@
--- News: the articles of the columns (counted on the admin desktop)
+-- News: the articles of the columns (counted on the admin desktop), their authors, sources, tags and properties
 CREATE TABLE [tordevik_News] (
     [NewsId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ColumnId] int NOT NULL,
-    [Title] nvarchar(200) NOT NULL
+    [Title] nvarchar(200) NOT NULL,
+    [SubTitle] nvarchar(200) NOT NULL DEFAULT N'',
+    [NewsType] int NOT NULL DEFAULT 1,
+    [OpenUrl] nvarchar(500) NOT NULL DEFAULT N'',
+    [Author] nvarchar(50) NOT NULL DEFAULT N'',
+    [Source] nvarchar(50) NOT NULL DEFAULT N'',
+    [Tags] nvarchar(100) NOT NULL DEFAULT N'',
+    [ImageUrl] nvarchar(500) NOT NULL DEFAULT N'',
+    [Thumbnails] nvarchar(500) NOT NULL DEFAULT N'',
+    [Intro] nvarchar(500) NOT NULL DEFAULT N'',
+    [Content] ntext NOT NULL DEFAULT N'',
+    [MetaKeywords] nvarchar(120) NOT NULL DEFAULT N'',
+    [MetaDescription] nvarchar(500) NOT NULL DEFAULT N'',
+    [ShowOrder] int NOT NULL DEFAULT 0,
+    [State] int NOT NULL DEFAULT 3,
+    [AllowComment] bit NOT NULL DEFAULT 1,
+    [CommentRequireAudit] bit NOT NULL DEFAULT 0,
+    [CreateUser] nvarchar(50) NOT NULL DEFAULT N'',
+    [LastEditUser] nvarchar(50) NOT NULL DEFAULT N'',
+    [CreateDate] datetime NOT NULL DEFAULT (getdate())
+)
+GO
+CREATE TABLE [tordevik_NewsAuthors] (
+    [AuthorId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [AuthorName] nvarchar(50) NOT NULL,
+    [UserName] nvarchar(50) NOT NULL,
+    [Site] nvarchar(200) NOT NULL,
+    [RealName] nvarchar(50) NOT NULL,
+    [Tel] nvarchar(50) NOT NULL,
+    [Mobile] nvarchar(50) NOT NULL,
+    [Email] nvarchar(100) NOT NULL,
+    [QQ] nvarchar(50) NOT NULL,
+    [MSN] nvarchar(100) NOT NULL,
+    [Remark] nvarchar(500) NOT NULL
+)
+GO
+CREATE TABLE [tordevik_NewsSources] (
+    [SourceId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SourceName] nvarchar(100) NOT NULL
+)
+GO
+CREATE TABLE [tordevik_NewsTags] (
+    [TagId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [TagName] nvarchar(50) NOT NULL,
+    [ShowOrder] int NOT NULL
+)
+GO
+CREATE TABLE [tordevik_NewsProperties] (
+    [PropertyId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [PropertyName] nvarchar(50) NOT NULL,
+    [Tips] nvarchar(200) NOT NULL
 )
 GO

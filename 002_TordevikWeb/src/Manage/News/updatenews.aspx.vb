@@ -1,0 +1,51 @@
+Namespace Manage.News
+
+    ''' <summary>~/admin/News/updatenews.aspx?newsId=N: edits an article, then goes back to its column's list.</summary>
+    Public Class updatenews
+        Inherits addnews
+
+        Protected WithEvents radNewsType As RadioButtonList
+        Protected WithEvents txtOpenUrl As Global.Tordevik.Control.TextBox
+
+        Private ReadOnly Property NewsId As Integer
+            Get
+                Return Val(Request.QueryString("newsId"))
+            End Get
+        End Property
+
+        Protected Overrides Sub LoadNews()
+            Dim news As DataRow = New Tordevik.DAL.NewsBll().GetNews(NewsId)
+            If news Is Nothing Then
+                ShowMessage("修改文章", "文章不存在。", "newslist.aspx")
+                Return
+            End If
+            ColumnId = news("ColumnId")
+            txtTitle.Text = news("Title")
+            txtSubRTitle.Text = news("SubTitle")
+            radNewsType.SelectedValue = news("NewsType").ToString()
+            txtOpenUrl.Text = news("OpenUrl")
+            txtAuthor.Text = news("Author")
+            txtSource.Text = news("Source")
+            txtTag.Text = news("Tags")
+            txtImgUrl.Text = news("ImageUrl")
+            txtThumbnails.Text = news("Thumbnails")
+            radSetIntro.SelectedValue = "1"
+            txtintro.Text = news("Intro")
+            FCKContent.Text = news("Content")
+            txtMetaKey.Text = news("MetaKeywords")
+            txtMetaDis.Text = news("MetaDescription")
+            txtShowOrder.Text = news("ShowOrder").ToString()
+            RadState.SelectedValue = news("State").ToString()
+            radLstAllowComment.SelectedIndex = If(CBool(news("AllowComment")), 0, 1)
+            RadioButtonListCommentRequireAudit.SelectedValue = If(CBool(news("CommentRequireAudit")), "1", "0")
+        End Sub
+
+        Protected Overrides Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If Not Page.IsValid Then Return
+            Call New Tordevik.DAL.NewsBll().Update(NewsId, ReadNews(CInt(radNewsType.SelectedValue), txtOpenUrl.Text))
+            Response.Redirect("newslist.aspx?columnId=" & ColumnId)
+        End Sub
+
+    End Class
+
+End Namespace
