@@ -45,13 +45,13 @@ CREATE TABLE [tordevik_NewsSources] (
 GO
 CREATE TABLE [tordevik_NewsTags] (
     [TagId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [TagName] nvarchar(50) NOT NULL,
+    [Tag] nvarchar(50) NOT NULL,
     [ShowOrder] int NOT NULL
 )
 GO
 CREATE TABLE [tordevik_NewsProperties] (
     [PropertyId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [PropertyName] nvarchar(50) NOT NULL,
-    [Tips] nvarchar(200) NOT NULL
+    [Description] nvarchar(200) NOT NULL
 )
 GO
