@@ -1,6 +1,7 @@
 Namespace Tordevik.DAL
 
-    ''' <summary>The rows of one of the news module's lists (authors, sources, tags, properties): a table keyed by an identity column.</summary>
+    ''' <summary>The rows of one of the news and comment modules' lists (authors, sources, tags, properties, comment vote
+    ''' groups and items): a table keyed by an identity column.</summary>
     Public Class NewsItemBll
 
         Private ReadOnly table As String
@@ -10,6 +11,8 @@ Namespace Tordevik.DAL
         Public Shared ReadOnly Property Sources As New NewsItemBll("tordevik_NewsSources", "SourceId")
         Public Shared ReadOnly Property Tags As New NewsItemBll("tordevik_NewsTags", "TagId")
         Public Shared ReadOnly Property Properties As New NewsItemBll("tordevik_NewsProperties", "PropertyId")
+        Public Shared ReadOnly Property VoteGroups As New NewsItemBll("tordevik_CommentVoteGroups", "GroupId")
+        Public Shared ReadOnly Property VoteItems As New NewsItemBll("tordevik_CommentVoteItems", "ItemId")
 
         Private Sub New(ByVal table As String, ByVal key As String)
             Me.table = table
@@ -21,6 +24,11 @@ Namespace Tordevik.DAL
         Public Function GetList(Optional ByVal orderBy As String = Nothing, Optional ByVal searchField As String = Nothing, Optional ByVal text As String = "") As DataTable
             Return New Data.Database().CustomSql("SELECT * FROM " & table & If(searchField Is Nothing, "", " WHERE " & searchField & " LIKE @Text") & " ORDER BY " & If(orderBy, key & " DESC")) _
                 .AddInputParameter("Text", "%" & text & "%").ToDataTable()
+        End Function
+
+        ''' <summary>The rows whose <paramref name="column"/> is <paramref name="value"/>, by id.</summary>
+        Public Function GetListOf(ByVal column As String, ByVal value As Object) As DataTable
+            Return New Data.Database().CustomSql("SELECT * FROM " & table & " WHERE " & column & " = @Value ORDER BY " & key).AddInputParameter("Value", value).ToDataTable()
         End Function
 
         ''' <summary>The row, or Nothing.</summary>

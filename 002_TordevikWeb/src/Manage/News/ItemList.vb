@@ -1,7 +1,7 @@
 Namespace Manage.News
 
-    ''' <summary>Base of the lists of authors, sources, tags and properties: shows the rows, links each to its
-    ''' edit page and deletes one row or the checked ones.</summary>
+    ''' <summary>Base of the lists of authors, sources, tags, properties and comment vote groups and items: shows
+    ''' the rows, links each to its edit page and deletes one row or the checked ones.</summary>
     Public MustInherit Class ItemList
         Inherits Base
 
@@ -33,12 +33,14 @@ Namespace Manage.News
             End If
         End Sub
 
-        Protected Sub OnRowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
-            If e.Row.RowType <> DataControlRowType.DataRow Then Return
+        ''' <summary>Links a row to its edit page and gives its delete button, if any (a grid's own Delete command
+        ''' carries the row's index instead), the row's id, which it returns.</summary>
+        Protected Function OnRowDataBound(ByVal e As GridViewRowEventArgs, ByVal editLink As String, ByVal deleteButton As String) As String
             Dim id As String = DataBinder.Eval(e.Row.DataItem, Grid.DataKeyNames(0)).ToString()
-            CType(If(e.Row.FindControl("hyperLinkEdit"), e.Row.FindControl("hyperLinkUpdate")), HyperLink).NavigateUrl = EditUrl & id
-            CType(e.Row.FindControl("btnDel"), LinkButton).CommandArgument = id
-        End Sub
+            CType(e.Row.FindControl(editLink), HyperLink).NavigateUrl = EditUrl & id
+            If deleteButton IsNot Nothing Then CType(e.Row.FindControl(deleteButton), LinkButton).CommandArgument = id
+            Return id
+        End Function
 
     End Class
 

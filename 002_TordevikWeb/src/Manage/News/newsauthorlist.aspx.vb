@@ -35,7 +35,7 @@ Namespace Manage.News
         End Sub
 
         Protected Sub grdAuthor_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
-            OnRowDataBound(sender, e)
+            If e.Row.RowType = DataControlRowType.DataRow Then OnRowDataBound(e, "hyperLinkEdit", "btnDel")
         End Sub
 
         ''' <summary>The columns searched, by the search type's value.</summary>

@@ -31,8 +31,9 @@ Namespace Manage.News
         End Sub
 
         Protected Sub grdSource_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
-            OnRowDataBound(sender, e)
-            If e.Row.RowType = DataControlRowType.DataRow Then CType(e.Row.FindControl("literalName"), Literal).Text = Server.HtmlEncode(DataBinder.Eval(e.Row.DataItem, "SourceName"))
+            If e.Row.RowType <> DataControlRowType.DataRow Then Return
+            OnRowDataBound(e, "hyperLinkUpdate", "btnDel")
+            CType(e.Row.FindControl("literalName"), Literal).Text = Server.HtmlEncode(DataBinder.Eval(e.Row.DataItem, "SourceName"))
         End Sub
 
     End Class

@@ -31,7 +31,7 @@ Namespace Manage.News
         End Sub
 
         Protected Sub grdTags_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
-            OnRowDataBound(sender, e)
+            If e.Row.RowType = DataControlRowType.DataRow Then OnRowDataBound(e, "hyperLinkEdit", "btnDel")
         End Sub
 
         Protected Overrides Sub BindItems()

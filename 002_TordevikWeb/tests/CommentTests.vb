@@ -1,0 +1,63 @@
+''' <summary>The comment module's admin pages: the comments and their replies, the comments' vote groups and items.</summary>
+<Collection("site")>
+Public Class CommentTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    ''' <summary>Runs a statement (parameters @p0, @p1, ...) on the installed database, as the site's visitors' comments would be
+    ''' written by the front pages; returns the new row's id.</summary>
+    Private Function Insert(sql As String, ParamArray values() As Object) As Long
+        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, InstalledSite.Catalog & ".db")),
+              cmd As New Mono.Data.Sqlite.SqliteCommand(sql & "; SELECT last_insert_rowid()", conn)
+            conn.Open()
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return CLng(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub CommentIsListedAuditedMarkedWonderfulRepliesShownAndDeleted()
+        Const Insertion = "INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (1, @p0, 'reader', '127.0.0.9', @p1)"
+        Dim text = "Comment " & Guid.NewGuid().ToString("N")
+        Dim id = Insert(Insertion, 0, text)
+        Insert(Insertion, id, "Reply to " & text)
+        Dim client = site.AdminClient()
+        Dim html = client.Get("admin/Comment/commentlist.aspx")
+        Assert.Contains(text, html)
+        Dim item = Regex.Match(html, "name=""([^""]*\$)HiddenFieldCommentId""[^>]*value=""" & id & """").Groups(1).Value
+        Assert.NotEqual("", item)
+
+        html = client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String)), eventTarget:=item & "btnStatePass")
+        Assert.Equal(1L, site.Scalar("SELECT State FROM tordevik_Comments WHERE CommentId = @p0", id))
+        client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String) From {{item & "CheckBox1", "on"}}), eventTarget:=NewsTests.Target(html, "LinkButtonWonderful"))
+        Assert.Equal(True, site.Scalar("SELECT IsWonderful FROM tordevik_Comments WHERE CommentId = @p0", id))
+
+        Assert.Contains("Reply to " & text, client.Get("admin/Comment/commentreplylist.aspx?commentId=" & id))
+        html = client.Get("admin/Comment/commentlist.aspx")
+        client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String)), eventTarget:=item & "btnDel")
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Comments WHERE CommentId = @p0 OR ParentId = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub VoteGroupAndItsItemsAreAddedEditedAndDeletedAndAnEmptyNameRefused()
+        Dim client = site.AdminClient()
+        Dim refused = client.PostBack("admin/Comment/addgroup.aspx", NewsTests.Filled(client.Get("admin/Comment/addgroup.aspx"), New Dictionary(Of String, String) From {{"txtGroupName", ""}}), "btnOk")
+        Assert.Contains("<li>名称不能为空</li>", refused)
+        NewsTests.AddEditDelete(client, "admin/Comment/", "votegrouplist.aspx", "addgroup.aspx", "editgroup.aspx", "txtGroupName", New Dictionary(Of String, String),
+            Sub(name)
+                Dim group = site.Scalar("SELECT GroupId FROM tordevik_CommentVoteGroups WHERE GroupName = @p0", name).ToString()
+                NewsTests.AddEditDelete(client, "admin/Comment/", "voteitemlist.aspx?groupId=" & group, "addvoteitem.aspx?groupId=" & group, "editvoteitem.aspx", "txtItemName",
+                    New Dictionary(Of String, String) From {{"txtItemCode", "up"}, {"CheckBoxIsEnable", "on"}},
+                    Sub(itemName) Assert.Equal("up|1", site.Scalar("SELECT ItemCode || '|' || IsEnable FROM tordevik_CommentVoteItems WHERE ItemName = @p0 AND GroupId = @p1", itemName, group)),
+                    "btnOk", "LinkButtonDelte")
+            End Sub, "btnOk", "LinkButtonDelte")
+    End Sub
+
+End Class
