@@ -1,7 +1,7 @@
 Namespace Tordevik.LogModule.BLL
 
     ''' <summary>The users' log (tordevik_UserLogs): what a user did, where (the admin or the front site) and with what result.</summary>
-    Public Class UserLogs
+    Partial Public Class UserLogs
 
         Public Sub Add(ByVal userName As String, ByVal logType As String, ByVal title As String, ByVal content As String, ByVal isManage As Boolean, ByVal result As Boolean, ByVal ip As String)
             Call New Data.Database().CustomSql("INSERT INTO tordevik_UserLogs (UserName, LogType, Title, Content, IsManage, Result, Ip) " &

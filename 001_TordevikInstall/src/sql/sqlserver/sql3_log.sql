@@ -11,3 +11,13 @@ CREATE TABLE [tordevik_UserLogs] (
     [LogDate] datetime NOT NULL DEFAULT (getdate())
 )
 GO
+-- Log: the system log (LogType 1 information, 2 warning, 3 error; the page and address of the request), read by the Log pages
+CREATE TABLE [tordevik_SystemLogs] (
+    [LogId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [LogType] int NOT NULL,
+    [LogTime] datetime NOT NULL DEFAULT (getdate()),
+    [Url] nvarchar(512) NOT NULL,
+    [Ip] nvarchar(64) NOT NULL,
+    [Content] ntext NOT NULL
+)
+GO

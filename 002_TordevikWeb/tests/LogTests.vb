@@ -1,0 +1,63 @@
+''' <summary>The Log pages: the users' log (which the sign-in writes) and the system log, listed, searched, viewed, exported and deleted.</summary>
+<Collection("site")>
+Public Class LogTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub UserLogListsSearchesViewsAndDeletesTheSignIn()
+        Dim client = site.AdminClient()
+        Dim logId = CLng(site.Scalar("SELECT MAX(LogId) FROM tordevik_UserLogs WHERE UserName = @p0", site.AdminName))
+        Dim list = client.Get("admin/Log/userlog.aspx?type=0&key=" & site.AdminName)
+        Assert.Contains("viewuserloginfo.aspx?id=" & logId & """", list)
+        Assert.DoesNotContain("viewuserloginfo.aspx", client.Get("admin/Log/userlog.aspx?type=0&key=nobody-" & Guid.NewGuid().ToString("N")))
+
+        Dim view = client.Get("admin/Log/viewuserloginfo.aspx?id=" & logId)
+        Assert.Contains(site.AdminName, view)
+        Assert.Contains("后台", view)
+        client.PostBack("admin/Log/viewuserloginfo.aspx?id=" & logId, Nothing, "btnDel")
+        Assert.EndsWith("/admin/Log/userlog.aspx", client.LastUrl)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_UserLogs WHERE LogId = @p0", logId))
+    End Sub
+
+    <Fact>
+    Public Sub SystemLogListsByTypeExportsTheCheckedAndDeletes()
+        Dim marker = "error " & Guid.NewGuid().ToString("N")
+        Dim errorId = AddSystemLog(3, marker)
+        Dim warningId = AddSystemLog(2, marker)
+        Dim client = site.AdminClient()
+        Dim errors = client.Get("admin/Log/systemlog.aspx?type=3&key=" & marker)
+        Assert.Contains("viewsysloginfo.aspx?id=" & errorId & """", errors)
+        Assert.DoesNotContain("viewsysloginfo.aspx?id=" & warningId & """", errors)
+        Assert.Contains(marker, client.Get("admin/Log/viewsysloginfo.aspx?id=" & warningId))
+
+        Dim path = "admin/Log/systemlog.aspx?type=0&key=" & marker
+        Dim list = client.Get(path)
+        Dim checkBox = Regex.Match(list, "name=""([^""]+)""[^>]*/>\s*</td>\s*<td[^>]*>" & errorId & "<").Groups(1).Value
+        Dim csv = client.PostBack(path, New Dictionary(Of String, String) From {{checkBox, "on"}}, eventTarget:=Regex.Match(list, "[\w$]+\$btnOutChek").Value)
+        Assert.Contains("""" & errorId & """,""错误""", csv)
+        Assert.DoesNotContain("""" & warningId & """", csv)
+
+        list = client.Get(path)
+        client.PostBack(path, New Dictionary(Of String, String) From {{checkBox, "on"}}, eventTarget:=Regex.Match(list, "[\w$]+\$btnDelete").Value)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_SystemLogs WHERE LogId = @p0", errorId))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SystemLogs WHERE LogId = @p0", warningId))
+    End Sub
+
+    ''' <summary>Writes an entry of the system log into the installed database (as the site's error handling would) and returns its id.</summary>
+    Private Function AddSystemLog(logType As Integer, content As String) As Long
+        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, InstalledSite.Catalog & ".db")),
+              cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@type, '/default.aspx', '127.0.0.1', @content); SELECT last_insert_rowid()", conn)
+            conn.Open()
+            cmd.Parameters.AddWithValue("@type", logType)
+            cmd.Parameters.AddWithValue("@content", content)
+            Return CLng(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+End Class
