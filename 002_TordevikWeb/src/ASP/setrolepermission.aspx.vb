@@ -113,8 +113,8 @@ Public Class admin_roles_setrolepermission_aspx
     End Sub
 
     <DebuggerNonUserCode()>
-    Private Function __BuildControltree() As TreeView
-        Dim ctrl As New TreeView()
+    Private Function __BuildControltree() As Tordevik.Control.TreeView
+        Dim ctrl As New Tordevik.Control.TreeView()
         tree = ctrl
         ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
@@ -206,7 +206,7 @@ Public Class admin_roles_setrolepermission_aspx
     Private Sub __BuildControlContent4(ByVal container As Control)
         ' Add order fixes the child indexes that __RenderContent4 uses: 0 tree, 1 hidOperationIds,
         ' 2 hidModuleIds, 3 repeater. Any reorder or insert here must be matched there.
-        Dim treeView As TreeView = __BuildControltree()
+        Dim treeView As Tordevik.Control.TreeView = __BuildControltree()
         Dim parser As IParserAccessor = container
         parser.AddParsedSubObject(treeView)
         Dim operationIds As HtmlInputHidden = __BuildControlhidOperationIds()

@@ -21,6 +21,12 @@ Namespace Tordevik.MembershipModule.BLL
                 .AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).ToDataTable()
         End Function
 
+        ''' <summary>The admin menu's or the front menu's rows, by parent and order.</summary>
+        Public Function GetModules(ByVal isAdminModule As Boolean) As DataTable
+            Return New Data.Database().CustomSql("SELECT ModuleId, ParentId, ModuleName, NavigateUrl, ShowOrder, ModuleState FROM tordevik_Modules WHERE IsAdminModule = @IsAdminModule ORDER BY ParentId, ShowOrder") _
+                .AddInputParameter("IsAdminModule", isAdminModule).ToDataTable()
+        End Function
+
         ''' <summary>False when the page (its path under ~/admin/) is a row of the admin menu that the user's roles do not hold.</summary>
         Public Function HasRight(ByVal userId As Integer, ByVal url As String) As Boolean
             Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_Modules WHERE IsAdminModule = 1 AND NavigateUrl = @Url AND NOT " & Held) _

@@ -1,0 +1,78 @@
+Namespace Manage.Roles
+
+    ''' <summary>
+    ''' ~/admin/Roles/setrolepermission.aspx?roleid=ID: the admin menu's pages the role may open (the
+    ''' rights of the left tree and of Base's check), a tree of groups and pages each with a check box;
+    ''' the checked rows (hidModuleIds, comma-separated ids) replace the role's rights.
+    ''' </summary>
+    Public Class setrolepermission
+        Inherits Base
+
+        Protected WithEvents LiteralRoleName As Literal
+        Protected WithEvents btnBack As LinkButton
+        Protected WithEvents btnOk As LinkButton
+        Protected WithEvents hidModuleIds As HtmlInputHidden
+        Protected WithEvents hidOperationIds As HtmlInputHidden
+        Protected WithEvents repeater As Repeater
+        Protected WithEvents tree As Tordevik.Control.TreeView
+
+        ''' <summary>The menu whose rights the page sets: the admin menu here.</summary>
+        Protected Overridable ReadOnly Property IsAdminModule As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
+        Private ReadOnly Property RoleId As Integer
+            Get
+                Return Val(Request.QueryString("roleid"))
+            End Get
+        End Property
+
+        Private Sub setrolepermission_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If IsPostBack Then Return
+            Dim roles As New Tordevik.MembershipModule.BLL.Roles()
+            Dim role As DataRow = roles.GetRole(RoleId)
+            If role Is Nothing Then Response.Redirect("list.aspx")
+            LiteralRoleName.Text = Server.HtmlEncode(role("RoleName"))
+            Dim held() As Integer = roles.GetModuleIds(RoleId, IsAdminModule)
+            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Select()
+            For Each group As DataRow In menu.Where(Function(row) row("ParentId") = 0)
+                Dim node As TreeNode = CheckNode(group, held)
+                For Each page As DataRow In menu.Where(Function(row) row("ParentId") = group("ModuleId"))
+                    node.ChildNodes.Add(CheckNode(page, held))
+                Next
+                tree.Nodes.Add(node)
+            Next
+        End Sub
+
+        Private Function CheckNode(ByVal row As DataRow, ByVal held() As Integer) As TreeNode
+            Return New TreeNode(String.Format("<input type=""checkbox"" name=""moduleId"" value=""{0}""{1} />{2}", row("ModuleId"),
+                If(held.Contains(row("ModuleId")), " checked=""checked""", ""), Server.HtmlEncode(row("ModuleName"))))
+        End Function
+
+        Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+            Call New Tordevik.MembershipModule.BLL.Roles().SetModules(RoleId, IsAdminModule,
+                hidModuleIds.Value.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CInt(id)))
+            Response.Redirect("list.aspx")
+        End Sub
+
+        Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
+            Response.Redirect("list.aspx")
+        End Sub
+
+    End Class
+
+    ''' <summary>~/admin/Roles/setfrontrolepermission.aspx?roleid=ID: as <see cref="setrolepermission"/>, for the front menu.</summary>
+    Public Class setfrontrolepermission
+        Inherits setrolepermission
+
+        Protected Overrides ReadOnly Property IsAdminModule As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+    End Class
+
+End Namespace
