@@ -65,4 +65,77 @@ Public Class MenuRolesTests
         Assert.Contains("value=""" & pageIds(1) & """ checked=""checked""", client.Get(path))
     End Sub
 
+    ''' <summary>Adds a row to a menu through addmenu.aspx at <paramref name="path"/>; its id.</summary>
+    Private Function AddMenu(client As SiteClient, path As String, name As String, url As String) As Integer
+        client.Get(path)
+        client.PostBack(path, New Dictionary(Of String, String) From {{"txtMenuName", name}, {"txtNavigateUrl", url}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateYes"}}, "btnOk")
+        Return CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE ModuleName = @p0", name))
+    End Function
+
+    <Fact>
+    Public Sub AdminMenuRowIsAddedEditedShownMovedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim name = "menu" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim add = "admin/Menu/addmenu.aspx?moduleId=0&optionType=admin&returnUrl=adminmenulist.aspx"
+        client.Get(add)
+        Assert.Contains("<li>链接地址不能为空。</li>", client.PostBack(add, New Dictionary(Of String, String) From {{"txtMenuName", name}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateYes"}}, "btnOk"))
+        Dim id = AddMenu(client, add, name, "Test/page.aspx")
+        Assert.EndsWith("/admin/Menu/adminmenulist.aspx", client.LastUrl)
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId = @p0 AND ParentId = 0 AND IsAdminModule = 1 AND ModuleState = 1 AND ModuleType = 1 AND Target = 'mainFrame'", id))
+        Assert.Contains(">" & name & "<", client.Get("admin/Menu/adminmenulist.aspx"))
+
+        Dim update = "admin/Menu/updatemenu.aspx?moduleId=" & id & "&returnUrl=adminmenulist.aspx"
+        Assert.Contains("value=""" & name & """", client.Get(update))
+        client.PostBack(update, New Dictionary(Of String, String) From {{"txtMenuName", name & "x"}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateNo"}}, "btnOk")
+        Assert.EndsWith("/admin/Menu/adminmenulist.aspx", client.LastUrl)
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId = @p0 AND ModuleName = @p1 AND ModuleState = 0 AND ModuleType = 0 AND NavigateUrl = 'Test/page.aspx'", id, name & "x"))
+        Dim details = client.Get("admin/Menu/moduleright.aspx?moduleId=" & id)
+        Assert.Contains(">" & name & "x<", details)
+        Assert.Contains(">附加菜单<", details)
+
+        Dim groupId = CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE ModuleName = '菜单管理' AND ParentId = 0"))
+        client.Get("admin/Menu/move_admin.aspx")
+        client.PostBack("admin/Menu/move_admin.aspx", New Dictionary(Of String, String) From {{"leftMenuList", id.ToString()}, {"rightMenuList", groupId.ToString()}}, "btnMove")
+        Assert.Equal(CLng(groupId), site.Scalar("SELECT ParentId FROM tordevik_Modules WHERE ModuleId = @p0", id))
+
+        client.Get("admin/Menu/menu.aspx?moduleIds=" & id & "&returnUrl=adminmenulist.aspx")
+        Assert.EndsWith("/admin/Menu/adminmenulist.aspx", client.LastUrl)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub CheckedMenuRowsAreDeletedFromTheList()
+        Dim client = site.AdminClient()
+        Dim name = "menu" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim id = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=0&optionType=admin&returnUrl=adminmenulist.aspx", name, "Test/a.aspx")
+        Dim child = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & id & "&returnUrl=adminmenulist.aspx", name & "c", "Test/b.aspx")
+        Dim html = client.Get("admin/Menu/adminmenulist.aspx")
+        Assert.Contains(">" & name & "c<", html)
+        html = client.PostBack("admin/Menu/adminmenulist.aspx", New Dictionary(Of String, String) From {{"moduleId", id.ToString()}}, eventTarget:=Target(html, "LinkButtonDelete"))
+        Assert.DoesNotContain(">" & name, html)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId IN (@p0, @p1)", id, child))
+    End Sub
+
+    <Fact>
+    Public Sub FrontMenuRowIsAddedMovedAndGivenToARole()
+        Dim client = site.AdminClient()
+        Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        client.PostBack("admin/Menu/usermenulist.aspx", Nothing, eventTarget:=Target(client.Get("admin/Menu/usermenulist.aspx"), "btnAddRoot"))
+        Assert.Contains("/admin/Menu/addmenu.aspx?moduleId=0&optionType=user", client.LastUrl)
+        Dim root = AddMenu(client, client.LastUrl.Substring(SiteClient.BaseUrl.Length), name, "member/a.aspx")
+        Dim child = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & root & "&returnUrl=usermenulist.aspx", name & "c", "member/b.aspx")
+        Assert.EndsWith("/admin/Menu/usermenulist.aspx", client.LastUrl)
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId IN (@p0, @p1) AND IsAdminModule = 0", root, child))
+        Assert.Contains(">" & name & "c<", client.Get("admin/Menu/usermenulist.aspx"))
+
+        client.Get("admin/Menu/move_user.aspx")
+        client.PostBack("admin/Menu/move_user.aspx", New Dictionary(Of String, String) From {{"leftMenuList", child.ToString()}, {"rightMenuList", "0"}}, "btnMove")
+        Assert.Equal(0L, site.Scalar("SELECT ParentId FROM tordevik_Modules WHERE ModuleId = @p0", child))
+
+        Dim path = "admin/Roles/setfrontrolepermission.aspx?roleid=1"
+        client.PostBack(path, New Dictionary(Of String, String) From {{"hidModuleIds", child.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModulesInRoles WHERE RoleId = 1 AND ModuleId = @p0", child))
+        Assert.Contains("value=""" & child & """ checked=""checked"" />" & name & "c", client.Get(path))
+    End Sub
+
 End Class

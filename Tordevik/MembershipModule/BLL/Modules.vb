@@ -21,9 +21,55 @@ Namespace Tordevik.MembershipModule.BLL
                 .AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).ToDataTable()
         End Function
 
+        Private Const Columns As String = "ModuleId, ParentId, ModuleName, NavigateUrl, ShowOrder, ModuleState, IsAdminModule, ResGuid, ModuleType, Target, BigPictureUrl, SmallPictureUrl, CreateDate"
+
+        ''' <summary>The menu row, Nothing if none.</summary>
+        Public Function GetModule(ByVal moduleId As Integer) As DataRow
+            Return New Data.Database().CustomSql("SELECT " & Columns & " FROM tordevik_Modules WHERE ModuleId = @ModuleId") _
+                .AddInputParameter("ModuleId", moduleId).ToDataTable().Rows.Cast(Of DataRow)().FirstOrDefault()
+        End Function
+
+        ''' <summary>Saves the menu row <paramref name="moduleId"/>, or a new one (with a new ResGuid) when it is 0.</summary>
+        Public Sub SaveModule(ByVal moduleId As Integer, ByVal parentId As Integer, ByVal moduleName As String, ByVal navigateUrl As String, ByVal showOrder As Integer,
+                              ByVal moduleState As Boolean, ByVal isAdminModule As Boolean, ByVal moduleType As Integer, ByVal target As String, ByVal bigPictureUrl As String, ByVal smallPictureUrl As String)
+            Dim sql As String = If(moduleId = 0,
+                "INSERT INTO tordevik_Modules (ParentId, ModuleName, NavigateUrl, ShowOrder, ModuleState, IsAdminModule, ResGuid, ModuleType, Target, BigPictureUrl, SmallPictureUrl) " &
+                "VALUES (@ParentId, @ModuleName, @NavigateUrl, @ShowOrder, @ModuleState, @IsAdminModule, @ResGuid, @ModuleType, @Target, @BigPictureUrl, @SmallPictureUrl)",
+                "UPDATE tordevik_Modules SET ModuleName = @ModuleName, NavigateUrl = @NavigateUrl, ShowOrder = @ShowOrder, ModuleState = @ModuleState, ModuleType = @ModuleType, " &
+                "Target = @Target, BigPictureUrl = @BigPictureUrl, SmallPictureUrl = @SmallPictureUrl WHERE ModuleId = @ModuleId")
+            Call New Data.Database().CustomSql(sql).AddInputParameter("ModuleId", moduleId).AddInputParameter("ParentId", parentId).AddInputParameter("ModuleName", moduleName) _
+                .AddInputParameter("NavigateUrl", navigateUrl).AddInputParameter("ShowOrder", showOrder).AddInputParameter("ModuleState", moduleState) _
+                .AddInputParameter("IsAdminModule", isAdminModule).AddInputParameter("ResGuid", Guid.NewGuid().ToString()).AddInputParameter("ModuleType", moduleType) _
+                .AddInputParameter("Target", target).AddInputParameter("BigPictureUrl", bigPictureUrl).AddInputParameter("SmallPictureUrl", smallPictureUrl).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>Deletes the menu row with the rows under it and the roles' rights to them.</summary>
+        Public Sub DeleteModule(ByVal moduleId As Integer)
+            Dim db As New Data.Database()
+            For Each child As DataRow In db.CustomSql("SELECT ModuleId FROM tordevik_Modules WHERE ParentId = @ModuleId").AddInputParameter("ModuleId", moduleId).ToDataTable().Rows
+                DeleteModule(child("ModuleId"))
+            Next
+            For Each sql As String In {"DELETE FROM tordevik_ModulesInRoles WHERE ModuleId = @ModuleId", "DELETE FROM tordevik_Modules WHERE ModuleId = @ModuleId"}
+                db.CustomSql(sql).AddInputParameter("ModuleId", moduleId).ExecuteNonQuery()
+            Next
+        End Sub
+
+        ''' <summary>Shows (True) or hides the menu row in the menu.</summary>
+        Public Sub SetModuleState(ByVal moduleId As Integer, ByVal moduleState As Boolean)
+            Call New Data.Database().CustomSql("UPDATE tordevik_Modules SET ModuleState = @ModuleState WHERE ModuleId = @ModuleId") _
+                .AddInputParameter("ModuleState", moduleState).AddInputParameter("ModuleId", moduleId).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>Puts the menu row under <paramref name="parentId"/> (0: a root menu), of the same menu and not under itself.</summary>
+        Public Sub MoveModule(ByVal moduleId As Integer, ByVal parentId As Integer)
+            Call New Data.Database().CustomSql("UPDATE tordevik_Modules SET ParentId = @ParentId WHERE ModuleId = @ModuleId AND ModuleId <> @ParentId AND " &
+                "(@ParentId = 0 OR IsAdminModule = (SELECT IsAdminModule FROM tordevik_Modules WHERE ModuleId = @ParentId))") _
+                .AddInputParameter("ParentId", parentId).AddInputParameter("ModuleId", moduleId).ExecuteNonQuery()
+        End Sub
+
         ''' <summary>The admin menu's or the front menu's rows, by parent and order.</summary>
         Public Function GetModules(ByVal isAdminModule As Boolean) As DataTable
-            Return New Data.Database().CustomSql("SELECT ModuleId, ParentId, ModuleName, NavigateUrl, ShowOrder, ModuleState FROM tordevik_Modules WHERE IsAdminModule = @IsAdminModule ORDER BY ParentId, ShowOrder") _
+            Return New Data.Database().CustomSql("SELECT " & Columns & " FROM tordevik_Modules WHERE IsAdminModule = @IsAdminModule ORDER BY ParentId, ShowOrder") _
                 .AddInputParameter("IsAdminModule", isAdminModule).ToDataTable()
         End Function
 

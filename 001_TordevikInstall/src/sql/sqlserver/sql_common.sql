@@ -1,5 +1,5 @@
 -- Menu: the admin menu (a group, ParentId 0 and no NavigateUrl, holds the admin pages, named by their path under ~/admin/;
--- ModuleState 0 keeps a page out of the menu tree) and the roles' rights to open its pages; role 1 holds every right
+-- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one) and the roles' rights to open its pages; role 1 holds every right
 CREATE TABLE [tordevik_Modules] (
     [ModuleId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ParentId] int NOT NULL,
@@ -8,7 +8,12 @@ CREATE TABLE [tordevik_Modules] (
     [ShowOrder] int NOT NULL,
     [ModuleState] bit NOT NULL,
     [IsAdminModule] bit NOT NULL,
-    [ResGuid] nvarchar(36) NOT NULL
+    [ResGuid] nvarchar(36) NOT NULL,
+    [ModuleType] int NOT NULL DEFAULT 1,
+    [Target] nvarchar(50) NOT NULL DEFAULT N'mainFrame',
+    [BigPictureUrl] nvarchar(256) NOT NULL DEFAULT N'images/item.gif',
+    [SmallPictureUrl] nvarchar(256) NOT NULL DEFAULT N'images/item.gif',
+    [CreateDate] datetime NOT NULL DEFAULT (GETDATE())
 )
 GO
 CREATE TABLE [tordevik_ModulesInRoles] (

@@ -1,5 +1,5 @@
 Namespace Manage.Menu
-Partial Class adminmenulist
+Partial Public Class adminmenulist
     Inherits Tordevik.web.Manage.SM.AdminMenuList
 End Class
 End Namespace

@@ -1,5 +1,5 @@
 Namespace Manage.Menu
-Partial Class move_admin
+Partial Public Class move_admin
     Inherits Tordevik.web.SM.MoveMenu
 End Class
 End Namespace
