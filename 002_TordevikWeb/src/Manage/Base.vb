@@ -41,6 +41,12 @@ Namespace Manage
             Response.Redirect("~/admin/Dialog/message.aspx?title=" & Server.UrlEncode(title) & "&message=" & Server.UrlEncode(message) & "&url=" & Server.UrlEncode(ResolveUrl(backUrl)))
         End Sub
 
+        ''' <summary>The whole number that the query string holds under <paramref name="name"/>, else <paramref name="defaultValue"/>.</summary>
+        Protected Function GetInt(ByVal name As String, ByVal defaultValue As Integer) As Integer
+            Dim value As Integer
+            Return If(Integer.TryParse(Request.QueryString(name), value), value, defaultValue)
+        End Function
+
     End Class
 
     ''' <summary>Base of the admin master pages; see <see cref="Base"/> for the string resource.</summary>

@@ -1,0 +1,45 @@
+Namespace Tordevik.MembershipModule.BLL
+
+    ''' <summary>The admin's work on the users: the list, a user's whole record, its password, its removal.</summary>
+    Partial Public Class Users
+
+        ''' <summary>The users, newest first, whose user name (field 0), real name (1) or email (2) holds the key, and who hold the role when <paramref name="roleId"/> is not 0.</summary>
+        Public Function GetUsers(ByVal searchField As Integer, ByVal key As String, ByVal roleId As Integer) As DataTable
+            Dim column As String = {"UserName", "RealName", "Email"}(searchField)
+            Return New Data.Database().CustomSql("SELECT UserId, UserName, Email, CreateDate, LastLoginDate FROM tordevik_Users WHERE " & column & " LIKE @Key " &
+                "AND (@RoleId = 0 OR UserId IN (SELECT UserId FROM tordevik_UsersInRoles WHERE RoleId = @RoleId)) ORDER BY UserId DESC") _
+                .AddInputParameter("Key", "%" & key & "%").AddInputParameter("RoleId", roleId).ToDataTable()
+        End Function
+
+        ''' <summary>Every column of the user's record, or Nothing.</summary>
+        Public Function GetUserRow(ByVal userId As Integer) As DataRow
+            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_Users WHERE UserId = @UserId").AddInputParameter("UserId", userId).ToDataTable()
+            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+        End Function
+
+        ''' <summary>Saves the given columns (name and value) of the user's record.</summary>
+        Public Sub UpdateUser(ByVal userId As Integer, ByVal values As IDictionary(Of String, Object))
+            Dim sql As Data.CustomSqlBuilder = New Data.Database().CustomSql("UPDATE tordevik_Users SET " &
+                String.Join(", ", values.Keys.Select(Function(column) column & " = @" & column)) & " WHERE UserId = @UserId")
+            For Each value In values
+                sql.AddInputParameter(value.Key, value.Value)
+            Next
+            sql.AddInputParameter("UserId", userId).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>Gives the user a new password.</summary>
+        Public Sub SetPassword(ByVal userId As Integer, ByVal password As String)
+            Dim salt As String = Common.StringHelper.GenRandomString(16)
+            UpdateUser(userId, New Dictionary(Of String, Object) From {{"Password", HashPassword(password, salt)}, {"PasswordSalt", salt}})
+        End Sub
+
+        ''' <summary>Removes the user and the user's places in the roles.</summary>
+        Public Sub DeleteUser(ByVal userId As Integer)
+            Dim db As New Data.Database()
+            db.CustomSql("DELETE FROM tordevik_UsersInRoles WHERE UserId = @UserId").AddInputParameter("UserId", userId).ExecuteNonQuery()
+            db.CustomSql("DELETE FROM tordevik_Users WHERE UserId = @UserId").AddInputParameter("UserId", userId).ExecuteNonQuery()
+        End Sub
+
+    End Class
+
+End Namespace
