@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Builds the project, assembles the site into $TORDEVIK_OUT (default out/) and serves it on
 # http://127.0.0.1:$PORT/ (default 8080): nginx in front of fastcgi-mono-server4 on port PORT+1000.
-# "./start.sh stop" ends both. A site keeps its data folder and web.config (where the installer
+# The SMTP stand-in (stubs/Smtp) takes the mail on port SMTP_PORT (default PORT+2000) into $OUT/mail.
+# "./start.sh stop" ends them all. A site keeps its data folder and web.config (where the installer
 # saves the database) from one start to the next; remove the out folder for a new site.
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -10,10 +11,13 @@ PORT=${PORT:-8080}
 OUT=${TORDEVIK_OUT:-$ROOT/out}
 SITE=$OUT/site
 DATA=$OUT/data
+# The SMTP stand-in: its port and the folder where it writes the mail that it receives.
+SMTP_PORT=${SMTP_PORT:-$((PORT + 2000))}
+MAIL=$OUT/mail
 export TORDEVIK_SA_PASSWORD=${TORDEVIK_SA_PASSWORD:-Sa-Pass-1}
 
 stop() {
-    for name in nginx fastcgi; do
+    for name in nginx fastcgi smtp; do
         if [ -f "$OUT/$name.pid" ]; then
             kill "$(cat "$OUT/$name.pid")" 2>/dev/null || true
             rm -f "$OUT/$name.pid"
@@ -38,6 +42,7 @@ fi
 
 dotnet build 002_TordevikWeb/tests/TordevikWeb.Tests.vbproj
 dotnet build 002_TordevikWeb/build/Precompile.vbproj
+dotnet build stubs/Smtp/SmtpStandIn.vbproj
 
 # The site's own files: everything in the folder but code, projects, build output and the
 # markup of the compiled pages (they are served from bin/ through the .compiled files).
@@ -61,6 +66,7 @@ if [ ! -d "$DATA" ] || [ ! -f "$SITE/web.config" ]; then
     mkdir -p "$DATA"
     sed -e 's|key="SqlServerProviderName" value="[^"]*"|key="SqlServerProviderName" value="Tordevik.Stubs.SqlServer"|' \
         -e "s|<appSettings>|<appSettings>\n    <add key=\"SqlServerStandIn.DataFolder\" value=\"$DATA\" />\n    <add key=\"SqlServerStandIn.SaPassword\" value=\"$TORDEVIK_SA_PASSWORD\" />|" \
+        -e "s|<network host=\"[^\"]*\" port=\"[^\"]*\"|<network host=\"127.0.0.1\" port=\"$SMTP_PORT\"|" \
         -e 's|</configuration>|  <system.data>\n    <DbProviderFactories>\n      <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs" />\n    </DbProviderFactories>\n  </system.data>\n</configuration>|' \
         002_TordevikWeb/src/web.config > "$SITE/web.config"
 fi
@@ -93,6 +99,8 @@ http {
 }
 EOF
 
+setsid mono stubs/Smtp/bin/Debug/SmtpStandIn.exe "$SMTP_PORT" "$MAIL" >"$OUT/smtp.log" 2>&1 </dev/null &
+echo $! > "$OUT/smtp.pid"
 MONO_IOMAP=all setsid fastcgi-mono-server4 /applications=/:"$SITE"/ /socket=tcp:127.0.0.1:$((PORT + 1000)) \
     >"$OUT/fastcgi.log" 2>&1 </dev/null &
 echo $! > "$OUT/fastcgi.pid"

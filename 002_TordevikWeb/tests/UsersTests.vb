@@ -72,4 +72,20 @@ Public Class UsersTests
         Assert.EndsWith("/admin/default.aspx", again.LastUrl)
     End Sub
 
+    <Fact>
+    Public Sub SendMailLandsInTheMailFolder()
+        Dim client = site.AdminClient()
+        Dim name = NewName()
+        Dim userId = AddUser(client, name, "User-Pass-1")
+        Dim page = "admin/Users/sendmail.aspx?userId=" & userId
+        Assert.Contains(name & "@example.com", client.Get(page))
+        Dim subject = "Hello " & name
+        client.PostBack(page, New Dictionary(Of String, String) From {{"txtSubject", subject}, {"txtContent", "Mail body"}}, "btnSend")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Dim folder = IO.Path.Combine(site.SiteDir, "..", "mail")
+        Dim mail = IO.Directory.GetFiles(folder, "*.eml").Select(Function(f) IO.File.ReadAllText(f)).Single(Function(text) text.Contains("Subject: " & subject))
+        Assert.Contains("To: " & name & "@example.com", mail)
+        Assert.Contains("Mail body", mail)
+    End Sub
+
 End Class
