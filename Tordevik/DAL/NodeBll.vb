@@ -1,7 +1,7 @@
 Namespace Tordevik.DAL
 
     ''' <summary>The columns (tordevik_Columns) of the sites.</summary>
-    Public Class NodeBll
+    Partial Public Class NodeBll
 
         ''' <summary>The number of columns of the sites.</summary>
         Public Function Count(ByVal siteIds As IEnumerable(Of Integer)) As Integer

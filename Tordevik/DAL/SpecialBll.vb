@@ -1,7 +1,7 @@
 Namespace Tordevik.DAL
 
     ''' <summary>The special topics (tordevik_Specials) of the sites.</summary>
-    Public Class SpecialBll
+    Partial Public Class SpecialBll
 
         ''' <summary>The number of special topics of the sites.</summary>
         Public Function Count(ByVal siteIds As IEnumerable(Of Integer)) As Integer

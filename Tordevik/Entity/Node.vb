@@ -1,0 +1,44 @@
+Namespace Tordevik.Entity
+
+    ''' <summary>A column of the site (a row of tordevik_Columns): ColumnType 0 holds content, 1 is a link, 2 a single page.</summary>
+    Public Class Node
+        Public Property ColumnId As Integer
+        Public Property SiteId As Integer
+        Public Property ParentId As Integer
+        Public Property ColumnName As String = ""
+        Public Property ColumnType As Integer
+        Public Property ColumnCode As String = ""
+        Public Property ColumnAlias As String = ""
+        Public Property ModelId As Integer
+        Public Property IsEnable As Boolean = True
+        Public Property ShowInNavigator As Boolean = True
+        Public Property ShowOrder As Integer
+        Public Property Introduction As String = ""
+        Public Property NaviPicture As String = ""
+        Public Property NaviPosition As String = ""
+        Public Property ContentPosition As String = ""
+        Public Property MetaKeywords As String = ""
+        Public Property MetaDescription As String = ""
+        Public Property AllowContribute As Boolean
+        Public Property AllowComment As Boolean = True
+        Public Property AllowContent As Boolean = True
+        Public Property IsListDynamicView As Boolean = True
+        Public Property ListDynamicTempletPage As String = ""
+        Public Property ListHtmlTempletPage As String = ""
+        Public Property ColumnHtmlPageName As String = ""
+        Public Property IsContentDynamicView As Boolean = True
+        Public Property ContentDynamicTempletPage As String = ""
+        Public Property ContentHtmlTempletPage As String = ""
+        Public Property ContentHtmlPagePathRule As String = ""
+        Public Property PurviewType As Integer = 1
+        Public Property UrlAddress As String = ""
+        Public Property ReleaseColumnPage As Boolean
+        Public Property RelationColumns As String = ""
+        Public Property ReleaseSpecialPage As Boolean
+        Public Property RelationSpecials As String = ""
+
+        ''' <summary>The column's depth in the tree (0 at the top), set by the list.</summary>
+        Public Property Depth As Integer
+    End Class
+
+End Namespace
