@@ -66,4 +66,41 @@ Public Class ColumnTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", id))
     End Sub
 
+    <Fact>
+    Public Sub LinkColumnNeedsItsAddressAndIsEdited()
+        Dim client = site.AdminClient()
+        Dim name = "link" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const Add = "admin/Column/linkcolumnadd.aspx?returnUrl=columnlist.aspx"
+        Dim form = client.Get(Add)
+        Dim fields = New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"txtUrlAddress", ""}}
+        Assert.Contains("链接地址不能为空。", client.PostBack(Add, Browser(form, fields), "Button7"))
+        fields("txtUrlAddress") = "http://127.0.0.1/a"
+        client.PostBack(Add, Browser(form, fields), "Button7")
+        Dim id = ColumnId(name)
+        Assert.Equal(1L, site.Scalar("SELECT ColumnType FROM tordevik_Columns WHERE ColumnId = @p0", id))
+
+        Dim edit = "admin/Column/linkcolumnedit.aspx?columnId=" & id
+        form = client.Get(edit)
+        Assert.Contains("value=""http://127.0.0.1/a""", form)
+        client.PostBack(edit, Browser(form, New Dictionary(Of String, String) From {{"txtUrlAddress", "http://127.0.0.1/b"}}), "Button7")
+        Assert.Equal("http://127.0.0.1/b", site.Scalar("SELECT UrlAddress FROM tordevik_Columns WHERE ColumnId = @p0", id))
+        Assert.Contains("linkcolumnedit.aspx?columnId=" & id & """>" & name & "</a>", client.Get("admin/Column/columnlist.aspx"))
+    End Sub
+
+    <Fact>
+    Public Sub SingleColumnIsAddedAndEdited()
+        Dim client = site.AdminClient()
+        Dim name = "page" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const Add = "admin/Column/singlecolumnadd.aspx?returnUrl=columnlist.aspx"
+        Dim form = client.Get(Add)
+        client.PostBack(Add, Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"txtColumnHtmlPageName", "about.html"}}), "Button3")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Dim id = ColumnId(name)
+        Dim edit = "admin/Column/singlecolumnedit.aspx?columnId=" & id
+        form = client.Get(edit)
+        Assert.Contains("value=""about.html""", form)
+        client.PostBack(edit, Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name & "x"}}), "Button3")
+        Assert.Equal("about.html", site.Scalar("SELECT ColumnHtmlPageName FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 2", name & "x"))
+    End Sub
+
 End Class

@@ -1,8 +1,8 @@
 Namespace Manage.Column
 
     ''' <summary>What the add and edit pages of a content column share: the form's controls and their move to and from the column.</summary>
-    Public Class generalcolumnform
-        Inherits Base
+    Public MustInherit Class generalcolumnform
+        Inherits columnform
 
         Protected WithEvents Button5 As Tordevik.Control.Button
         Protected WithEvents Button6 As Tordevik.Control.Button
@@ -15,31 +15,21 @@ Namespace Manage.Column
         Protected WithEvents RadioButton6 As RadioButton
         Protected WithEvents RadioButton7 As RadioButton
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
-        Protected WithEvents ValidatorContainer1 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer12 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer13 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer14 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer15 As Tordevik.Control.Validator.ValidatorContainer
-        Protected WithEvents ValidatorContainer7 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents dplFieldClass As DropDownList
         Protected WithEvents dropScordType As DropDownList
         Protected WithEvents dropUserGroup As CheckBoxList
-        Protected WithEvents hidParentId As HtmlInputHidden
-        Protected WithEvents lblParent As Literal
         Protected WithEvents rblAllowComment As RadioButtonList
         Protected WithEvents rblAllowContent As RadioButtonList
         Protected WithEvents rblAllowContribute As RadioButtonList
         Protected WithEvents rblIsContentDynamicView As RadioButtonList
-        Protected WithEvents rblIsEnable As RadioButtonList
         Protected WithEvents rblIsListDynamicView As RadioButtonList
-        Protected WithEvents rblShowInNavigator As RadioButtonList
         Protected WithEvents rdpurView As RadioButtonList
-        Protected WithEvents summary1 As Tordevik.Control.Validator.ValidatorSummary
         Protected WithEvents txtAwardScord As TextBox
         Protected WithEvents txtAwardScordTip As HtmlGenericControl
-        Protected WithEvents txtColumnAlias As TextBox
-        Protected WithEvents txtColumnCName As TextBox
-        Protected WithEvents txtColumnCNameTip As HtmlGenericControl
         Protected WithEvents txtColumnHtmlPageName As TextBox
         Protected WithEvents txtContentDynamicTempletPage As TextBox
         Protected WithEvents txtContentHtmlPagePathRule As TextBox
@@ -47,38 +37,24 @@ Namespace Manage.Column
         Protected WithEvents txtContentPosition As TextBox
         Protected WithEvents txtHours As TextBox
         Protected WithEvents txtHoursDiv As HtmlGenericControl
-        Protected WithEvents txtIntroduction As TextBox
         Protected WithEvents txtListDynamicTempletPage As TextBox
         Protected WithEvents txtListHtmlTempletPage As TextBox
         Protected WithEvents txtMetaDescription As TextBox
         Protected WithEvents txtMetaKeywords As TextBox
         Protected WithEvents txtMinScore As TextBox
-        Protected WithEvents txtNaviPicture As TextBox
         Protected WithEvents txtNaviPosition As TextBox
         Protected WithEvents txtPercentage As TextBox
         Protected WithEvents txtPercentageTip As HtmlGenericControl
-        Protected WithEvents txtShowOrder As TextBox
-        Protected WithEvents txtShowOrderTip As HtmlGenericControl
         Protected WithEvents txtSpendScore As TextBox
         Protected WithEvents txtSpendScoreTip As HtmlGenericControl
         Protected WithEvents txtTimes As TextBox
 
-        ''' <summary>Shows the column's values in the form.</summary>
-        Protected Sub ShowNode(ByVal node As Tordevik.Entity.Node)
-            hidParentId.Value = node.ParentId.ToString()
-            Dim parent As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(node.ParentId)
-            lblParent.Text = If(parent Is Nothing, "无（作为一级栏目）", HttpUtility.HtmlEncode(parent.ColumnName))
-            txtColumnCName.Text = node.ColumnName
-            txtColumnAlias.Text = node.ColumnAlias
-            txtNaviPicture.Text = node.NaviPicture
+        Protected Overrides Sub ShowNode(ByVal node As Tordevik.Entity.Node)
+            MyBase.ShowNode(node)
             txtNaviPosition.Text = node.NaviPosition
             txtContentPosition.Text = node.ContentPosition
-            txtIntroduction.Text = node.Introduction
             txtMetaKeywords.Text = node.MetaKeywords
             txtMetaDescription.Text = node.MetaDescription
-            txtShowOrder.Text = node.ShowOrder.ToString()
-            rblIsEnable.SelectedValue = If(node.IsEnable, "1", "0")
-            rblShowInNavigator.SelectedValue = If(node.ShowInNavigator, "1", "0")
             ' The contribute list's values are reversed: 0 stands for yes.
             rblAllowContribute.SelectedValue = If(node.AllowContribute, "0", "1")
             rblAllowComment.SelectedValue = If(node.AllowComment, "1", "0")
@@ -94,20 +70,12 @@ Namespace Manage.Column
             rdpurView.SelectedValue = node.PurviewType.ToString()
         End Sub
 
-        ''' <summary>Sets the column's values from the form.</summary>
-        Protected Sub ReadNode(ByVal node As Tordevik.Entity.Node)
-            node.ParentId = CInt(Val(hidParentId.Value))
-            node.ColumnName = txtColumnCName.Text.Trim()
-            node.ColumnAlias = txtColumnAlias.Text.Trim()
-            node.NaviPicture = txtNaviPicture.Text.Trim()
+        Protected Overrides Sub ReadNode(ByVal node As Tordevik.Entity.Node)
+            MyBase.ReadNode(node)
             node.NaviPosition = txtNaviPosition.Text.Trim()
             node.ContentPosition = txtContentPosition.Text.Trim()
-            node.Introduction = txtIntroduction.Text.Trim()
             node.MetaKeywords = txtMetaKeywords.Text.Trim()
             node.MetaDescription = txtMetaDescription.Text.Trim()
-            node.ShowOrder = CInt(Val(txtShowOrder.Text))
-            node.IsEnable = rblIsEnable.SelectedValue <> "0"
-            node.ShowInNavigator = rblShowInNavigator.SelectedValue <> "0"
             node.AllowContribute = rblAllowContribute.SelectedValue = "0"
             node.AllowComment = rblAllowComment.SelectedValue <> "0"
             node.AllowContent = rblAllowContent.SelectedValue <> "0"
@@ -120,10 +88,6 @@ Namespace Manage.Column
             node.ContentHtmlTempletPage = txtContentHtmlTempletPage.Text.Trim()
             node.ContentHtmlPagePathRule = txtContentHtmlPagePathRule.Text.Trim()
             node.PurviewType = CInt(Val(rdpurView.SelectedValue))
-        End Sub
-
-        Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Response.Redirect("columnlist.aspx")
         End Sub
 
     End Class
@@ -148,11 +112,7 @@ Namespace Manage.Column
         End Sub
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
-            Dim node As New Tordevik.Entity.Node With {.ColumnCode = txtColumnCode.Text.Trim(), .ModelId = CInt(dplModel.SelectedValue)}
-            ReadNode(node)
-            Call New Tordevik.DAL.NodeBll().Save(node)
-            ShowMessage("新增栏目", "栏目“" & node.ColumnName & "”已添加。", "columnlist.aspx")
+            If Page.IsValid Then SaveNode(New Tordevik.Entity.Node With {.ColumnCode = txtColumnCode.Text.Trim(), .ModelId = CInt(dplModel.SelectedValue)})
         End Sub
 
     End Class
@@ -169,12 +129,8 @@ Namespace Manage.Column
 
         Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
-                Dim node As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(CInt(Val(Request.QueryString("columnId"))))
-                If node Is Nothing Then
-                    ShowMessage("编辑栏目", "栏目不存在。", "columnlist.aspx")
-                    Return
-                End If
-                ShowNode(node)
+                Dim node As Tordevik.Entity.Node = ShowQueried()
+                If node Is Nothing Then Return
                 showColumnName.InnerText = node.ColumnName
                 txtColumnCode.Text = node.ColumnCode
                 ' Charging is not kept with the column: the first choice of the group, as on the add page (Mono refuses a post of the group without one).
@@ -186,11 +142,7 @@ Namespace Manage.Column
         End Sub
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
-            Dim node As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(CInt(Val(Request.QueryString("columnId"))))
-            ReadNode(node)
-            Call New Tordevik.DAL.NodeBll().Save(node)
-            ShowMessage("编辑栏目", "栏目“" & node.ColumnName & "”已保存。", "columnlist.aspx")
+            If Page.IsValid Then SaveNode(New Tordevik.DAL.NodeBll().GetNode(CInt(Val(Request.QueryString("columnId")))))
         End Sub
 
     End Class
