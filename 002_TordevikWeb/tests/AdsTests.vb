@@ -8,8 +8,9 @@ Public Class AdsTests
         Me.site = site
     End Sub
 
-    ''' <summary>The full name of the first control named <paramref name="id"/> that posts back through a link (a grid row's button).</summary>
-    Public Shared Function PostBackTarget(html As String, id As String) As String
+    ''' <summary>The full name of the first control named <paramref name="id"/> that posts back through a link (a grid row's button), in the row holding <paramref name="rowText"/> if given.</summary>
+    Public Shared Function PostBackTarget(html As String, id As String, Optional rowText As String = "") As String
+        If rowText <> "" Then html = Regex.Match(html, "<tr>(?:(?!</tr>).)*" & Regex.Escape(rowText) & ".*?</tr>", RegexOptions.Singleline).Value
         Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
     End Function
 

@@ -1,0 +1,100 @@
+''' <summary>Point card types and point cards (admin/PointCard): listing, adding one or a batch, editing, locking, use for a user.</summary>
+<Collection("site")>
+Public Class PointCardTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub CardTypeIsAddedListedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        client.Get("admin/PointCard/addcardtype.aspx")
+        Dim list = client.PostBack("admin/PointCard/addcardtype.aspx", New Dictionary(Of String, String) From {{"txtName", "Gold"}, {"txtTips", "gold cards"}}, "btnSave")
+        Assert.EndsWith("/admin/PointCard/cardtypelist.aspx", client.LastUrl)
+        Assert.Contains("<td>Gold</td><td>gold cards</td><td>" & site.AdminName & "</td>", list)
+        Dim id = site.Scalar("SELECT CardTypeId FROM tordevik_PointCardType WHERE CardTypeName = 'Gold'").ToString()
+
+        Assert.Contains("value=""Gold""", client.Get("admin/PointCard/updatecardtype.aspx?id=" & id))
+        client.PostBack("admin/PointCard/updatecardtype.aspx?id=" & id, New Dictionary(Of String, String) From {{"txtName", "Platinum"}, {"txtTips", "p"}}, "btnSave")
+        Assert.EndsWith("/admin/PointCard/cardtypelist.aspx", client.LastUrl)
+        Assert.Equal("Platinum", site.Scalar("SELECT CardTypeName FROM tordevik_PointCardType WHERE CardTypeId = @p0", id))
+
+        list = client.Get("admin/PointCard/cardtypelist.aspx")
+        client.PostBack("admin/PointCard/cardtypelist.aspx", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "btnDel", "Platinum"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCardType WHERE CardTypeId = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub CardTypeWithoutNameIsRefused()
+        Dim client = site.AdminClient()
+        client.Get("admin/PointCard/addcardtype.aspx")
+        Assert.Contains("类型名称不能为空", client.PostBack("admin/PointCard/addcardtype.aspx", New Dictionary(Of String, String) From {{"txtName", " "}}, "btnSave"))
+        Assert.EndsWith("/admin/PointCard/addcardtype.aspx", client.LastUrl)
+    End Sub
+
+    Private Shared Function CardType(client As SiteClient, name As String) As String
+        client.Get("admin/PointCard/addcardtype.aspx")
+        client.PostBack("admin/PointCard/addcardtype.aspx", New Dictionary(Of String, String) From {{"txtName", name}}, "btnSave")
+        Return Regex.Match(client.Get("admin/PointCard/cardcreat.aspx"), "<option value=""(\d+)"">" & name & "<").Groups(1).Value
+    End Function
+
+    <Fact>
+    Public Sub CardIsAddedListedEditedLockedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim typeId = CardType(client, "Silver")
+        Dim fields As New Dictionary(Of String, String) From {
+            {"drpCardType", typeId}, {"drpScoreType", "2"}, {"txtGuid", "CARD-001"}, {"txtPwd", "secret"}, {"txtMoney", "10"}, {"txtPoint", "100"},
+            {"radBtnLstIsLock", "0"}, {"txtExpireDate", "2099-01-01"}}
+        Dim list = client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave")
+        Assert.EndsWith("/admin/PointCard/cardlist.aspx", client.LastUrl)
+        Assert.Matches("<td>CARD-001</td><td[^>]*>secret</td><td>\s*10.00\s*</td><td>100</td><td[^>]*>\s*Silver", list)
+        Dim id = site.Scalar("SELECT CardId FROM tordevik_PointCard WHERE CardGuid = 'CARD-001' AND ScoreType = 2").ToString()
+
+        client.Get("admin/PointCard/cardcreat.aspx")
+        Assert.Contains("点卡序号已经存在", client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave"))
+
+        Assert.Contains("value=""secret""", client.Get("admin/PointCard/updatecard.aspx?id=" & id))
+        fields.Remove("txtGuid")
+        fields("txtPoint") = "250"
+        client.PostBack("admin/PointCard/updatecard.aspx?id=" & id, fields, "btnSave")
+        Assert.EndsWith("/admin/PointCard/cardlist.aspx", client.LastUrl)
+        Assert.Equal(250L, site.Scalar("SELECT Point FROM tordevik_PointCard WHERE CardId = @p0", id))
+
+        list = client.Get("admin/PointCard/cardlist.aspx")
+        Dim tick = Regex.Match(list, "name=""([^""]*\$ctl02\$CheckBox1)""").Groups(1).Value
+        client.PostBack("admin/PointCard/cardlist.aspx", New Dictionary(Of String, String) From {{tick, "on"}}, eventTarget:=AdsTests.PostBackTarget(list, "btnLock"))
+        Assert.True(CBool(site.Scalar("SELECT IsLock FROM tordevik_PointCard WHERE CardId = @p0", id)))
+
+        Assert.Contains("CARD-001,secret,10,250", client.PostBack("admin/PointCard/cardlist.aspx", Nothing, "ButtonExport"))
+        list = client.Get("admin/PointCard/cardlist.aspx")
+        client.PostBack("admin/PointCard/cardlist.aspx", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "btnDel"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCard WHERE CardId = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub BatchMakesNumberedCards()
+        Dim client = site.AdminClient()
+        Dim typeId = CardType(client, "Bronze")
+        client.Get("admin/PointCard/cardcreatbatch.aspx")
+        client.PostBack("admin/PointCard/cardcreatbatch.aspx", New Dictionary(Of String, String) From {
+            {"drpCardType", typeId}, {"drpScoreType", "1"}, {"txtMoney", "5"}, {"txtPoint", "50"}, {"radBtnLstIsLock", "0"}, {"txtPwdCount", "8"},
+            {"creatGuid", "radBtnGuidRule"}, {"txtPrefix", "B"}, {"txtSuffix", "X"}, {"txtInitialValue", "9"}, {"txtCardCount", "3"},
+            {"radBtnIsFillBlankSpaceWithZero", "是"}}, "btnSave")
+        Assert.EndsWith("/admin/PointCard/cardlist.aspx", client.LastUrl)
+        Assert.Equal("B09X,B10X,B11X", site.Scalar("SELECT group_concat(CardGuid) FROM (SELECT CardGuid FROM tordevik_PointCard WHERE CardTypeId = @p0 AND length(CardPassword) = 8 ORDER BY CardGuid)", typeId))
+    End Sub
+
+    <Fact>
+    Public Sub UseCardRefusesWrongPassword()
+        Dim client = site.AdminClient()
+        client.Get("admin/PointCard/usecard.aspx")
+        Dim html = client.PostBack("admin/PointCard/usecard.aspx", New Dictionary(Of String, String) From {
+            {"txtCardGuid", "NO-SUCH"}, {"txtCardPwd", "x"}, {"txtUserName", site.AdminName}}, "btnSave")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Assert.Contains("卡号或密码不正确。", html)
+    End Sub
+
+End Class
