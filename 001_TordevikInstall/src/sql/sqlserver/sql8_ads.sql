@@ -35,3 +35,12 @@ CREATE TABLE [tordevik_AdsInPosition] (
     [PositionGuid] nvarchar(50) NOT NULL
 )
 GO
+-- AccessorieServer: the places attachments are kept (ServerUrl the virtual path, PhysicalPath the folder, ~/ for the site's own); one is the default
+CREATE TABLE [tordevik_AccessorieServer] (
+    [ServerId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ServerName] nvarchar(50) NOT NULL,
+    [ServerUrl] nvarchar(256) NOT NULL,
+    [PhysicalPath] nvarchar(256) NOT NULL,
+    [IsDefault] bit NOT NULL
+)
+GO
