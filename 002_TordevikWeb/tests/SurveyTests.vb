@@ -1,0 +1,43 @@
+''' <summary>The surveys (admin/Survey), the front's survey page and stats (Survey/show.aspx, Survey/stat.aspx).</summary>
+<Collection("site")>
+Public Class SurveyTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    Private Function AddSurvey(client As SiteClient, title As String) As Integer
+        client.Get("admin/Survey/surveyadd.aspx")
+        client.PostBack("admin/Survey/surveyadd.aspx", New Dictionary(Of String, String) From {
+            {"txtSurveyTitle", title}, {"txtBeginTime", "2020-01-01 08:00:00"}, {"txtEntTime", "2099-12-31 08:00:00"},
+            {"txtTemplate", "survey.htm"}, {"txtResultTemplate", "stat.htm"}, {"txtFormSucessSchema", "Thanks"}, {"txtFormFaultSchema", "Refused"},
+            {"txtIpRepeatNum", "0"}, {"txtIpRepeatTimes", "0"}, {"rdIsCheckCode", "1"}}, "btnOk")
+        Return CInt(site.Scalar("SELECT SurveyId FROM tordevik_Surveys WHERE SurveyTitle = @p0", title))
+    End Function
+
+    <Fact>
+    Public Sub SurveyIsAddedListedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        client.Get("admin/Survey/surveyadd.aspx")
+        Assert.Contains("标题不能为空。", client.PostBack("admin/Survey/surveyadd.aspx", New Dictionary(Of String, String) From {{"txtSurveyTitle", ""}}, "btnOk"))
+        Assert.EndsWith("/admin/Survey/surveyadd.aspx", client.LastUrl)
+        Dim id = AddSurvey(client, "Lunch survey")
+        Assert.EndsWith("/admin/Survey/surveylist.aspx", client.LastUrl)
+        Assert.Contains(">Lunch survey</span>", client.Get("admin/Survey/surveylist.aspx"))
+
+        Dim edit = client.Get("admin/Survey/surveyedit.aspx?surveyId=" & id)
+        Assert.Contains("value=""Lunch survey""", edit)
+        Assert.Contains("value=""2099-12-31 08:00:00""", edit)
+        client.PostBack("admin/Survey/surveyedit.aspx?surveyId=" & id, New Dictionary(Of String, String) From {{"txtSurveyTitle", "Dinner survey"}, {"rbIsEnable", "1"}}, "btnOk")
+        Assert.Equal("Dinner survey", site.Scalar("SELECT SurveyTitle FROM tordevik_Surveys WHERE SurveyId = @p0", id))
+        Assert.Equal(False, site.Scalar("SELECT IsEnable FROM tordevik_Surveys WHERE SurveyId = @p0", id))
+
+        Dim list = client.Get("admin/Survey/surveylist.aspx")
+        Dim row = Regex.Match(list, ">Dinner survey</span>[\s\S]*?__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/Survey/surveylist.aspx", Nothing, eventTarget:=row)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Surveys WHERE SurveyId = @p0", id))
+    End Sub
+
+End Class
