@@ -40,4 +40,42 @@ Public Class SurveyTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Surveys WHERE SurveyId = @p0", id))
     End Sub
 
+    ''' <summary>A survey with a choice question (options Rice, Noodles) and a text question; returns the choice question's id.</summary>
+    Private Function AddQuestions(client As SiteClient, surveyId As Integer) As Integer
+        Dim add = "admin/Survey/surveyitemadd.aspx?surveyId=" & surveyId
+        client.Get(add)
+        Dim rows = client.PostBack(add, New Dictionary(Of String, String) From {{"txtQuestionTitle", "Main dish?"}, {"dplQuestionType", "radioList"}, {"txtNum", "2"}}, "btnSet")
+        Dim boxes = Regex.Matches(rows, "name=""([^""]+\$txtTitle)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        Assert.Equal(2, boxes.Count)
+        client.PostBack(add, New Dictionary(Of String, String) From {{boxes(0), "Rice"}, {boxes(1), "Noodles"}}, "btnOk")
+        Assert.EndsWith("/admin/Survey/surveyitemlist.aspx?surveyId=" & surveyId, client.LastUrl)
+        client.Get(add)
+        client.PostBack(add, New Dictionary(Of String, String) From {{"txtQuestionTitle", "Remarks"}, {"dplQuestionType", "singleText"}, {"txtShowOrder", "2"}}, "btnOk")
+        Return CInt(site.Scalar("SELECT QuestionId FROM tordevik_SurveyQuestions WHERE SurveyId = @p0 AND QuestionTitle = 'Main dish?'", surveyId))
+    End Function
+
+    <Fact>
+    Public Sub QuestionsAreAddedWithOptionsViewedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim surveyId = AddSurvey(client, "Questions survey")
+        Dim questionId = AddQuestions(client, surveyId)
+        Dim list = client.Get("admin/Survey/surveyitemlist.aspx?surveyId=" & surveyId)
+        Assert.Matches(">Main dish\?</span>[\s\S]*>单项选择</span>", list)
+        Assert.Contains(">Remarks</span>", list)
+        Dim options = client.Get("admin/Survey/questionitem.aspx?questionId=" & questionId)
+        Assert.Matches(">Rice</span>[\s\S]*>Noodles</span>", options)
+
+        Dim edit = "admin/Survey/surveyitemedit.aspx?questionId=" & questionId
+        Assert.Contains("value=""Noodles""", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"txtQuestionTitle", "Main course?"}}, "btnOk")
+        Assert.Equal("Main course?", site.Scalar("SELECT QuestionTitle FROM tordevik_SurveyQuestions WHERE QuestionId = @p0", questionId))
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyOptions WHERE QuestionId = @p0", questionId))
+
+        list = client.Get("admin/Survey/surveyitemlist.aspx?surveyId=" & surveyId)
+        Dim delete = Regex.Match(list, ">Main course\?</span>[\s\S]*?__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/Survey/surveyitemlist.aspx?surveyId=" & surveyId, Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyOptions WHERE QuestionId = @p0", questionId))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyQuestions WHERE SurveyId = @p0", surveyId))
+    End Sub
+
 End Class

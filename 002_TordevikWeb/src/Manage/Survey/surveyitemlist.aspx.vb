@@ -1,0 +1,71 @@
+Namespace Manage.Survey
+
+    ''' <summary>~/admin/Survey/surveyitemlist.aspx?surveyId=N: the questions of survey N.</summary>
+    Public Class surveyitemlist
+        Inherits Base
+
+        Protected WithEvents AddSurveyItem As HyperLink
+        Protected WithEvents LiteralSurveyName As Literal
+        Protected WithEvents btnDel As LinkButton
+        Protected WithEvents gvSurveyItemList As Tordevik.Control.GridView
+
+        ''' <summary>The names of the question types (the values of surveyitemadd's dplQuestionType).</summary>
+        Friend Shared ReadOnly QuestionTypes As New Dictionary(Of String, String) From {
+            {"radioList", "单项选择"}, {"checklist", "多项选择"}, {"singleText", "单行文本"}, {"multiText", "多行文本"}}
+
+        Private ReadOnly Property SurveyId As Integer
+            Get
+                Return Val(Request.QueryString("surveyId"))
+            End Get
+        End Property
+
+        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            AddSurveyItem.NavigateUrl = "surveyitemadd.aspx?surveyId=" & SurveyId
+            If IsPostBack Then Return
+            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
+            If survey Is Nothing Then
+                ShowMessage("问题管理", "该问卷调查不存在。", "surveylist.aspx")
+                Return
+            End If
+            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
+            Bind()
+        End Sub
+
+        Private Sub Bind()
+            gvSurveyItemList.DataSource = New Tordevik.DAL.SurveyBll().GetQuestions(SurveyId)
+            gvSurveyItemList.DataBind()
+        End Sub
+
+        Protected Sub gvSurveyItemList_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
+            If e.Row.RowType <> DataControlRowType.DataRow Then Return
+            Dim row As DataRowView = CType(e.Row.DataItem, DataRowView)
+            CType(e.Row.FindControl("lblName"), Label).Text = Server.HtmlEncode(row("QuestionTitle"))
+            CType(e.Row.FindControl("HyperLinkViewItem"), HyperLink).NavigateUrl = "questionitem.aspx?questionId=" & row("QuestionId").ToString()
+            Dim typeName As String = Nothing
+            QuestionTypes.TryGetValue(row("QuestionType"), typeName)
+            CType(e.Row.FindControl("lblQuestionType"), Label).Text = typeName
+            CType(e.Row.FindControl("LinkEdit"), LinkButton).CommandArgument = row("QuestionId").ToString()
+            CType(e.Row.FindControl("LinkDelete"), LinkButton).CommandArgument = row("QuestionId").ToString()
+        End Sub
+
+        Protected Sub gvSurveyItemList_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs)
+            Select Case e.CommandName
+                Case "EditItem" : Response.Redirect("surveyitemedit.aspx?questionId=" & CStr(e.CommandArgument))
+                Case "DeleteItem"
+                    Call New Tordevik.DAL.SurveyBll().DeleteQuestion(CInt(e.CommandArgument))
+                    Bind()
+            End Select
+        End Sub
+
+        Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
+            For Each row As GridViewRow In gvSurveyItemList.Rows
+                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
+                    Call New Tordevik.DAL.SurveyBll().DeleteQuestion(CInt(gvSurveyItemList.DataKeys(row.RowIndex).Value))
+                End If
+            Next
+            Bind()
+        End Sub
+
+    End Class
+
+End Namespace
