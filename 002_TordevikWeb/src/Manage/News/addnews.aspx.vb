@@ -112,12 +112,14 @@ Namespace Manage.News
 
         ''' <summary>The article's values (<see cref="Tordevik.DAL.NewsBll.EditColumns"/>) as the controls hold them.</summary>
         Protected Function ReadNews(ByVal newsType As Integer, ByVal openUrl As String) As Dictionary(Of String, Object)
-            Dim intro As String = txtintro.Text
-            If radSetIntro.SelectedValue = "0" Then intro = Strings.Left(Text.RegularExpressions.Regex.Replace(FCKContent.Text, "<[^>]*>", ""), 200)
+            'A title article (addtitlenews) has neither body nor introduction.
+            Dim content As String = If(FCKContent Is Nothing, "", FCKContent.Text)
+            Dim intro As String = If(txtintro Is Nothing, "", txtintro.Text)
+            If radSetIntro IsNot Nothing AndAlso radSetIntro.SelectedValue = "0" Then intro = Strings.Left(Text.RegularExpressions.Regex.Replace(content, "<[^>]*>", ""), 200)
             Return New Dictionary(Of String, Object) From {
                 {"Title", txtTitle.Text}, {"SubTitle", txtSubRTitle.Text}, {"NewsType", newsType}, {"OpenUrl", openUrl},
                 {"Author", txtAuthor.Text}, {"Source", txtSource.Text}, {"Tags", txtTag.Text}, {"ImageUrl", txtImgUrl.Text},
-                {"Thumbnails", txtThumbnails.Text}, {"Intro", intro}, {"Content", FCKContent.Text}, {"MetaKeywords", txtMetaKey.Text},
+                {"Thumbnails", txtThumbnails.Text}, {"Intro", intro}, {"Content", content}, {"MetaKeywords", txtMetaKey.Text},
                 {"MetaDescription", txtMetaDis.Text}, {"ShowOrder", CInt(txtShowOrder.Text)}, {"State", CInt(RadState.SelectedValue)},
                 {"AllowComment", radLstAllowComment.SelectedIndex = 0}, {"CommentRequireAudit", RadioButtonListCommentRequireAudit.SelectedValue = "1"},
                 {"LastEditUser", CurrentUser.UserName}}
