@@ -77,6 +77,8 @@ Public Class AdsTests
         Assert.Equal("Summer sale", site.Scalar("SELECT AdsName FROM tordevik_Ads WHERE AdsId = @p0", id))
 
         Assert.Contains("<img src=""/images/ad.gif"" width=""468""", client.Get("admin/Advertisement/preview.aspx?id=" & id.ToString()))
+        Assert.Contains("&lt;img src=&quot;/images/ad.gif&quot;", client.Get("admin/Dialog/viewadhtml.aspx?id=" & id.ToString()))
+        Assert.Contains("/ads/show.aspx?id=pos_ad&quot;&gt;&lt;/script&gt;", client.Get("admin/Dialog/viewadjs.aspx?id=pos_ad"))
         Dim script = New SiteClient().Get("ads/show.aspx?id=pos_ad")
         Assert.StartsWith("document.write(", script)
         Assert.Contains("clickcount.aspx?id=" & id.ToString(), script)
@@ -104,6 +106,18 @@ Public Class AdsTests
         Assert.Contains("广告名称不能为空", client.PostBack("admin/Advertisement/addad.aspx", fields, "btnSave"))
         Assert.EndsWith("/admin/Advertisement/addad.aspx", client.LastUrl)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Ads WHERE AdsName = ''"))
+    End Sub
+
+    <Fact>
+    Public Sub AdDialogsShowTheirControls()
+        Dim client = site.AdminClient()
+        For Each dialog In {"creatflashadhtml|okButton", "creatpicadhtml|Button1", "creattextadhtml|Button1", "selectadhtmltype|<form",
+                            "selectadmaster|ScriptManager1", "selectadpostion|ScriptManager1", "selectmorepostion|okButton"}
+            Dim parts = dialog.Split("|"c)
+            Dim html = client.Get("admin/Dialog/" & parts(0) & ".aspx")
+            Assert.Equal(HttpStatusCode.OK, client.LastStatus)
+            Assert.Contains(parts(1), html)
+        Next
     End Sub
 
 End Class
