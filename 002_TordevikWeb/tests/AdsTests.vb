@@ -26,6 +26,8 @@ Public Class AdsTests
         Assert.EndsWith("/admin/Advertisement/adpostionlist.aspx", client.LastUrl)
         Assert.Contains("Banner A", list)
         Dim id = site.Scalar("SELECT PositionId FROM tordevik_AdsPosition WHERE PositionGuid = 'pos_a'")
+        client.Get("admin/Advertisement/addadpostion.aspx")
+        Assert.Contains("广告位编号已被占用。", client.PostBack("admin/Advertisement/addadpostion.aspx", PositionFields("pos_a", "Banner C"), "btnSave"))
 
         Dim edit = client.Get("admin/Advertisement/updateadpostion.aspx?id=" & id.ToString())
         Assert.Contains("value=""Banner A""", edit)

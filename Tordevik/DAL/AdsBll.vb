@@ -13,6 +13,10 @@ Namespace Tordevik.DAL
             Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_AdsPosition WHERE PositionId = @PositionId").AddInputParameter("PositionId", positionId).ToDataTable())
         End Function
 
+        Public Function PositionExists(ByVal guid As String) As Boolean
+            Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_AdsPosition WHERE PositionGuid = @Guid").AddInputParameter("Guid", guid).ToScalar()) > 0
+        End Function
+
         ''' <summary>Adds a position (<paramref name="positionId"/> 0) or updates it, its ads following a new code.</summary>
         Public Sub SavePosition(ByVal positionId As Integer, ByVal oldGuid As String, ByVal guid As String, ByVal name As String, ByVal width As Integer, ByVal height As Integer, ByVal comment As String)
             Dim sql As String = If(positionId = 0, "INSERT INTO tordevik_AdsPosition (PositionGuid, PositionName, Width, Height, Comment) VALUES (@Guid, @Name, @Width, @Height, @Comment)",

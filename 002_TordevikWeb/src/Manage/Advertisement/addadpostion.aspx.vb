@@ -36,7 +36,12 @@ Namespace Manage.Advertisement
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Call New Tordevik.DAL.AdsBll().SavePosition(PositionId, OldGuid, txtGuid.Text.Trim(), txtName.Text.Trim(), CInt(txtWidth.Text), CInt(txtHeight.Text), txtTips.Text)
+            Dim bll As New Tordevik.DAL.AdsBll()
+            If txtGuid.Text.Trim() <> OldGuid AndAlso bll.PositionExists(txtGuid.Text.Trim()) Then
+                ShowMessage("广告位", "广告位编号已被占用。", "adpostionlist.aspx")
+                Return
+            End If
+            bll.SavePosition(PositionId, OldGuid, txtGuid.Text.Trim(), txtName.Text.Trim(), CInt(txtWidth.Text), CInt(txtHeight.Text), txtTips.Text)
             Response.Redirect("adpostionlist.aspx")
         End Sub
 
