@@ -88,13 +88,25 @@ Public Class PointCardTests
     End Sub
 
     <Fact>
-    Public Sub UseCardRefusesWrongPassword()
+    Public Sub CardIsUsedForAUserOnce()
         Dim client = site.AdminClient()
+        Dim typeId = CardType(client, "Copper")
+        client.PostBack("admin/PointCard/cardcreat.aspx", New Dictionary(Of String, String) From {
+            {"drpCardType", typeId}, {"drpScoreType", "3"}, {"txtGuid", "USE-001"}, {"txtPwd", "pw"}, {"txtMoney", "1"}, {"txtPoint", "40"}, {"radBtnLstIsLock", "0"}}, "btnSave")
+        Dim id = site.Scalar("SELECT CardId FROM tordevik_PointCard WHERE CardGuid = 'USE-001'").ToString()
+        Dim before = CLng(site.Scalar("SELECT ExtScore3 * 1000 + Score FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
+
+        Dim fields As New Dictionary(Of String, String) From {{"txtCardGuid", "USE-001"}, {"txtCardPwd", "pw"}, {"txtUserName", site.AdminName}}
+        Assert.Contains("value=""USE-001""", client.Get("admin/PointCard/usecard.aspx?id=" & id))
+        Assert.Contains("充值成功。", client.PostBack("admin/PointCard/usecard.aspx?id=" & id, fields, "btnSave"))
+        Assert.Equal(before + 40040L, site.Scalar("SELECT ExtScore3 * 1000 + Score FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
+        Assert.Equal(site.AdminName, site.Scalar("SELECT UserName FROM tordevik_PointCard WHERE CardId = @p0 AND IsUse = 1", id))
+
+        client.Get("admin/PointCard/usecard.aspx?id=" & id)
+        Assert.Contains("此卡已经使用。", client.PostBack("admin/PointCard/usecard.aspx?id=" & id, fields, "btnSave"))
         client.Get("admin/PointCard/usecard.aspx")
-        Dim html = client.PostBack("admin/PointCard/usecard.aspx", New Dictionary(Of String, String) From {
-            {"txtCardGuid", "NO-SUCH"}, {"txtCardPwd", "x"}, {"txtUserName", site.AdminName}}, "btnSave")
-        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Assert.Contains("卡号或密码不正确。", html)
+        fields("txtCardPwd") = "wrong"
+        Assert.Contains("卡号或密码不正确。", client.PostBack("admin/PointCard/usecard.aspx", fields, "btnSave"))
     End Sub
 
 End Class

@@ -1,6 +1,6 @@
 Namespace Manage.PointCard
 
-    ''' <summary>~/admin/PointCard/usecard.aspx[?id=CardId]: uses a point card (number and password) for a user, whose score takes its points; shows the outcome.</summary>
+    ''' <summary>~/admin/PointCard/usecard.aspx[?id=CardId, whose number it shows]: uses a point card (number and password) for a user, whose score takes its points; shows the outcome.</summary>
     Public Class usercard
         Inherits Base
 
@@ -19,7 +19,6 @@ Namespace Manage.PointCard
             Dim card As DataRow = New Tordevik.DAL.PointCardBll().GetCard(CInt(Val(Request.QueryString("id"))))
             If card Is Nothing Then Return
             txtCardGuid.Text = CStr(card("CardGuid"))
-            txtCardPwd.Text = CStr(card("CardPassword"))
         End Sub
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
