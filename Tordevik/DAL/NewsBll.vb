@@ -55,6 +55,16 @@ Namespace Tordevik.DAL
             Call New Data.Database().CustomSql("UPDATE tordevik_News SET ColumnId = @ColumnId WHERE NewsId = @NewsId").AddInputParameter("ColumnId", columnId).AddInputParameter("NewsId", newsId).ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The size of the thumbnails made of the articles' pictures and whether those get a watermark (one row).</summary>
+        Public Function GetUploadSettings() As DataRow
+            Return New Data.Database().CustomSql("SELECT * FROM tordevik_NewsUploadSettings").ToDataTable().Rows(0)
+        End Function
+
+        Public Sub SaveUploadSettings(ByVal thumbnailWidth As Integer, ByVal thumbnailHeight As Integer, ByVal enableWaterMark As Boolean)
+            Call New Data.Database().CustomSql("UPDATE tordevik_NewsUploadSettings SET ThumbnailWidth = @ThumbnailWidth, ThumbnailHeight = @ThumbnailHeight, EnableWaterMark = @EnableWaterMark") _
+                .AddInputParameter("ThumbnailWidth", thumbnailWidth).AddInputParameter("ThumbnailHeight", thumbnailHeight).AddInputParameter("EnableWaterMark", enableWaterMark).ExecuteNonQuery()
+        End Sub
+
         ''' <summary>The column's name, or Nothing.</summary>
         Public Function GetColumnName(ByVal columnId As Integer) As String
             Dim name As Object = New Data.Database().CustomSql("SELECT ColumnName FROM tordevik_Columns WHERE ColumnId = @ColumnId").AddInputParameter("ColumnId", columnId).ToScalar()

@@ -55,3 +55,12 @@ CREATE TABLE [tordevik_NewsProperties] (
     [Description] nvarchar(200) NOT NULL
 )
 GO
+CREATE TABLE [tordevik_NewsUploadSettings] (
+    [SettingId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ThumbnailWidth] int NOT NULL,
+    [ThumbnailHeight] int NOT NULL,
+    [EnableWaterMark] bit NOT NULL
+)
+GO
+INSERT INTO [tordevik_NewsUploadSettings] ([ThumbnailWidth], [ThumbnailHeight], [EnableWaterMark]) VALUES (100, 68, 0)
+GO
