@@ -4,7 +4,7 @@ Namespace Tordevik.DAL
     Public Class NewsBll
 
         ''' <summary>The columns an article is saved from the edit pages' controls, in this order.</summary>
-        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "LastEditUser"}
+        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "Properties", "AllCount", "DayCount", "WeekCount", "MonthCount", "PurView", "ViewRoles", "LastEditUser"}
 
         ''' <summary>The number of news articles, or of those of the column when <paramref name="columnId"/> is not 0.</summary>
         Public Function Count(ByVal columnId As Integer) As Integer

@@ -19,6 +19,13 @@ CREATE TABLE [tordevik_News] (
     [State] int NOT NULL DEFAULT 3,
     [AllowComment] bit NOT NULL DEFAULT 1,
     [CommentRequireAudit] bit NOT NULL DEFAULT 0,
+    [Properties] nvarchar(500) NOT NULL DEFAULT N'',
+    [AllCount] int NOT NULL DEFAULT 0,
+    [DayCount] int NOT NULL DEFAULT 0,
+    [WeekCount] int NOT NULL DEFAULT 0,
+    [MonthCount] int NOT NULL DEFAULT 0,
+    [PurView] int NOT NULL DEFAULT 0,
+    [ViewRoles] nvarchar(200) NOT NULL DEFAULT N'',
     [CreateUser] nvarchar(50) NOT NULL DEFAULT N'',
     [LastEditUser] nvarchar(50) NOT NULL DEFAULT N'',
     [CreateDate] datetime NOT NULL DEFAULT (getdate())
@@ -27,15 +34,15 @@ GO
 CREATE TABLE [tordevik_NewsAuthors] (
     [AuthorId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [AuthorName] nvarchar(50) NOT NULL,
-    [UserName] nvarchar(50) NOT NULL,
-    [Site] nvarchar(200) NOT NULL,
-    [RealName] nvarchar(50) NOT NULL,
-    [Tel] nvarchar(50) NOT NULL,
-    [Mobile] nvarchar(50) NOT NULL,
-    [Email] nvarchar(100) NOT NULL,
-    [QQ] nvarchar(50) NOT NULL,
-    [MSN] nvarchar(100) NOT NULL,
-    [Remark] nvarchar(500) NOT NULL
+    [UserName] nvarchar(50) NOT NULL DEFAULT N'',
+    [Site] nvarchar(200) NOT NULL DEFAULT N'',
+    [RealName] nvarchar(50) NOT NULL DEFAULT N'',
+    [Tel] nvarchar(50) NOT NULL DEFAULT N'',
+    [Mobile] nvarchar(50) NOT NULL DEFAULT N'',
+    [Email] nvarchar(100) NOT NULL DEFAULT N'',
+    [QQ] nvarchar(50) NOT NULL DEFAULT N'',
+    [MSN] nvarchar(100) NOT NULL DEFAULT N'',
+    [Remark] nvarchar(500) NOT NULL DEFAULT N''
 )
 GO
 CREATE TABLE [tordevik_NewsSources] (
@@ -46,7 +53,7 @@ GO
 CREATE TABLE [tordevik_NewsTags] (
     [TagId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Tag] nvarchar(50) NOT NULL,
-    [ShowOrder] int NOT NULL
+    [ShowOrder] int NOT NULL DEFAULT 0
 )
 GO
 CREATE TABLE [tordevik_NewsProperties] (

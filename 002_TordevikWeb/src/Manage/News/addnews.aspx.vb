@@ -100,6 +100,10 @@ Namespace Manage.News
         Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 ColumnId = Val(Request.QueryString("columnId"))
+                chkProList.DataSource = Tordevik.DAL.NewsItemBll.Properties.GetList("PropertyName")
+                chkProList.DataBind()
+                chkLstUser.DataSource = New Tordevik.MembershipModule.BLL.Roles().GetRoles()
+                chkLstUser.DataBind()
                 LoadNews()
                 litColumn.Text = Server.HtmlEncode(New Tordevik.DAL.NewsBll().GetColumnName(ColumnId))
                 hyperLinkNewsList.NavigateUrl = "newslist.aspx?columnId=" & ColumnId
@@ -122,13 +126,46 @@ Namespace Manage.News
                 {"Thumbnails", txtThumbnails.Text}, {"Intro", intro}, {"Content", content}, {"MetaKeywords", txtMetaKey.Text},
                 {"MetaDescription", txtMetaDis.Text}, {"ShowOrder", CInt(txtShowOrder.Text)}, {"State", CInt(RadState.SelectedValue)},
                 {"AllowComment", radLstAllowComment.SelectedIndex = 0}, {"CommentRequireAudit", RadioButtonListCommentRequireAudit.SelectedValue = "1"},
-                {"LastEditUser", CurrentUser.UserName}}
+                {"Properties", Checked(chkProList)}, {"AllCount", CInt(txtAllCount.Text)}, {"DayCount", CInt(txtDayCount.Text)},
+                {"WeekCount", CInt(txtWeekCount.Text)}, {"MonthCount", CInt(txtMonthCount.Text)}, {"PurView", CInt(rdpurView.SelectedValue)},
+                {"ViewRoles", Checked(chkLstUser)}, {"LastEditUser", CurrentUser.UserName}}
         End Function
 
-        Protected Overridable Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ''' <summary>The values of the list's checked items, joined by commas.</summary>
+        Private Shared Function Checked(ByVal list As CheckBoxList) As String
+            Return String.Join(",", list.Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) item.Value))
+        End Function
+
+        ''' <summary>Checks the list's items whose values <paramref name="values"/> (joined by commas) holds.</summary>
+        Protected Shared Sub Check(ByVal list As CheckBoxList, ByVal values As String)
+            For Each item As ListItem In list.Items
+                item.Selected = Array.IndexOf(values.Split(","c), item.Value) >= 0
+            Next
+        End Sub
+
+        ''' <summary>Adds the author, the source and the tags that the user chose to remember to their lists, where missing.</summary>
+        Private Sub RememberNames()
+            If chkRemeberAuthor.Checked AndAlso txtAuthor.Text <> "" AndAlso Not Tordevik.DAL.NewsItemBll.Authors.Exists("AuthorName", txtAuthor.Text, 0) Then
+                Tordevik.DAL.NewsItemBll.Authors.Save(0, New Dictionary(Of String, Object) From {{"AuthorName", txtAuthor.Text}})
+            End If
+            If chkRemeberSource.Checked AndAlso txtSource.Text <> "" AndAlso Not Tordevik.DAL.NewsItemBll.Sources.Exists("SourceName", txtSource.Text, 0) Then
+                Tordevik.DAL.NewsItemBll.Sources.Save(0, New Dictionary(Of String, Object) From {{"SourceName", txtSource.Text}})
+            End If
+            If Not chkRemeberTag.Checked Then Return
+            For Each tag As String In txtTag.Text.Split(","c).Select(Function(name) name.Trim()).Where(Function(name) name <> "").Distinct()
+                If Not Tordevik.DAL.NewsItemBll.Tags.Exists("Tag", tag, 0) Then Tordevik.DAL.NewsItemBll.Tags.Save(0, New Dictionary(Of String, Object) From {{"Tag", tag}})
+            Next
+        End Sub
+
+        Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Call New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(1, ""))
+            SaveNews()
+            RememberNames()
             Response.Redirect("newslist.aspx?columnId=" & ColumnId)
+        End Sub
+
+        Protected Overridable Sub SaveNews()
+            Call New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(1, ""))
         End Sub
 
         Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -28,10 +28,8 @@ Namespace Manage.News
         Protected WithEvents txtOpenUrl As Global.Tordevik.Control.TextBox
         Protected WithEvents txtOpenUrlTip As HtmlGenericControl
 
-        Protected Overrides Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
+        Protected Overrides Sub SaveNews()
             Call New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(0, txtOpenUrl.Text))
-            Response.Redirect("newslist.aspx?columnId=" & ColumnId)
         End Sub
 
     End Class

@@ -38,12 +38,17 @@ Namespace Manage.News
             RadState.SelectedValue = news("State").ToString()
             radLstAllowComment.SelectedIndex = If(CBool(news("AllowComment")), 0, 1)
             RadioButtonListCommentRequireAudit.SelectedValue = If(CBool(news("CommentRequireAudit")), "1", "0")
+            Check(chkProList, news("Properties"))
+            txtAllCount.Text = news("AllCount").ToString()
+            txtDayCount.Text = news("DayCount").ToString()
+            txtWeekCount.Text = news("WeekCount").ToString()
+            txtMonthCount.Text = news("MonthCount").ToString()
+            rdpurView.SelectedValue = news("PurView").ToString()
+            Check(chkLstUser, news("ViewRoles"))
         End Sub
 
-        Protected Overrides Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
+        Protected Overrides Sub SaveNews()
             Call New Tordevik.DAL.NewsBll().Update(NewsId, ReadNews(CInt(radNewsType.SelectedValue), txtOpenUrl.Text))
-            Response.Redirect("newslist.aspx?columnId=" & ColumnId)
         End Sub
 
     End Class
