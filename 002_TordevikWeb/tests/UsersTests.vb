@@ -18,6 +18,11 @@ Public Class UsersTests
         Return CInt(site.Scalar("SELECT UserId FROM tordevik_Users WHERE UserName = @p0", name))
     End Function
 
+    ''' <summary>The name that a link button with this ID posts back as (link buttons have no name attribute).</summary>
+    Private Shared Function Target(html As String, id As String) As String
+        Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
+    End Function
+
     Private Shared Function NewName() As String
         Return "user" & Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
@@ -86,6 +91,120 @@ Public Class UsersTests
         Dim mail = IO.Directory.GetFiles(folder, "*.eml").Select(Function(f) IO.File.ReadAllText(f)).Single(Function(text) text.Contains("Subject: " & subject))
         Assert.Contains("To: " & name & "@example.com", mail)
         Assert.Contains("Mail body", mail)
+    End Sub
+
+    <Fact>
+    Public Sub EditPagesSaveWhatTheViewPagesShow()
+        Dim client = site.AdminClient()
+        Dim name = NewName()
+        Dim userId = AddUser(client, name, "User-Pass-1")
+        Dim query = "?userId=" & userId
+        Dim hash = site.Scalar("SELECT Password FROM tordevik_Users WHERE UserId = @p0", userId)
+        Dim saves = New Dictionary(Of String, Dictionary(Of String, String)) From {
+            {"editbaseinfo", New Dictionary(Of String, String) From {{"txtEmail", "base@example.com"}, {"rblIsApproved", "1"}}},
+            {"editcontactinfo", New Dictionary(Of String, String) From {{"txtMobile", "13800000000"}, {"txtAddress", "No. 1 Road"}}},
+            {"editdetailinfo", New Dictionary(Of String, String) From {{"txtNickname", "Nick"}, {"rblSex", "1"}, {"dplIDType", "3"}}},
+            {"editsafeinfo", New Dictionary(Of String, String) From {{"txtSafeEmail", "safe@example.com"}, {"txtPassword", "Safe-Pass-3"}, {"txtRePassword", "Safe-Pass-3"}}},
+            {"editscore", New Dictionary(Of String, String) From {{"txtScore", "7"}, {"txtExtScore2", "3"}}}}
+        For Each save In saves
+            client.Get("admin/Users/" & save.Key & ".aspx" & query)
+            client.PostBack("admin/Users/" & save.Key & ".aspx" & query, save.Value, "btnOk")
+            Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Next
+        Assert.Matches("lblEmail"">base@example\.com<[\s\S]*lblIsApproved"">否<", client.Get("admin/Users/viewbaseinfo.aspx" & query))
+        Assert.Contains(">13800000000<", client.Get("admin/Users/viewcontactinfo.aspx" & query))
+        Dim detail = client.Get("admin/Users/viewdetailinfo.aspx" & query)
+        Assert.Contains(">学生证<", detail)
+        Assert.Contains(">Nick<", detail)
+        Assert.Contains(">女<", detail)
+        Assert.Matches(">\s*0\s*</td>[\s\S]*?>\s*3\s*</td>", client.Get("admin/Users/viewscoreinfo.aspx" & query))
+        Dim all = client.Get("admin/Users/viewuser.aspx" & query)
+        Assert.Contains(">No. 1 Road<", all)
+        Assert.Contains(">Nick<", all)
+        Assert.Equal(7L, site.Scalar("SELECT Score FROM tordevik_Users WHERE UserId = @p0", userId))
+        Assert.Equal("safe@example.com", site.Scalar("SELECT SafeEmail FROM tordevik_Users WHERE UserId = @p0", userId))
+        Assert.NotEqual(hash, site.Scalar("SELECT Password FROM tordevik_Users WHERE UserId = @p0", userId))
+    End Sub
+
+    <Fact>
+    Public Sub ListLocksCheckedUsersSetsTheirRolesAndDeletesARow()
+        Dim client = site.AdminClient()
+        Dim names = {NewName(), NewName()}
+        Dim ids = names.Select(Function(name) AddUser(client, name, "User-Pass-1")).ToArray()
+        Dim list = client.Get("admin/Users/list.aspx")
+        Dim boxes = ids.Select(Function(id, i) Regex.Match(list, "name=""([^""]*CheckBox1)""[^>]*/>\s*</td>\s*<td[^>]*>\s*<span[^>]*>" & names(i) & "<").Groups(1).Value).ToArray()
+        client.PostBack("admin/Users/list.aspx", boxes.ToDictionary(Function(box) box, Function(box) "on"), eventTarget:=Target(list, "btnLock"))
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE IsLockedOut = 1 AND UserId IN (@p0, @p1)", ids(0), ids(1)))
+
+        list = client.Get("admin/Users/list.aspx")
+        client.PostBack("admin/Users/list.aspx", boxes.ToDictionary(Function(box) box, Function(box) "on"), eventTarget:=Target(list, "linkBatch"))
+        Assert.Contains("setrolesbatch.aspx?userIds=", client.LastUrl)
+        Dim batch = New Uri(client.LastUrl).PathAndQuery.TrimStart("/"c)
+        Dim form = client.Get(batch)
+        Assert.Contains(names(0) & ", " & names(1), form.Replace(names(1) & ", " & names(0), names(0) & ", " & names(1)))
+        Dim box1 = Regex.Match(form, "name=""([^""]*chkListBack\$\d+)"" value=""1""").Groups(1).Value
+        client.PostBack(batch, New Dictionary(Of String, String) From {{box1, "1"}}, "btnOk")
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_UsersInRoles WHERE RoleId = 1 AND UserId IN (@p0, @p1)", ids(0), ids(1)))
+
+        list = client.Get("admin/Users/list.aspx")
+        Dim delete = Regex.Match(list, ">" & names(0) & "<[\s\S]*?__doPostBack\(&#39;([^&]*btnDel)&#39;").Groups(1).Value
+        client.PostBack("admin/Users/list.aspx", Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE UserId = @p0", ids(0)))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_UsersInRoles WHERE UserId = @p0", ids(0)))
+        Assert.DoesNotContain(">" & names(0) & "<", client.Get("admin/Users/list.aspx"))
+    End Sub
+
+    <Fact>
+    Public Sub ScoreAddedShowsInTheScoreLog()
+        Dim client = site.AdminClient()
+        Dim userId = AddUser(client, NewName(), "User-Pass-1")
+        Dim page = "admin/Users/addminusscore.aspx?type=minus&userId=" & userId
+        client.Get(page)
+        Assert.Contains("积分应为数字", client.PostBack(page, New Dictionary(Of String, String) From {{"txtScore", "x"}, {"drpScoreType", "0"}}, "btnSave"))
+        client.PostBack(page, New Dictionary(Of String, String) From {{"txtScore", "5"}, {"drpScoreType", "0"}, {"txtReason", "Late reply"}}, "btnSave")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Assert.Equal(-5L, site.Scalar("SELECT Score FROM tordevik_Users WHERE UserId = @p0", userId))
+        Assert.Matches(">-5</td><td[^>]*>-5</td><td[^>]*>[^<]*</td><td>Late reply</td>", client.Get("admin/Users/viewscore.aspx?userId=" & userId))
+    End Sub
+
+    <Fact>
+    Public Sub AvatarsAreAddedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim url = "/images/" & NewName() & ".gif"
+        client.Get("admin/UserPic/addpic.aspx")
+        client.PostBack("admin/UserPic/addpic.aspx", New Dictionary(Of String, String) From {{"txtUrl", url}, {"txtOrder", "3"}}, "btnOk")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Dim picId = CLng(site.Scalar("SELECT PicId FROM tordevik_UserPics WHERE Url = @p0", url))
+        Assert.Contains(url, client.Get("admin/UserPic/list.aspx"))
+
+        Dim edit = "admin/UserPic/editpic.aspx?id=" & picId
+        Assert.Contains("value=""" & url & """", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"txtUrl", url & "?2"}, {"txtOrder", "4"}}, "btnOk")
+        Assert.Equal(4L, site.Scalar("SELECT [Order] FROM tordevik_UserPics WHERE PicId = @p0", picId))
+
+        Dim list = client.Get("admin/UserPic/list.aspx")
+        Dim box = Regex.Match(list, "name=""([^""]*CheckBox1)""[^>]*/>\s*</td>\s*<td[^>]*>\s*" & Regex.Escape(url)).Groups(1).Value
+        client.PostBack("admin/UserPic/list.aspx", New Dictionary(Of String, String) From {{box, "on"}}, eventTarget:=Target(list, "btnDel"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_UserPics WHERE PicId = @p0", picId))
+    End Sub
+
+    <Fact>
+    Public Sub SignedInUserEditsAndViewsOwnInfo()
+        Dim client = site.AdminClient()
+        Dim mobile = "139" & Guid.NewGuid().GetHashCode().ToString("D8").Substring(0, 8)
+        client.Get("admin/profile/editcontactinfo.aspx")
+        client.PostBack("admin/profile/editcontactinfo.aspx", New Dictionary(Of String, String) From {{"txtMobile", mobile}}, "btnOk")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Assert.Contains(">" & mobile & "<", client.Get("admin/profile/viewcontactinfo.aspx"))
+        Assert.Contains(">" & site.AdminName & "<", client.Get("admin/profile/viewbaseinfo.aspx"))
+        client.Get("admin/profile/editdetailinfo.aspx")
+        client.PostBack("admin/profile/editdetailinfo.aspx", New Dictionary(Of String, String) From {{"txtSignature", "<b>Admin</b>"}}, "btnOk")
+        Assert.Contains("&lt;b&gt;Admin&lt;/b&gt;", client.Get("admin/profile/viewdetailinfo.aspx"))
+        Assert.Contains("value=""" & mobile & """", client.Get("admin/profile/editcontactinfo.aspx"))
+        Assert.Contains(">" & site.AdminName & "<", client.Get("admin/profile/editbaseinfo.aspx"))
+        client.Get("admin/profile/editsafeinfo.aspx")
+        client.PostBack("admin/profile/editsafeinfo.aspx", New Dictionary(Of String, String) From {{"txtPasswordQuestion", "Pet?"}, {"txtPasswordAnswer", "Cat"}}, "btnOk")
+        Assert.Equal("Pet?", site.Scalar("SELECT PasswordQuestion FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
     End Sub
 
 End Class

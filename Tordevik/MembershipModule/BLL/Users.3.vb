@@ -40,6 +40,28 @@ Namespace Tordevik.MembershipModule.BLL
             db.CustomSql("DELETE FROM tordevik_Users WHERE UserId = @UserId").AddInputParameter("UserId", userId).ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The column of a score type: 0 the score, 1 to 8 the extended scores.</summary>
+        Private Shared Function ScoreColumn(ByVal scoreType As Integer) As String
+            Return If(scoreType = 0, "Score", "ExtScore" & scoreType)
+        End Function
+
+        ''' <summary>Adds <paramref name="change"/> (less than 0 takes away) to the user's score of the type and logs the change.</summary>
+        Public Sub ChangeScore(ByVal userId As Integer, ByVal scoreType As Integer, ByVal change As Integer, ByVal reason As String, ByVal isSystem As Boolean)
+            Dim column As String = ScoreColumn(scoreType)
+            Dim db As New Data.Database()
+            db.CustomSql("UPDATE tordevik_Users SET " & column & " = " & column & " + @Change WHERE UserId = @UserId").AddInputParameter("Change", change).AddInputParameter("UserId", userId).ExecuteNonQuery()
+            db.CustomSql("INSERT INTO tordevik_ScoreLogs (UserId, ScoreType, ScoreChanged, NewScore, Reason, IsSystem) " &
+                "SELECT UserId, @ScoreType, @Change, " & column & ", @Reason, @IsSystem FROM tordevik_Users WHERE UserId = @UserId") _
+                .AddInputParameter("ScoreType", scoreType).AddInputParameter("Change", change).AddInputParameter("Reason", reason) _
+                .AddInputParameter("IsSystem", isSystem).AddInputParameter("UserId", userId).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>The changes of the user's scores, newest first.</summary>
+        Public Function GetScoreLogs(ByVal userId As Integer) As DataTable
+            Return New Data.Database().CustomSql("SELECT ScoreType, ScoreChanged, NewScore, ChangeDate, Reason, IsSystem FROM tordevik_ScoreLogs WHERE UserId = @UserId ORDER BY ScoreLogId DESC") _
+                .AddInputParameter("UserId", userId).ToDataTable()
+        End Function
+
     End Class
 
 End Namespace

@@ -71,3 +71,22 @@ CREATE TABLE [tordevik_UsersInRoles] (
 GO
 INSERT INTO [tordevik_Roles] ([RoleName], [Description], [IsAdminRole], [IsSystemSign]) VALUES (N'系统管理员', N'系统管理员', 1, 1)
 GO
+-- Membership: the changes of the users' scores (ScoreType 0 the score, 1 to 8 the extended scores)
+CREATE TABLE [tordevik_ScoreLogs] (
+    [ScoreLogId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [UserId] int NOT NULL,
+    [ScoreType] int NOT NULL,
+    [ScoreChanged] int NOT NULL,
+    [NewScore] int NOT NULL,
+    [ChangeDate] datetime NOT NULL DEFAULT (getdate()),
+    [Reason] nvarchar(256) NOT NULL,
+    [IsSystem] bit NOT NULL
+)
+GO
+-- Membership: the avatars that users pick from
+CREATE TABLE [tordevik_UserPics] (
+    [PicId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Url] nvarchar(256) NOT NULL,
+    [Order] int NOT NULL
+)
+GO

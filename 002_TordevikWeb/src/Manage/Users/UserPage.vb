@@ -2,9 +2,9 @@ Namespace Manage.Users
 
     ''' <summary>
     ''' Base of the pages that show or edit one user's record (tordevik_Users): the user of ?userId=, or
-    ''' on the profile pages the signed-in user. Each control named after a column shows it: txtX, lblX
-    ''' (text), rblX, dplX (the list's value; IsApproved and IsLockedOut are lists of "0" yes, "1" no);
-    ''' btnOk saves the columns of the page's text boxes and lists.
+    ''' on the profile pages the signed-in user. Each control named after a column shows it: txtX, lblX,
+    ''' lblXHTML, LiteralScoreN for ExtScoreN (text), rblX, dplX (the list's value; IsApproved and IsLockedOut are lists of "0" yes, "1" no);
+    ''' btnOk saves the columns of the page's text boxes and lists. A dplPic lists the avatars to pick from.
     ''' </summary>
     Public Class UserPage
         Inherits Base
@@ -41,8 +41,10 @@ Namespace Manage.Users
 
         Private Iterator Function ControlsOf(ByVal column As String) As IEnumerable(Of System.Web.UI.Control)
             If Hidden.Contains(column) Then Return
-            For Each prefix As String In {"txt", "lbl", "rbl", "dpl"}
-                Dim shown As System.Web.UI.Control = ControlOf(prefix & column)
+            Dim names As New List(Of String) From {"txt" & column, "lbl" & column, "rbl" & column, "dpl" & column, "lbl" & column & "HTML"}
+            If column.StartsWith("ExtScore") Then names.Add("LiteralScore" & column.Substring(8))
+            For Each name As String In names
+                Dim shown As System.Web.UI.Control = ControlOf(name)
                 If shown IsNot Nothing Then Yield shown
             Next
         End Function
@@ -52,6 +54,7 @@ Namespace Manage.Users
                 Dim value As Object = row(column)
                 For Each shown In ControlsOf(column.ColumnName)
                     If TypeOf shown Is Label Then
+                        If YesNo.Contains(column.ColumnName) Then value = If(CBool(value), 1, 0)
                         CType(shown, Label).Text = HttpUtility.HtmlEncode(If(Names.ContainsKey(column.ColumnName), Names(column.ColumnName)(CInt(value)), Convert.ToString(value)))
                     ElseIf YesNo.Contains(column.ColumnName) Then
                         CType(shown, ListControl).SelectedValue = If(CBool(value), "0", "1")
@@ -82,6 +85,12 @@ Namespace Manage.Users
             Else
                 ShowUser(row)
             End If
+            Dim pics As DropDownList = TryCast(ControlOf("dplPic"), DropDownList)
+            If pics Is Nothing Then Return
+            pics.DataSource = New Tordevik.MembershipModule.BLL.UserPics().GetPics()
+            pics.DataTextField = "Url"
+            pics.DataValueField = "Url"
+            pics.DataBind()
         End Sub
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
