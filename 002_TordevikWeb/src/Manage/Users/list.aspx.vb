@@ -22,9 +22,7 @@ Namespace Manage.Users
 
         Private Sub list_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
-            Dim roles As DataTable = New Tordevik.MembershipModule.BLL.Roles().GetRolesOfKind(True)
-            roles.Merge(New Tordevik.MembershipModule.BLL.Roles().GetRolesOfKind(False))
-            groupList.DataSource = roles
+            groupList.DataSource = New Tordevik.MembershipModule.BLL.Roles().GetRoles()
             groupList.DataTextField = "RoleName"
             groupList.DataValueField = "RoleId"
             groupList.DataBind()
