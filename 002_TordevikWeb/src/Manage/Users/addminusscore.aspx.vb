@@ -25,7 +25,7 @@ Namespace Manage.Users
         Private Sub addminusscore_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim user = New Tordevik.MembershipModule.BLL.Users().GetUserInfo(GetInt("userId", 0))
-            If user Is Nothing Then ShowMessage("用户不存在", "没有这个用户。", "list.aspx")
+            If user Is Nothing Then ShowMessage("用户不存在", "没有这个用户。", "~/admin/Users/list.aspx")
             literalUsername.Text = HttpUtility.HtmlEncode(user.UserName)
             literalType.Text = If(IsMinus, "扣分", "加分")
             If literalTitle IsNot Nothing Then literalTitle.Text = literalType.Text
@@ -39,7 +39,7 @@ Namespace Manage.Users
             If Not Page.IsValid Then Return
             Dim change As Integer = CInt(txtScore.Text)
             Call New Tordevik.MembershipModule.BLL.Users().ChangeScore(GetInt("userId", 0), CInt(drpScoreType.SelectedValue), If(IsMinus, -change, change), txtReason.Text.Trim(), False)
-            ShowMessage("保存成功", "积分已更改。", "viewscore.aspx?userId=" & GetInt("userId", 0))
+            ShowMessage("保存成功", "积分已更改。", "~/admin/Users/viewscore.aspx?userId=" & GetInt("userId", 0))
         End Sub
 
         Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
