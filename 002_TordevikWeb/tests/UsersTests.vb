@@ -135,6 +135,9 @@ Public Class UsersTests
         Dim boxes = ids.Select(Function(id, i) Regex.Match(list, "name=""([^""]*CheckBox1)""[^>]*/>\s*</td>\s*<td[^>]*>\s*<span[^>]*>" & names(i) & "<").Groups(1).Value).ToArray()
         client.PostBack("admin/Users/list.aspx", boxes.ToDictionary(Function(box) box, Function(box) "on"), eventTarget:=Target(list, "btnLock"))
         Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE IsLockedOut = 1 AND UserId IN (@p0, @p1)", ids(0), ids(1)))
+        Dim locked As New SiteClient()
+        ShellTests.SignIn(locked, names(0), "User-Pass-1", Function(code) code)
+        Assert.EndsWith("/admin/login.aspx", locked.LastUrl)
 
         list = client.Get("admin/Users/list.aspx")
         client.PostBack("admin/Users/list.aspx", boxes.ToDictionary(Function(box) box, Function(box) "on"), eventTarget:=Target(list, "linkBatch"))

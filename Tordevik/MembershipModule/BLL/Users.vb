@@ -38,13 +38,13 @@ Namespace Tordevik.MembershipModule.BLL
             Return GetUserInfo(CInt(userId))
         End Function
 
-        ''' <summary>True when the user exists, is approved and the password is the user's.</summary>
+        ''' <summary>True when the user exists, is approved and not locked out, and the password is the user's.</summary>
         Public Function ValidateUser(ByVal userName As String, ByVal password As String) As Boolean
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT Password, PasswordSalt, IsApproved FROM tordevik_Users WHERE UserName = @UserName") _
+            Dim table As DataTable = New Data.Database().CustomSql("SELECT Password, PasswordSalt, IsApproved, IsLockedOut FROM tordevik_Users WHERE UserName = @UserName") _
                 .AddInputParameter("UserName", userName).ToDataTable()
             If table.Rows.Count = 0 Then Return False
             Dim row As DataRow = table.Rows(0)
-            Return CBool(row("IsApproved")) AndAlso CStr(row("Password")) = HashPassword(password, CStr(row("PasswordSalt")))
+            Return CBool(row("IsApproved")) AndAlso Not CBool(row("IsLockedOut")) AndAlso CStr(row("Password")) = HashPassword(password, CStr(row("PasswordSalt")))
         End Function
 
         Public Function GetUserInfo(ByVal userName As String) As Entity.UserInfo
