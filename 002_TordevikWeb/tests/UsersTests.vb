@@ -155,6 +155,9 @@ Public Class UsersTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE UserId = @p0", ids(0)))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_UsersInRoles WHERE UserId = @p0", ids(0)))
         Assert.DoesNotContain(">" & names(0) & "<", client.Get("admin/Users/list.aspx"))
+        Dim found = client.PostBack("admin/Users/list.aspx", New Dictionary(Of String, String) From {{"txtKey", names(1)}, {"useDetail", "0"}, {"groupList", "1"}}, "btnSearch")
+        Assert.Contains(">" & names(1) & "<", found)
+        Assert.Single(Regex.Matches(found, "CheckBox1""").Cast(Of Match)())
     End Sub
 
     <Fact>
