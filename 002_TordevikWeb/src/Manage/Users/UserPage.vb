@@ -66,7 +66,7 @@ Namespace Manage.Users
         End Sub
 
         ''' <summary>The columns that the page's text boxes and lists edit, with their values.</summary>
-        Protected Function ReadUser() As Dictionary(Of String, Object)
+        Private Function ReadUser() As Dictionary(Of String, Object)
             Dim values As New Dictionary(Of String, Object)
             For Each column As DataColumn In New Tordevik.MembershipModule.BLL.Users().GetUserRow(UserId).Table.Columns
                 For Each shown In ControlsOf(column.ColumnName).OfType(Of IEditableTextControl)()
