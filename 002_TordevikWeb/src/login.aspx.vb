@@ -1,7 +1,26 @@
 Imports System.Data.OleDb
 Imports Tordevik.Web.Manage.Model
 
+''' <summary>
+''' ~/login.aspx: signs a member in from a form posted to it: username, password and code, the code that
+''' admin/antibot.ashx last drew for this session (it serves one try only); then the member area.
+''' </summary>
 Partial Public Class login
     Inherits System.Web.UI.Page
+
+    Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        If Request.HttpMethod <> "POST" Then Return
+        Dim code As String = TryCast(Session(Manage.antibot.SessionKey), String)
+        Session.Remove(Manage.antibot.SessionKey)
+        Dim users As New Tordevik.MembershipModule.BLL.Users()
+        If code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase) Then
+            Response.Write("验证码不正确")
+        ElseIf Not users.ValidateUser(Request.Form("username"), Request.Form("password")) Then
+            Response.Write("用户名或密码不正确")
+        Else
+            users.SignIn(users.GetUserInfo(Request.Form("username")), Request.UserHostAddress)
+            Response.Redirect("~/member/default.aspx")
+        End If
+    End Sub
 
 End Class

@@ -1,0 +1,11 @@
+Namespace member.message
+
+    ''' <summary>~/member/message/outbox.aspx, a page of the member area (its markup: an empty form).</summary>
+    Public Class outbox
+        Inherits Base
+
+        Protected WithEvents form1 As HtmlForm
+
+    End Class
+
+End Namespace

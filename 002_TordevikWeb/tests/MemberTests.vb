@@ -1,0 +1,45 @@
+''' <summary>The front sign-in (login.aspx, with the code drawn by admin/antibot.ashx), the member area and sign-out.</summary>
+<Collection("site")>
+Public Class MemberTests
+
+    Private Const Pages = "member/default.aspx member/message/inbox.aspx member/message/outbox.aspx member/message/draftbox.aspx member/message/sendmessage.aspx " &
+        "member/message/viewmessage.aspx member/message/editmessage.aspx member/message/downloadfile.aspx member/profile/changepassword.aspx"
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    Private Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
+        Dim code = typed(ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx")))
+        Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
+    End Function
+
+    <Fact>
+    Public Sub MemberSignsInOpensTheMemberAreaAndSignsOut()
+        Dim name = New ShellTests(site).CreateUserInNoRole("Member-Pass-1")
+        Dim client As New SiteClient()
+        SignIn(client, name, "Member-Pass-1", Function(code) code)
+        Assert.EndsWith("/member/default.aspx", client.LastUrl)
+        For Each page In Pages.Split(" "c)
+            client.Get(page)
+            Assert.EndsWith("/" & page, client.LastUrl)
+            Assert.Equal(HttpStatusCode.OK, client.LastStatus)
+        Next
+        client.Get("logout.aspx")
+        Assert.EndsWith("/login.aspx", client.LastUrl)
+        client.Get("member/message/inbox.aspx")
+        Assert.EndsWith("/login.aspx", client.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub WrongCodeWrongPasswordAndNoCodeAreRefused()
+        Dim client As New SiteClient()
+        Assert.Contains("验证码不正确", SignIn(client, site.AdminName, site.AdminPassword, Function(code) StrReverse(code) & "x"))
+        Assert.Contains("用户名或密码不正确", SignIn(client, site.AdminName, "not-" & site.AdminPassword, Function(code) code))
+        Assert.Contains("验证码不正确", client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", site.AdminName}, {"password", site.AdminPassword}, {"code", ""}}))
+        client.Get("member/default.aspx")
+        Assert.EndsWith("/login.aspx", client.LastUrl)
+    End Sub
+
+End Class
