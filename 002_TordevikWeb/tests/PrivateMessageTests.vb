@@ -9,10 +9,10 @@ Public Class PrivateMessageTests
         Me.site = site
     End Sub
 
-    Private Shared Function Send(client As SiteClient, page As String, recipient As String, subject As String, button As String) As String
+    Private Shared Function Send(client As SiteClient, page As String, recipient As String, subject As String, button As String, Optional file As Tuple(Of String, String, String) = Nothing) As String
         client.Get(Folder & page)
         Return client.PostBack(Folder & page, New Dictionary(Of String, String) From {
-            {"txtSendToUser", recipient}, {"txtSubject", subject}, {"txtContent", "Hello <b>there</b>"}, {"chkSave", "on"}}, button)
+            {"txtSendToUser", recipient}, {"txtSubject", subject}, {"txtContent", "Hello <b>there</b>"}, {"chkSave", "on"}}, button, file:=file)
     End Function
 
     ''' <summary>The name (for a link button: its post-back target) of control <paramref name="id"/>, in the table row that
@@ -26,12 +26,15 @@ Public Class PrivateMessageTests
     Public Sub SentMessageIsReadInTheInboxKeptInTheOutboxAndDeleted()
         Dim client = site.AdminClient()
         Dim subject = "Hello " & Guid.NewGuid().ToString("N")
-        Send(client, "messagesend.aspx", site.AdminName, subject, "btnSend")
+        Send(client, "messagesend.aspx", site.AdminName, subject, "btnSend", Tuple.Create("FileUpload1", "note.txt", "Attached text"))
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Dim id = site.Scalar("SELECT MessageId FROM tordevik_PrivateMessages WHERE Subject = @p0", subject)
         Assert.Contains(">" & subject & "</a>", client.Get(Folder & "messagelist.aspx?isread=0"))
 
-        Assert.Contains("Hello &lt;b&gt;there&lt;/b&gt;", client.Get(Folder & "messageview.aspx?id=" & id))
+        Dim view = client.Get(Folder & "messageview.aspx?id=" & id)
+        Assert.Contains("Hello &lt;b&gt;there&lt;/b&gt;", view)
+        Assert.Contains("<a href=""dowloadfile.aspx?id=" & id & """>note.txt</a>", view)
+        Assert.Equal("Attached text", Encoding.UTF8.GetString(client.GetBytes(Folder & "dowloadfile.aspx?id=" & id)))
         Assert.True(CBool(site.Scalar("SELECT IsRead FROM tordevik_PrivateMessages WHERE MessageId = @p0", id)))
         Assert.DoesNotContain(subject, client.Get(Folder & "messagelist.aspx?isread=0"))
         client.PostBack(Folder & "messageview.aspx?id=" & id, Nothing, "btnDel")
@@ -39,6 +42,7 @@ Public Class PrivateMessageTests
 
         Dim outbox = client.Get(Folder & "messagesendlist.aspx")
         Assert.Contains(">" & subject & "</a>", outbox)
+        Assert.Contains("Hello &lt;b&gt;there&lt;/b&gt;", client.Get(Folder & "messagesendview.aspx?id=" & id))
         client.PostBack(Folder & "messagesendlist.aspx", New Dictionary(Of String, String) From {{ControlName(outbox, "CheckBox1", subject), "on"}}, eventTarget:=ControlName(outbox, "btnDelete"))
         Assert.DoesNotContain(subject, client.Get(Folder & "messagesendlist.aspx"))
     End Sub

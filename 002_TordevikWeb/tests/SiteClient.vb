@@ -21,8 +21,9 @@ Public Class SiteClient
     End Function
 
     ''' <summary>Posts the last page got from <paramref name="path"/> back with its hidden fields, the
-    ''' given fields and the given button. Short names stand for the control whose name ends in $name.</summary>
-    Public Function PostBack(path As String, fields As Dictionary(Of String, String), Optional button As String = Nothing, Optional eventTarget As String = Nothing) As String
+    ''' given fields and the given button. Short names stand for the control whose name ends in $name.
+    ''' With <paramref name="file"/> (control, file name, text) the form goes as multipart, that file uploaded.</summary>
+    Public Function PostBack(path As String, fields As Dictionary(Of String, String), Optional button As String = Nothing, Optional eventTarget As String = Nothing, Optional file As Tuple(Of String, String, String) = Nothing) As String
         Dim html As String = Nothing
         pages.TryGetValue(Key(path), html)
         Dim form As New Dictionary(Of String, String)
@@ -45,17 +46,24 @@ Public Class SiteClient
                 form(name) = "1"
             End If
         End If
+        If file IsNot Nothing Then
+            Const Boundary = "----SiteClientBoundary"
+            Dim parts = form.Select(Function(p) "--" & Boundary & vbCrLf & "Content-Disposition: form-data; name=""" & p.Key & """" & vbCrLf & vbCrLf & p.Value & vbCrLf).ToList()
+            parts.Add("--" & Boundary & vbCrLf & "Content-Disposition: form-data; name=""" & FullName(html, file.Item1) & """; filename=""" & file.Item2 & """" & vbCrLf &
+                "Content-Type: text/plain" & vbCrLf & vbCrLf & file.Item3 & vbCrLf & "--" & Boundary & "--" & vbCrLf)
+            Return Remember(path, Encoding.UTF8.GetString(Send(path, String.Concat(parts), "multipart/form-data; boundary=" & Boundary)))
+        End If
         Dim body = String.Join("&", form.Select(Function(p) Uri.EscapeDataString(p.Key) & "=" & Uri.EscapeDataString(p.Value)))
         Return Remember(path, Encoding.UTF8.GetString(Send(path, body)))
     End Function
 
-    Private Function Send(path As String, body As String) As Byte()
+    Private Function Send(path As String, body As String, Optional contentType As String = "application/x-www-form-urlencoded") As Byte()
         Dim request = CType(WebRequest.Create(New Uri(New Uri(BaseUrl), path)), HttpWebRequest)
         request.CookieContainer = cookies
         request.Timeout = 120000
         If body IsNot Nothing Then
             request.Method = "POST"
-            request.ContentType = "application/x-www-form-urlencoded"
+            request.ContentType = contentType
             Dim data = Encoding.UTF8.GetBytes(body)
             Using s = request.GetRequestStream()
                 s.Write(data, 0, data.Length)
