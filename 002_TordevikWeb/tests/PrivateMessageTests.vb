@@ -37,6 +37,8 @@ Public Class PrivateMessageTests
         Assert.Equal("Attached text", Encoding.UTF8.GetString(client.GetBytes(Folder & "dowloadfile.aspx?id=" & id)))
         Assert.True(CBool(site.Scalar("SELECT IsRead FROM tordevik_PrivateMessages WHERE MessageId = @p0", id)))
         Assert.DoesNotContain(subject, client.Get(Folder & "messagelist.aspx?isread=0"))
+        Assert.Contains("value=""回复：" & subject & """", client.PostBack(Folder & "messageview.aspx?id=" & id, Nothing, "btnReply"))
+        client.Get(Folder & "messageview.aspx?id=" & id)
         client.PostBack(Folder & "messageview.aspx?id=" & id, Nothing, "btnDel")
         Assert.DoesNotContain(subject, client.Get(Folder & "messagelist.aspx"))
 
