@@ -21,7 +21,7 @@ Namespace Manage.Comment
         ''' <summary>The audit states' names, by state.</summary>
         Private Shared ReadOnly StateNames() As String = {"待审核", "已审核", "审核不通过"}
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub commentlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then BindComments()
         End Sub
 

@@ -7,7 +7,7 @@ Namespace Manage.Dialog
 
         Protected WithEvents authorList As DataList
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub selectnewsauthor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             authorList.DataSource = Tordevik.DAL.NewsItemBll.Authors.GetList("AuthorName")
             authorList.DataBind()

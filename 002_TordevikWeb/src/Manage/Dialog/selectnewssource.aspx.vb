@@ -7,7 +7,7 @@ Namespace Manage.Dialog
 
         Protected WithEvents sourceList As DataList
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub selectnewssource_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             sourceList.DataSource = Tordevik.DAL.NewsItemBll.Sources.GetList("SourceName")
             sourceList.DataBind()

@@ -15,7 +15,7 @@ Namespace Manage.News
             Grid.DataBind()
         End Sub
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub ItemList_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then BindItems()
         End Sub
 
@@ -68,7 +68,7 @@ Namespace Manage.News
             End Get
         End Property
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub ItemEdit_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack OrElse ItemId = 0 Then Return
             Dim item As DataRow = Items.GetItem(ItemId)
             If item Is Nothing Then ShowMessage("修改", "所选的项不存在。", ListUrl)

@@ -97,7 +97,7 @@ Namespace Manage.News
             End Set
         End Property
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub addnews_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 ColumnId = Val(Request.QueryString("columnId"))
                 chkProList.DataSource = Tordevik.DAL.NewsItemBll.Properties.GetList("PropertyName")

@@ -16,7 +16,7 @@ Namespace Manage.News
         Protected WithEvents sumMenu As Global.Tordevik.Control.Validator.ValidatorSummary
         Protected WithEvents sumSiteSetting As Global.Tordevik.Control.Validator.ValidatorSummary
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub uploadsettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim settings As DataRow = New Tordevik.DAL.NewsBll().GetUploadSettings()
             TextBoxThumbnailWidth.Text = settings("ThumbnailWidth").ToString()
