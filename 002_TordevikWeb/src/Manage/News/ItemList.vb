@@ -81,8 +81,11 @@ Namespace Manage.News
             btnBack_Click(sender, e)
         End Sub
 
+        ''' <summary>Goes back to returnUrl when it is a relative address, else to the list.</summary>
         Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Response.Redirect(If(Request.QueryString("returnUrl"), ListUrl))
+            Dim url As String = Request.QueryString("returnUrl")
+            If url = "" OrElse url.Contains(":") OrElse url.Replace("\", "/").StartsWith("//") Then url = ListUrl
+            Response.Redirect(url)
         End Sub
 
         ''' <summary>Refuses the input of <paramref name="container"/> with <paramref name="message"/>, shown as its validators' are.</summary>
