@@ -138,4 +138,38 @@ Public Class MenuRolesTests
         Assert.Contains("value=""" & child & """ checked=""checked"" />" & name & "c", client.Get(path))
     End Sub
 
+    <Fact>
+    Public Sub MenuOperationIsAddedEditedShownGivenToARoleAndDeleted()
+        Dim client = site.AdminClient()
+        Dim moduleId = CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE NavigateUrl = 'Roles/list.aspx'"))
+        Dim code = "op" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim list = "admin/Menu/menuoperationlist.aspx?moduleId=" & moduleId
+        client.PostBack(list, Nothing, eventTarget:=Target(client.Get(list), "btnAdd"))
+        Dim add = client.LastUrl.Substring(SiteClient.BaseUrl.Length)
+        Assert.Equal("admin/Menu/addmoduleoperation.aspx?moduleId=" & moduleId, add)
+        Assert.Contains("<li>操作类型名称不能为空。</li>", client.PostBack(add, New Dictionary(Of String, String) From {{"txtOperationCode", code}}, "btnOk"))
+        Dim html = client.PostBack(add, New Dictionary(Of String, String) From {{"txtOperationName", "Export"}, {"txtOperationCode", code}, {"txtDescription", "exports rows"}}, "btnOk")
+        Assert.EndsWith("/" & list, client.LastUrl)
+        Assert.Contains(">" & code & "<", html)
+        Dim id = CInt(site.Scalar("SELECT OperationId FROM tordevik_ModuleOperations WHERE ModuleId = @p0 AND OperationCode = @p1 AND OperationName = 'Export'", moduleId, code))
+
+        Dim update = "admin/Menu/updatemoduleoperation.aspx?operationId=" & id
+        Assert.Contains("value=""Export""", client.Get(update))
+        client.PostBack(update, New Dictionary(Of String, String) From {{"txtOperationName", "Print"}, {"txtDescription", "prints rows"}}, "btnOk")
+        Assert.EndsWith("/" & list, client.LastUrl)
+        Dim info = client.Get("admin/Menu/menuoperationinfo.aspx?operationId=" & id)
+        Assert.Contains(">Print<", info)
+        Assert.Contains(">prints rows<", info)
+
+        Dim path = "admin/Roles/setrolepermission.aspx?roleid=1"
+        client.PostBack(path, New Dictionary(Of String, String) From {{"hidOperationIds", id.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE RoleId = 1 AND OperationId = @p0", id))
+        Assert.Contains("value=""" & id & """ checked=""checked"" />Print", client.Get(path))
+
+        html = client.PostBack(list, Nothing, eventTarget:=RowButton(client.Get(list), code, "btnDel"))
+        Assert.DoesNotContain(">" & code & "<", html)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModuleOperations WHERE OperationId = @p0", id))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE OperationId = @p0", id))
+    End Sub
+
 End Class

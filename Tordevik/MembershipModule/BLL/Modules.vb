@@ -43,13 +43,14 @@ Namespace Tordevik.MembershipModule.BLL
                 .AddInputParameter("Target", target).AddInputParameter("BigPictureUrl", bigPictureUrl).AddInputParameter("SmallPictureUrl", smallPictureUrl).ExecuteNonQuery()
         End Sub
 
-        ''' <summary>Deletes the menu row with the rows under it and the roles' rights to them.</summary>
+        ''' <summary>Deletes the menu row with the rows under it, their operations and the roles' rights to them.</summary>
         Public Sub DeleteModule(ByVal moduleId As Integer)
             Dim db As New Data.Database()
             For Each child As DataRow In db.CustomSql("SELECT ModuleId FROM tordevik_Modules WHERE ParentId = @ModuleId").AddInputParameter("ModuleId", moduleId).ToDataTable().Rows
                 DeleteModule(child("ModuleId"))
             Next
-            For Each sql As String In {"DELETE FROM tordevik_ModulesInRoles WHERE ModuleId = @ModuleId", "DELETE FROM tordevik_Modules WHERE ModuleId = @ModuleId"}
+            For Each sql As String In {"DELETE FROM tordevik_ModulesInRoles WHERE ModuleId = @ModuleId", "DELETE FROM tordevik_OperationsInRoles WHERE OperationId IN (SELECT OperationId FROM tordevik_ModuleOperations WHERE ModuleId = @ModuleId)",
+                                       "DELETE FROM tordevik_ModuleOperations WHERE ModuleId = @ModuleId", "DELETE FROM tordevik_Modules WHERE ModuleId = @ModuleId"}
                 db.CustomSql(sql).AddInputParameter("ModuleId", moduleId).ExecuteNonQuery()
             Next
         End Sub

@@ -1,6 +1,6 @@
 Namespace Tordevik.MembershipModule.BLL
 
-    ''' <summary>The roles' list, names and rights to the menu's pages (tordevik_ModulesInRoles).</summary>
+    ''' <summary>The roles' list, names and rights to the menu's pages (tordevik_ModulesInRoles) and their operations (tordevik_OperationsInRoles).</summary>
     Partial Public Class Roles
 
         Public Function GetRoles() As DataTable
@@ -37,7 +37,7 @@ Namespace Tordevik.MembershipModule.BLL
         Public Sub DeleteRole(ByVal roleId As Integer)
             Dim db As New Data.Database()
             If CInt(db.CustomSql("SELECT COUNT(*) FROM tordevik_Roles WHERE RoleId = @RoleId AND IsSystemSign = 0").AddInputParameter("RoleId", roleId).ToScalar()) = 0 Then Return
-            For Each table As String In {"tordevik_UsersInRoles", "tordevik_ModulesInRoles", "tordevik_Roles"}
+            For Each table As String In {"tordevik_UsersInRoles", "tordevik_ModulesInRoles", "tordevik_OperationsInRoles", "tordevik_Roles"}
                 db.CustomSql("DELETE FROM " & table & " WHERE RoleId = @RoleId").AddInputParameter("RoleId", roleId).ExecuteNonQuery()
             Next
         End Sub
@@ -56,6 +56,25 @@ Namespace Tordevik.MembershipModule.BLL
             For Each moduleId As Integer In moduleIds.Distinct()
                 db.CustomSql("INSERT INTO tordevik_ModulesInRoles (RoleId, ModuleId) SELECT @RoleId, ModuleId FROM tordevik_Modules WHERE ModuleId = @ModuleId AND IsAdminModule = @IsAdminModule") _
                     .AddInputParameter("RoleId", roleId).AddInputParameter("ModuleId", moduleId).AddInputParameter("IsAdminModule", isAdminModule).ExecuteNonQuery()
+            Next
+        End Sub
+
+        ''' <summary>The operations (of the admin menu's or the front menu's rows) that the role holds.</summary>
+        Public Function GetOperationIds(ByVal roleId As Integer, ByVal isAdminModule As Boolean) As Integer()
+            Return New Data.Database().CustomSql("SELECT r.OperationId FROM tordevik_OperationsInRoles r INNER JOIN tordevik_ModuleOperations o ON o.OperationId = r.OperationId " &
+                "INNER JOIN tordevik_Modules m ON m.ModuleId = o.ModuleId WHERE r.RoleId = @RoleId AND m.IsAdminModule = @IsAdminModule") _
+                .AddInputParameter("RoleId", roleId).AddInputParameter("IsAdminModule", isAdminModule).ToDataTable().Rows.Cast(Of DataRow)().Select(Function(row) CInt(row("OperationId"))).ToArray()
+        End Function
+
+        ''' <summary>Gives the role the operations <paramref name="operationIds"/> and no others of the admin menu's (or the front menu's) rows.</summary>
+        Public Sub SetOperations(ByVal roleId As Integer, ByVal isAdminModule As Boolean, ByVal operationIds As IEnumerable(Of Integer))
+            Const OfMenu As String = "SELECT o.OperationId FROM tordevik_ModuleOperations o INNER JOIN tordevik_Modules m ON m.ModuleId = o.ModuleId WHERE m.IsAdminModule = @IsAdminModule"
+            Dim db As New Data.Database()
+            db.CustomSql("DELETE FROM tordevik_OperationsInRoles WHERE RoleId = @RoleId AND OperationId IN (" & OfMenu & ")") _
+                .AddInputParameter("RoleId", roleId).AddInputParameter("IsAdminModule", isAdminModule).ExecuteNonQuery()
+            For Each operationId As Integer In operationIds.Distinct()
+                db.CustomSql("INSERT INTO tordevik_OperationsInRoles (RoleId, OperationId) SELECT @RoleId, OperationId FROM (" & OfMenu & ") t WHERE OperationId = @OperationId") _
+                    .AddInputParameter("RoleId", roleId).AddInputParameter("OperationId", operationId).AddInputParameter("IsAdminModule", isAdminModule).ExecuteNonQuery()
             Next
         End Sub
 

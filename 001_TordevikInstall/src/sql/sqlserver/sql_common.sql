@@ -1,5 +1,6 @@
 -- Menu: the admin menu (a group, ParentId 0 and no NavigateUrl, holds the admin pages, named by their path under ~/admin/;
--- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one) and the roles' rights to open its pages; role 1 holds every right
+-- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one), the roles' rights to open its pages, its rows' operations and the roles' rights to them;
+-- role 1 holds every right
 CREATE TABLE [tordevik_Modules] (
     [ModuleId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ParentId] int NOT NULL,
@@ -20,6 +21,21 @@ CREATE TABLE [tordevik_ModulesInRoles] (
     [RoleId] int NOT NULL,
     [ModuleId] int NOT NULL,
     PRIMARY KEY ([RoleId], [ModuleId])
+)
+GO
+CREATE TABLE [tordevik_ModuleOperations] (
+    [OperationId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ModuleId] int NOT NULL,
+    [OperationCode] nvarchar(500) NOT NULL,
+    [OperationName] nvarchar(50) NOT NULL,
+    [Description] nvarchar(500) NOT NULL,
+    [ResGuid] nvarchar(36) NOT NULL
+)
+GO
+CREATE TABLE [tordevik_OperationsInRoles] (
+    [RoleId] int NOT NULL,
+    [OperationId] int NOT NULL,
+    PRIMARY KEY ([RoleId], [OperationId])
 )
 GO
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'附件管理', N'', 1, 1, 1, '8faffba1-a455-5761-be9c-995b1a47fc60');

@@ -2,8 +2,9 @@ Namespace Manage.Roles
 
     ''' <summary>
     ''' ~/admin/Roles/setrolepermission.aspx?roleid=ID: the admin menu's pages the role may open (the
-    ''' rights of the left tree and of Base's check), a tree of groups and pages each with a check box;
-    ''' the checked rows (hidModuleIds, comma-separated ids) replace the role's rights.
+    ''' rights of the left tree and of Base's check), a tree of groups and pages each with a check box,
+    ''' and the pages' operations (a repeater item a page); the checked rows and operations (hidModuleIds,
+    ''' hidOperationIds: comma-separated ids) replace the role's rights.
     ''' </summary>
     Public Class setrolepermission
         Inherits Base
@@ -29,6 +30,8 @@ Namespace Manage.Roles
             End Get
         End Property
 
+        Private heldOperations() As Integer
+
         Private Sub setrolepermission_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim roles As New Tordevik.MembershipModule.BLL.Roles()
@@ -44,7 +47,22 @@ Namespace Manage.Roles
                 Next
                 tree.Nodes.Add(node)
             Next
+            heldOperations = roles.GetOperationIds(RoleId, IsAdminModule)
+            repeater.DataSource = New Tordevik.MembershipModule.BLL.ModuleOperations().GetOperations(IsAdminModule).Select().GroupBy(Function(row) row("ModuleId"))
+            repeater.DataBind()
         End Sub
+
+        Private Sub repeater_ItemDataBound(ByVal sender As Object, ByVal e As RepeaterItemEventArgs) Handles repeater.ItemDataBound
+            Dim operations As IGrouping(Of Object, DataRow) = e.Item.DataItem
+            If operations Is Nothing Then Return
+            CType(e.Item.FindControl("childs"), Literal).Text = "<tr><td>" & Server.HtmlEncode(operations.First()("ModuleName")) & "</td><td>" &
+                String.Join(" ", operations.Select(Function(row) String.Format("<input type=""checkbox"" name=""operationId"" value=""{0}""{1} />{2}", row("OperationId"),
+                    If(heldOperations.Contains(row("OperationId")), " checked=""checked""", ""), Server.HtmlEncode(row("OperationName"))))) & "</td></tr>"
+        End Sub
+
+        Private Shared Function Ids(ByVal field As HtmlInputHidden) As IEnumerable(Of Integer)
+            Return field.Value.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CInt(id))
+        End Function
 
         Private Function CheckNode(ByVal row As DataRow, ByVal held() As Integer) As TreeNode
             Return New TreeNode(String.Format("<input type=""checkbox"" name=""moduleId"" value=""{0}""{1} />{2}", row("ModuleId"),
@@ -52,8 +70,9 @@ Namespace Manage.Roles
         End Function
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Call New Tordevik.MembershipModule.BLL.Roles().SetModules(RoleId, IsAdminModule,
-                hidModuleIds.Value.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CInt(id)))
+            Dim roles As New Tordevik.MembershipModule.BLL.Roles()
+            roles.SetModules(RoleId, IsAdminModule, Ids(hidModuleIds))
+            roles.SetOperations(RoleId, IsAdminModule, Ids(hidOperationIds))
             Response.Redirect("list.aspx")
         End Sub
 
