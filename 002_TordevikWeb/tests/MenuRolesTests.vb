@@ -98,7 +98,7 @@ Public Class MenuRolesTests
         client.PostBack("admin/Menu/move_admin.aspx", New Dictionary(Of String, String) From {{"leftMenuList", id.ToString()}, {"rightMenuList", groupId.ToString()}}, "btnMove")
         Assert.Equal(CLng(groupId), site.Scalar("SELECT ParentId FROM tordevik_Modules WHERE ModuleId = @p0", id))
 
-        client.Get("admin/Menu/menu.aspx?moduleIds=" & id & "&returnUrl=adminmenulist.aspx")
+        client.Get("admin/Menu/menu.aspx?type=deletemenu&menuIdList=" & id & "&returnUrl=adminmenulist.aspx")
         Assert.EndsWith("/admin/Menu/adminmenulist.aspx", client.LastUrl)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId = @p0", id))
     End Sub
@@ -170,6 +170,69 @@ Public Class MenuRolesTests
         Assert.DoesNotContain(">" & code & "<", html)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModuleOperations WHERE OperationId = @p0", id))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE OperationId = @p0", id))
+    End Sub
+
+    ''' <summary>Adds a shortcut through the list's add button; its id.</summary>
+    Private Function AddShortcut(client As SiteClient, list As String, name As String) As Integer
+        client.PostBack(list, Nothing, eventTarget:=Target(client.Get(list), "btnAdd"))
+        Dim add = client.LastUrl.Substring(SiteClient.BaseUrl.Length)
+        client.PostBack(add, New Dictionary(Of String, String) From {{"txtShortcutName", name}, {"txtNavigateUrl", "News/newslist.aspx"}, {"ShowOrder", "3"}}, "btnOk")
+        Return CInt(site.Scalar("SELECT ShortcutId FROM tordevik_Shortcuts WHERE ShortcutName = @p0", name))
+    End Function
+
+    <Fact>
+    Public Sub AdminShortcutIsAddedSearchedEditedShownAndDeleted()
+        Dim client = site.AdminClient()
+        Dim name = "sc" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Const List = "admin/Menu/adminshortcutlist.aspx"
+        client.PostBack(List, Nothing, eventTarget:=Target(client.Get(List), "btnAdd"))
+        Dim add = client.LastUrl.Substring(SiteClient.BaseUrl.Length)
+        Assert.Equal("admin/Menu/adminaddshortcut.aspx?addType=admin&returnUrl=adminshortcutlist.aspx", add)
+        Assert.Contains("<li>名称不能为空。</li>", client.PostBack(add, New Dictionary(Of String, String) From {{"txtNavigateUrl", "x.aspx"}}, "btnOk"))
+        Dim id = AddShortcut(client, List, name)
+        Assert.EndsWith("/" & List, client.LastUrl)
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Shortcuts WHERE ShortcutId = @p0 AND ShortcutType = 'admin' AND Creator = @p1 AND ShowOrder = 3 AND Target = 'mainFrame'", id, site.AdminName))
+        Dim other = AddShortcut(client, List, name & "other")
+
+        client.Get(List)
+        Dim found = client.PostBack(List, New Dictionary(Of String, String) From {{"txtSearch", name & "o"}}, "btnSearch")
+        Assert.Contains(">" & name & "other<", found)
+        Assert.DoesNotContain(">" & name & "<", found)
+
+        Dim update = "admin/Menu/updateshortcut.aspx?shortcutId=" & id & "&updateType=admin&returnUrl=adminshortcutlist.aspx"
+        Assert.Contains("value=""" & name & """", client.Get(update))
+        client.PostBack(update, New Dictionary(Of String, String) From {{"txtShortcutName", name & "x"}, {"txtNavigateUrl", "Roles/list.aspx"}}, "btnOk")
+        Assert.EndsWith("/" & List, client.LastUrl)
+        Dim info = client.Get("admin/Menu/shortcutinfo.aspx?shortcutId=" & id & "&returnUrl=adminshortcutlist.aspx")
+        Assert.Contains(">" & name & "x<", info)
+        Assert.Contains(">Roles/list.aspx<", info)
+
+        client.Get("admin/Menu/menu.aspx?type=deleteshortcut&menuIdList=" & id & "&returnUrl=adminshortcutlist.aspx")
+        Assert.EndsWith("/" & List, client.LastUrl)
+        Dim html = client.Get(List)
+        Dim box = Regex.Split(html, "<tr").First(Function(r) r.Contains(">" & name & "other<"))
+        html = client.PostBack(List, New Dictionary(Of String, String) From {{Regex.Match(box, "name=""([^""]*CheckBox1)""").Groups(1).Value, "on"}}, eventTarget:=Target(html, "btnUnLock"))
+        Assert.DoesNotContain(">" & name, html)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Shortcuts WHERE ShortcutId IN (@p0, @p1)", id, other))
+    End Sub
+
+    <Fact>
+    Public Sub FrontAndOwnShortcutsAreListedApart()
+        Dim client = site.AdminClient()
+        Dim name = "sc" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim front = AddShortcut(client, "admin/Menu/usershortcutlist.aspx", name & "front")
+        Assert.EndsWith("/admin/Menu/usershortcutlist.aspx", client.LastUrl)
+        Dim own = AddShortcut(client, "admin/Menu/proprtyshortcut.aspx", name & "own")
+        Assert.EndsWith("/admin/Menu/proprtyshortcut.aspx", client.LastUrl)
+        Assert.Equal("user", site.Scalar("SELECT ShortcutType FROM tordevik_Shortcuts WHERE ShortcutId = @p0", front))
+        Assert.Equal("me", site.Scalar("SELECT ShortcutType FROM tordevik_Shortcuts WHERE ShortcutId = @p0", own))
+        Dim html = client.Get("admin/Menu/proprtyshortcut.aspx")
+        Assert.Contains(">" & name & "own<", html)
+        Assert.DoesNotContain(">" & name & "front<", html)
+        html = client.Get("admin/Menu/usershortcutlist.aspx")
+        Assert.Contains(">" & name & "front<", html)
+        Assert.DoesNotContain(">" & name & "own<", html)
+        Assert.DoesNotContain(">" & name, client.Get("admin/Menu/adminshortcutlist.aspx"))
     End Sub
 
 End Class

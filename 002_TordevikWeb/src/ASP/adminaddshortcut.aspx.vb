@@ -177,7 +177,7 @@ Partial Public Class admin_menu_adminaddshortcut_aspx
         txtShowOrder = box
         box.TemplateControl = Me
         box.ApplyStyleSheetSkin(Me)
-        box.ID = "txtShowOrder"
+        box.ID = "ShowOrder"
         ' Starts at "1", which matches the digit pattern of the display order validator; a new
         ' default should still match it.
         box.Text = "1"

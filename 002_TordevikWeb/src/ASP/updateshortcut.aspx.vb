@@ -173,7 +173,7 @@ Public Partial Class admin_menu_updateshortcut_aspx
         txtShowOrder = textBox
         textBox.TemplateControl = Me
         textBox.ApplyStyleSheetSkin(Me)
-        textBox.ID = "txtShowOrder"
+        textBox.ID = "ShowOrder"
         ' Display order defaults to 1. The container's description states that larger numbers sort
         ' later.
         textBox.Text = "1"

@@ -1,6 +1,6 @@
 -- Menu: the admin menu (a group, ParentId 0 and no NavigateUrl, holds the admin pages, named by their path under ~/admin/;
--- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one), the roles' rights to open its pages, its rows' operations and the roles' rights to them;
--- role 1 holds every right
+-- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one), the roles' rights to open its pages, its rows' operations and the roles' rights to them,
+-- and the shortcuts (ShortcutType admin, user, or me: the Creator's own); role 1 holds every right
 CREATE TABLE [tordevik_Modules] (
     [ModuleId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ParentId] int NOT NULL,
@@ -36,6 +36,19 @@ CREATE TABLE [tordevik_OperationsInRoles] (
     [RoleId] int NOT NULL,
     [OperationId] int NOT NULL,
     PRIMARY KEY ([RoleId], [OperationId])
+)
+GO
+CREATE TABLE [tordevik_Shortcuts] (
+    [ShortcutId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ShortcutName] nvarchar(200) NOT NULL,
+    [NavigateUrl] nvarchar(256) NOT NULL,
+    [Target] nvarchar(50) NOT NULL,
+    [ShowOrder] int NOT NULL,
+    [Description] nvarchar(500) NOT NULL,
+    [ShortcutType] nvarchar(10) NOT NULL,
+    [IsSystem] bit NOT NULL DEFAULT 0,
+    [Creator] nvarchar(50) NOT NULL,
+    [CreateDate] datetime NOT NULL DEFAULT (GETDATE())
 )
 GO
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'附件管理', N'', 1, 1, 1, '8faffba1-a455-5761-be9c-995b1a47fc60');

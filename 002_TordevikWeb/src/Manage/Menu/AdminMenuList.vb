@@ -48,7 +48,7 @@ Namespace Manage.SM
                 "<tr><td><input type=""checkbox"" name=""moduleId"" value=""{0}"" /></td><td style=""padding-left:{1}em"">{2}</td><td>{3}</td><td>{4}</td><td>{5}</td><td>" &
                 "<a href=""addmenu.aspx?moduleId={0}&amp;optionType={6}&amp;returnUrl={7}"">新增子菜单</a> <a href=""updatemenu.aspx?moduleId={0}&amp;returnUrl={7}"">修改</a> " &
                 "<a href=""moduleright.aspx?moduleId={0}&amp;returnUrl={7}"">详细</a> <a href=""menuoperationlist.aspx?moduleId={0}"">操作项</a> " &
-                "<a href=""menu.aspx?moduleIds={0}&amp;returnUrl={7}"" onclick=""return confirm('确定要删除菜单吗');"">删除</a></td></tr>",
+                "<a href=""menu.aspx?type=deletemenu&amp;menuIdList={0}&amp;returnUrl={7}"" onclick=""return confirm('确定要删除菜单吗');"">删除</a></td></tr>",
                 row("ModuleId"), depth * 2, Server.HtmlEncode(row("ModuleName")), Server.HtmlEncode(row("NavigateUrl")), row("ShowOrder"),
                 If(row("ModuleState"), "可用", "不可用"), If(IsAdminModule, "admin", "user"), list)
             For Each child As DataRow In menu.Where(Function(r) r("ParentId") = row("ModuleId"))

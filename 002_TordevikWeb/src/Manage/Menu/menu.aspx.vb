@@ -1,6 +1,9 @@
 Namespace Manage.Menu
 
-    ''' <summary>~/admin/Menu/menu.aspx?moduleIds=ID,ID[&amp;state=0|1]&amp;returnUrl=URL: deletes the menu rows (or, given state, hides or shows them), then goes back.</summary>
+    ''' <summary>
+    ''' ~/admin/Menu/menu.aspx?type=TYPE&amp;menuIdList=ID,ID&amp;returnUrl=URL: deletes the shortcuts (TYPE
+    ''' deleteshortcut) or the menu rows (deletemenu), or hides (loc) or shows (unloc) the menu rows, then goes back.
+    ''' </summary>
     Public Class deletemenu
         Inherits Base
 
@@ -8,8 +11,15 @@ Namespace Manage.Menu
 
         Private Sub deletemenu_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim modules As New Tordevik.MembershipModule.BLL.Modules()
-            For Each id As String In Request.QueryString("moduleIds").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
-                If Request.QueryString("state") Is Nothing Then modules.DeleteModule(id) Else modules.SetModuleState(id, Request.QueryString("state") = "1")
+            For Each id As String In If(Request.QueryString("menuIdList"), "").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
+                Select Case Request.QueryString("type")
+                    Case "deleteshortcut"
+                        Call New Tordevik.MembershipModule.BLL.Shortcuts().DeleteShortcut(id)
+                    Case "deletemenu"
+                        modules.DeleteModule(id)
+                    Case "loc", "unloc"
+                        modules.SetModuleState(id, Request.QueryString("type") = "unloc")
+                End Select
             Next
             Response.Redirect(If(Request.QueryString("returnUrl"), "adminmenulist.aspx"))
         End Sub
