@@ -52,7 +52,7 @@ Public Class MenuRolesTests
         Dim client = site.AdminClient()
         Dim name = "role" & Guid.NewGuid().ToString("N").Substring(0, 8)
         client.Get("admin/Roles/add.aspx")
-        client.PostBack("admin/Roles/add.aspx", New Dictionary(Of String, String) From {{"txtRoleName", name}}, "btnOk")
+        client.PostBack("admin/Roles/add.aspx", New Dictionary(Of String, String) From {{"txtRoleName", name}, {"isManage", "on"}}, "btnOk")
         Dim roleId = CInt(site.Scalar("SELECT RoleId FROM tordevik_Roles WHERE RoleName = @p0", name))
         Dim pageIds = {"Roles/list.aspx", "Roles/add.aspx"}.Select(Function(url) CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE NavigateUrl = @p0", url))).ToArray()
 
@@ -63,6 +63,23 @@ Public Class MenuRolesTests
         Assert.EndsWith("/admin/Roles/list.aspx", client.LastUrl)
         Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModulesInRoles WHERE RoleId = @p0 AND ModuleId IN (@p1, @p2)", roleId, pageIds(0), pageIds(1)))
         Assert.Contains("value=""" & pageIds(1) & """ checked=""checked""", client.Get(path))
+
+        ' A user of the role (made and put in it through the users' pages) gets those pages in the left tree, and no other.
+        client.Get("admin/Users/adduser.aspx")
+        client.PostBack("admin/Users/adduser.aspx", New Dictionary(Of String, String) From {
+            {"txtUserName", name}, {"txtPassword", "User-Pass-1"}, {"txtRePassword", "User-Pass-1"}, {"txtEmail", name & "@example.com"},
+            {"txtSafeEmail", ""}, {"txtPasswordQuestion", "q"}, {"txtPasswordAnswer", "a"}, {"rblIsApproved", "0"}}, "btnOk")
+        Dim inRoles = "admin/Users/setuserinroles.aspx?userId=" & site.Scalar("SELECT UserId FROM tordevik_Users WHERE UserName = @p0", name).ToString()
+        Dim box = Regex.Match(client.Get(inRoles), "name=""([^""]*chkListBack\$\d+)"" value=""" & roleId & """").Groups(1).Value
+        client.PostBack(inRoles, New Dictionary(Of String, String) From {{box, roleId.ToString()}}, "btnOk")
+        Dim user As New SiteClient()
+        ShellTests.SignIn(user, name, "User-Pass-1", Function(code) code)
+        Dim tree = user.Get("admin/left.aspx")
+        Assert.Equal({"Roles/add.aspx", "Roles/list.aspx"}, Regex.Matches(tree, "javascript:go\(&#39;([^&]+)&#39;").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).OrderBy(Function(url) url))
+        user.Get("admin/Roles/list.aspx")
+        Assert.EndsWith("/admin/Roles/list.aspx", user.LastUrl)
+        user.Get("admin/Roles/edit.aspx?roleid=" & roleId)
+        Assert.Contains("/admin/Dialog/message.aspx", user.LastUrl)
     End Sub
 
     ''' <summary>Adds a row to a menu through addmenu.aspx at <paramref name="path"/>; its id.</summary>
