@@ -37,6 +37,10 @@ Public Class MenuRolesTests
         Assert.Equal("true", client.Get("admin/Roles/checkrolename.aspx?rolename=" & name))
 
         Assert.Contains("value=""" & name & """", client.Get("admin/Roles/edit.aspx?roleid=" & roleId))
+        Dim administrators = CStr(site.Scalar("SELECT RoleName FROM tordevik_Roles WHERE RoleId = 1"))
+        Assert.Contains("用户组名已经存在", client.PostBack("admin/Roles/edit.aspx?roleid=" & roleId, New Dictionary(Of String, String) From {{"txtRoleName", administrators}}, "btnOk"))
+        Assert.Equal(name, site.Scalar("SELECT RoleName FROM tordevik_Roles WHERE RoleId = @p0", roleId))
+        client.Get("admin/Roles/edit.aspx?roleid=" & roleId)
         client.PostBack("admin/Roles/edit.aspx?roleid=" & roleId, New Dictionary(Of String, String) From {{"txtRoleName", name & "x"}, {"txtDescrible", "writers"}}, "btnOk")
         Assert.EndsWith("/admin/Roles/list.aspx", client.LastUrl)
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Roles WHERE RoleId = @p0 AND RoleName = @p1 AND Description = 'writers'", roleId, name & "x"))
