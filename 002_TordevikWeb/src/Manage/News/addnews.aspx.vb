@@ -116,7 +116,7 @@ Namespace Manage.News
 
         ''' <summary>The article's values (<see cref="Tordevik.DAL.NewsBll.EditColumns"/>) as the controls hold them.</summary>
         Protected Function ReadNews(ByVal newsType As Integer, ByVal openUrl As String) As Dictionary(Of String, Object)
-            'A title article (addtitlenews) has neither body nor introduction.
+            ' A title article (addtitlenews) has neither body nor introduction.
             Dim content As String = If(FCKContent Is Nothing, "", FCKContent.Text)
             Dim intro As String = If(txtintro Is Nothing, "", txtintro.Text)
             If radSetIntro IsNot Nothing AndAlso radSetIntro.SelectedValue = "0" Then intro = Strings.Left(Text.RegularExpressions.Regex.Replace(content, "<[^>]*>", ""), 200)
