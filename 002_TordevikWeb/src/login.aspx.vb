@@ -8,7 +8,7 @@ Imports Tordevik.Web.Manage.Model
 Partial Public Class login
     Inherits System.Web.UI.Page
 
-    Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub login_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         If Request.HttpMethod <> "POST" Then Return
         Dim code As String = TryCast(Session(Manage.antibot.SessionKey), String)
         Session.Remove(Manage.antibot.SessionKey)

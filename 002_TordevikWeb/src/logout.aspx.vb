@@ -5,7 +5,7 @@ Imports Tordevik.Web.Manage.Model
 Partial Public Class logout
     Inherits System.Web.UI.Page
 
-    Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub logout_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Session.Abandon()
         Response.Redirect("~/login.aspx")
     End Sub

@@ -36,7 +36,7 @@ Public Class MemberTests
     Public Sub WrongCodeWrongPasswordAndNoCodeAreRefused()
         Dim client As New SiteClient()
         Assert.Contains("验证码不正确", SignIn(client, site.AdminName, site.AdminPassword, Function(code) StrReverse(code) & "x"))
-        Assert.Contains("用户名或密码不正确", SignIn(client, site.AdminName, "not-" & site.AdminPassword, Function(code) code))
+        Assert.Single(Regex.Matches(SignIn(client, site.AdminName, "not-" & site.AdminPassword, Function(code) code), "用户名或密码不正确"))
         Assert.Contains("验证码不正确", client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", site.AdminName}, {"password", site.AdminPassword}, {"code", ""}}))
         client.Get("member/default.aspx")
         Assert.EndsWith("/login.aspx", client.LastUrl)

@@ -1,9 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports Tordevik.Web
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
 
 Namespace Global.ASP
 ''' <summary>

@@ -16,6 +16,13 @@ Namespace Manage
             Return New LiteralControl()
         End Function
 
+        ''' <summary>The pages' markup sets AutoEventWireup="false": their handlers are wired with Handles only.</summary>
+        Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
         ''' <summary>The user signed in for this session.</summary>
         Protected Property CurrentUser As Tordevik.MembershipModule.Entity.UserInfo
 
