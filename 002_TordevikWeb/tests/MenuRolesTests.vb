@@ -63,7 +63,7 @@ Public Class MenuRolesTests
         Dim path = "admin/Roles/setrolepermission.aspx?roleid=" & roleId
         Dim html = client.Get(path)
         Assert.DoesNotContain("checked", html)
-        client.PostBack(path, New Dictionary(Of String, String) From {{"hidModuleIds", String.Join(",", pageIds)}}, eventTarget:=Target(html, "btnOk"))
+        client.PostBack(path, New Dictionary(Of String, String) From {{"moduleId", String.Join(",", pageIds)}}, eventTarget:=Target(html, "btnOk"))
         Assert.EndsWith("/admin/Roles/list.aspx", client.LastUrl)
         Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModulesInRoles WHERE RoleId = @p0 AND ModuleId IN (@p1, @p2)", roleId, pageIds(0), pageIds(1)))
         Assert.Contains("value=""" & pageIds(1) & """ checked=""checked""", client.Get(path))
@@ -154,7 +154,7 @@ Public Class MenuRolesTests
         Assert.Equal(0L, site.Scalar("SELECT ParentId FROM tordevik_Modules WHERE ModuleId = @p0", child))
 
         Dim path = "admin/Roles/setfrontrolepermission.aspx?roleid=1"
-        client.PostBack(path, New Dictionary(Of String, String) From {{"hidModuleIds", child.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
+        client.PostBack(path, New Dictionary(Of String, String) From {{"moduleId", child.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModulesInRoles WHERE RoleId = 1 AND ModuleId = @p0", child))
         Assert.Contains("value=""" & child & """ checked=""checked"" />" & name & "c", client.Get(path))
     End Sub
@@ -183,7 +183,7 @@ Public Class MenuRolesTests
         Assert.Contains(">prints rows<", info)
 
         Dim path = "admin/Roles/setrolepermission.aspx?roleid=1"
-        client.PostBack(path, New Dictionary(Of String, String) From {{"hidOperationIds", id.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
+        client.PostBack(path, New Dictionary(Of String, String) From {{"operationId", id.ToString()}}, eventTarget:=Target(client.Get(path), "btnOk"))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE RoleId = 1 AND OperationId = @p0", id))
         Assert.Contains("value=""" & id & """ checked=""checked"" />Print", client.Get(path))
 

@@ -60,37 +60,12 @@ Public Class ShellTests
         Assert.Contains("<h1>没有权限</h1>", html)
     End Sub
 
-    ''' <summary>A user in no role, made through the business layer in an application domain set up with the
-    ''' site's settings for its database (appSettings, connection string, the SQL Server stand-in).</summary>
+    ''' <summary>A user in no role, added by the administrator on admin/Users/adduser.aspx.</summary>
     Friend Function CreateUserInNoRole(password As String) As String
-        Dim web = site.WebConfig().Root
-        Dim config = <configuration>
-                         <%= web.Element("appSettings") %>
-                         <%= web.Element("connectionStrings") %>
-                         <system.data><DbProviderFactories>
-                             <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs"/>
-                         </DbProviderFactories></system.data>
-                     </configuration>
-        Dim file = IO.Path.GetTempFileName()
-        config.Save(file)
-        Dim domain = AppDomain.CreateDomain("site", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = file})
-        Try
-            domain.SetData("name", "editor" & Guid.NewGuid().ToString("N").Substring(0, 8))
-            domain.SetData("password", password)
-            domain.DoCallBack(AddressOf CreateUser)
-            Return CStr(domain.GetData("name"))
-        Finally
-            AppDomain.Unload(domain)
-            IO.File.Delete(file)
-        End Try
+        Dim name = "editor" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Call New UsersTests(site).AddUser(site.AdminClient(), name, password)
+        Return name
     End Function
-
-    Private Shared Sub CreateUser()
-        Dim name = CStr(AppDomain.CurrentDomain.GetData("name"))
-        Dim status As Tordevik.MembershipModule.UserCreateUpdateStatus
-        Call New Tordevik.MembershipModule.BLL.Users().CreateUser(name, CStr(AppDomain.CurrentDomain.GetData("password")), name & "@example.com", "q", "a", True, "127.0.0.1", status)
-        If status <> Tordevik.MembershipModule.UserCreateUpdateStatus.Created Then Throw New InvalidOperationException(status.ToString())
-    End Sub
 
     ''' <summary>Signs in on admin/login.aspx with the code read from the drawn image, as <paramref name="typed"/> types it.</summary>
     Public Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String

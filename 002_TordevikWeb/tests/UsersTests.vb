@@ -9,7 +9,7 @@ Public Class UsersTests
     End Sub
 
     ''' <summary>Adds a user through admin/Users/adduser.aspx and gives its id.</summary>
-    Private Function AddUser(client As SiteClient, name As String, password As String) As Integer
+    Friend Function AddUser(client As SiteClient, name As String, password As String) As Integer
         client.Get("admin/Users/adduser.aspx")
         Dim html = client.PostBack("admin/Users/adduser.aspx", New Dictionary(Of String, String) From {
             {"txtUserName", name}, {"txtPassword", password}, {"txtRePassword", password}, {"txtEmail", name & "@example.com"},

@@ -75,7 +75,8 @@ Namespace Manage.Advertisement
         End Property
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid OrElse AdsType < 1 OrElse AdsType > 5 Then Return
+            If Not Page.IsValid Then Return
+            If AdsType < 1 OrElse AdsType > 5 Then ShowMessage("提示", "请选择广告类型！", Request.RawUrl)
             Dim values As New Dictionary(Of String, Object) From {
                 {"AdsName", txtName.Text.Trim()}, {"AdsType", AdsType}, {"StatViewCount", CheckBoxStatViewCount.Checked}, {"IsEnable", chkIsEnable.Checked},
                 {"StartDate", If(txtStartDate.Text = "", DBNull.Value, CObj(CDate(txtStartDate.Text)))}, {"ExpireDate", CDate(txtExpireDate.Text)},

@@ -3,8 +3,8 @@ Namespace Manage.Roles
     ''' <summary>
     ''' ~/admin/Roles/setrolepermission.aspx?roleid=ID: the admin menu's pages the role may open (the
     ''' rights of the left tree and of Base's check), a tree of groups and pages each with a check box,
-    ''' and the pages' operations (a repeater item a page); the checked rows and operations (hidModuleIds,
-    ''' hidOperationIds: comma-separated ids) replace the role's rights.
+    ''' and the pages' operations (a repeater item a page); the ticked rows and operations (boxes moduleId
+    ''' and operationId) replace the role's rights.
     ''' </summary>
     Public Class setrolepermission
         Inherits Base
@@ -60,8 +60,9 @@ Namespace Manage.Roles
                     If(heldOperations.Contains(row("OperationId")), " checked=""checked""", ""), Server.HtmlEncode(row("OperationName"))))) & "</td></tr>"
         End Sub
 
-        Private Shared Function Ids(ByVal field As HtmlInputHidden) As IEnumerable(Of Integer)
-            Return field.Value.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CInt(id))
+        ''' <summary>The ids of the boxes named <paramref name="name"/> that the browser sent ticked.</summary>
+        Private Function Ids(ByVal name As String) As IEnumerable(Of Integer)
+            Return If(Request.Form(name), "").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CInt(id))
         End Function
 
         Private Function CheckNode(ByVal row As DataRow, ByVal held() As Integer) As TreeNode
@@ -71,8 +72,8 @@ Namespace Manage.Roles
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
             Dim roles As New Tordevik.MembershipModule.BLL.Roles()
-            roles.SetModules(RoleId, IsAdminModule, Ids(hidModuleIds))
-            roles.SetOperations(RoleId, IsAdminModule, Ids(hidOperationIds))
+            roles.SetModules(RoleId, IsAdminModule, Ids("moduleId"))
+            roles.SetOperations(RoleId, IsAdminModule, Ids("operationId"))
             Response.Redirect("list.aspx")
         End Sub
 
