@@ -96,11 +96,12 @@ Public Class PointCardTests
         Dim id = site.Scalar("SELECT CardId FROM tordevik_PointCard WHERE CardGuid = 'USE-001'").ToString()
         Dim before = CLng(site.Scalar("SELECT ExtScore3 * 1000 + Score FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
 
-        Dim fields As New Dictionary(Of String, String) From {{"txtCardGuid", "USE-001"}, {"txtCardPwd", "pw"}, {"txtUserName", site.AdminName}}
+        Dim fields As New Dictionary(Of String, String) From {{"txtCardGuid", "USE-001"}, {"txtCardPwd", "pw"}, {"txtUserName", site.AdminName}, {"txtReason", "card USE-001"}}
         Assert.Contains("value=""USE-001""", client.Get("admin/PointCard/usecard.aspx?id=" & id))
         Assert.Contains("充值成功。", client.PostBack("admin/PointCard/usecard.aspx?id=" & id, fields, "btnSave"))
         Assert.Equal(before + 40040L, site.Scalar("SELECT ExtScore3 * 1000 + Score FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
         Assert.Equal(site.AdminName, site.Scalar("SELECT UserName FROM tordevik_PointCard WHERE CardId = @p0 AND IsUse = 1", id))
+        Assert.Equal(40L, site.Scalar("SELECT ScoreChanged FROM tordevik_ScoreLogs WHERE Reason = 'card USE-001' AND ScoreType = 3"))
 
         client.Get("admin/PointCard/usecard.aspx?id=" & id)
         Assert.Contains("此卡已经使用。", client.PostBack("admin/PointCard/usecard.aspx?id=" & id, fields, "btnSave"))

@@ -63,9 +63,9 @@ Namespace Tordevik.DAL
 
         ''' <summary>
         ''' Uses the card numbered <paramref name="cardGuid"/> with <paramref name="password"/> for the user: its points go to the user's
-        ''' extended score of the card's kind and to the score. Returns why it cannot be used, or Nothing once used.
+        ''' extended score of the card's kind (logged with <paramref name="reason"/>) and to the score. Returns why it cannot be used, or Nothing once used.
         ''' </summary>
-        Public Function UseCard(ByVal cardGuid As String, ByVal password As String, ByVal userName As String) As String
+        Public Function UseCard(ByVal cardGuid As String, ByVal password As String, ByVal userName As String, ByVal reason As String) As String
             Dim db As New Data.Database()
             Dim table As DataTable = db.CustomSql("SELECT * FROM tordevik_PointCard WHERE CardGuid = @CardGuid AND CardPassword = @Password").AddInputParameter("CardGuid", cardGuid).AddInputParameter("Password", password).ToDataTable()
             If table.Rows.Count = 0 Then Return "卡号或密码不正确。"
@@ -73,9 +73,10 @@ Namespace Tordevik.DAL
             If CBool(card("IsUse")) Then Return "此卡已经使用。"
             If CBool(card("IsLock")) Then Return "此卡已被锁定。"
             If Not IsDBNull(card("ExpireDate")) AndAlso CDate(card("ExpireDate")) <= DateTime.Now Then Return "此卡已经到期。"
-            Dim score As String = "ExtScore" & CInt(card("ScoreType"))
-            If db.CustomSql("UPDATE tordevik_Users SET " & score & " = " & score & " + @Point, Score = Score + @Point WHERE UserName = @UserName") _
-                .AddInputParameter("Point", card("Point")).AddInputParameter("UserName", userName).ExecuteNonQuery() = 0 Then Return "用户名不存在。"
+            Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().GetUserInfo(userName)
+            If user Is Nothing Then Return "用户名不存在。"
+            Call New MembershipModule.BLL.Users().ChangeScore(user.UserId, CInt(card("ScoreType")), CInt(card("Point")), reason, True)
+            db.CustomSql("UPDATE tordevik_Users SET Score = Score + @Point WHERE UserId = @UserId").AddInputParameter("Point", card("Point")).AddInputParameter("UserId", user.UserId).ExecuteNonQuery()
             db.CustomSql("UPDATE tordevik_PointCard SET IsUse = 1, UserName = @UserName, UseDate = @Now WHERE CardId = @CardId") _
                 .AddInputParameter("UserName", userName).AddInputParameter("Now", DateTime.Now).AddInputParameter("CardId", card("CardId")).ExecuteNonQuery()
             Return Nothing

@@ -23,7 +23,7 @@ Namespace Manage.PointCard
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Dim refusal As String = New Tordevik.DAL.PointCardBll().UseCard(txtCardGuid.Text.Trim(), txtCardPwd.Text.Trim(), txtUserName.Text.Trim())
+            Dim refusal As String = New Tordevik.DAL.PointCardBll().UseCard(txtCardGuid.Text.Trim(), txtCardPwd.Text.Trim(), txtUserName.Text.Trim(), txtReason.Text.Trim())
             If refusal Is Nothing Then
                 ShowMessage("点卡充值", "充值成功。", "cardlist.aspx")
             Else

@@ -9,7 +9,8 @@ Namespace Manage.Users
         Protected WithEvents literalUsername As Literal
         Protected WithEvents scoreLogPage As Wuqi.Webdiyer.AspNetPager
 
-        Private Sub viewscore_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        ''' <summary>Shows the page of the log that the pager holds, on load and when it turns to another page.</summary>
+        Private Sub viewscore_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load, scoreLogPage.PageChanging
             Dim user = New Tordevik.MembershipModule.BLL.Users().GetUserInfo(GetInt("userId", 0))
             If user Is Nothing Then ShowMessage("用户不存在", "没有这个用户。", "list.aspx")
             literalUsername.Text = HttpUtility.HtmlEncode(user.UserName)
