@@ -16,7 +16,7 @@ Namespace Manage.Log
         Private Shared ReadOnly TypeNames() As String = {"", "信息", "警告", "错误"}
         Private ReadOnly logs As New Tordevik.LogModule.BLL.SystemLogs()
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub systemlog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 drpSearchType.SelectedValue = If(Request.QueryString("type"), "0")
                 txtKey.Text = Request.QueryString("key")

@@ -13,7 +13,7 @@ Namespace Manage.Log
 
         Private ReadOnly logs As New Tordevik.LogModule.BLL.UserLogs()
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub userlog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 drpSearchType.SelectedValue = If(Request.QueryString("type"), "0")
                 txtKey.Text = Request.QueryString("key")

@@ -12,7 +12,7 @@ Namespace Manage
         Protected WithEvents labType As Literal
         Protected WithEvents labUrl As Literal
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub viewsysloginfo_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim log As DataRow = New Tordevik.LogModule.BLL.SystemLogs().GetSystemLog(Val(Request.QueryString("id")))
             If log Is Nothing Then

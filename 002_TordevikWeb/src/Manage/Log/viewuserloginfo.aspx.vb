@@ -15,7 +15,7 @@ Namespace Manage.Log
         Protected WithEvents labType As Literal
         Protected WithEvents labUser As Literal
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub viewuserloginfo_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim log As DataRow = New Tordevik.LogModule.BLL.UserLogs().GetUserLog(Val(Request.QueryString("id")))
             If log Is Nothing Then

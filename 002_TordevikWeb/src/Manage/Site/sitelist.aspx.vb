@@ -10,7 +10,7 @@ Namespace Manage.Site
 
         Private ReadOnly sites As New Tordevik.CMS.BaseModule.BLL.Sites()
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub sitelist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then BindSites()
         End Sub
 

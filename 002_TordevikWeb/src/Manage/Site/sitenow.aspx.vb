@@ -8,7 +8,7 @@ Namespace Manage.Site
         Protected WithEvents Span2 As HtmlGenericControl
         Protected WithEvents trPhysicalPath As HtmlTableRow
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub sitenow_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim site As Tordevik.CMS.BaseModule.Entity.SiteInfo = Sites.GetSite(0)
             HiddenFieldSiteId.Value = site.SiteId

@@ -4,7 +4,7 @@ Namespace Manage.Site
     Public Class updatesite
         Inherits SiteForm
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub updatesite_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim site As Tordevik.CMS.BaseModule.Entity.SiteInfo = Sites.GetSite(Val(Request.QueryString("id")))
             If site Is Nothing Then
