@@ -265,9 +265,18 @@ INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOr
     (20, N'服务器参数', N'Tools/serverparameter.aspx', 6, 1, 1, 'bda6d1ec-420d-5072-b759-a3d1b3fdb18b'),
     (20, N'重启应用程序池', N'Tools/resetAppPool.aspx', 7, 1, 1, '53c571d6-df99-5db0-b9eb-b3cd3c42b685');
 GO
--- System: the site's settings (a text value a key, "page.ControlID", kept by the admin's Settings pages)
+-- System: the site's settings (a text value a key, "page.ControlID", kept by the admin's Settings pages) and the templates' constants
 CREATE TABLE [tordevik_Settings] (
     [SettingKey] nvarchar(100) NOT NULL PRIMARY KEY,
     [SettingValue] ntext NOT NULL
+)
+GO
+CREATE TABLE [tordevik_Variables] (
+    [VariableId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ParentId] int NOT NULL,
+    [VariableName] nvarchar(50) NOT NULL,
+    [IsParent] bit NOT NULL,
+    [Content] ntext NOT NULL,
+    [Description] nvarchar(256) NOT NULL
 )
 GO

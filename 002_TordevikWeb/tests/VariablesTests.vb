@@ -1,0 +1,45 @@
+''' <summary>The variables pages: the templates' constants, text constants and collections of them, added, listed, edited and deleted.</summary>
+<Collection("site")>
+Public Class VariablesTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub ConstantsAreAddedListedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim name = "colors" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim form = client.Get("admin/variables/add.aspx")
+        client.PostBack("admin/variables/add.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtName", "1" & name}}), "btnOk")
+        Assert.EndsWith("/admin/variables/add.aspx", client.LastUrl)
+        client.PostBack("admin/variables/add.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtName", name}, {"RadioButtonListIsParent", "1"}, {"TextBoxDescription", "colours"}}), "btnOk")
+        Assert.EndsWith("/admin/variables/list.aspx", client.LastUrl)
+        Dim parentId = CLng(site.Scalar("SELECT VariableId FROM tordevik_Variables WHERE VariableName = @p0 AND IsParent = 1 AND ParentId = 0", name))
+
+        Dim memberPath = "admin/variables/add.aspx?parentId=" & parentId
+        form = client.Get(memberPath)
+        client.PostBack(memberPath, Fields(form, New Dictionary(Of String, String) From {{"txtName", "red"}, {"txtContent", "#f00"}}), "btnOk")
+        Dim memberId = CLng(site.Scalar("SELECT VariableId FROM tordevik_Variables WHERE ParentId = @p0 AND VariableName = 'red' AND Content = '#f00'", parentId))
+        form = client.Get(memberPath)
+        client.PostBack(memberPath, Fields(form, New Dictionary(Of String, String) From {{"txtName", "red"}, {"txtContent", "#e00"}}), "btnOk")
+        Assert.Contains("已存在", client.Get(client.LastUrl))
+
+        Dim list = client.Get("admin/variables/list.aspx")
+        Assert.Contains("add.aspx?parentId=" & parentId & """", list)
+        Assert.Contains("edit.aspx?id=" & memberId & """", list)
+
+        Dim editPath = "admin/variables/edit.aspx?id=" & memberId
+        form = client.Get(editPath)
+        Assert.Contains("#f00</textarea>", form)
+        client.PostBack(editPath, Fields(form, New Dictionary(Of String, String) From {{"txtContent", "#ff0000"}}), "btnOk")
+        Assert.Equal("#ff0000", site.Scalar("SELECT Content FROM tordevik_Variables WHERE VariableId = @p0", memberId))
+
+        list = client.Get("admin/variables/list.aspx")
+        client.PostBack("admin/variables/list.aspx", New Dictionary(Of String, String) From {{"HiddenFieldId", parentId.ToString()}}, eventTarget:=Regex.Match(list, "[\w$]+\$LinkButtonDel").Value)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Variables WHERE VariableId IN (@p0, @p1)", parentId, memberId))
+    End Sub
+
+End Class
