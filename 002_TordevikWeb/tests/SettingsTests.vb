@@ -1,4 +1,4 @@
-''' <summary>The Settings pages: uploads, mail, registration and the score types with the total-score formula, saved and shown again.</summary>
+''' <summary>The Settings pages: uploads, mail (web.config's), registration and the score types with the total-score formula, saved and shown again.</summary>
 <Collection("site")>
 Public Class SettingsTests
 
@@ -30,14 +30,28 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub MailSettingsAreSaved()
+    Public Sub MailSettingsSendATestMailAndAreSavedInWebConfig()
         Dim client = site.AdminClient()
         Const Path = "admin/Settings/mailsettings.aspx"
         Dim form = client.Get(Path)
-        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtSmtp", "127.0.0.1"}, {"txtPort", "2525"}, {"txtFrom", "site@example.com"}}), "btnSave")
+        Dim smtp = site.WebConfig().Descendants("network").Single()
+        Assert.Contains("value=""" & smtp.Attribute("port").Value & """", form)
+        Dim sendTo = Guid.NewGuid().ToString("N") & "@example.com"
+        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFrom", "site@example.com"}, {"txtSendToEmail", sendTo}}), "btnSend")
+        Assert.Contains("测试邮件已发送", client.Get(client.LastUrl))
+        Assert.Contains(IO.Directory.GetFiles(IO.Path.Combine(site.SiteDir, "..", "mail"), "*.eml").Select(Function(f) IO.File.ReadAllText(f)), Function(mail) mail.Contains(sendTo))
+
+        form = client.Get(Path)
+        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFrom", "site@example.com"}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Assert.Equal("127.0.0.1", Setting("mailsettings.txtSmtp"))
-        Assert.Contains("value=""2525""", client.Get(Path))
+        Assert.Equal("site@example.com", site.WebConfig().Descendants("smtp").Single().Attribute("from").Value)
+        Assert.Equal(smtp.Attribute("port").Value, site.WebConfig().Descendants("network").Single().Attribute("port").Value)
+        ' Saving web.config restarts the site: go on once it answers again.
+        For attempt = 1 To 60
+            Threading.Thread.Sleep(500)
+            If New SiteClient().Get("admin/login.aspx").Contains("__VIEWSTATE") Then Exit For
+        Next
+        Assert.Contains("value=""site@example.com""", site.AdminClient().Get(Path))
     End Sub
 
     <Fact>

@@ -2,7 +2,7 @@ Namespace Tordevik.Config
 
     ''' <summary>
     ''' The site's settings (tordevik_Settings), a text value a key. The admin's Settings pages keep each
-    ''' field under "page.ControlID" (e.g. "mailsettings.txtSmtp", "registersetting.chkRequireCodeWhenLogin"),
+    ''' field under "page.ControlID" (e.g. "basesetting.txtMaxPictureSize", "registersetting.chkRequireCodeWhenLogin"),
     ''' the score types under "scoreN.ControlID" (N from 1 to 8).
     ''' </summary>
     Public Class Settings

@@ -1,6 +1,6 @@
 Namespace Manage.Settings
 
-    ''' <summary>~/admin/Settings/mailsettings.aspx: the SMTP server the site sends mail through, and a test mail sent through it.</summary>
+    ''' <summary>~/admin/Settings/mailsettings.aspx: the SMTP server the site sends mail through (web.config's mail settings), and a test mail sent through the server in the form.</summary>
     Public Class mailsettings
         Inherits SettingsForm
 
@@ -20,17 +20,21 @@ Namespace Manage.Settings
         Protected WithEvents txtUsername As Tordevik.Control.TextBox
         Protected WithEvents txtUsernameTip As HtmlGenericControl
 
-        Private Function Fields() As WebControl()
-            Return {txtSmtp, txtPort, CheckBoxEnableSSL, txtFrom, txtUsername, txtPassword}
-        End Function
-
         Private Sub mailsettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then LoadSettings("mailsettings", Fields())
+            If IsPostBack Then Return
+            Dim smtp As Net.Configuration.SmtpSection = Tordevik.Config.MailSettings.GetSettings()
+            txtSmtp.Text = smtp.Network.Host
+            txtPort.Text = smtp.Network.Port
+            CheckBoxEnableSSL.Checked = smtp.Network.EnableSsl
+            txtFrom.Text = smtp.From
+            txtUsername.Text = smtp.Network.UserName
+            txtPassword.Text = smtp.Network.Password
         End Sub
 
+        ''' <summary>Saves the settings into web.config, which restarts the site.</summary>
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            SaveSettings("mailsettings", Fields())
+            Tordevik.Config.MailSettings.Save(txtSmtp.Text, Val(txtPort.Text), CheckBoxEnableSSL.Checked, txtFrom.Text, txtUsername.Text, txtPassword.Text)
             ShowMessage("邮件参数设置", "设置已保存。", "mailsettings.aspx")
         End Sub
 
