@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Builds the project, assembles the site into $TORDEVIK_OUT (default out/) and serves it on
 # http://127.0.0.1:$PORT/ (default 8080): nginx in front of fastcgi-mono-server4 on port PORT+1000.
-# The SMTP stand-in (stubs/Smtp) takes the mail on port SMTP_PORT (default PORT+2000) into $OUT/mail.
+# The SMTP stand-in (stubs/Smtp) takes the mail on port SMTP_PORT (default PORT+2000) into $OUT/mail;
+# the licence server's stand-in (stubs/LicenceServer.vb) is served by the site at /licence-server.axd.
 # "./start.sh stop" ends them all. A site keeps its data folder and web.config (where the installer
 # saves the database) from one start to the next; remove the out folder for a new site.
 set -euo pipefail
@@ -67,6 +68,8 @@ if [ ! -d "$DATA" ] || [ ! -f "$SITE/web.config" ]; then
     sed -e 's|key="SqlServerProviderName" value="[^"]*"|key="SqlServerProviderName" value="Tordevik.Stubs.SqlServer"|' \
         -e "s|<appSettings>|<appSettings>\n    <add key=\"SqlServerStandIn.DataFolder\" value=\"$DATA\" />\n    <add key=\"SqlServerStandIn.SaPassword\" value=\"$TORDEVIK_SA_PASSWORD\" />|" \
         -e "s|<network host=\"[^\"]*\" port=\"[^\"]*\"|<network host=\"127.0.0.1\" port=\"$SMTP_PORT\"|" \
+        -e "s|key=\"LicenceServerUrl\" value=\"[^\"]*\"|key=\"LicenceServerUrl\" value=\"http://127.0.0.1:$PORT/licence-server.axd\"|" \
+        -e 's|<system.web>|<system.web>\n    <httpHandlers>\n      <add verb="*" path="licence-server.axd" type="Stubs.Licence.LicenceServerStandIn, Stubs" />\n    </httpHandlers>|' \
         -e 's|</configuration>|  <system.data>\n    <DbProviderFactories>\n      <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs" />\n    </DbProviderFactories>\n  </system.data>\n</configuration>|' \
         002_TordevikWeb/src/web.config > "$SITE/web.config"
 fi

@@ -6,7 +6,7 @@ Public Class SiteClient
 
     Public Shared ReadOnly BaseUrl As String = If(Environment.GetEnvironmentVariable("TORDEVIK_URL"), "http://127.0.0.1:8090/")
 
-    Private ReadOnly cookies As New CookieContainer()
+    Public ReadOnly Property Cookies As New CookieContainer()
     Private ReadOnly pages As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
     Public Property LastUrl As String
