@@ -4,7 +4,7 @@ Namespace Tordevik.DAL
     Public Class NewsBll
 
         ''' <summary>The columns an article is saved from the edit pages' controls, in this order.</summary>
-        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "LastEditUser"}
+        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "Properties", "AllCount", "DayCount", "WeekCount", "MonthCount", "PurView", "ViewRoles", "LastEditUser"}
 
         ''' <summary>The number of news articles, or of those of the column when <paramref name="columnId"/> is not 0.</summary>
         Public Function Count(ByVal columnId As Integer) As Integer
@@ -53,6 +53,16 @@ Namespace Tordevik.DAL
         ''' <summary>Moves the article to another column.</summary>
         Public Sub Move(ByVal newsId As Integer, ByVal columnId As Integer)
             Call New Data.Database().CustomSql("UPDATE tordevik_News SET ColumnId = @ColumnId WHERE NewsId = @NewsId").AddInputParameter("ColumnId", columnId).AddInputParameter("NewsId", newsId).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>The size of the thumbnails made of the articles' pictures and whether those get a watermark (one row).</summary>
+        Public Function GetUploadSettings() As DataRow
+            Return New Data.Database().CustomSql("SELECT * FROM tordevik_NewsUploadSettings").ToDataTable().Rows(0)
+        End Function
+
+        Public Sub SaveUploadSettings(ByVal thumbnailWidth As Integer, ByVal thumbnailHeight As Integer, ByVal enableWaterMark As Boolean)
+            Call New Data.Database().CustomSql("UPDATE tordevik_NewsUploadSettings SET ThumbnailWidth = @ThumbnailWidth, ThumbnailHeight = @ThumbnailHeight, EnableWaterMark = @EnableWaterMark") _
+                .AddInputParameter("ThumbnailWidth", thumbnailWidth).AddInputParameter("ThumbnailHeight", thumbnailHeight).AddInputParameter("EnableWaterMark", enableWaterMark).ExecuteNonQuery()
         End Sub
 
         ''' <summary>The column's name, or Nothing.</summary>
