@@ -42,9 +42,28 @@ Public Class SiteTests
         Const Path = "admin/Site/sitenow.aspx"
         Dim form = client.Get(Path)
         Assert.Contains("value=""" & InstalledSite.SiteTitle & """", form)
+        Assert.Contains("../service/physicalPath.asmx/js", form)
+        Assert.Equal("{""d"":""" & site.SiteDir.TrimEnd("/"c) & "/""}", CallPhysicalPath(client, "/"))
+        Dim refused = Assert.Throws(Of WebException)(Function() CallPhysicalPath(New SiteClient(), "/"))
+        Assert.Equal(HttpStatusCode.InternalServerError, CType(refused.Response, HttpWebResponse).StatusCode)
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtPhysicalPath", "/srv/www"}, {"txtSiteDomain", SiteClient.BaseUrl}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.Equal("/srv/www", site.Scalar("SELECT PhysicalPath FROM tordevik_Sites WHERE SiteName = @p0", InstalledSite.SiteTitle))
     End Sub
+
+    ''' <summary>Asks ~/admin/service/physicalPath.asmx for a virtual path's folder as the Site pages' script does (JSON).</summary>
+    Private Shared Function CallPhysicalPath(client As SiteClient, virtualPath As String) As String
+        Dim request = CType(WebRequest.Create(New Uri(New Uri(SiteClient.BaseUrl), "admin/service/physicalPath.asmx/GetPhysicalPath")), HttpWebRequest)
+        request.CookieContainer = client.Cookies
+        request.Method = "POST"
+        request.ContentType = "application/json; charset=utf-8"
+        Dim body = Encoding.UTF8.GetBytes("{""virtualPath"":""" & virtualPath & """}")
+        Using stream = request.GetRequestStream()
+            stream.Write(body, 0, body.Length)
+        End Using
+        Using response = request.GetResponse(), reader As New StreamReader(response.GetResponseStream())
+            Return reader.ReadToEnd()
+        End Using
+    End Function
 
 End Class
