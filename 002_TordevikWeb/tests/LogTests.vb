@@ -48,16 +48,9 @@ Public Class LogTests
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SystemLogs WHERE LogId = @p0", warningId))
     End Sub
 
-    ''' <summary>Writes an entry of the system log into the installed database (as the site's error handling would) and returns its id.</summary>
+    ''' <summary>An entry of the system log (no page writes one); its id.</summary>
     Private Function AddSystemLog(logType As Integer, content As String) As Long
-        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
-        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, InstalledSite.Catalog & ".db")),
-              cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@type, '/default.aspx', '127.0.0.1', @content); SELECT last_insert_rowid()", conn)
-            conn.Open()
-            cmd.Parameters.AddWithValue("@type", logType)
-            cmd.Parameters.AddWithValue("@content", content)
-            Return CLng(cmd.ExecuteScalar())
-        End Using
+        Return CLng(Execute(site, "INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@p0, '/default.aspx', '127.0.0.1', @p1); SELECT last_insert_rowid()", logType, content))
     End Function
 
 End Class

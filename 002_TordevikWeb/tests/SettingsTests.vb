@@ -67,7 +67,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub ScoreTypeIsSavedAndListedAndAFormulaOfOtherSignsRefused()
+    Public Sub ScoreTypeIsSavedAndListedAndTheFormulaWorksTheTotalsOutOrIsRefused()
         Dim client = site.AdminClient()
         Const EditPath = "admin/Settings/updatescoresetting.aspx?score=2"
         Dim form = client.Get(EditPath)
@@ -82,9 +82,11 @@ Public Class SettingsTests
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFormula", "{@ExtScore1};DELETE FROM tordevik_Users"}}), "btnSave")
         Assert.Contains("公式不正确", client.Get(client.LastUrl))
         Assert.Null(Setting("scoressetting.txtFormula"))
+        Execute(site, "UPDATE tordevik_Users SET ExtScore1 = 3, ExtScore2 = 4 WHERE UserName = @p0", site.AdminName)
         form = client.Get(Path)
-        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFormula", "({@ExtScore1}+{@ExtScore2})*2"}}), "btnSave")
+        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFormula", "({@ExtScore1}+{@ExtScore2})*2"}, {"chkUpdate", "on"}}), "btnSave")
         Assert.Equal("({@ExtScore1}+{@ExtScore2})*2", Setting("scoressetting.txtFormula"))
+        Assert.Equal(14L, site.Scalar("SELECT Score FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
     End Sub
 
 End Class
