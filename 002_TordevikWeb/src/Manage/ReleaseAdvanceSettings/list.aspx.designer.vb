@@ -1,4 +1,4 @@
-Namespace Manage.ReleaseAdvanceSettings
+Namespace Manage.ReleaseSettings
 Partial Public Class list
 
     '''<summary>

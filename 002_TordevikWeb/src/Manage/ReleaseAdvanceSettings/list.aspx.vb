@@ -18,7 +18,7 @@ Imports Tordevik.Common.Configuration
 Imports Tordevik.Web.Manage.Templates
 Imports Tordevik.Common
 
-Namespace Manage.ReleaseAdvanceSettings
+Namespace Manage.ReleaseSettings
 Partial Class list
     Inherits Tordevik.Web.Manage.Base
 

@@ -1,4 +1,4 @@
-Namespace Manage.ReleaseAdvanceSettings
+Namespace Manage.ReleaseSettings
 Partial Public Class settings
     
     '''<summary>
@@ -27,5 +27,9 @@ Partial Public Class settings
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
     Protected WithEvents ButtonCancel As Global.Tordevik.Control.Button
+    Protected WithEvents CheckBoxReleaseColumnPage As Global.System.Web.UI.WebControls.CheckBox
+    Protected WithEvents CheckBoxReleaseSpecialPage As Global.System.Web.UI.WebControls.CheckBox
+    Protected WithEvents HiddenFieldRelationColumns As Global.System.Web.UI.WebControls.HiddenField
+    Protected WithEvents HiddenFieldRelationSpecial As Global.System.Web.UI.WebControls.HiddenField
 End Class
 End Namespace

@@ -16,13 +16,20 @@ Imports Tordevik.Common.Configuration
 Imports Tordevik.Web.Manage.Templates
 Imports Tordevik.Common
 
-Namespace Manage.ReleaseAdvanceSettings
+Namespace Manage.ReleaseSettings
 Partial Class settings
     Inherits Tordevik.Web.Manage.Base
 
 
-    Sub InitData()
+    Dim _nodeBll As New NodeBll()
 
+    Sub InitData()
+        Dim node As Node = _nodeBll.GetNode(CInt(Val(Request.QueryString("columnId"))))
+        LiteralColumnName.Text = HttpUtility.HtmlEncode(node.ColumnName)
+        CheckBoxReleaseColumnPage.Checked = node.ReleaseColumnPage
+        CheckBoxReleaseSpecialPage.Checked = node.ReleaseSpecialPage
+        HiddenFieldRelationColumns.Value = node.RelationColumns
+        HiddenFieldRelationSpecial.Value = node.RelationSpecials
     End Sub
 
     Private Sub settings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -34,7 +41,13 @@ Partial Class settings
     End Sub
 
     Protected Sub ButtonSubmit_Click(sender As Object, e As EventArgs)
-
+        Dim node As Node = _nodeBll.GetNode(CInt(Val(Request.QueryString("columnId"))))
+        node.ReleaseColumnPage = CheckBoxReleaseColumnPage.Checked
+        node.ReleaseSpecialPage = CheckBoxReleaseSpecialPage.Checked
+        node.RelationColumns = HiddenFieldRelationColumns.Value
+        node.RelationSpecials = HiddenFieldRelationSpecial.Value
+        _nodeBll.Save(node)
+        ShowMessage("生成配置", "栏目 " & node.ColumnName & " 的生成配置已保存。", "list.aspx")
     End Sub
 
 End Class
