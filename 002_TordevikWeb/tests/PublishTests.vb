@@ -29,4 +29,19 @@ Public Class PublishTests
         Assert.Equal(id.ToString(), site.Scalar("SELECT RelationColumns FROM tordevik_Columns WHERE ColumnId = @p0", id))
     End Sub
 
+    <Fact>
+    Public Sub PublishPagesOfferTheColumnsAndSpecials()
+        Dim client = site.AdminClient()
+        Dim id = AddColumn(client)
+        Dim name = CStr(site.Scalar("SELECT ColumnName FROM tordevik_Columns WHERE ColumnId = @p0", id))
+        client.Get("admin/Publish/releaseIndexPage.aspx")
+        Assert.Equal(HttpStatusCode.OK, client.LastStatus)
+        Assert.Contains("<option value=""" & id & """>" & name & "</option>", client.Get("admin/Publish/releaseColumnPage.aspx"))
+        Assert.Contains("<option value=""" & id & """>" & name & "</option>", client.Get("admin/Publish/releaseContentPage.aspx"))
+        Const Add = "admin/Special/speciallink_add.aspx"
+        client.PostBack(Add, ColumnTests.Browser(client.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtUrlAddress", "http://127.0.0.1/"}}), "btnSave")
+        Dim specialId = site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name)
+        Assert.Contains("<option value=""" & specialId.ToString() & """>" & name & "</option>", client.Get("admin/Publish/releaseSpecialPage.aspx"))
+    End Sub
+
 End Class
