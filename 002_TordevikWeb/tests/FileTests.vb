@@ -1,0 +1,46 @@
+''' <summary>The template and site files (admin/TempletFile, admin/SiteFile) with the dialogs that add to them.</summary>
+<Collection("site")>
+Public Class FileTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub TemplateIsAddedListedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim name = "t" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim list = client.Get("admin/TempletFile/filelist.aspx")
+        Assert.Contains(">default.tordevik</a>", list)
+        Dim add = WebUtility.HtmlDecode(Regex.Match(list, "href=""(\.\./Dialog/addtemplefile\.aspx\?path=[^""]+)""").Groups(1).Value).Replace("../", "admin/")
+        client.PostBack(add, ColumnTests.Browser(client.Get(add), New Dictionary(Of String, String) From {{"txtNewsName", name}}), "btnAdd")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+
+        list = client.Get("admin/TempletFile/filelist.aspx")
+        Assert.Contains(">" & name & ".tordevik</a>", list)
+        Dim edit = "admin/TempletFile/edit.aspx?path=" & name & ".tordevik"
+        client.PostBack(edit, ColumnTests.Browser(client.Get(edit), New Dictionary(Of String, String) From {{"TextBoxContent", "<p>edited</p>"}}), "btnOk")
+        Assert.Contains("<p>edited</p>", client.Get("template/default/" & name & ".tordevik"))
+
+        Dim row = Regex.Matches(list, "value=""([^""]*)""").Cast(Of Match)().First(Function(m) m.Groups(1).Value = name & ".tordevik")
+        Dim target = Regex.Matches(list.Substring(row.Index), "__doPostBack\(&#39;([^&]*\$delLink)&#39;")(0).Groups(1).Value
+        client.PostBack("admin/TempletFile/filelist.aspx", Nothing, eventTarget:=target)
+        Assert.DoesNotContain(">" & name & ".tordevik</a>", client.Get("admin/TempletFile/filelist.aspx"))
+    End Sub
+
+    <Fact>
+    Public Sub SiteFileIsListedAndEdited()
+        Dim client = site.AdminClient()
+        Assert.Contains("filelist.aspx?path=template"">template</a>", client.Get("admin/SiteFile/filelist.aspx"))
+        Dim folder = client.Get("admin/SiteFile/filelist.aspx?path=template%2fdefault")
+        Assert.Contains("edit.aspx?path=template%2fdefault%2fdefault.tordevik", folder)
+        Dim edit = "admin/SiteFile/edit.aspx?path=template%2fdefault%2fdefault.tordevik"
+        Dim form = client.Get(edit)
+        Assert.Contains("&lt;title>Tordevik&lt;/title>", form.Replace("&gt;", ">"))
+        client.PostBack(edit, ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"txtFileContent", "<title>Tordevik</title>" & vbLf & "<p>site</p>"}}), "btnOk")
+        Assert.Contains("<p>site</p>", client.Get("template/default/default.tordevik"))
+    End Sub
+
+End Class
