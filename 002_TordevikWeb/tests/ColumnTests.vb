@@ -66,6 +66,37 @@ Public Class ColumnTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", id))
     End Sub
 
+    Private Function AddContentColumn(client As SiteClient) As Integer
+        Dim name = "c" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const Add = "admin/Column/generalcolumnadd.aspx"
+        Dim form = client.Get(Add)
+        Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
+        client.PostBack(Add, Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
+        Return ColumnId(name)
+    End Function
+
+    <Fact>
+    Public Sub ColumnIsMovedButNotUnderItsOwnChild()
+        Dim client = site.AdminClient()
+        Dim a = AddContentColumn(client), b = AddContentColumn(client)
+        Const Move = "admin/Column/columnmove.aspx"
+        client.PostBack(Move, Browser(client.Get(Move), New Dictionary(Of String, String) From {{"dplColumnSource", b.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk")
+        Assert.Equal(CLng(a), site.Scalar("SELECT ParentId FROM tordevik_Columns WHERE ColumnId = @p0", b))
+        Assert.Contains("下级栏目", client.PostBack(Move, Browser(client.Get(Move), New Dictionary(Of String, String) From {{"dplColumnSource", a.ToString()}, {"dplColumnPurpose", b.ToString()}}), "btnOk"))
+        Assert.Equal(0L, site.Scalar("SELECT ParentId FROM tordevik_Columns WHERE ColumnId = @p0", a))
+    End Sub
+
+    <Fact>
+    Public Sub ContentColumnsOfOneModelAreMerged()
+        Dim client = site.AdminClient()
+        Dim a = AddContentColumn(client), b = AddContentColumn(client)
+        Const Merge = "admin/Column/columnmerge.aspx"
+        Assert.Contains("不能是同一个栏目", client.PostBack(Merge, Browser(client.Get(Merge), New Dictionary(Of String, String) From {{"dplColumnSource", a.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk"))
+        client.PostBack(Merge, Browser(client.Get(Merge), New Dictionary(Of String, String) From {{"dplColumnSource", b.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk")
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", b))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", a))
+    End Sub
+
     <Fact>
     Public Sub LinkColumnNeedsItsAddressAndIsEdited()
         Dim client = site.AdminClient()

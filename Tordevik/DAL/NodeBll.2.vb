@@ -55,6 +55,17 @@ Namespace Tordevik.DAL
             Next
         End Sub
 
+        ''' <summary>Moves the column (with the columns under it) under another (0: to the top).</summary>
+        Public Sub Move(ByVal columnId As Integer, ByVal parentId As Integer)
+            Call New Data.Database().CustomSql("UPDATE tordevik_Columns SET ParentId = @ParentId WHERE ColumnId = @ColumnId").AddInputParameter("ParentId", parentId).AddInputParameter("ColumnId", columnId).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>Merges a column into another: its content and the columns under it go to the other, and it is deleted.</summary>
+        Public Sub Merge(ByVal fromId As Integer, ByVal toId As Integer)
+            Call New Data.Database().CustomSql("UPDATE tordevik_News SET ColumnId = @ToId WHERE ColumnId = @FromId; UPDATE tordevik_Columns SET ParentId = @ToId WHERE ParentId = @FromId; DELETE FROM tordevik_Columns WHERE ColumnId = @FromId") _
+                .AddInputParameter("ToId", toId).AddInputParameter("FromId", fromId).ExecuteNonQuery()
+        End Sub
+
         ''' <summary>The column's name indented by its depth, linked to its release settings.</summary>
         Public Function BindUserToNodeName(ByVal node As Entity.Node) As String
             Return New String("　"c, node.Depth * 2) & "<a href=""settings.aspx?columnId=" & node.ColumnId & """>" & HttpUtility.HtmlEncode(node.ColumnName) & "</a>"
