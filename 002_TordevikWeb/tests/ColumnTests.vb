@@ -98,6 +98,23 @@ Public Class ColumnTests
     End Sub
 
     <Fact>
+    Public Sub DialogsOfTheColumnFormsOfferTheirChoices()
+        Dim client = site.AdminClient()
+        Dim id = AddContentColumn(client)
+        Assert.Contains("confirm('" & id & "','single')", client.Get("admin/Dialog/selectcolumntype.aspx?parentId=" & id))
+        Assert.Contains("confirm('" & id & "','link')", client.Get("admin/Dialog/selectspecialtype.aspx?parentId=" & id))
+        For Each rule In {"selectpathrule", "selectfilerule", "selectcontentnamerule", "selectcontentpathrule"}
+            Assert.Contains("$ButtonSubmit""", client.Get("admin/Dialog/" & rule & ".aspx"))
+        Next
+        client.Get("admin/Dialog/changelink.aspx")
+        Assert.Equal(HttpStatusCode.OK, client.LastStatus)
+        Assert.Contains("href=""javascript:ok(&#39;default.tordevik&#39;);""", client.Get("admin/Dialog/selectTemplate.aspx"))
+        Dim change = client.Get("admin/Dialog/changeColumn.aspx?columnId=" & id)
+        Assert.Contains("value=""" & id & """", change)
+        Assert.Contains("<option value=""" & id & """>", change)
+    End Sub
+
+    <Fact>
     Public Sub LinkColumnNeedsItsAddressAndIsEdited()
         Dim client = site.AdminClient()
         Dim name = "link" & Guid.NewGuid().ToString("N").Substring(0, 6)
