@@ -15,13 +15,13 @@ Public Class FileTests
         Dim list = client.Get("admin/TempletFile/filelist.aspx")
         Assert.Contains(">default.tordevik</a>", list)
         Dim add = WebUtility.HtmlDecode(Regex.Match(list, "href=""(\.\./Dialog/addtemplefile\.aspx\?path=[^""]+)""").Groups(1).Value).Replace("../", "admin/")
-        client.PostBack(add, ColumnTests.Browser(client.Get(add), New Dictionary(Of String, String) From {{"txtNewsName", name}}), "btnAdd")
+        client.PostBack(add, Fields(client.Get(add), New Dictionary(Of String, String) From {{"txtNewsName", name}}), "btnAdd")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
 
         list = client.Get("admin/TempletFile/filelist.aspx")
         Assert.Contains(">" & name & ".tordevik</a>", list)
         Dim edit = "admin/TempletFile/edit.aspx?path=" & name & ".tordevik"
-        client.PostBack(edit, ColumnTests.Browser(client.Get(edit), New Dictionary(Of String, String) From {{"TextBoxContent", "<p>edited</p>"}}), "btnOk")
+        client.PostBack(edit, Fields(client.Get(edit), New Dictionary(Of String, String) From {{"TextBoxContent", "<p>edited</p>"}}), "btnOk")
         Assert.Contains("<p>edited</p>", client.Get("template/default/" & name & ".tordevik"))
 
         Dim row = Regex.Matches(list, "value=""([^""]*)""").Cast(Of Match)().First(Function(m) m.Groups(1).Value = name & ".tordevik")
@@ -39,7 +39,7 @@ Public Class FileTests
         Dim edit = "admin/SiteFile/edit.aspx?path=template%2fdefault%2fdefault.tordevik"
         Dim form = client.Get(edit)
         Assert.Contains("&lt;title>Tordevik&lt;/title>", form.Replace("&gt;", ">"))
-        client.PostBack(edit, ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"txtFileContent", "<title>Tordevik</title>" & vbLf & "<p>site</p>"}}), "btnOk")
+        client.PostBack(edit, Fields(form, New Dictionary(Of String, String) From {{"txtFileContent", "<title>Tordevik</title>" & vbLf & "<p>site</p>"}}), "btnOk")
         Assert.Contains("<p>site</p>", client.Get("template/default/default.tordevik"))
     End Sub
 

@@ -11,7 +11,7 @@ Public Class PublishTests
     Private Function AddColumn(client As SiteClient) As Integer
         Dim name = "rel" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Const Add = "admin/Column/singlecolumnadd.aspx"
-        client.PostBack(Add, ColumnTests.Browser(client.Get(Add), New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}}), "Button3")
+        client.PostBack(Add, Fields(client.Get(Add), New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}}), "Button3")
         Return CInt(site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name))
     End Function
 
@@ -22,7 +22,7 @@ Public Class PublishTests
         Assert.Contains("settings.aspx?columnId=" & id & """>", client.Get("admin/ReleaseSettings/list.aspx"))
         Dim settings = "admin/ReleaseSettings/settings.aspx?columnId=" & id
         Dim form = client.Get(settings)
-        client.PostBack(settings, ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"CheckBoxReleaseColumnPage", "on"}, {"HiddenFieldRelationColumns", id.ToString()}}), "ButtonSubmit")
+        client.PostBack(settings, Fields(form, New Dictionary(Of String, String) From {{"CheckBoxReleaseColumnPage", "on"}, {"HiddenFieldRelationColumns", id.ToString()}}), "ButtonSubmit")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.True(CBool(site.Scalar("SELECT ReleaseColumnPage FROM tordevik_Columns WHERE ColumnId = @p0", id)))
         Assert.False(CBool(site.Scalar("SELECT ReleaseSpecialPage FROM tordevik_Columns WHERE ColumnId = @p0", id)))
@@ -39,7 +39,7 @@ Public Class PublishTests
         Assert.Contains("<option value=""" & id & """>" & name & "</option>", client.Get("admin/Publish/releaseColumnPage.aspx"))
         Assert.Contains("<option value=""" & id & """>" & name & "</option>", client.Get("admin/Publish/releaseContentPage.aspx"))
         Const Add = "admin/Special/speciallink_add.aspx"
-        client.PostBack(Add, ColumnTests.Browser(client.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtUrlAddress", "http://127.0.0.1/"}}), "btnSave")
+        client.PostBack(Add, Fields(client.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtUrlAddress", "http://127.0.0.1/"}}), "btnSave")
         Dim specialId = site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name)
         Assert.Contains("<option value=""" & specialId.ToString() & """>" & name & "</option>", client.Get("admin/Publish/releaseSpecialPage.aspx"))
     End Sub

@@ -76,6 +76,14 @@ Namespace Tordevik.DAL
             Return New Data.Database().CustomSql("SELECT * FROM tordevik_Models ORDER BY ModelId").ToDataTable()
         End Function
 
+        ''' <summary>The content (Id, Title, Creator, CreateDate) of the columns of a model, or of one of them (<paramref name="columnId"/> not 0),
+        ''' with <paramref name="key"/> in its title (<paramref name="byCreator"/> False) or its creator's name.</summary>
+        Public Function GetContents(ByVal modelId As Integer, ByVal columnId As Integer, ByVal key As String, ByVal byCreator As Boolean) As DataTable
+            Return New Data.Database().CustomSql("SELECT n.NewsId AS Id, n.Title, n.CreateUser AS Creator, n.CreateDate FROM tordevik_News n INNER JOIN tordevik_Columns c ON c.ColumnId = n.ColumnId " &
+                "WHERE c.ModelId = @ModelId AND (@ColumnId = 0 OR n.ColumnId = @ColumnId) AND ((@ByCreator = 0 AND n.Title LIKE @Key) OR (@ByCreator = 1 AND n.CreateUser LIKE @Key)) ORDER BY n.NewsId DESC") _
+                .AddInputParameter("ModelId", modelId).AddInputParameter("ColumnId", columnId).AddInputParameter("ByCreator", If(byCreator, 1, 0)).AddInputParameter("Key", "%" & key & "%").ToDataTable()
+        End Function
+
         Private Shared Function ParseIds(ByVal ids As String) As IEnumerable(Of Integer)
             Return If(ids, "").Split(","c).Where(Function(s) IsNumeric(s)).Select(Function(s) CInt(s))
         End Function

@@ -25,6 +25,23 @@ Namespace Tordevik.DAL
             End If
         End Sub
 
+        ''' <summary>The content of the special topic (ID of the pairing, Title, ShowOrder), with <paramref name="key"/> in its title when not empty.</summary>
+        Public Function GetContents(ByVal specialId As Integer, ByVal key As String) As DataTable
+            Return New Data.Database().CustomSql("SELECT c.ID, n.Title, n.ShowOrder FROM tordevik_SpecialContents c INNER JOIN tordevik_News n ON n.NewsId = c.NewsId " &
+                "WHERE c.SpecialId = @SpecialId AND n.Title LIKE @Key ORDER BY n.ShowOrder DESC, c.ID DESC") _
+                .AddInputParameter("SpecialId", specialId).AddInputParameter("Key", "%" & key & "%").ToDataTable()
+        End Function
+
+        ''' <summary>Takes content out of its special topic (the ID of the pairing).</summary>
+        Public Sub DeleteContent(ByVal id As Integer)
+            Call New Data.Database().CustomSql("DELETE FROM tordevik_SpecialContents WHERE ID = @ID").AddInputParameter("ID", id).ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>Takes all content out of the special topic.</summary>
+        Public Sub DeleteContents(ByVal specialId As Integer)
+            Call New Data.Database().CustomSql("DELETE FROM tordevik_SpecialContents WHERE SpecialId = @SpecialId").AddInputParameter("SpecialId", specialId).ExecuteNonQuery()
+        End Sub
+
     End Class
 
 End Namespace

@@ -93,3 +93,9 @@ GO
 INSERT INTO [tordevik_Models] ([ModelName], [ListHtmlPage], [ListDynamicPage], [ContentHtmlPage], [ContentDynamicPage], [ReleaseContentHtmlPathRule])
 VALUES (N'文章', N'list.tordevik', N'column.aspx', N'content.tordevik', N'news.aspx', N'{year}{month}{day}/{id}.html')
 GO
+-- CMS content of the special topics: the news articles each holds
+CREATE TABLE [tordevik_SpecialContents] (
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SpecialId] int NOT NULL,
+    [NewsId] int NOT NULL
+)
