@@ -25,7 +25,7 @@ Public Class ColumnTests
         Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
         client.PostBack("admin/Column/generalcolumnadd.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", ""}, {"dplModel", model}}), "Button5")
         Assert.EndsWith("/admin/Column/generalcolumnadd.aspx", client.LastUrl)
-        client.PostBack("admin/Column/generalcolumnadd.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}, {"txtShowOrder", "3"}}), "Button5")
+        client.PostBack("admin/Column/generalcolumnadd.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}, {"txtShowOrder", "3"}, {"charge", "RadioButton4"}, {"txtHours", "5"}}), "Button5")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Dim id = ColumnId(name)
         Assert.Equal(CLng(model), site.Scalar("SELECT ModelId FROM tordevik_Columns WHERE ColumnId = @p0", id))
@@ -33,6 +33,8 @@ Public Class ColumnTests
 
         form = client.Get("admin/Column/generalcolumnedit.aspx?columnId=" & id)
         Assert.Contains("value=""" & name & """", form)
+        Assert.Matches("id=""[^""]*RadioButton4"" type=""radio"" name=""[^""]*charge"" value=""RadioButton4"" checked=""checked""", form)
+        Assert.Equal(5L, site.Scalar("SELECT ChargeHours FROM tordevik_Columns WHERE ColumnId = @p0", id))
         client.PostBack("admin/Column/generalcolumnedit.aspx?columnId=" & id, Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name & "x"}}), "Button5")
         Assert.Equal(3L, site.Scalar("SELECT ShowOrder FROM tordevik_Columns WHERE ColumnId = @p0", id))
         Assert.Equal(name & "x", site.Scalar("SELECT ColumnName FROM tordevik_Columns WHERE ColumnId = @p0", id))

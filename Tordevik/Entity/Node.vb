@@ -31,6 +31,17 @@ Namespace Tordevik.Entity
         Public Property ContentHtmlTempletPage As String = ""
         Public Property ContentHtmlPagePathRule As String = ""
         Public Property PurviewType As Integer = 1
+        ''' <summary>The roles (ids separated by commas) that may view the column when PurviewType is 3.</summary>
+        Public Property UserGroups As String = ""
+        Public Property AwardScore As Integer
+        Public Property SpendScore As Integer
+        Public Property ScoreType As Integer
+        ''' <summary>How reading is charged: the number of the chosen choice (1 to 7) of the form's group.</summary>
+        Public Property ChargeMode As Integer = 1
+        Public Property ChargeHours As Integer
+        Public Property ChargeTimes As Integer
+        Public Property MinScore As Integer
+        Public Property Percentage As Decimal
         Public Property UrlAddress As String = ""
         Public Property ReleaseColumnPage As Boolean
         Public Property RelationColumns As String = ""

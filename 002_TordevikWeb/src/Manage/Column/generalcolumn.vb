@@ -68,7 +68,24 @@ Namespace Manage.Column
             txtContentHtmlTempletPage.Text = node.ContentHtmlTempletPage
             txtContentHtmlPagePathRule.Text = node.ContentHtmlPagePathRule
             rdpurView.SelectedValue = node.PurviewType.ToString()
+            Dim groups As String() = node.UserGroups.Split(","c)
+            For Each role As DataRow In New Tordevik.MembershipModule.BLL.Roles().GetRoles().Rows
+                dropUserGroup.Items.Add(New ListItem(role("RoleName").ToString(), role("RoleId").ToString()) With {.Selected = groups.Contains(role("RoleId").ToString())})
+            Next
+            txtAwardScord.Text = node.AwardScore.ToString()
+            txtSpendScore.Text = node.SpendScore.ToString()
+            dropScordType.SelectedValue = node.ScoreType.ToString()
+            ChargeChoices()(node.ChargeMode - 1).Checked = True
+            txtHours.Text = node.ChargeHours.ToString()
+            txtTimes.Text = node.ChargeTimes.ToString()
+            txtMinScore.Text = node.MinScore.ToString()
+            txtPercentage.Text = node.Percentage.ToString()
         End Sub
+
+        ''' <summary>The choices of how reading is charged, by their number.</summary>
+        Private Function ChargeChoices() As RadioButton()
+            Return {RadioButton1, RadioButton2, RadioButton3, RadioButton4, RadioButton5, RadioButton6, RadioButton7}
+        End Function
 
         Protected Overrides Sub ReadNode(ByVal node As Tordevik.Entity.Node)
             MyBase.ReadNode(node)
@@ -88,6 +105,15 @@ Namespace Manage.Column
             node.ContentHtmlTempletPage = txtContentHtmlTempletPage.Text.Trim()
             node.ContentHtmlPagePathRule = txtContentHtmlPagePathRule.Text.Trim()
             node.PurviewType = CInt(Val(rdpurView.SelectedValue))
+            node.UserGroups = String.Join(",", dropUserGroup.Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) item.Value))
+            node.AwardScore = CInt(Val(txtAwardScord.Text))
+            node.SpendScore = CInt(Val(txtSpendScore.Text))
+            node.ScoreType = CInt(Val(dropScordType.SelectedValue))
+            node.ChargeMode = Array.FindIndex(ChargeChoices(), Function(choice) choice.Checked) + 1
+            node.ChargeHours = CInt(Val(txtHours.Text))
+            node.ChargeTimes = CInt(Val(txtTimes.Text))
+            node.MinScore = CInt(Val(txtMinScore.Text))
+            node.Percentage = CDec(Val(txtPercentage.Text))
         End Sub
 
     End Class
@@ -133,8 +159,6 @@ Namespace Manage.Column
                 If node Is Nothing Then Return
                 showColumnName.InnerText = node.ColumnName
                 txtColumnCode.Text = node.ColumnCode
-                ' Charging is not kept with the column: the first choice of the group, as on the add page (Mono refuses a post of the group without one).
-                RadioButton1.Checked = True
                 hidModelId.Value = node.ModelId.ToString()
                 Dim model As DataRow = New Tordevik.DAL.NodeBll().GetModels().Select("ModelId = " & node.ModelId).FirstOrDefault()
                 lblModel.Text = If(model Is Nothing, "", model("ModelName").ToString())
