@@ -13,7 +13,7 @@ Public Class SurveyTests
         client.PostBack("admin/Survey/surveyadd.aspx", New Dictionary(Of String, String) From {
             {"txtSurveyTitle", title}, {"txtBeginTime", "2020-01-01 08:00:00"}, {"txtEntTime", "2099-12-31 08:00:00"},
             {"txtTemplate", "survey.htm"}, {"txtResultTemplate", "stat.htm"}, {"txtFormSucessSchema", "Thanks"}, {"txtFormFaultSchema", "Refused"},
-            {"txtIpRepeatNum", "0"}, {"txtIpRepeatTimes", "0"}, {"rdIsCheckCode", "1"}}, "btnOk")
+            {"txtIpRepeatNum", "0"}, {"txtIpRepeatTimes", "0"}, {"rdIsCheckCode", "1"}, {"rdIsRequireLogin", "1"}}, "btnOk")
         Return CInt(site.Scalar("SELECT SurveyId FROM tordevik_Surveys WHERE SurveyTitle = @p0", title))
     End Function
 
@@ -76,6 +76,41 @@ Public Class SurveyTests
         client.PostBack("admin/Survey/surveyitemlist.aspx?surveyId=" & surveyId, Nothing, eventTarget:=delete)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyOptions WHERE QuestionId = @p0", questionId))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyQuestions WHERE SurveyId = @p0", surveyId))
+    End Sub
+
+    <Fact>
+    Public Sub VisitorAnswersAndTheAdministratorSeesTheAnswerAndTheStats()
+        Dim client = site.AdminClient()
+        Dim surveyId = AddSurvey(client, "Visitors survey")
+        Dim questionId = AddQuestions(client, surveyId)
+        Dim remarksId = CInt(site.Scalar("SELECT QuestionId FROM tordevik_SurveyQuestions WHERE SurveyId = @p0 AND QuestionTitle = 'Remarks'", surveyId))
+        Dim visitor As New SiteClient()
+        Dim form = visitor.Get("Survey/show.aspx?id=" & surveyId)
+        Assert.Contains("<input type=""radio"" name=""q" & questionId & """ value=""2"" />Noodles</label>", form)
+        Assert.Contains("Thanks", visitor.PostBack("Survey/show.aspx?id=" & surveyId, New Dictionary(Of String, String) From {{"q" & questionId, "2"}, {"q" & remarksId, "Hot please"}}))
+        Assert.Matches("<td>Noodles</td><td>1</td><td>100%</td>", visitor.Get("Survey/stat.aspx?id=" & surveyId))
+
+        Dim answers = client.Get("admin/Survey/answerlist.aspx?surveyId=" & surveyId)
+        Assert.Contains(">127.0.0.1</td>", answers)
+        Dim answerId = CInt(site.Scalar("SELECT ID FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
+        Assert.Matches("Remarks\s*</td>\s*<td colspan=""3"">\s*Hot please", client.Get("admin/Survey/viewanswer.aspx?id=" & answerId))
+        Assert.Contains("Noodles: 1", client.Get("admin/Survey/stats.aspx?surveyId=" & surveyId))
+        Dim delete = Regex.Match(answers, "__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/Survey/answerlist.aspx?surveyId=" & surveyId, Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswerItems WHERE QuestionId = @p0", questionId))
+    End Sub
+
+    <Fact>
+    Public Sub SurveyRefusesAnIpThatHasAnsweredAsOftenAsAllowed()
+        Dim client = site.AdminClient()
+        Dim surveyId = AddSurvey(client, "Once a day survey")
+        client.Get("admin/Survey/surveyedit.aspx?surveyId=" & surveyId)
+        client.PostBack("admin/Survey/surveyedit.aspx?surveyId=" & surveyId, New Dictionary(Of String, String) From {{"txtIpRepeatNum", "1"}, {"txtIpRepeatTimes", "24"}}, "btnOk")
+        Dim visitor As New SiteClient()
+        visitor.Get("Survey/show.aspx?id=" & surveyId)
+        Assert.Contains("Thanks", visitor.PostBack("Survey/show.aspx?id=" & surveyId, Nothing))
+        Assert.Contains("您的IP投票次数已满。 Refused", visitor.PostBack("Survey/show.aspx?id=" & surveyId, Nothing))
+        Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
     End Sub
 
 End Class

@@ -109,6 +109,12 @@ Namespace Tordevik.DAL
             Next
         End Sub
 
+        ''' <summary>How many answer sheets the IP gave to the survey since <paramref name="since"/>.</summary>
+        Public Function CountAnswersFromIp(ByVal surveyId As Integer, ByVal ip As String, ByVal since As DateTime) As Integer
+            Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @SurveyId AND IP = @IP AND VoteDate >= @Since") _
+                .AddInputParameter("SurveyId", surveyId).AddInputParameter("IP", ip).AddInputParameter("Since", since).ToScalar())
+        End Function
+
         ''' <summary>The question's options with the number of answers that chose each (OptionTitle, VoteCount).</summary>
         Public Function GetOptionStats(ByVal questionId As Integer) As DataTable
             Return New Data.Database().CustomSql("SELECT o.OptionTitle, (SELECT COUNT(*) FROM tordevik_SurveyAnswerItems a WHERE a.QuestionId = o.QuestionId AND a.Answer = o.OptionValue) AS VoteCount FROM tordevik_SurveyOptions o WHERE o.QuestionId = @QuestionId ORDER BY o.OptionId") _

@@ -9,7 +9,7 @@ Namespace Manage.Survey
         Protected WithEvents lblQuestionType, txtQuestionTitle As Label
         Protected WithEvents rowsList As Repeater
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub questionitem_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim bll As New Tordevik.DAL.SurveyBll()
             Dim question As DataRow = bll.GetQuestion(Val(Request.QueryString("questionId")))

@@ -23,7 +23,7 @@ Namespace Manage.Survey
             End Get
         End Property
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub surveyadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             roleList.DataSource = New Tordevik.MembershipModule.BLL.Roles().GetRoles()
             roleList.DataTextField = "RoleName"

@@ -33,7 +33,7 @@ Namespace Manage.Survey
             End Set
         End Property
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub surveyitemadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             SurveyId = Val(Request.QueryString("surveyId"))
             If QuestionId = 0 Then Return

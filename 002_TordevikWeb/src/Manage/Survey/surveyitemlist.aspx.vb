@@ -19,7 +19,7 @@ Namespace Manage.Survey
             End Get
         End Property
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub surveyitemlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             AddSurveyItem.NavigateUrl = "surveyitemadd.aspx?surveyId=" & SurveyId
             If IsPostBack Then Return
             Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)

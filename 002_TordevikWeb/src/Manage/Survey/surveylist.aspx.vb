@@ -8,7 +8,7 @@ Namespace Manage.Survey
         Protected WithEvents btnDel As LinkButton
         Protected WithEvents gvSurveyList As Tordevik.Control.GridView
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub surveylist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             AddGeneralSurvey.NavigateUrl = "surveyadd.aspx"
             If Not IsPostBack Then Bind()
         End Sub

@@ -1,0 +1,73 @@
+Namespace Manage.Survey
+
+    ''' <summary>~/admin/Survey/answerlist.aspx?surveyId=N: the answer sheets given to survey N, 30 a page.</summary>
+    Public Class answerlist
+        Inherits Base
+
+        Protected WithEvents GridView1 As Tordevik.Control.GridView
+        Protected WithEvents LiteralSurveyName As Literal
+        Protected WithEvents btnDel As LinkButton
+        Protected WithEvents pager As Wuqi.Webdiyer.AspNetPager
+
+        Private ReadOnly Property SurveyId As Integer
+            Get
+                Return Val(Request.QueryString("surveyId"))
+            End Get
+        End Property
+
+        Private Sub answerlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If IsPostBack Then Return
+            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
+            If survey Is Nothing Then
+                ShowMessage("答卷管理", "该问卷调查不存在。", "surveylist.aspx")
+                Return
+            End If
+            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
+            Bind()
+        End Sub
+
+        Private Sub Bind()
+            Dim answers As DataTable = New Tordevik.DAL.SurveyBll().GetAnswers(SurveyId)
+            pager.RecordCount = answers.Rows.Count
+            Dim page As DataTable = answers.Clone()
+            For Each row As DataRow In answers.Rows.Cast(Of DataRow)().Skip((pager.CurrentPageIndex - 1) * pager.PageSize).Take(pager.PageSize)
+                page.ImportRow(row)
+            Next
+            GridView1.DataSource = page
+            GridView1.DataBind()
+        End Sub
+
+        Protected Sub pager_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)
+            Bind()
+        End Sub
+
+        Protected Sub GridView1_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
+            If e.Row.RowType <> DataControlRowType.DataRow Then Return
+            Dim id As String = CType(e.Row.DataItem, DataRowView)("ID").ToString()
+            CType(e.Row.FindControl("LinkView"), LinkButton).CommandArgument = id
+            CType(e.Row.FindControl("LinkDelete"), LinkButton).CommandArgument = id
+        End Sub
+
+        ''' <summary>View opens the sheet; Delete removes it and shows the list again (the grid's own
+        ''' delete, which has no data source here, is not reached).</summary>
+        Protected Sub GridView1_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs)
+            Select Case e.CommandName
+                Case "View" : Response.Redirect("viewanswer.aspx?id=" & CStr(e.CommandArgument))
+                Case "Delete"
+                    Call New Tordevik.DAL.SurveyBll().DeleteAnswer(CInt(e.CommandArgument))
+                    Response.Redirect(Request.RawUrl)
+            End Select
+        End Sub
+
+        Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
+            For Each row As GridViewRow In GridView1.Rows
+                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
+                    Call New Tordevik.DAL.SurveyBll().DeleteAnswer(CInt(GridView1.DataKeys(row.RowIndex).Value))
+                End If
+            Next
+            Bind()
+        End Sub
+
+    End Class
+
+End Namespace
