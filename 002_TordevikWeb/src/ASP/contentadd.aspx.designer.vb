@@ -219,6 +219,7 @@ Public Class admin_contentsurvey_contentadd_aspx
         container.ApplyStyleSheetSkin(Me)
         container.ID = "ValidatorContainer7"
         container.ContainerId = "summary1"
+        container.Nullable = False
         container.ControlToValidate = "txtTemplate"
         Me.__BuildControl__control9(container.Validators)
         Return container
