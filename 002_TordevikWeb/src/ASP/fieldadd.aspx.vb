@@ -161,6 +161,7 @@ Public Class admin_customfields_fieldadd_aspx
         ctrl.Description = "字段名称应以字母开头，可以包含字母、数字、下划线、短横线。"
         ' ControlToValidate is matched by server ID, so it has to stay equal to the ID set on
         ' txtFieldName. The other containers follow the same rule for their own boxes.
+        ctrl.Nullable = False
         ctrl.ControlToValidate = "txtFieldName"
         Me.__BuildControl__control2(ctrl.Validators)
         Return ctrl
@@ -211,6 +212,7 @@ Public Class admin_customfields_fieldadd_aspx
         ctrl.ID = "ValidatorContainer2"
         ctrl.ContainerId = "summary1"
         ctrl.Description = "控件的显示标题"
+        ctrl.Nullable = False
         ctrl.ControlToValidate = "txtName"
         Me.__BuildControl__control5(ctrl.Validators)
         Return ctrl

@@ -27,15 +27,19 @@ Namespace Manage.Survey
         End Sub
 
         Private Sub Bind()
-            Dim answers As DataTable = New Tordevik.DAL.SurveyBll().GetAnswers(SurveyId)
-            pager.RecordCount = answers.Rows.Count
-            Dim page As DataTable = answers.Clone()
-            For Each row As DataRow In answers.Rows.Cast(Of DataRow)().Skip((pager.CurrentPageIndex - 1) * pager.PageSize).Take(pager.PageSize)
-                page.ImportRow(row)
-            Next
-            GridView1.DataSource = page
+            GridView1.DataSource = PageOf(New Tordevik.DAL.SurveyBll().GetAnswers(SurveyId), pager)
             GridView1.DataBind()
         End Sub
+
+        ''' <summary>The rows of the pager's current page; the pager is given the number of rows.</summary>
+        Friend Shared Function PageOf(ByVal rows As DataTable, ByVal pager As Wuqi.Webdiyer.AspNetPager) As DataTable
+            pager.RecordCount = rows.Rows.Count
+            Dim page As DataTable = rows.Clone()
+            For Each row As DataRow In rows.Rows.Cast(Of DataRow)().Skip((pager.CurrentPageIndex - 1) * pager.PageSize).Take(pager.PageSize)
+                page.ImportRow(row)
+            Next
+            Return page
+        End Function
 
         Protected Sub pager_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)
             Bind()

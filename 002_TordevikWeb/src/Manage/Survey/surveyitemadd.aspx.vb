@@ -53,16 +53,16 @@ Namespace Manage.Survey
             txtHeight.Text = question("Height").ToString()
             Dim options As DataTable = bll.GetOptions(QuestionId)
             txtNum.Text = options.Rows.Count.ToString()
-            ShowRows(options.Rows.Cast(Of DataRow)().Select(Function(row) New KeyValuePair(Of String, String)(row("OptionValue"), row("OptionTitle"))).ToList())
+            ShowRows(rowsList, options.Rows.Cast(Of DataRow)().Select(Function(row) New KeyValuePair(Of String, String)(row("OptionValue"), row("OptionTitle"))).ToList())
         End Sub
 
-        ''' <summary>The options entered in rowsList (value, title), those with a title.</summary>
-        Private Function EnteredRows() As List(Of KeyValuePair(Of String, String))
+        ''' <summary>The options entered in an option repeater (boxes txtValue, txtTitle), as (value, title).</summary>
+        Friend Shared Function EnteredRows(ByVal rowsList As Repeater) As List(Of KeyValuePair(Of String, String))
             Return rowsList.Items.Cast(Of RepeaterItem)().Select(Function(item) New KeyValuePair(Of String, String)(
                 CType(item.FindControl("txtValue"), TextBox).Text, CType(item.FindControl("txtTitle"), TextBox).Text)).ToList()
         End Function
 
-        Private Sub ShowRows(ByVal rows As List(Of KeyValuePair(Of String, String)))
+        Friend Shared Sub ShowRows(ByVal rowsList As Repeater, ByVal rows As List(Of KeyValuePair(Of String, String)))
             rowsList.DataSource = rows
             rowsList.DataBind()
             For i As Integer = 0 To rows.Count - 1
@@ -71,20 +71,23 @@ Namespace Manage.Survey
             Next
         End Sub
 
-        ''' <summary>Shows txtNum option rows, keeping those entered.</summary>
-        Protected Sub btnSet_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Dim rows As List(Of KeyValuePair(Of String, String)) = EnteredRows()
-            Dim count As Integer = Math.Max(0, CInt(Val(txtNum.Text)))
+        ''' <summary>Shows <paramref name="count"/> option rows in the repeater, keeping those entered.</summary>
+        Friend Shared Sub SetRowCount(ByVal rowsList As Repeater, ByVal count As Integer)
+            Dim rows As List(Of KeyValuePair(Of String, String)) = EnteredRows(rowsList)
             Do While rows.Count < count
                 rows.Add(New KeyValuePair(Of String, String)((rows.Count + 1).ToString(), ""))
             Loop
-            ShowRows(rows.Take(count).ToList())
+            ShowRows(rowsList, rows.Take(Math.Max(0, count)).ToList())
+        End Sub
+
+        Protected Sub btnSet_Click(ByVal sender As Object, ByVal e As EventArgs)
+            SetRowCount(rowsList, CInt(Val(txtNum.Text)))
         End Sub
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
             Dim isChoice As Boolean = dplQuestionType.SelectedValue = "radioList" OrElse dplQuestionType.SelectedValue = "checklist"
-            Dim options As List(Of KeyValuePair(Of String, String)) = If(isChoice, EnteredRows().Where(Function(row) row.Value.Trim() <> "").ToList(), New List(Of KeyValuePair(Of String, String)))
+            Dim options As List(Of KeyValuePair(Of String, String)) = If(isChoice, EnteredRows(rowsList).Where(Function(row) row.Value.Trim() <> "").ToList(), New List(Of KeyValuePair(Of String, String)))
             Call New Tordevik.DAL.SurveyBll().SaveQuestion(QuestionId, SurveyId, txtQuestionTitle.Text, dplQuestionType.SelectedValue, CInt(Val(txtShowOrder.Text)),
                 rblIsEnable.SelectedValue = "0", CInt(Val(dplDirectory.SelectedValue)), CInt(Val(txtWidth.Text)), CInt(Val(txtHeight.Text)), options)
             Response.Redirect("surveyitemlist.aspx?surveyId=" & SurveyId)

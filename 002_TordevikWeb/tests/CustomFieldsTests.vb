@@ -1,0 +1,55 @@
+''' <summary>The classes of custom fields and their fields (admin/CustomFields).</summary>
+<Collection("site")>
+Public Class CustomFieldsTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub ClassIsAddedListedRenamedAndDeleted()
+        Dim client = site.AdminClient()
+        client.Get("admin/CustomFields/fieldclassadd.aspx")
+        client.PostBack("admin/CustomFields/fieldclassadd.aspx", New Dictionary(Of String, String) From {{"txtClassName", "Book fields"}}, "btnOk")
+        Dim id = CInt(site.Scalar("SELECT FieldClassId FROM tordevik_CustomFieldClasses WHERE ClassName = 'Book fields'"))
+        Assert.EndsWith("/admin/CustomFields/fieldadd.aspx?classId=" & id, client.LastUrl)
+        Assert.Contains(">Book fields</span>", client.Get("admin/CustomFields/fieldclasslist.aspx"))
+
+        Dim edit = "admin/CustomFields/fieldclassedit.aspx?classId=" & id
+        Assert.Contains("value=""Book fields""", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"txtClassName", "Ebook fields"}}, "btnOk")
+        Assert.EndsWith("/admin/CustomFields/fieldclasslist.aspx", client.LastUrl)
+        Assert.Equal("Ebook fields", site.Scalar("SELECT ClassName FROM tordevik_CustomFieldClasses WHERE FieldClassId = @p0", id))
+
+        Dim delete = Regex.Match(client.Get("admin/CustomFields/fieldclasslist.aspx"), ">Ebook fields</span>[\s\S]*?__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/CustomFields/fieldclasslist.aspx", Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_CustomFieldClasses WHERE FieldClassId = @p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub FieldIsAddedWithItsOptionsListedAndDeleted()
+        Dim client = site.AdminClient()
+        client.Get("admin/CustomFields/fieldclassadd.aspx")
+        client.PostBack("admin/CustomFields/fieldclassadd.aspx", New Dictionary(Of String, String) From {{"txtClassName", "Film fields"}}, "btnOk")
+        Dim id = CInt(site.Scalar("SELECT FieldClassId FROM tordevik_CustomFieldClasses WHERE ClassName = 'Film fields'"))
+        Dim add = "admin/CustomFields/fieldadd.aspx?classId=" & id
+        Dim fields = New Dictionary(Of String, String) From {{"txtFieldName", "9genre"}, {"txtName", "Genre"}, {"txtTool", "The genre"}, {"dplControl", "DropDownList"}, {"txtNum", "2"}}
+        client.Get(add)
+        Assert.Contains("字段名称不能为空，且只能为字母开头", client.PostBack(add, fields, "btnOk"))
+        fields("txtFieldName") = "genre"
+        Dim rows = client.PostBack(add, fields, "btnSet")
+        Dim titles = Regex.Matches(rows, "name=""([^""]+\$txtTitle)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        client.PostBack(add, New Dictionary(Of String, String) From {{titles(0), "Drama"}, {titles(1), "Comedy"}}, "btnOk")
+        Assert.EndsWith("/admin/CustomFields/fieldlist.aspx?classId=" & id, client.LastUrl)
+        Assert.Equal("1|Drama" & vbLf & "2|Comedy", site.Scalar("SELECT Options FROM tordevik_CustomFields WHERE FieldName = 'genre'"))
+        Dim list = client.Get("admin/CustomFields/fieldlist.aspx?classId=" & id)
+        Assert.Contains(">genre</td>", list)
+
+        Dim delete = Regex.Match(list, "__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/CustomFields/fieldlist.aspx?classId=" & id, Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_CustomFields WHERE FieldClassId = @p0", id))
+    End Sub
+
+End Class
