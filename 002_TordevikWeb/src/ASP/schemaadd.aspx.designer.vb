@@ -107,6 +107,7 @@ Public Class admin_personalizedform_schemaadd_aspx
         container.Width = New Unit(150.0R, UnitType.Pixel)
         container.ContainerId = "sumMenu"
         container.Description = " 表单名称以为中文或者英文、数字"
+        container.Nullable = False
         container.ControlToValidate = "txtSchemaName"
         __BuildControl__control2(container.Validators)
         Return container

@@ -1,0 +1,76 @@
+''' <summary>The personalized forms (admin/PersonalizedForm): schemas, their fields and the data sent.</summary>
+<Collection("site")>
+Public Class PersonalizedFormTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    Private Function AddSchema(client As SiteClient, name As String, table As String) As Integer
+        client.Get("admin/PersonalizedForm/schemaadd.aspx")
+        client.PostBack("admin/PersonalizedForm/schemaadd.aspx", New Dictionary(Of String, String) From {
+            {"txtSchemaName", name}, {"txtTableName", table}, {"txtFormPath", "form.htm"}, {"txtFormSucessSchema", "ok.htm"}, {"txtFormFaultSchema", "fault.htm"}}, "btnSave")
+        Return CInt(site.Scalar("SELECT SchemaId FROM tordevik_FormSchemas WHERE TableName = @p0", table))
+    End Function
+
+    <Fact>
+    Public Sub SchemaIsAddedSearchedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        client.Get("admin/PersonalizedForm/schemaadd.aspx")
+        Assert.Contains("请输入正确的表单名称", client.PostBack("admin/PersonalizedForm/schemaadd.aspx", New Dictionary(Of String, String) From {
+            {"txtSchemaName", ""}, {"txtTableName", "nameless"}, {"txtFormPath", "form.htm"}, {"txtFormSucessSchema", "ok.htm"}, {"txtFormFaultSchema", "fault.htm"}}, "btnSave"))
+        Dim id = AddSchema(client, "Contact us", "contact")
+        Assert.EndsWith("/admin/PersonalizedForm/schemalist.aspx", client.LastUrl)
+        client.Get("admin/PersonalizedForm/schemalist.aspx")
+        Dim found = client.PostBack("admin/PersonalizedForm/schemalist.aspx", New Dictionary(Of String, String) From {{"txtSearch", "Contact"}}, "btnSearch")
+        Assert.Contains(">Contact us</span>", found)
+        Assert.Contains("href=""itemlist.aspx?schemaId=" & id & """", found)
+
+        Dim edit = "admin/PersonalizedForm/schemaedit.aspx?schemaId=" & id
+        Assert.Contains("value=""Contact us""", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"txtSchemaName", "Write to us"}, {"dropPurviewType", "1"}}, "btnSave")
+        Assert.Equal("Write to us", site.Scalar("SELECT SchemaName FROM tordevik_FormSchemas WHERE SchemaId = @p0", id))
+        Assert.Equal(1L, site.Scalar("SELECT PurviewType FROM tordevik_FormSchemas WHERE SchemaId = @p0", id))
+
+        Dim list = client.Get("admin/PersonalizedForm/schemalist.aspx")
+        Dim delete = Regex.Match(list, ">Write to us</span>[\s\S]*?__doPostBack\(&#39;([^&]+delBtn)&#39;").Groups(1).Value
+        client.PostBack("admin/PersonalizedForm/schemalist.aspx", Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormSchemas WHERE SchemaId = @p0", id))
+    End Sub
+
+    ''' <summary>A schema with a text field "email" and a list field "topic" (Sales, Support).</summary>
+    Private Function AddSchemaWithFields(client As SiteClient, table As String) As Integer
+        Dim id = AddSchema(client, "Form " & table, table)
+        Dim add = "admin/PersonalizedForm/itemadd.aspx?schemaId=" & id
+        client.Get(add)
+        client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", "E-mail"}, {"txtFieldName", "email"}, {"txtSequence", "1"}, {"dplControl", "SingleLineText"}}, "btnSave")
+        Assert.EndsWith("/admin/PersonalizedForm/itemlist.aspx?schemaId=" & id, client.LastUrl)
+        client.Get(add)
+        Dim rows = client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", "Topic"}, {"txtFieldName", "topic"}, {"txtSequence", "2"}, {"dplControl", "DropDownList"}, {"txtNum", "2"}}, "btnSet")
+        Dim titles = Regex.Matches(rows, "name=""([^""]+\$txtTitle)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        client.PostBack(add, New Dictionary(Of String, String) From {{titles(0), "Sales"}, {titles(1), "Support"}}, "btnSave")
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub FieldsAreAddedListedEditedAndDeleted()
+        Dim client = site.AdminClient()
+        Dim id = AddSchemaWithFields(client, "fields")
+        Dim list = client.Get("admin/PersonalizedForm/itemlist.aspx?schemaId=" & id)
+        Assert.Matches(">email</span>[\s\S]*>topic</span>", list)
+        Assert.Contains("itemedit.aspx?schemaId=" & id & "&fieldName=email", list)
+
+        Dim edit = "admin/PersonalizedForm/itemedit.aspx?schemaId=" & id & "&fieldName=topic"
+        Assert.Contains("value=""Support""", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"txtFieldLabel", "Subject"}}, "btnSave")
+        Assert.Equal("Subject", site.Scalar("SELECT FieldLabel FROM tordevik_FormFields WHERE SchemaId = @p0 AND FieldName = 'topic'", id))
+        Assert.Equal("1|Sales" & vbLf & "2|Support", site.Scalar("SELECT Options FROM tordevik_FormFields WHERE SchemaId = @p0 AND FieldName = 'topic'", id))
+
+        Dim delete = Regex.Match(client.Get("admin/PersonalizedForm/itemlist.aspx?schemaId=" & id), ">email</span>[\s\S]*?__doPostBack\(&#39;([^&]+delBtn)&#39;").Groups(1).Value
+        client.PostBack("admin/PersonalizedForm/itemlist.aspx?schemaId=" & id, Nothing, eventTarget:=delete)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormFields WHERE SchemaId = @p0 AND FieldName = 'email'", id))
+    End Sub
+
+End Class
