@@ -45,12 +45,13 @@ Public Class PersonalizedFormTests
         Dim id = AddSchema(client, "Form " & table, table)
         Dim add = "admin/PersonalizedForm/itemadd.aspx?schemaId=" & id
         client.Get(add)
-        client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", "E-mail"}, {"txtFieldName", "email"}, {"txtSequence", "1"}, {"dplControl", "SingleLineText"}}, "btnSave")
+        client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", "E-mail"}, {"txtFieldName", "email"}, {"txtSequence", "1"}, {"dplControl", "SingleLineText"},
+            {"checkFieldProperty$0", "0"}, {"checkFieldProperty$1", "1"}, {"checkFieldProperty$2", "2"}}, "btnSave")
         Assert.EndsWith("/admin/PersonalizedForm/itemlist.aspx?schemaId=" & id, client.LastUrl)
         client.Get(add)
         Dim rows = client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", "Topic"}, {"txtFieldName", "topic"}, {"txtSequence", "2"}, {"dplControl", "DropDownList"}, {"txtNum", "2"}}, "btnSet")
         Dim titles = Regex.Matches(rows, "name=""([^""]+\$txtTitle)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
-        client.PostBack(add, New Dictionary(Of String, String) From {{titles(0), "Sales"}, {titles(1), "Support"}}, "btnSave")
+        client.PostBack(add, New Dictionary(Of String, String) From {{titles(0), "Sales"}, {titles(1), "Support"}, {"checkFieldProperty$0", "0"}}, "btnSave")
         Return id
     End Function
 
@@ -71,6 +72,36 @@ Public Class PersonalizedFormTests
         Dim delete = Regex.Match(client.Get("admin/PersonalizedForm/itemlist.aspx?schemaId=" & id), ">email</span>[\s\S]*?__doPostBack\(&#39;([^&]+delBtn)&#39;").Groups(1).Value
         client.PostBack("admin/PersonalizedForm/itemlist.aspx?schemaId=" & id, Nothing, eventTarget:=delete)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormFields WHERE SchemaId = @p0 AND FieldName = 'email'", id))
+    End Sub
+
+    <Fact>
+    Public Sub DataIsAddedListedViewedEditedDeletedAndCleared()
+        Dim client = site.AdminClient()
+        Dim id = AddSchemaWithFields(client, "data")
+        Dim add = "admin/PersonalizedForm/dataadd.aspx?schemaId=" & id
+        Dim form = client.Get(add)
+        Assert.Contains("<option value=""2"">Support</option>", form)
+        Assert.Contains("E-mail不能为空。", client.PostBack(add, New Dictionary(Of String, String) From {{"f_topic", "2"}}, "btnSave"))
+        client.Get(add)
+        client.PostBack(add, New Dictionary(Of String, String) From {{"f_email", "ann@example.org"}, {"f_topic", "2"}}, "btnSave")
+        Assert.EndsWith("/admin/PersonalizedForm/datalist.aspx?schemaId=" & id, client.LastUrl)
+        Dim dataId = CInt(site.Scalar("SELECT Id FROM tordevik_FormData WHERE SchemaId = @p0", id))
+        Dim list = client.Get("admin/PersonalizedForm/datalist.aspx?schemaId=" & id)
+        Assert.Contains("<td>ann@example.org</td>", list)
+        Assert.Contains("ann@example.org", client.Get("admin/PersonalizedForm/datainfo.aspx?schemaId=" & id & "&id=" & dataId))
+
+        Dim edit = "admin/PersonalizedForm/dataedit.aspx?schemaId=" & id & "&id=" & dataId
+        Assert.Contains("<option value=""2"" selected=""selected"">Support</option>", client.Get(edit))
+        client.PostBack(edit, New Dictionary(Of String, String) From {{"f_email", "bob@example.org"}, {"f_topic", "1"}}, "btnSave")
+        Assert.Equal("bob@example.org", site.Scalar("SELECT FieldValue FROM tordevik_FormDataValues WHERE DataId = @p0 AND FieldName = 'email'", dataId))
+
+        client.Get("admin/PersonalizedForm/datalist.aspx?schemaId=" & id & "&delete=" & dataId)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormData WHERE SchemaId = @p0", id))
+        client.Get(add)
+        client.PostBack(add, New Dictionary(Of String, String) From {{"f_email", "cy@example.org"}}, "btnSave")
+        Dim clear = Regex.Match(client.Get("admin/PersonalizedForm/datalist.aspx?schemaId=" & id), "__doPostBack\(&#39;([^&]+linkBtnClear)&#39;").Groups(1).Value
+        client.PostBack("admin/PersonalizedForm/datalist.aspx?schemaId=" & id, Nothing, eventTarget:=clear)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormDataValues v INNER JOIN tordevik_FormData d ON d.Id = v.DataId WHERE d.SchemaId = @p0", id))
     End Sub
 
 End Class
