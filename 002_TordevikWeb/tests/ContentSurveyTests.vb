@@ -46,6 +46,9 @@ Public Class ContentSurveyTests
         Dim itemId = CInt(site.Scalar("SELECT ItemId FROM tordevik_ContentSurveyItems WHERE SurveyId = @p0", surveyId))
         Assert.Contains("<td>Useful</td>", client.Get(items))
 
+        Assert.Contains("type=&quot;checkbox&quot; name=&quot;contentSurvey" & surveyId & "&quot; value=&quot;" & itemId & "&quot; /&gt;Useful",
+            client.Get("admin/Dialog/contentsurvey.aspx?surveyId=" & surveyId))
+
         Dim edit = "admin/ContentSurvey/contentitemedit.aspx?itemId=" & itemId
         Assert.Contains("value=""Useful""", client.Get(edit))
         client.PostBack(edit, New Dictionary(Of String, String) From {{"txtItemName", "Very useful"}}, "btnOk")

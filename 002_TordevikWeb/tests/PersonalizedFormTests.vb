@@ -34,6 +34,11 @@ Public Class PersonalizedFormTests
         Assert.Equal("Write to us", site.Scalar("SELECT SchemaName FROM tordevik_FormSchemas WHERE SchemaId = @p0", id))
         Assert.Equal(1L, site.Scalar("SELECT PurviewType FROM tordevik_FormSchemas WHERE SchemaId = @p0", id))
 
+        Dim link = client.Get("admin/Dialog/getformlink.aspx?schemaId=" & id)
+        Assert.Contains("Write to us", link)
+        Assert.Contains("value=""" & SiteClient.BaseUrl & "form.htm""", link)
+        Assert.Contains("value=""Write to us""", client.Get("admin/Dialog/sendform.aspx?schemaId=" & id))
+
         Dim list = client.Get("admin/PersonalizedForm/schemalist.aspx")
         Dim delete = Regex.Match(list, ">Write to us</span>[\s\S]*?__doPostBack\(&#39;([^&]+delBtn)&#39;").Groups(1).Value
         client.PostBack("admin/PersonalizedForm/schemalist.aspx", Nothing, eventTarget:=delete)

@@ -68,12 +68,17 @@ Namespace Survey
             Dim survey As DataRow = GetSurvey()
             If outcome IsNot Nothing Then
                 WritePage(writer, If(survey Is Nothing, "问卷调查", survey("SurveyTitle").ToString()), "<p>" & Server.HtmlEncode(outcome) & "</p>")
-                Return
+            Else
+                WritePage(writer, survey("SurveyTitle").ToString(), FormHtml(survey, ""))
             End If
-            Dim html As New StringBuilder("<p>" & Server.HtmlEncode(survey("Description").ToString()) & "</p>" & vbCrLf & "<form method=""post"" action=""show.aspx?id=" & survey("SurveyId").ToString() & """>" & vbCrLf)
+        End Sub
+
+        ''' <summary>The survey's form, its links relative to <paramref name="folderUrl"/> (the Survey folder's url, "" from within it).</summary>
+        Friend Shared Function FormHtml(ByVal survey As DataRow, ByVal folderUrl As String) As String
+            Dim html As New StringBuilder("<p>" & HttpUtility.HtmlEncode(survey("Description").ToString()) & "</p>" & vbCrLf & "<form method=""post"" action=""" & folderUrl & "show.aspx?id=" & survey("SurveyId").ToString() & """>" & vbCrLf)
             For Each question As DataRow In Questions(survey)
                 Dim name As String = "q" & question("QuestionId").ToString()
-                html.Append("<fieldset><legend>" & Server.HtmlEncode(question("QuestionTitle").ToString()) & "</legend>" & vbCrLf)
+                html.Append("<fieldset><legend>" & HttpUtility.HtmlEncode(question("QuestionTitle").ToString()) & "</legend>" & vbCrLf)
                 Select Case question("QuestionType").ToString()
                     Case "singleText"
                         html.Append("<input type=""text"" name=""" & name & """" & If(CInt(question("Width")) > 0, " style=""width:" & question("Width").ToString() & "px""", "") & " />")
@@ -83,18 +88,18 @@ Namespace Survey
                     Case Else
                         Dim inputType As String = If(question("QuestionType").ToString() = "checklist", "checkbox", "radio")
                         For Each item As DataRow In New Tordevik.DAL.SurveyBll().GetOptions(CInt(question("QuestionId"))).Rows
-                            html.Append("<label><input type=""" & inputType & """ name=""" & name & """ value=""" & Server.HtmlEncode(item("OptionValue").ToString()) & """ />" &
-                                Server.HtmlEncode(item("OptionTitle").ToString()) & "</label>" & If(CInt(question("Direction")) = 1, "<br />", " ") & vbCrLf)
+                            html.Append("<label><input type=""" & inputType & """ name=""" & name & """ value=""" & HttpUtility.HtmlEncode(item("OptionValue").ToString()) & """ />" &
+                                HttpUtility.HtmlEncode(item("OptionTitle").ToString()) & "</label>" & If(CInt(question("Direction")) = 1, "<br />", " ") & vbCrLf)
                         Next
                 End Select
                 html.Append(vbCrLf & "</fieldset>" & vbCrLf)
             Next
-            If CBool(survey("IsCheckCode")) Then html.Append("<p>验证码 <input type=""text"" name=""code"" /> <img src=""../admin/antibot.ashx"" alt="""" /></p>" & vbCrLf)
+            If CBool(survey("IsCheckCode")) Then html.Append("<p>验证码 <input type=""text"" name=""code"" /> <img src=""" & folderUrl & "../admin/antibot.ashx"" alt="""" /></p>" & vbCrLf)
             html.Append("<p><input type=""submit"" value=""提 交"" />")
-            If CBool(survey("IsAllowViewStatistics")) Then html.Append(" <a href=""stat.aspx?id=" & survey("SurveyId").ToString() & """>查看统计</a>")
+            If CBool(survey("IsAllowViewStatistics")) Then html.Append(" <a href=""" & folderUrl & "stat.aspx?id=" & survey("SurveyId").ToString() & """>查看统计</a>")
             html.Append("</p>" & vbCrLf & "</form>")
-            WritePage(writer, survey("SurveyTitle").ToString(), html.ToString())
-        End Sub
+            Return html.ToString()
+        End Function
 
     End Class
 
