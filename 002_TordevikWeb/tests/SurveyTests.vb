@@ -116,4 +116,17 @@ Public Class SurveyTests
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
     End Sub
 
+    <Fact>
+    Public Sub SurveyWithTheVerifyCodeRefusesAWrongCode()
+        Dim client = site.AdminClient()
+        Dim surveyId = AddSurvey(client, "Coded survey")
+        client.Get("admin/Survey/surveyedit.aspx?surveyId=" & surveyId)
+        client.PostBack("admin/Survey/surveyedit.aspx?surveyId=" & surveyId, New Dictionary(Of String, String) From {{"rdIsCheckCode", "0"}}, "btnOk")
+        Dim visitor As New SiteClient()
+        Assert.Contains("<img src=""../admin/antibot.ashx""", visitor.Get("Survey/show.aspx?id=" & surveyId))
+        visitor.GetBytes("admin/antibot.ashx")
+        Assert.Contains("验证码不正确。 Refused", visitor.PostBack("Survey/show.aspx?id=" & surveyId, New Dictionary(Of String, String) From {{"code", "no-code"}}))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
+    End Sub
+
 End Class
