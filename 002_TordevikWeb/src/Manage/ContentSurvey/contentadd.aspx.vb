@@ -14,7 +14,7 @@ Namespace Manage.ContentSurvey
 
         Private ReadOnly Property SurveyId As Integer
             Get
-                Return Val(Request.QueryString("surveyId"))
+                Return GetInt("surveyId", 0)
             End Get
         End Property
 

@@ -14,7 +14,7 @@ Namespace Manage.ContentSurvey
 
         Private ReadOnly Property ItemId As Integer
             Get
-                Return Val(Request.QueryString("itemId"))
+                Return GetInt("itemId", 0)
             End Get
         End Property
 
@@ -30,7 +30,7 @@ Namespace Manage.ContentSurvey
 
         Private Sub contentitemadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
-            SurveyId = Val(Request.QueryString("surveyId"))
+            SurveyId = GetInt("surveyId", 0)
             If ItemId = 0 Then Return
             Dim item As DataRow = New Tordevik.DAL.ContentSurveyBll().GetItem(ItemId)
             If item Is Nothing Then

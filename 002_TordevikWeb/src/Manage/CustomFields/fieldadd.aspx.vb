@@ -23,12 +23,12 @@ Namespace Manage.CustomFields
 
         Private Sub fieldadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
-            Dim name As String = New Tordevik.DAL.CustomFieldBll().GetClassName(Val(Request.QueryString("classId")))
+            Dim name As String = New Tordevik.DAL.CustomFieldBll().GetClassName(GetInt("classId", 0))
             If name Is Nothing Then
                 ShowMessage("新增自定义字段", "该分类不存在。", "fieldclasslist.aspx")
                 Return
             End If
-            hiddenClassId.Value = Val(Request.QueryString("classId")).ToString()
+            hiddenClassId.Value = GetInt("classId", 0).ToString()
             lblClassName.Text = Server.HtmlEncode(name)
         End Sub
 

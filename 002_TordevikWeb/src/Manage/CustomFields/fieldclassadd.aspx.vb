@@ -11,7 +11,7 @@ Namespace Manage.CustomFields
 
         Private ReadOnly Property ClassId As Integer
             Get
-                Return Val(Request.QueryString("classId"))
+                Return GetInt("classId", 0)
             End Get
         End Property
 

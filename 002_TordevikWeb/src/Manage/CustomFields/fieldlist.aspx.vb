@@ -10,7 +10,7 @@ Namespace Manage.CustomFields
 
         Private ReadOnly Property ClassId As Integer
             Get
-                Return Val(Request.QueryString("classId"))
+                Return GetInt("classId", 0)
             End Get
         End Property
 

@@ -12,7 +12,7 @@ Namespace Manage.Survey
         Private Sub questionitem_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim bll As New Tordevik.DAL.SurveyBll()
-            Dim question As DataRow = bll.GetQuestion(Val(Request.QueryString("questionId")))
+            Dim question As DataRow = bll.GetQuestion(GetInt("questionId", 0))
             If question Is Nothing Then
                 ShowMessage("问题选项", "该问题不存在。", "surveylist.aspx")
                 Return

@@ -19,7 +19,7 @@ Namespace Manage.Survey
         ''' <summary>The survey edited: query string surveyId, 0 for a new one.</summary>
         Private ReadOnly Property SurveyId As Integer
             Get
-                Return Val(Request.QueryString("surveyId"))
+                Return GetInt("surveyId", 0)
             End Get
         End Property
 

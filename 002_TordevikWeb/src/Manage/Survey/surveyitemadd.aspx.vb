@@ -19,7 +19,7 @@ Namespace Manage.Survey
         ''' <summary>The question edited (query string questionId), 0 for a new one.</summary>
         Private ReadOnly Property QuestionId As Integer
             Get
-                Return Val(Request.QueryString("questionId"))
+                Return GetInt("questionId", 0)
             End Get
         End Property
 
@@ -35,7 +35,7 @@ Namespace Manage.Survey
 
         Private Sub surveyitemadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
-            SurveyId = Val(Request.QueryString("surveyId"))
+            SurveyId = GetInt("surveyId", 0)
             If QuestionId = 0 Then Return
             Dim bll As New Tordevik.DAL.SurveyBll()
             Dim question As DataRow = bll.GetQuestion(QuestionId)

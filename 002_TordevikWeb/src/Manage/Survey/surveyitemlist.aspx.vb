@@ -15,7 +15,7 @@ Namespace Manage.Survey
 
         Private ReadOnly Property SurveyId As Integer
             Get
-                Return Val(Request.QueryString("surveyId"))
+                Return GetInt("surveyId", 0)
             End Get
         End Property
 

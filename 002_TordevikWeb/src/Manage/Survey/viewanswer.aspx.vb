@@ -11,7 +11,7 @@ Namespace Manage.Survey
         Private Sub viewanswer_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             Dim bll As New Tordevik.DAL.SurveyBll()
-            Dim answer As DataRow = bll.GetAnswer(Val(Request.QueryString("id")))
+            Dim answer As DataRow = bll.GetAnswer(GetInt("id", 0))
             If answer Is Nothing Then
                 ShowMessage("查看答卷", "该答卷不存在。", "surveylist.aspx")
                 Return
