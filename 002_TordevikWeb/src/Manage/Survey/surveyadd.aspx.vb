@@ -19,11 +19,11 @@ Namespace Manage.Survey
         ''' <summary>The survey edited: query string surveyId, 0 for a new one.</summary>
         Private ReadOnly Property SurveyId As Integer
             Get
-                Return Val(Request.QueryString("surveyId"))
+                Return GetInt("surveyId", 0)
             End Get
         End Property
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub surveyadd_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If IsPostBack Then Return
             roleList.DataSource = New Tordevik.MembershipModule.BLL.Roles().GetRoles()
             roleList.DataTextField = "RoleName"
