@@ -12,6 +12,7 @@ Namespace Tordevik.DAL
         Public Shared ReadOnly Property Chapters As New EbookBll("tordevik_EbookChapters", "ChapterId", "ChapterNumber, ChapterId")
         Public Shared ReadOnly Property Articles As New EbookBll("tordevik_EbookArticles", "ArticleId", "ArticleId")
         Public Shared ReadOnly Property Properties As New EbookBll("tordevik_EbookProperties", "PropertyId", "PropertyId")
+        Public Shared ReadOnly Property Settings As New EbookBll("tordevik_EbookSettings", "SettingId", "SettingId")
 
         Private Sub New(ByVal table As String, ByVal key As String, ByVal order As String)
             Me.table = table

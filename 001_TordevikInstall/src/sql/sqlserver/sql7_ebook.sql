@@ -52,3 +52,14 @@ CREATE TABLE tordevik_EbookArticles (
     Content ntext NOT NULL DEFAULT N'',
     CreateDate datetime NOT NULL
 )
+GO
+-- E-books: the settings (one row): the book files' allowed extensions and largest size in KB, the thumbnails' size
+CREATE TABLE tordevik_EbookSettings (
+    SettingId int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    AllowFiles nvarchar(500) NOT NULL,
+    MaxFileSize int NOT NULL,
+    ThumbnailWidth int NOT NULL,
+    ThumbnailHeight int NOT NULL
+)
+GO
+INSERT INTO tordevik_EbookSettings (AllowFiles, MaxFileSize, ThumbnailWidth, ThumbnailHeight) VALUES (N'txt|rar|zip|pdf|chm|doc', 1024, 100, 68)
