@@ -12,7 +12,7 @@ GO
 CREATE TABLE tordevik_EbookProperties (
     PropertyId int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     PropertyName nvarchar(100) NOT NULL,
-    Tips nvarchar(500) NOT NULL DEFAULT N''
+    Description nvarchar(500) NOT NULL DEFAULT N''
 )
 GO
 -- E-books: the books (Properties: the property names chosen, comma-separated; SerialState 0 serialising, 1 finished;
