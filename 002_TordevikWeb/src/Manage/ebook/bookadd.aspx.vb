@@ -50,7 +50,9 @@ Namespace Manage.ebook
                 ShowMessage("修改电子书", "该电子书不存在。", "booklist.aspx")
                 Return
             End If
-            DropDownListCategory.SelectedValue = book("CategoryId").ToString()
+            ' A category since disabled is not listed: the form then asks for another.
+            Dim category As ListItem = DropDownListCategory.Items.FindByValue(book("CategoryId").ToString())
+            If category IsNot Nothing Then category.Selected = True
             TextBoxBookName.Text = book("BookName").ToString()
             TextBoxPublisher.Text = book("Publisher").ToString()
             TextBoxAuthor.Text = book("Author").ToString()
