@@ -17,9 +17,11 @@ Namespace Manage.ebook
             End Get
         End Property
 
+        ''' <summary>Query string returnUrl when it is a relative address, else the list.</summary>
         Private ReadOnly Property ReturnUrl As String
             Get
-                Return If(Request.QueryString("returnUrl"), "propertieslist.aspx")
+                Dim url As String = Request.QueryString("returnUrl")
+                Return If(url = "" OrElse url.Contains(":") OrElse url.Replace("\", "/").StartsWith("//"), "propertieslist.aspx", url)
             End Get
         End Property
 

@@ -29,9 +29,11 @@ Namespace Manage.ebook
             End Set
         End Property
 
+        ''' <summary>Query string returnUrl when it is a relative address, else the list.</summary>
         Private ReadOnly Property ReturnUrl As String
             Get
-                Return If(Request.QueryString("returnUrl"), "categorylist.aspx")
+                Dim url As String = Request.QueryString("returnUrl")
+                Return If(url = "" OrElse url.Contains(":") OrElse url.Replace("\", "/").StartsWith("//"), "categorylist.aspx", url)
             End Get
         End Property
 
