@@ -101,7 +101,7 @@ Public Class ShellTests
 
     ''' <summary>Reads the code as a person would: each character is the one that, drawn in the code's font at
     ''' its place, looks most like the image there.</summary>
-    Private Shared Function ReadCode(png As Byte()) As String
+    Public Shared Function ReadCode(png As Byte()) As String
         Const Candidates = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
         Using image As New Drawing.Bitmap(New IO.MemoryStream(png)), font As New Drawing.Font(Manage.antibot.FontName, Manage.antibot.FontSize, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Pixel)
             Return String.Concat(Enumerable.Range(0, Manage.antibot.CodeLength).Select(Function(i) Candidates.OrderBy(Function(c) Difference(image, font, c, Manage.antibot.Left + i * Manage.antibot.Step)).First()))

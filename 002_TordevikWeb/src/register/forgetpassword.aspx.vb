@@ -1,0 +1,20 @@
+Namespace register
+
+    ''' <summary>~/register/forgetpassword.aspx: mails a member who posts the user name and its e-mail a link to reset the password.</summary>
+    Partial Public Class forgetpassword
+        Inherits System.Web.UI.Page
+
+        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If Request.HttpMethod <> "POST" Then Return
+            Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().GetUserInfo(Trim(Request.Form("username")))
+            If user Is Nothing OrElse Not String.Equals(user.Email, Trim(Request.Form("email")), StringComparison.OrdinalIgnoreCase) Then
+                Response.Write("用户名或电子邮件不正确")
+                Return
+            End If
+            RegisterMail.Send(user, "resetpassword.aspx", "重设您的密码", "请打开下面的链接重设您的密码：", Request)
+            Response.Redirect("forgetpassword_mailsended.aspx")
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,41 @@
+Namespace register
+
+    ''' <summary>
+    ''' ~/register/register.aspx: registers a member from a form posted to it (username, password, repassword, email
+    ''' and code, the code that admin/antibot.ashx last drew for this session, which serves one try only). The new
+    ''' member waits for the link of the activation mail.
+    ''' </summary>
+    Partial Public Class register
+        Inherits System.Web.UI.Page
+
+        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If Request.HttpMethod <> "POST" Then Return
+            Dim code As String = TryCast(Session(Manage.antibot.SessionKey), String)
+            Session.Remove(Manage.antibot.SessionKey)
+            Dim email As String = Trim(Request.Form("email"))
+            Dim status As MembershipModule.UserCreateUpdateStatus
+            If code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase) Then
+                Response.Write("验证码不正确")
+            ElseIf Request.Form("password") <> Request.Form("repassword") Then
+                Response.Write("两次输入的密码不一致")
+            ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
+                Response.Write("电子邮件不正确")
+            Else
+                Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, "", "", False, Request.UserHostAddress, status)
+                Select Case status
+                    Case MembershipModule.UserCreateUpdateStatus.Created
+                        RegisterMail.Send(user, "activeuser.aspx", "激活您的帐号", "请打开下面的链接激活您的帐号：", Request)
+                        Response.Redirect("register_success.aspx")
+                    Case MembershipModule.UserCreateUpdateStatus.DuplicateUserName
+                        Response.Write("用户名已被注册")
+                    Case MembershipModule.UserCreateUpdateStatus.InvalidUserName
+                        Response.Write("用户名不正确")
+                    Case Else
+                        Response.Write("密码至少要6位")
+                End Select
+            End If
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,76 @@
+''' <summary>
+''' Registration on the front site (register/register.aspx with the code drawn by admin/antibot.ashx), the
+''' activation mail's link, and a forgotten password's reset mail and page. The mail is read from the folder
+''' where the SMTP stand-in writes it.
+''' </summary>
+<Collection("site")>
+Public Class RegisterTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    Private Shared Function Register(client As SiteClient, name As String, password As String, repassword As String, typed As Func(Of String, String)) As String
+        Dim code = typed(ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx")))
+        Return client.PostBack("register/register.aspx", New Dictionary(Of String, String) From {
+            {"username", name}, {"password", password}, {"repassword", repassword}, {"email", name & "@example.com"}, {"code", code}})
+    End Function
+
+    ''' <summary>The link to <paramref name="page"/> in the last mail sent to <paramref name="email"/>, its body decoded.</summary>
+    Private Function MailedLink(email As String, page As String) As String
+        Dim mail = IO.Directory.GetFiles(IO.Path.Combine(site.SiteDir, "..", "mail"), "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTimeUtc(f)) _
+            .Select(Function(f) IO.File.ReadAllText(f)).Last(Function(text) text.Contains("To: " & email))
+        Dim parts = mail.Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)
+        Dim body = If(parts(0).Contains("Content-Transfer-Encoding: base64"), Encoding.UTF8.GetString(Convert.FromBase64String(parts(1))), parts(1))
+        Return Regex.Match(body, "http://\S+/register/" & page & "\?id=\d+&key=\w+").Value
+    End Function
+
+    <Fact>
+    Public Sub MemberRegistersAndActivatesThroughTheMailedLink()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim client As New SiteClient()
+        Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+        Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
+        Assert.Equal(False, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+
+        Dim link = MailedLink(name & "@example.com", "activeuser.aspx")
+        Assert.Contains("激活链接无效", client.Get(link & "0"))
+        client.Get(link)
+        Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
+        Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+    End Sub
+
+    <Fact>
+    Public Sub RegisterRefusesAWrongCodeUnequalPasswordsAndATakenName()
+        Dim client As New SiteClient()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Assert.Contains("验证码不正确", Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) StrReverse(code) & "x"))
+        Assert.Contains("两次输入的密码不一致", Register(client, name, "Member-Pass-1", "Member-Pass-2", Function(code) code))
+        Assert.Contains("用户名已被注册", Register(client, site.AdminName, "Member-Pass-1", "Member-Pass-1", Function(code) code))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE UserName = @p0", name))
+    End Sub
+
+    <Fact>
+    Public Sub ForgottenPasswordIsResetThroughTheMailedLinkOnce()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim client As New SiteClient()
+        Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+        Dim fields = New Dictionary(Of String, String) From {{"username", name}, {"email", "other@example.com"}}
+        Assert.Contains("用户名或电子邮件不正确", client.PostBack("register/forgetpassword.aspx", fields))
+        fields("email") = name & "@example.com"
+        Assert.Contains("重设密码的链接已发到您的电子邮箱", client.PostBack("register/forgetpassword.aspx", fields))
+        Assert.EndsWith("/register/forgetpassword_mailsended.aspx", client.LastUrl)
+
+        Dim link = MailedLink(name & "@example.com", "resetpassword.aspx")
+        Dim before = site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name)
+        client.Get(link)
+        Assert.Contains("两次输入的密码不一致", client.PostBack(link, New Dictionary(Of String, String) From {{"password", "Member-Pass-2"}, {"repassword", "Member-Pass-3"}}))
+        Assert.Equal(before, site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name))
+        Assert.Contains("密码已重设", client.PostBack(link, New Dictionary(Of String, String) From {{"password", "Member-Pass-2"}, {"repassword", "Member-Pass-2"}}))
+        Assert.NotEqual(before, site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name))
+        Assert.Contains("重设密码的链接无效", client.Get(link))
+    End Sub
+
+End Class
