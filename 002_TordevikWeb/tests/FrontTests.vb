@@ -1,0 +1,36 @@
+''' <summary>The front site's pages: the index, a column with its articles and an article, each from the site's templates.</summary>
+<Collection("site")>
+Public Class FrontTests
+
+    Private ReadOnly site As InstalledSite
+
+    Public Sub New(site As InstalledSite)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub IndexColumnAndArticleShowTheirTemplates()
+        Dim admin = site.AdminClient()
+        Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim form = admin.Get("admin/Column/generalcolumnadd.aspx")
+        Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
+        admin.PostBack("admin/Column/generalcolumnadd.aspx", ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
+        Dim columnId = site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name).ToString()
+        form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
+        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
+        Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " article").ToString()
+
+        Dim visitor As New SiteClient()
+        Assert.Contains("<title>Tordevik</title>", visitor.Get("default.aspx"))
+        Dim column = visitor.Get("column.aspx?id=" & columnId)
+        Assert.Contains("<h1>" & name & "</h1>", column)
+        Assert.Contains("<li><a href=""news.aspx?id=" & newsId & """>" & name & " article</a></li>", column)
+        Dim article = visitor.Get("news.aspx?id=" & newsId)
+        Assert.Contains("<h1>" & name & " article</h1>", article)
+        Assert.Contains("<div><p>Front body</p></div>", article)
+        Assert.Contains("<a href=""column.aspx?id=" & columnId & """>" & name & "</a>", article)
+        visitor.Get("news.aspx?id=0")
+        Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
+    End Sub
+
+End Class
