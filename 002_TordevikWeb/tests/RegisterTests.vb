@@ -18,6 +18,11 @@ Public Class RegisterTests
             {"username", name}, {"password", password}, {"repassword", repassword}, {"email", name & "@example.com"}, {"code", code}})
     End Function
 
+    Private Shared Function SignIn(client As SiteClient, name As String, password As String) As String
+        Dim code = ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx"))
+        Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
+    End Function
+
     ''' <summary>The link to <paramref name="page"/> in the last mail sent to <paramref name="email"/>, its body decoded.</summary>
     Private Function MailedLink(email As String, page As String) As String
         Dim mail = IO.Directory.GetFiles(IO.Path.Combine(site.SiteDir, "..", "mail"), "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTimeUtc(f)) _
@@ -35,11 +40,14 @@ Public Class RegisterTests
         Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
         Assert.Equal(False, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
 
+        Assert.Contains("用户名或密码不正确", SignIn(client, name, "Member-Pass-1"))
         Dim link = MailedLink(name & "@example.com", "activeuser.aspx")
         Assert.Contains("激活链接无效", client.Get(link & "0"))
         client.Get(link)
         Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
         Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+        SignIn(client, name, "Member-Pass-1")
+        Assert.EndsWith("/member/default.aspx", client.LastUrl)
     End Sub
 
     <Fact>

@@ -1,0 +1,18 @@
+Partial Public Class comment
+
+    ''' <summary>~/comment.aspx: saves the comment (content) posted from an article's page (newsId) on an article that allows comments, then goes back to the article.</summary>
+    Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        If Request.HttpMethod <> "POST" Then Return
+        Dim article As DataRow = New Tordevik.DAL.NewsBll().GetNews(CInt(Val(Request.Form("newsId"))))
+        If article Is Nothing OrElse Not CBool(article("AllowComment")) Then
+            Response.Write("该文章不允许评论")
+        ElseIf Trim(Request.Form("content")) = "" Then
+            Response.Write("评论内容不能为空")
+        Else
+            Call New Tordevik.Data.Database().CustomSql("INSERT INTO tordevik_Comments (NewsId, Content) VALUES (@NewsId, @Content)") _
+                .AddInputParameter("NewsId", article("NewsId")).AddInputParameter("Content", Trim(Request.Form("content"))).ExecuteNonQuery()
+            Response.Redirect("news.aspx?id=" & CStr(article("NewsId")))
+        End If
+    End Sub
+
+End Class
