@@ -1,5 +1,5 @@
 ''' <summary>
-''' Registration on the front site (register/register.aspx with the code drawn by admin/antibot.ashx), the
+''' Registration on the front site (the form of register/register.aspx with the code drawn by admin/antibot.ashx), the
 ''' activation mail's link, and a forgotten password's reset mail and page. The mail is read from the folder
 ''' where the SMTP stand-in writes it.
 ''' </summary>
@@ -13,7 +13,8 @@ Public Class RegisterTests
     End Sub
 
     Private Shared Function Register(client As SiteClient, name As String, password As String, repassword As String, typed As Func(Of String, String)) As String
-        Dim code = typed(ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx")))
+        Dim form = client.Get("register/register.aspx")
+        Dim code = typed(ShellTests.ReadCode(client.GetBytes("register/" & Regex.Match(form, "<img src=""([^""]+)""").Groups(1).Value)))
         Return client.PostBack("register/register.aspx", New Dictionary(Of String, String) From {
             {"username", name}, {"password", password}, {"repassword", repassword}, {"email", name & "@example.com"}, {"code", code}})
     End Function
@@ -65,6 +66,7 @@ Public Class RegisterTests
         Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim client As New SiteClient()
         Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+        Assert.Contains("<form method=""post"" action=""forgetpassword.aspx"">", client.Get("register/forgetpassword.aspx"))
         Dim fields = New Dictionary(Of String, String) From {{"username", name}, {"email", "other@example.com"}}
         Assert.Contains("用户名或电子邮件不正确", client.PostBack("register/forgetpassword.aspx", fields))
         fields("email") = name & "@example.com"

@@ -1,7 +1,7 @@
 Namespace register
 
     ''' <summary>
-    ''' ~/register/register.aspx: registers a member from a form posted to it (username, password, repassword, email
+    ''' ~/register/register.aspx: shows the site's register template; registers a member from the form posted to it (username, password, repassword, email
     ''' and code, the code that admin/antibot.ashx last drew for this session, which serves one try only). The new
     ''' member waits for the link of the activation mail.
     ''' </summary>
@@ -9,7 +9,10 @@ Namespace register
         Inherits System.Web.UI.Page
 
         Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Request.HttpMethod <> "POST" Then Return
+            If Request.HttpMethod <> "POST" Then
+                Response.Write(FrontTemplate.Text(Me, "register.tordevik", Function(name) Nothing))
+                Return
+            End If
             Dim code As String = TryCast(Session(Manage.antibot.SessionKey), String)
             Session.Remove(Manage.antibot.SessionKey)
             Dim email As String = Trim(Request.Form("email"))
