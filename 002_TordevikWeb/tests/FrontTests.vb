@@ -1,4 +1,4 @@
-''' <summary>The front site's pages: the index, a column with its articles and an article, each from the site's templates, and the comment posted from an article.</summary>
+''' <summary>The front site's pages: the index, a column with its articles and an article, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
 <Collection("site")>
 Public Class FrontTests
 
@@ -30,11 +30,11 @@ Public Class FrontTests
         Assert.Contains("<div><p>Front body</p></div>", article)
         Assert.Contains("<a href=""column.aspx?id=" & columnId & """>" & name & "</a>", article)
         Dim comment = New Dictionary(Of String, String) From {{"newsId", Regex.Match(article, "name=""newsId"" value=""(\d+)""").Groups(1).Value}, {"content", " "}}
-        Assert.Contains("评论内容不能为空", visitor.PostBack("comment.aspx", comment))
+        Assert.Contains("评论内容不能为空", admin.PostBack("comment.aspx", comment))
         comment("content") = name & " comment"
-        visitor.PostBack("comment.aspx", comment)
-        Assert.EndsWith("/news.aspx?id=" & newsId, visitor.LastUrl)
-        Assert.Equal(CLng(newsId), site.Scalar("SELECT NewsId FROM tordevik_Comments WHERE Content = @p0", name & " comment"))
+        admin.PostBack("comment.aspx", comment)
+        Assert.EndsWith("/news.aspx?id=" & newsId, admin.LastUrl)
+        Assert.Equal(newsId & "|" & site.AdminName & "|1", site.Scalar("SELECT NewsId || '|' || UserName || '|' || State FROM tordevik_Comments WHERE Content = @p0", name & " comment"))
         visitor.Get("news.aspx?id=0")
         Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
     End Sub

@@ -1,6 +1,10 @@
 Partial Public Class comment
 
-    ''' <summary>~/comment.aspx: saves the comment (content) posted from an article's page (newsId) on an article that allows comments, then goes back to the article.</summary>
+    ''' <summary>
+    ''' ~/comment.aspx: saves the comment (content) posted from an article's page (newsId) on an article that allows
+    ''' comments, by the signed-in member (or a guest) from the visitor's address, waiting for the audit where the
+    ''' article asks for one; then goes back to the article.
+    ''' </summary>
     Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         If Request.HttpMethod <> "POST" Then Return
         Dim article As DataRow = New Tordevik.DAL.NewsBll().GetNews(CInt(Val(Request.Form("newsId"))))
@@ -9,8 +13,10 @@ Partial Public Class comment
         ElseIf Trim(Request.Form("content")) = "" Then
             Response.Write("评论内容不能为空")
         Else
-            Call New Tordevik.Data.Database().CustomSql("INSERT INTO tordevik_Comments (NewsId, Content) VALUES (@NewsId, @Content)") _
-                .AddInputParameter("NewsId", article("NewsId")).AddInputParameter("Content", Trim(Request.Form("content"))).ExecuteNonQuery()
+            Dim user As Tordevik.MembershipModule.Entity.UserInfo = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
+            Call New Tordevik.Data.Database().CustomSql("INSERT INTO tordevik_Comments (NewsId, UserName, Ip, Content, State) VALUES (@NewsId, @UserName, @Ip, @Content, @State)") _
+                .AddInputParameter("NewsId", article("NewsId")).AddInputParameter("UserName", If(user Is Nothing, "", user.UserName)).AddInputParameter("Ip", Request.UserHostAddress) _
+                .AddInputParameter("Content", Trim(Request.Form("content"))).AddInputParameter("State", If(CBool(article("CommentRequireAudit")), 0, 1)).ExecuteNonQuery()
             Response.Redirect("news.aspx?id=" & CStr(article("NewsId")))
         End If
     End Sub
