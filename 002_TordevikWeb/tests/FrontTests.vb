@@ -1,4 +1,4 @@
-''' <summary>The front site's pages: the index, a column with its articles and an article, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
+''' <summary>The front site's pages: the index, a column with its approved articles and an approved article, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
 <Collection("site")>
 Public Class FrontTests
 
@@ -19,12 +19,18 @@ Public Class FrontTests
         form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
         admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
         Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " article").ToString()
+        form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
+        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " draft"}, {"RadState", "1"}}), "btnSave")
+        Dim draftId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0 AND State = 1", name & " draft").ToString()
 
         Dim visitor As New SiteClient()
         Assert.Contains("<title>Tordevik</title>", visitor.Get("default.aspx"))
         Dim column = visitor.Get("column.aspx?id=" & columnId)
         Assert.Contains("<h1>" & name & "</h1>", column)
         Assert.Contains("<li><a href=""news.aspx?id=" & newsId & """>" & name & " article</a></li>", column)
+        Assert.DoesNotContain(name & " draft", column)
+        visitor.Get("news.aspx?id=" & draftId)
+        Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
         Dim article = visitor.Get("news.aspx?id=" & newsId)
         Assert.Contains("<h1>" & name & " article</h1>", article)
         Assert.Contains("<div><p>Front body</p></div>", article)
@@ -35,8 +41,6 @@ Public Class FrontTests
         admin.PostBack("comment.aspx", comment)
         Assert.EndsWith("/news.aspx?id=" & newsId, admin.LastUrl)
         Assert.Equal(newsId & "|" & site.AdminName & "|1", site.Scalar("SELECT NewsId || '|' || UserName || '|' || State FROM tordevik_Comments WHERE Content = @p0", name & " comment"))
-        visitor.Get("news.aspx?id=0")
-        Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
     End Sub
 
 End Class

@@ -1,9 +1,9 @@
 Partial Public Class news
 
-    ''' <summary>~/news.aspx?id=: the article's content template (its column's, or the column model's) with the article's fields and its column's.</summary>
+    ''' <summary>~/news.aspx?id=: the approved article's content template (its column's, or the column model's) with the article's fields and its column's.</summary>
     Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         Dim article As DataRow = New Tordevik.DAL.NewsBll().GetNews(CInt(Val(Request.QueryString("id"))))
-        If article Is Nothing Then
+        If article Is Nothing OrElse CInt(article("State")) <> 3 Then
             Response.StatusCode = 404
             Return
         End If
