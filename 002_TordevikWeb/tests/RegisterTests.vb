@@ -24,17 +24,31 @@ Public Class RegisterTests
         Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
     End Function
 
+    ''' <summary>Saves the registration settings as the administrator does, with registration open or closed and activation by mail or none.</summary>
+    Private Sub SaveSettings(open As Boolean, activate As Boolean)
+        Const Path = "admin/Settings/registersetting.aspx"
+        Dim admin = site.AdminClient()
+        Dim html = admin.Get(Path)
+        Dim form = Fields(html, New Dictionary(Of String, String) From {{"RadioButtonListAllowRegister", If(open, "1", "0")},
+            {"txtPort", "0"}, {"txtFailedCountMinutes", "30"}, {"txtMaxFailedPasswordCount", "5"}, {"txtMaxAsking", "3"}, {"txtPasswordLenth", "6"}})
+        Dim box = Regex.Match(html, "name=""([^""]*\$chkActiveEmail)""").Groups(1).Value
+        If activate Then form(box) = "on" Else form.Remove(box)
+        admin.PostBack(Path, form, "btnSave")
+        Assert.Contains("/admin/Dialog/message.aspx", admin.LastUrl)
+    End Sub
+
     ''' <summary>The link to <paramref name="page"/> in the last mail sent to <paramref name="email"/>, its body decoded.</summary>
     Private Function MailedLink(email As String, page As String) As String
         Dim mail = IO.Directory.GetFiles(IO.Path.Combine(site.SiteDir, "..", "mail"), "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTimeUtc(f)) _
             .Select(Function(f) IO.File.ReadAllText(f)).Last(Function(text) text.Contains("To: " & email))
         Dim parts = mail.Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)
         Dim body = If(parts(0).Contains("Content-Transfer-Encoding: base64"), Encoding.UTF8.GetString(Convert.FromBase64String(parts(1))), parts(1))
-        Return Regex.Match(body, "http://\S+/register/" & page & "\?id=\d+&key=\w+").Value
+        Return Regex.Match(body, "register/" & page & "\?username=\w+&code=\w+").Value
     End Function
 
     <Fact>
     Public Sub MemberRegistersAndActivatesThroughTheMailedLink()
+        SaveSettings(True, True)
         Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim client As New SiteClient()
         Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
@@ -47,6 +61,22 @@ Public Class RegisterTests
         client.Get(link)
         Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
         Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+        SignIn(client, name, "Member-Pass-1")
+        Assert.EndsWith("/member/default.aspx", client.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub ClosedRegistrationIsRefusedAndWithoutActivationTheMemberSignsInAtOnce()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim client As New SiteClient()
+        SaveSettings(False, False)
+        Try
+            Assert.Contains("网站已关闭注册", Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code))
+        Finally
+            SaveSettings(True, False)
+        End Try
+        Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+        Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
         SignIn(client, name, "Member-Pass-1")
         Assert.EndsWith("/member/default.aspx", client.LastUrl)
     End Sub

@@ -1,34 +1,46 @@
 Namespace register
 
     ''' <summary>
-    ''' The mails of registration and of a forgotten password: each carries a link to a page of ~/register/ with the
-    ''' user's id and a key made from the user's password hash and salt, so a link no longer opens once the password
-    ''' has been reset.
+    ''' The registration settings (admin's Settings/registersetting.aspx) and the mails of registration and of a
+    ''' forgotten password: a mail's title and HTML body come from the settings, where {@username}, {@email},
+    ''' {@passwordQuestion} and {@code} stand for the user's; the code is made from the user's password hash and
+    ''' salt, so a link (username and code) no longer opens once the password has been reset.
     ''' </summary>
     Public Module RegisterMail
 
-        Private Function Key(ByVal userId As Integer) As String
-            Dim row As DataRow = New MembershipModule.BLL.Users().GetUserRow(userId)
-            If row Is Nothing Then Return Nothing
+        ''' <summary>The registration setting of the control <paramref name="controlId"/>, or <paramref name="unset"/> when none was saved.</summary>
+        Public Function Setting(ByVal controlId As String, ByVal unset As String) As String
+            Dim value As String = Nothing
+            Return If(New Config.Settings().GetValues("registersetting." & controlId).TryGetValue("registersetting." & controlId, value), value, unset)
+        End Function
+
+        Private Function Code(ByVal row As DataRow) As String
             Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create()
                 Return BitConverter.ToString(sha.ComputeHash(Encoding.UTF8.GetBytes(CStr(row("PasswordSalt")) & CStr(row("Password"))))).Replace("-", "")
             End Using
         End Function
 
-        ''' <summary>The id of the user whose link (query string id and key) the request carries, or 0.</summary>
+        ''' <summary>The id of the user whose link (query string username and code) the request carries, or 0.</summary>
         Public Function LinkedUserId(ByVal request As HttpRequest) As Integer
-            Dim userId As Integer = CInt(Val(request.QueryString("id")))
-            Dim userKey As String = Key(userId)
-            Return If(userKey IsNot Nothing AndAlso userKey = request.QueryString("key"), userId, 0)
+            Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().GetUserInfo(If(request.QueryString("username"), ""))
+            If user Is Nothing OrElse Code(New MembershipModule.BLL.Users().GetUserRow(user.UserId)) <> request.QueryString("code") Then Return 0
+            Return user.UserId
         End Function
 
-        ''' <summary>Mails the user a link to <paramref name="page"/> (beside the requested page) through the SMTP server of the mail settings.</summary>
-        Public Sub Send(ByVal user As MembershipModule.Entity.UserInfo, ByVal page As String, ByVal subject As String, ByVal text As String, ByVal request As HttpRequest)
-            Dim link As New Uri(request.Url, page & "?id=" & user.UserId & "&key=" & Key(user.UserId))
+        ''' <summary>
+        ''' Mails the user the title and body of the settings <paramref name="titleId"/> and <paramref name="bodyId"/>;
+        ''' where none was saved, <paramref name="title"/> and a link to <paramref name="page"/> beside the requested page.
+        ''' </summary>
+        Public Sub Send(ByVal user As MembershipModule.Entity.UserInfo, ByVal titleId As String, ByVal title As String, ByVal bodyId As String, ByVal page As String, ByVal request As HttpRequest)
+            Dim link As String = New Uri(request.Url, page).AbsoluteUri & "?username={@username}&code={@code}"
+            Dim row As DataRow = New MembershipModule.BLL.Users().GetUserRow(user.UserId)
             Using message As New Net.Mail.MailMessage()
                 message.To.Add(user.Email)
-                message.Subject = subject
-                message.Body = user.UserName & "：" & vbCrLf & text & vbCrLf & link.AbsoluteUri
+                message.Subject = Setting(titleId, title)
+                message.Body = Setting(bodyId, "{@username}：<a href='" & link & "'>" & link & "</a>") _
+                    .Replace("{@username}", HttpUtility.HtmlEncode(user.UserName)).Replace("{@email}", HttpUtility.HtmlEncode(user.Email)) _
+                    .Replace("{@passwordQuestion}", HttpUtility.HtmlEncode(CStr(row("PasswordQuestion")))).Replace("{@code}", Code(row))
+                message.IsBodyHtml = True
                 Call New Net.Mail.SmtpClient().Send(message)
             End Using
         End Sub

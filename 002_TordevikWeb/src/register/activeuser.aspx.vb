@@ -1,6 +1,6 @@
 Namespace register
 
-    ''' <summary>~/register/activeuser.aspx: approves the member whose activation link (id and key) was opened.</summary>
+    ''' <summary>~/register/activeuser.aspx: approves the member whose activation link (username and code) was opened.</summary>
     Partial Public Class activeuser
         Inherits System.Web.UI.Page
 

@@ -14,7 +14,7 @@ Namespace register
                 Response.Write("用户名或电子邮件不正确")
                 Return
             End If
-            RegisterMail.Send(user, "resetpassword.aspx", "重设您的密码", "请打开下面的链接重设您的密码：", Request)
+            RegisterMail.Send(user, "TextBoxForgetPaswordTitle", "重设您的密码", "TextBoxForgetPaswordBody", "resetpassword.aspx", Request)
             Response.Redirect("forgetpassword_mailsended.aspx")
         End Sub
 

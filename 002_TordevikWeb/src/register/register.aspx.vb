@@ -2,8 +2,9 @@ Namespace register
 
     ''' <summary>
     ''' ~/register/register.aspx: shows the site's register template; registers a member from the form posted to it (username, password, repassword, email
-    ''' and code, the code that admin/antibot.ashx last drew for this session, which serves one try only). The new
-    ''' member waits for the link of the activation mail.
+    ''' and code, the code that admin/antibot.ashx last drew for this session, which serves one try only) while the
+    ''' settings keep registration open. Where the settings ask for activation by mail, the new member waits for the
+    ''' link of the activation mail.
     ''' </summary>
     Partial Public Class register
         Inherits System.Web.UI.Page
@@ -17,17 +18,20 @@ Namespace register
             Session.Remove(Manage.antibot.SessionKey)
             Dim email As String = Trim(Request.Form("email"))
             Dim status As MembershipModule.UserCreateUpdateStatus
-            If code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase) Then
+            If Setting("RadioButtonListAllowRegister", "1") = "0" Then
+                Response.Write("网站已关闭注册")
+            ElseIf code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase) Then
                 Response.Write("验证码不正确")
             ElseIf Request.Form("password") <> Request.Form("repassword") Then
                 Response.Write("两次输入的密码不一致")
             ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
                 Response.Write("电子邮件不正确")
             Else
-                Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, "", "", False, Request.UserHostAddress, status)
+                Dim activate As Boolean = CBool(Setting("chkActiveEmail", "False"))
+                Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, "", "", Not activate, Request.UserHostAddress, status)
                 Select Case status
                     Case MembershipModule.UserCreateUpdateStatus.Created
-                        RegisterMail.Send(user, "activeuser.aspx", "激活您的帐号", "请打开下面的链接激活您的帐号：", Request)
+                        If activate Then RegisterMail.Send(user, "txtEmailTitle", "激活您的帐号", "txtEmailContent", "activeuser.aspx", Request)
                         Response.Redirect("register_success.aspx")
                     Case MembershipModule.UserCreateUpdateStatus.DuplicateUserName
                         Response.Write("用户名已被注册")

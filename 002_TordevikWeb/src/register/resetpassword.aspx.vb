@@ -1,6 +1,6 @@
 Namespace register
 
-    ''' <summary>~/register/resetpassword.aspx: through the link of the reset mail (id and key), asks for and saves a new password (password, repassword).</summary>
+    ''' <summary>~/register/resetpassword.aspx: through the link of the reset mail (username and code), asks for and saves a new password (password, repassword).</summary>
     Partial Public Class resetpassword
         Inherits System.Web.UI.Page
 
