@@ -1,4 +1,4 @@
-''' <summary>The front site's pages: the index, a column with its approved articles and an approved article, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
+''' <summary>The front site's pages: the index, a column with its approved articles, an approved article and a special, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
 <Collection("site")>
 Public Class FrontTests
 
@@ -41,6 +41,20 @@ Public Class FrontTests
         admin.PostBack("comment.aspx", comment)
         Assert.EndsWith("/news.aspx?id=" & newsId, admin.LastUrl)
         Assert.Equal(newsId & "|" & site.AdminName & "|1", site.Scalar("SELECT NewsId || '|' || UserName || '|' || State FROM tordevik_Comments WHERE Content = @p0", name & " comment"))
+    End Sub
+
+    <Fact>
+    Public Sub SpecialShowsItsTemplate()
+        Dim admin = site.AdminClient()
+        Dim name = "sp" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const Add = "admin/Special/special_add.aspx?returnUrl=speciallist.aspx"
+        admin.PostBack(Add, Fields(admin.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtSpecialHtmlPageName", "index.html"}, {"txtListHtmlTempletPage", "special.tordevik"}}), "btnSave")
+        Dim id = site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name).ToString()
+
+        Dim visitor As New SiteClient()
+        Assert.Contains("<h1>" & name & "</h1>", visitor.Get("special.aspx?id=" & id))
+        visitor.Get("special.aspx?id=0")
+        Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
     End Sub
 
 End Class

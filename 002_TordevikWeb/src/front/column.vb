@@ -1,9 +1,9 @@
 Partial Public Class column
 
-    ''' <summary>~/column.aspx?id=: the column's list template (its own, or its model's) with the column's fields and its approved articles (State 3) as the list.</summary>
+    ''' <summary>~/column.aspx?id=: the enabled column's list template (its own, or its model's) with the column's fields and its approved articles (State 3) as the list.</summary>
     Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         Dim node As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(CInt(Val(Request.QueryString("id"))))
-        If node Is Nothing Then
+        If node Is Nothing OrElse Not node.IsEnable Then
             Response.StatusCode = 404
             Return
         End If
