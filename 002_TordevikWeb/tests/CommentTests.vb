@@ -34,21 +34,21 @@ Public Class CommentTests
         Dim item = Regex.Match(html, "name=""([^""]*\$)HiddenFieldCommentId""[^>]*value=""" & id & """").Groups(1).Value
         Assert.NotEqual("", item)
 
-        html = client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String)), eventTarget:=item & "btnStatePass")
+        html = client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String)), eventTarget:=item & "btnStatePass")
         Assert.Equal(1L, site.Scalar("SELECT State FROM tordevik_Comments WHERE CommentId = @p0", id))
-        client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String) From {{item & "CheckBox1", "on"}}), eventTarget:=NewsTests.Target(html, "LinkButtonWonderful"))
+        client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String) From {{item & "CheckBox1", "on"}}), eventTarget:=NewsTests.Target(html, "LinkButtonWonderful"))
         Assert.Equal(True, site.Scalar("SELECT IsWonderful FROM tordevik_Comments WHERE CommentId = @p0", id))
 
         Assert.Contains("Reply to " & text, client.Get("admin/Comment/commentreplylist.aspx?commentId=" & id))
         html = client.Get("admin/Comment/commentlist.aspx")
-        client.PostBack("admin/Comment/commentlist.aspx", NewsTests.Filled(html, New Dictionary(Of String, String)), eventTarget:=item & "btnDel")
+        client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String)), eventTarget:=item & "btnDel")
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Comments WHERE CommentId = @p0 OR ParentId = @p0", id))
     End Sub
 
     <Fact>
     Public Sub VoteGroupAndItsItemsAreAddedEditedAndDeletedAndAnEmptyNameRefused()
         Dim client = site.AdminClient()
-        Dim refused = client.PostBack("admin/Comment/addgroup.aspx", NewsTests.Filled(client.Get("admin/Comment/addgroup.aspx"), New Dictionary(Of String, String) From {{"txtGroupName", ""}}), "btnOk")
+        Dim refused = client.PostBack("admin/Comment/addgroup.aspx", Forms.Fields(client.Get("admin/Comment/addgroup.aspx"), New Dictionary(Of String, String) From {{"txtGroupName", ""}}), "btnOk")
         Assert.Contains("<li>名称不能为空</li>", refused)
         NewsTests.AddEditDelete(client, "admin/Comment/", "votegrouplist.aspx", "addgroup.aspx", "editgroup.aspx", "txtGroupName", New Dictionary(Of String, String),
             Sub(name)

@@ -14,13 +14,13 @@ Public Class FrontTests
         Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim form = admin.Get("admin/Column/generalcolumnadd.aspx")
         Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
-        admin.PostBack("admin/Column/generalcolumnadd.aspx", ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
+        admin.PostBack("admin/Column/generalcolumnadd.aspx", Forms.Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
         Dim columnId = site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name).ToString()
         form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
-        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
+        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
         Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " article").ToString()
         form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
-        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " draft"}, {"RadState", "1"}}), "btnSave")
+        admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtTitle", name & " draft"}, {"RadState", "1"}}), "btnSave")
         Dim draftId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0 AND State = 1", name & " draft").ToString()
 
         Dim visitor As New SiteClient()
