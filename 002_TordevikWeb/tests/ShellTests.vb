@@ -52,12 +52,12 @@ Public Class ShellTests
     Public Sub UserWithoutTheRightGetsTheMessagePage()
         Dim client As New SiteClient()
         Dim name = CreateUserInNoRole("Editor-Pass-1")
-        SignIn(client, name, "Editor-Pass-1", Function(code) code)
-        Assert.EndsWith("/admin/default.aspx", client.LastUrl)
-        Assert.DoesNotContain("javascript:go(", client.Get("admin/left.aspx"))
-        Dim html = client.Get("admin/Widget/config.aspx?name=PrivateMessage")
-        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Dim html = SignIn(client, name, "Editor-Pass-1", Function(code) code)
         Assert.Contains("<h1>没有权限</h1>", html)
+        For Each page In {"admin/left.aspx", "admin/Widget/config.aspx?name=PrivateMessage"}
+            Assert.Contains("<h1>没有权限</h1>", client.Get(page))
+            Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Next
     End Sub
 
     ''' <summary>A user in no role, added by the administrator on admin/Users/adduser.aspx.</summary>

@@ -74,8 +74,13 @@ Namespace Tordevik.MembershipModule.BLL
                 .AddInputParameter("IsAdminModule", isAdminModule).ToDataTable()
         End Function
 
-        ''' <summary>False when the page (its path under ~/admin/) is a row of the admin menu that the user's roles do not hold.</summary>
+        ''' <summary>False when the page (its path under ~/admin/) is a row of the admin menu that the user's roles do not hold,
+        ''' or a page outside the menu and the user holds no admin role.</summary>
         Public Function HasRight(ByVal userId As Integer, ByVal url As String) As Boolean
+            If CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_Modules WHERE IsAdminModule = 1 AND NavigateUrl = @Url").AddInputParameter("Url", url).ToScalar()) = 0 Then
+                Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_UsersInRoles u INNER JOIN tordevik_Roles r ON r.RoleId = u.RoleId WHERE u.UserId = @UserId AND r.IsAdminRole = 1") _
+                    .AddInputParameter("UserId", userId).ToScalar()) > 0
+            End If
             Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_Modules WHERE IsAdminModule = 1 AND NavigateUrl = @Url AND NOT " & Held) _
                 .AddInputParameter("Url", url).AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).ToScalar()) = 0
         End Function
