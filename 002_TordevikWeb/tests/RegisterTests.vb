@@ -82,11 +82,12 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub RegisterRefusesAWrongCodeUnequalPasswordsAndATakenName()
+    Public Sub RegisterRefusesAWrongCodeUnequalPasswordsAShortPasswordAndATakenName()
         Dim client As New SiteClient()
         Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Assert.Contains("验证码不正确", Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) StrReverse(code) & "x"))
         Assert.Contains("两次输入的密码不一致", Register(client, name, "Member-Pass-1", "Member-Pass-2", Function(code) code))
+        Assert.Contains("密码至少要", Register(client, name, "Pass1", "Pass1", Function(code) code))
         Assert.Contains("用户名已被注册", Register(client, site.AdminName, "Member-Pass-1", "Member-Pass-1", Function(code) code))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE UserName = @p0", name))
     End Sub

@@ -14,6 +14,11 @@ Namespace register
             Return If(New Config.Settings().GetValues("registersetting." & controlId).TryGetValue("registersetting." & controlId, value), value, unset)
         End Function
 
+        ''' <summary>The shortest password that registration and a reset take: the setting, and never under the 6 characters that a user's password needs.</summary>
+        Public Function MinPasswordLength() As Integer
+            Return Math.Max(6, CInt(Val(Setting("txtPasswordLenth", "6"))))
+        End Function
+
         Private Function Code(ByVal row As DataRow) As String
             Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create()
                 Return BitConverter.ToString(sha.ComputeHash(Encoding.UTF8.GetBytes(CStr(row("PasswordSalt")) & CStr(row("Password"))))).Replace("-", "")

@@ -24,6 +24,8 @@ Namespace register
                 Response.Write("验证码不正确")
             ElseIf Request.Form("password") <> Request.Form("repassword") Then
                 Response.Write("两次输入的密码不一致")
+            ElseIf Len(Request.Form("password")) < MinPasswordLength() Then
+                Response.Write("密码至少要" & MinPasswordLength() & "位")
             ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
                 Response.Write("电子邮件不正确")
             Else
@@ -35,10 +37,8 @@ Namespace register
                         Response.Redirect("register_success.aspx")
                     Case MembershipModule.UserCreateUpdateStatus.DuplicateUserName
                         Response.Write("用户名已被注册")
-                    Case MembershipModule.UserCreateUpdateStatus.InvalidUserName
-                        Response.Write("用户名不正确")
                     Case Else
-                        Response.Write("密码至少要6位")
+                        Response.Write("用户名不正确")
                 End Select
             End If
         End Sub
