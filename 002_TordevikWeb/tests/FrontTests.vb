@@ -1,4 +1,4 @@
-''' <summary>The front site's pages: the index, a column with its approved articles, an approved article and a special, each from the site's templates, and the comment a signed-in user posts from an article.</summary>
+''' <summary>The front site's pages: the index, a column with its approved articles, an approved article and a special, each from the site's templates, and the comment a signed-in user posts from an article, shown there.</summary>
 <Collection("site")>
 Public Class FrontTests
 
@@ -40,6 +40,7 @@ Public Class FrontTests
         comment("content") = name & " comment"
         admin.PostBack("comment.aspx", comment)
         Assert.EndsWith("/news.aspx?id=" & newsId, admin.LastUrl)
+        Assert.Contains("<li>" & site.AdminName & ": " & name & " comment</li>", visitor.Get("news.aspx?id=" & newsId))
         Assert.Equal(newsId & "|" & site.AdminName & "|1", site.Scalar("SELECT NewsId || '|' || UserName || '|' || State FROM tordevik_Comments WHERE Content = @p0", name & " comment"))
     End Sub
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The front site's pages show a template file of the site's template folder (the site's TemplatePath): its text
 ''' with each {Name} replaced by the page's field Name, and the part between {list} and {/list} repeated for each
-''' row of the page's list with {Name} replaced by the row's column Name. A name the page lacks stays as it is.
+''' row of the page's list with {Name} replaced by the row's column Name as HTML text. A name the page lacks stays as it is.
 ''' </summary>
 Public NotInheritable Class FrontTemplate
 
@@ -11,7 +11,7 @@ Public NotInheritable Class FrontTemplate
         Dim template As String = IO.File.ReadAllText(page.Server.MapPath("~/" & site.TemplatePath & "/" & If(fileName, site.IndexTempatePage)))
         If list IsNot Nothing Then
             template = Global.System.Text.RegularExpressions.Regex.Replace(template, "\{list\}([\s\S]*?)\{/list\}",
-                Function(m) String.Concat(From row As DataRow In list.Rows Select Fill(m.Groups(1).Value, RowFields(row))))
+                Function(m) String.Concat(From row As DataRow In list.Rows Select Fill(m.Groups(1).Value, Function(name) If(row.Table.Columns.Contains(name), HttpUtility.HtmlEncode(row(name).ToString()), Nothing))))
         End If
         Return Fill(template, fields)
     End Function

@@ -1,6 +1,6 @@
 Partial Public Class news
 
-    ''' <summary>~/news.aspx?id=: the approved article's content template (its column's, or the column model's) with the article's fields and its column's.</summary>
+    ''' <summary>~/news.aspx?id=: the approved article's content template (its column's, or the column model's) with the article's fields and its column's, and its passed comments as the list.</summary>
     Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         Dim article As DataRow = New Tordevik.DAL.NewsBll().GetNews(CInt(Val(Request.QueryString("id"))))
         If article Is Nothing OrElse CInt(article("State")) <> 3 Then
@@ -11,7 +11,9 @@ Partial Public Class news
         Dim template As String = node.ContentDynamicTempletPage
         If template = "" Then template = CStr(New Tordevik.DAL.NodeBll().GetModels().Select("ModelId = " & node.ModelId)(0)("ContentHtmlPage"))
         Dim articleFields As Func(Of String, Object) = FrontTemplate.RowFields(article)
-        writer.Write(FrontTemplate.Text(Me, template, Function(name) If(articleFields(name), GetType(Tordevik.Entity.Node).GetProperty(name)?.GetValue(node))))
+        Dim comments As DataTable = New Tordevik.Data.Database().CustomSql("SELECT * FROM tordevik_Comments WHERE NewsId = @NewsId AND ParentId = 0 AND State = 1 ORDER BY CommentId") _
+            .AddInputParameter("NewsId", article("NewsId")).ToDataTable()
+        writer.Write(FrontTemplate.Text(Me, template, Function(name) If(articleFields(name), GetType(Tordevik.Entity.Node).GetProperty(name)?.GetValue(node)), comments))
     End Sub
 
 End Class
