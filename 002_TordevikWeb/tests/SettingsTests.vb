@@ -46,12 +46,17 @@ Public Class SettingsTests
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.Equal("site@example.com", site.WebConfig().Descendants("smtp").Single().Attribute("from").Value)
         Assert.Equal(smtp.Attribute("port").Value, site.WebConfig().Descendants("network").Single().Attribute("port").Value)
-        ' Saving web.config restarts the site: go on once it answers again.
+        ' Saving web.config restarts the site: the new settings show once it has.
+        Dim shown = False
         For attempt = 1 To 60
             Threading.Thread.Sleep(500)
-            If New SiteClient().Get("admin/login.aspx").Contains("__VIEWSTATE") Then Exit For
+            Try
+                shown = site.AdminClient().Get(Path).Contains("value=""site@example.com""")
+            Catch ex As WebException
+            End Try
+            If shown Then Exit For
         Next
-        Assert.Contains("value=""site@example.com""", site.AdminClient().Get(Path))
+        Assert.True(shown)
     End Sub
 
     <Fact>
