@@ -48,6 +48,15 @@ CREATE TABLE [tordevik_Columns] (
     [ContentHtmlTempletPage] nvarchar(256) NOT NULL DEFAULT N'',
     [ContentHtmlPagePathRule] nvarchar(256) NOT NULL DEFAULT N'',
     [PurviewType] int NOT NULL DEFAULT 1,
+    [UserGroups] nvarchar(500) NOT NULL DEFAULT N'',
+    [AwardScore] int NOT NULL DEFAULT 0,
+    [SpendScore] int NOT NULL DEFAULT 0,
+    [ScoreType] int NOT NULL DEFAULT 0,
+    [ChargeMode] int NOT NULL DEFAULT 1,
+    [ChargeHours] int NOT NULL DEFAULT 0,
+    [ChargeTimes] int NOT NULL DEFAULT 0,
+    [MinScore] int NOT NULL DEFAULT 0,
+    [Percentage] decimal(18, 2) NOT NULL DEFAULT 0,
     [UrlAddress] nvarchar(256) NOT NULL DEFAULT N'',
     [ReleaseColumnPage] bit NOT NULL DEFAULT 0,
     [RelationColumns] nvarchar(1000) NOT NULL DEFAULT N'',
@@ -93,3 +102,9 @@ GO
 INSERT INTO [tordevik_Models] ([ModelName], [ListHtmlPage], [ListDynamicPage], [ContentHtmlPage], [ContentDynamicPage], [ReleaseContentHtmlPathRule])
 VALUES (N'文章', N'list.tordevik', N'column.aspx', N'content.tordevik', N'news.aspx', N'{year}{month}{day}/{id}.html')
 GO
+-- CMS content of the special topics: the news articles each holds
+CREATE TABLE [tordevik_SpecialContents] (
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SpecialId] int NOT NULL,
+    [NewsId] int NOT NULL
+)
