@@ -17,6 +17,7 @@ Public Class SpecialTests
         Dim values = New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtSpecialHtmlPageName", "index.html"}}
         Assert.Contains("专题页模板不能为空。", client.PostBack(Add, Fields(form, values), "btnSave"))
         values("txtListHtmlTempletPage") = "special.tordevik"
+        values("dropUserGroup$0") = "1"
         client.PostBack(Add, Fields(form, values), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Dim id = CInt(site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name))
@@ -28,6 +29,7 @@ Public Class SpecialTests
         client.PostBack(edit, Fields(form, New Dictionary(Of String, String) From {{"txtSpecialName", name & "x"}}), "btnSave")
         Assert.Equal(name & "x", site.Scalar("SELECT SpecialName FROM tordevik_Specials WHERE SpecialId = @p0", id))
         Assert.Equal("index.html", site.Scalar("SELECT SpecialHtmlPageName FROM tordevik_Specials WHERE SpecialId = @p0", id))
+        Assert.Equal("1", site.Scalar("SELECT UserGroups FROM tordevik_Specials WHERE SpecialId = @p0", id))
     End Sub
 
     <Fact>

@@ -3,7 +3,7 @@ Namespace Tordevik.DAL
     Partial Public Class SpecialBll
 
         Private Shared ReadOnly Saved As String() = {"SiteId", "SpecialName", "SpecialCode", "IsLink", "UrlAddress", "IsEnable", "ShowOrder", "Introduction", "NaviPicture", "NaviPosition",
-            "MetaKeywords", "MetaDescription", "AllowComment", "CommentRequireAudit", "AllowContent", "IsDynamicView", "ListDynamicTempletPage", "ListHtmlTempletPage", "SpecialHtmlPageName", "PurviewType"}
+            "MetaKeywords", "MetaDescription", "AllowComment", "CommentRequireAudit", "AllowContent", "IsDynamicView", "ListDynamicTempletPage", "ListHtmlTempletPage", "SpecialHtmlPageName", "PurviewType", "UserGroups", "VoteGroupId"}
 
         ''' <summary>The special topics by ShowOrder.</summary>
         Public Function List() As List(Of Entity.Special)

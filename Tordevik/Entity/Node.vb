@@ -33,6 +33,8 @@ Namespace Tordevik.Entity
         Public Property PurviewType As Integer = 1
         ''' <summary>The roles (ids separated by commas) that may view the column when PurviewType is 3.</summary>
         Public Property UserGroups As String = ""
+        ''' <summary>The comment vote group of the column's content (0: none).</summary>
+        Public Property VoteGroupId As Integer
         Public Property AwardScore As Integer
         Public Property SpendScore As Integer
         Public Property ScoreType As Integer

@@ -23,6 +23,10 @@ Namespace Tordevik.Entity
         Public Property ListHtmlTempletPage As String = ""
         Public Property SpecialHtmlPageName As String = ""
         Public Property PurviewType As Integer = 1
+        ''' <summary>The roles (ids separated by commas) that may view the topic when PurviewType is 3.</summary>
+        Public Property UserGroups As String = ""
+        ''' <summary>The comment vote group of the topic (0: none).</summary>
+        Public Property VoteGroupId As Integer
     End Class
 
 End Namespace

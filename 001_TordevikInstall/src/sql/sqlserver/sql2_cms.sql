@@ -49,6 +49,7 @@ CREATE TABLE [tordevik_Columns] (
     [ContentHtmlPagePathRule] nvarchar(256) NOT NULL DEFAULT N'',
     [PurviewType] int NOT NULL DEFAULT 1,
     [UserGroups] nvarchar(500) NOT NULL DEFAULT N'',
+    [VoteGroupId] int NOT NULL DEFAULT 0,
     [AwardScore] int NOT NULL DEFAULT 0,
     [SpendScore] int NOT NULL DEFAULT 0,
     [ScoreType] int NOT NULL DEFAULT 0,
@@ -85,7 +86,9 @@ CREATE TABLE [tordevik_Specials] (
     [ListDynamicTempletPage] nvarchar(256) NOT NULL DEFAULT N'',
     [ListHtmlTempletPage] nvarchar(256) NOT NULL DEFAULT N'',
     [SpecialHtmlPageName] nvarchar(256) NOT NULL DEFAULT N'',
-    [PurviewType] int NOT NULL DEFAULT 1
+    [PurviewType] int NOT NULL DEFAULT 1,
+    [UserGroups] nvarchar(500) NOT NULL DEFAULT N'',
+    [VoteGroupId] int NOT NULL DEFAULT 0
 )
 GO
 -- CMS column models: the content a column holds and the templates it starts with

@@ -68,10 +68,8 @@ Namespace Manage.Column
             txtContentHtmlTempletPage.Text = node.ContentHtmlTempletPage
             txtContentHtmlPagePathRule.Text = node.ContentHtmlPagePathRule
             rdpurView.SelectedValue = node.PurviewType.ToString()
-            Dim groups As String() = node.UserGroups.Split(","c)
-            For Each role As DataRow In New Tordevik.MembershipModule.BLL.Roles().GetRoles().Rows
-                dropUserGroup.Items.Add(New ListItem(role("RoleName").ToString(), role("RoleId").ToString()) With {.Selected = groups.Contains(role("RoleId").ToString())})
-            Next
+            ShowRoles(dropUserGroup, node.UserGroups)
+            ShowVoteGroups(DropDownListVoteGroup, node.VoteGroupId)
             txtAwardScord.Text = node.AwardScore.ToString()
             txtSpendScore.Text = node.SpendScore.ToString()
             dropScordType.SelectedValue = node.ScoreType.ToString()
@@ -105,7 +103,8 @@ Namespace Manage.Column
             node.ContentHtmlTempletPage = txtContentHtmlTempletPage.Text.Trim()
             node.ContentHtmlPagePathRule = txtContentHtmlPagePathRule.Text.Trim()
             node.PurviewType = CInt(Val(rdpurView.SelectedValue))
-            node.UserGroups = String.Join(",", dropUserGroup.Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) item.Value))
+            node.UserGroups = ReadRoles(dropUserGroup)
+            node.VoteGroupId = CInt(Val(DropDownListVoteGroup.SelectedValue))
             node.AwardScore = CInt(Val(txtAwardScord.Text))
             node.SpendScore = CInt(Val(txtSpendScore.Text))
             node.ScoreType = CInt(Val(dropScordType.SelectedValue))

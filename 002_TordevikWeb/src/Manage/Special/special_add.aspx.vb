@@ -12,6 +12,7 @@ Namespace Manage.Special
         Protected WithEvents txtSpecialCodeTip As HtmlGenericControl
 
         Private Sub Add_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If Not IsPostBack Then ShowSpecial(New Tordevik.Entity.Special())
             ShowViewRows(False)
         End Sub
 
@@ -35,6 +36,10 @@ Namespace Manage.Special
         Protected WithEvents txtSpecialCodeTip As HtmlGenericControl
         Protected WithEvents txtUrlAddress As TextBox
         Protected WithEvents txtUrlAddressTip As HtmlGenericControl
+
+        Private Sub AddLink_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If Not IsPostBack Then ShowSpecial(New Tordevik.Entity.Special())
+        End Sub
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             SaveSpecial(New Tordevik.Entity.Special With {.IsLink = True, .SpecialCode = txtSpecialCode.Text.Trim(), .UrlAddress = txtUrlAddress.Text.Trim()})

@@ -30,6 +30,7 @@ Namespace Manage.Special
             txtNaviPosition.Text = special.NaviPosition
             RadioButtonListAllowComment.SelectedValue = special.AllowComment.ToString()
             RadioButtonListCommentRequireAudit.SelectedValue = special.CommentRequireAudit.ToString()
+            ShowVoteGroups(DropDownListVoteGroup, special.VoteGroupId)
         End Sub
 
         Protected Overridable Sub ReadSpecial(ByVal special As Tordevik.Entity.Special)
@@ -41,6 +42,7 @@ Namespace Manage.Special
             special.NaviPosition = txtNaviPosition.Text.Trim()
             special.AllowComment = RadioButtonListAllowComment.SelectedValue <> "False"
             special.CommentRequireAudit = RadioButtonListCommentRequireAudit.SelectedValue = "True"
+            special.VoteGroupId = CInt(Val(DropDownListVoteGroup.SelectedValue))
         End Sub
 
         ''' <summary>Stores the special topic with the form's values and tells so.</summary>
@@ -96,6 +98,7 @@ Namespace Manage.Special
             txtMetaKeywords.Text = special.MetaKeywords
             txtMetaDescription.Text = special.MetaDescription
             checkAllowContent.Checked = special.AllowContent
+            ShowRoles(dropUserGroup, special.UserGroups)
         End Sub
 
         Protected Overrides Sub ReadSpecial(ByVal special As Tordevik.Entity.Special)
@@ -107,6 +110,7 @@ Namespace Manage.Special
             special.MetaKeywords = txtMetaKeywords.Text.Trim()
             special.MetaDescription = txtMetaDescription.Text.Trim()
             special.AllowContent = checkAllowContent.Checked
+            special.UserGroups = ReadRoles(dropUserGroup)
         End Sub
 
     End Class
