@@ -18,6 +18,11 @@ Public Class FileTests
         client.PostBack(add, Fields(client.Get(add), New Dictionary(Of String, String) From {{"txtNewsName", name}}), "btnAdd")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
 
+        Dim upload = WebUtility.HtmlDecode(Regex.Match(list, "href=""(\.\./Dialog/uploadtemplefile\.aspx\?path=[^""]+)""").Groups(1).Value).Replace("../", "admin/")
+        client.Get(upload)
+        client.PostBack(upload, New Dictionary(Of String, String), "okButton", file:=Tuple.Create("FileUpload2", name & ".css", "p { color: red }"))
+        Assert.Contains("color: red", client.Get("template/default/" & name & ".css"))
+
         list = client.Get("admin/TempletFile/filelist.aspx")
         Assert.Contains(">" & name & ".tordevik</a>", list)
         Dim edit = "admin/TempletFile/edit.aspx?path=" & name & ".tordevik"

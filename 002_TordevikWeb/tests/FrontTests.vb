@@ -14,7 +14,7 @@ Public Class FrontTests
         Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim form = admin.Get("admin/Column/generalcolumnadd.aspx")
         Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
-        admin.PostBack("admin/Column/generalcolumnadd.aspx", ColumnTests.Browser(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
+        admin.PostBack("admin/Column/generalcolumnadd.aspx", Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
         Dim columnId = site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name).ToString()
         form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
         admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, NewsTests.Filled(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
