@@ -5,7 +5,7 @@ Namespace Tordevik.DAL
         Private Shared ReadOnly Saved As String() = {"SiteId", "ParentId", "ColumnName", "ColumnType", "ColumnCode", "ColumnAlias", "ModelId", "IsEnable", "ShowInNavigator", "ShowOrder",
             "Introduction", "NaviPicture", "NaviPosition", "ContentPosition", "MetaKeywords", "MetaDescription", "AllowContribute", "AllowComment", "AllowContent",
             "IsListDynamicView", "ListDynamicTempletPage", "ListHtmlTempletPage", "ColumnHtmlPageName", "IsContentDynamicView", "ContentDynamicTempletPage",
-            "ContentHtmlTempletPage", "ContentHtmlPagePathRule", "PurviewType", "UserGroups", "VoteGroupId", "AwardScore", "SpendScore", "ScoreType", "ChargeMode", "ChargeHours",
+            "ContentHtmlTempletPage", "ContentHtmlPagePathRule", "PurviewType", "UserGroups", "VoteGroupId", "FieldClassId", "AwardScore", "SpendScore", "ScoreType", "ChargeMode", "ChargeHours",
             "ChargeTimes", "MinScore", "Percentage", "UrlAddress", "ReleaseColumnPage", "RelationColumns", "ReleaseSpecialPage", "RelationSpecials"}
 
         ''' <summary>The columns as a tree: each followed by its children, by ShowOrder, with its Depth.</summary>

@@ -35,6 +35,8 @@ Namespace Tordevik.Entity
         Public Property UserGroups As String = ""
         ''' <summary>The comment vote group of the column's content (0: none).</summary>
         Public Property VoteGroupId As Integer
+        ''' <summary>The class of custom fields that the column's content has (0: none).</summary>
+        Public Property FieldClassId As Integer
         Public Property AwardScore As Integer
         Public Property SpendScore As Integer
         Public Property ScoreType As Integer

@@ -50,6 +50,7 @@ CREATE TABLE [tordevik_Columns] (
     [PurviewType] int NOT NULL DEFAULT 1,
     [UserGroups] nvarchar(500) NOT NULL DEFAULT N'',
     [VoteGroupId] int NOT NULL DEFAULT 0,
+    [FieldClassId] int NOT NULL DEFAULT 0,
     [AwardScore] int NOT NULL DEFAULT 0,
     [SpendScore] int NOT NULL DEFAULT 0,
     [ScoreType] int NOT NULL DEFAULT 0,

@@ -70,6 +70,11 @@ Namespace Manage.Column
             rdpurView.SelectedValue = node.PurviewType.ToString()
             ShowRoles(dropUserGroup, node.UserGroups)
             ShowVoteGroups(DropDownListVoteGroup, node.VoteGroupId)
+            dplFieldClass.Items.Add(New ListItem("不使用", "0"))
+            For Each fieldClass As DataRow In New Tordevik.DAL.CustomFieldBll().GetClasses().Rows
+                dplFieldClass.Items.Add(New ListItem(fieldClass("ClassName").ToString(), fieldClass("FieldClassId").ToString()))
+            Next
+            dplFieldClass.SelectedValue = node.FieldClassId.ToString()
             txtAwardScord.Text = node.AwardScore.ToString()
             txtSpendScore.Text = node.SpendScore.ToString()
             dropScordType.SelectedValue = node.ScoreType.ToString()
@@ -105,6 +110,7 @@ Namespace Manage.Column
             node.PurviewType = CInt(Val(rdpurView.SelectedValue))
             node.UserGroups = ReadRoles(dropUserGroup)
             node.VoteGroupId = CInt(Val(DropDownListVoteGroup.SelectedValue))
+            node.FieldClassId = CInt(Val(dplFieldClass.SelectedValue))
             node.AwardScore = CInt(Val(txtAwardScord.Text))
             node.SpendScore = CInt(Val(txtSpendScore.Text))
             node.ScoreType = CInt(Val(dropScordType.SelectedValue))
