@@ -91,6 +91,8 @@ http {
     server {
         listen 127.0.0.1:$PORT;
         root $SITE;
+        # The pages are precompiled, not files on disk: the site's address opens its home page.
+        rewrite ^/\$ /default.aspx;
         location / {
             include /etc/nginx/fastcgi_params;
             fastcgi_param PATH_INFO "";

@@ -8,7 +8,7 @@ export TORDEVIK_SITE_DIR=$TORDEVIK_OUT/site
 export TORDEVIK_SA_PASSWORD=${TORDEVIK_SA_PASSWORD:-Sa-Pass-1}
 export PORT=${TEST_PORT:-8090}
 export TORDEVIK_URL=http://127.0.0.1:$PORT/
-rm -rf "$TORDEVIK_OUT/data" "$TORDEVIK_OUT/dotnet-test.log"
+rm -rf "$TORDEVIK_OUT/data" "$TORDEVIK_OUT/site" "$TORDEVIK_OUT/mail" "$TORDEVIK_OUT/dotnet-test.log"
 trap './start.sh stop' EXIT
 
 if ./start.sh; then

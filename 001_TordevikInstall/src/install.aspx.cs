@@ -420,7 +420,8 @@ namespace Tordevik.Install
             ((System.Xml.XmlElement)config.SelectSingleNode("/configuration/connectionStrings/add[@name='tordevik']")).SetAttribute("connectionString", genDBConfigString());
             System.Xml.XmlNode notInstall = config.SelectSingleNode("/configuration/appSettings/add[@key='notInstall']");
             notInstall.ParentNode.RemoveChild(notInstall);
-            config.Save(path);
+            // Mono restarts the site the moment web.config changes, losing the answer to this request: save once it is sent.
+            System.Threading.ThreadPool.QueueUserWorkItem(delegate { System.Threading.Thread.Sleep(1000); config.Save(path); });
             ConfigurationManager.RefreshSection("ConnectionStrings");
         }
         private void SaveSiteInfo()

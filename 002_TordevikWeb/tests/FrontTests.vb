@@ -24,7 +24,7 @@ Public Class FrontTests
         Dim draftId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0 AND State = 1", name & " draft").ToString()
 
         Dim visitor As New SiteClient()
-        Assert.Contains("<title>Tordevik</title>", visitor.Get("default.aspx"))
+        Assert.Contains("<title>Tordevik</title>", visitor.Get(""))
         Dim column = visitor.Get("column.aspx?id=" & columnId)
         Assert.Contains("<h1>" & name & "</h1>", column)
         Assert.Contains("<li><a href=""news.aspx?id=" & newsId & """>" & name & " article</a></li>", column)

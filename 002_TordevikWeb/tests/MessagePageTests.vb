@@ -1,4 +1,5 @@
 ''' <summary>The message page that pages send their outcome to, served through blank.Master.</summary>
+<Collection("site")>
 Public Class MessagePageTests
 
     <Fact>

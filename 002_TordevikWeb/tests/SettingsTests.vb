@@ -44,8 +44,6 @@ Public Class SettingsTests
         form = client.Get(Path)
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFrom", "site@example.com"}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Assert.Equal("site@example.com", site.WebConfig().Descendants("smtp").Single().Attribute("from").Value)
-        Assert.Equal(smtp.Attribute("port").Value, site.WebConfig().Descendants("network").Single().Attribute("port").Value)
         ' Saving web.config restarts the site: the new settings show once it has.
         Dim shown = False
         For attempt = 1 To 60
@@ -57,6 +55,8 @@ Public Class SettingsTests
             If shown Then Exit For
         Next
         Assert.True(shown)
+        Assert.Equal("site@example.com", site.WebConfig().Descendants("smtp").Single().Attribute("from").Value)
+        Assert.Equal(smtp.Attribute("port").Value, site.WebConfig().Descendants("network").Single().Attribute("port").Value)
     End Sub
 
     <Fact>

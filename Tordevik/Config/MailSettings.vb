@@ -20,7 +20,11 @@ Namespace Tordevik.Config
             network.SetAttribute("enableSsl", enableSsl.ToString().ToLowerInvariant())
             network.SetAttribute("userName", userName)
             network.SetAttribute("password", password)
-            config.Save(path)
+            ' Mono restarts the site the moment web.config changes, losing the answer to this request: save once it is sent.
+            Threading.ThreadPool.QueueUserWorkItem(Sub(state)
+                                                       Threading.Thread.Sleep(1000)
+                                                       config.Save(path)
+                                                   End Sub)
         End Sub
 
     End Class
