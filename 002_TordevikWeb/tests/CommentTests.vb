@@ -24,7 +24,7 @@ Public Class CommentTests
 
     <Fact>
     Public Sub CommentIsListedAuditedMarkedWonderfulRepliesShownAndDeleted()
-        Const Insertion = "INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (1, @p0, 'reader', '127.0.0.9', @p1)"
+        Const Insertion = "INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (1, @p0, 'reader', '127.0.0.1', @p1)"
         Dim text = "Comment " & Guid.NewGuid().ToString("N")
         Dim id = Insert(Insertion, 0, text)
         Insert(Insertion, id, "Reply to " & text)

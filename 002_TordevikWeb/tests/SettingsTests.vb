@@ -50,7 +50,7 @@ Public Class SettingsTests
             Threading.Thread.Sleep(500)
             Try
                 shown = site.AdminClient().Get(Path).Contains("value=""site@example.com""")
-            Catch ex As WebException
+            Catch ex As Exception ' while it restarts: no answer, or an error page without a verify code to read
             End Try
             If shown Then Exit For
         Next

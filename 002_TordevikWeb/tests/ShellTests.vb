@@ -31,7 +31,8 @@ Public Class ShellTests
         Dim desktop = client.Get("admin/desktop.aspx")
         Assert.Matches("会员数\s*</td>\s*<td>\s*(&nbsp;)+" & site.Scalar("SELECT COUNT(*) FROM tordevik_Users").ToString() & "\s*</td>", desktop)
         Assert.Matches(">站内信 <a href=""/admin/Widget/config.aspx\?name=PrivateMessage"">", desktop)
-        Assert.Matches("HyperLinkNotRead"" href=""PrivateMessage/messagelist.aspx"">0</a>", desktop)
+        Dim unread = site.Scalar("SELECT COUNT(*) FROM tordevik_PrivateMessages WHERE Recipient = @p0 AND IsDraft = 0 AND RecipientDeleted = 0 AND IsRead = 0", site.AdminName)
+        Assert.Matches("HyperLinkNotRead"" href=""PrivateMessage/messagelist.aspx"">" & unread.ToString() & "</a>", desktop)
         Assert.Contains("Tordevik CMS 1.0.0.0", desktop)
 
         client.Get("admin/logout.aspx")

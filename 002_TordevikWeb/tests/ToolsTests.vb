@@ -25,7 +25,10 @@ Public Class ToolsTests
         ' The restart loses the sessions: the site answers again, asking to sign in anew.
         For attempt = 1 To 60
             Threading.Thread.Sleep(500)
-            client.Get("admin/desktop.aspx")
+            Try
+                client.Get("admin/desktop.aspx")
+            Catch ex As WebException ' no answer while it restarts
+            End Try
             If client.LastUrl.EndsWith("/admin/login.aspx") Then Exit For
         Next
         Assert.EndsWith("/admin/login.aspx", client.LastUrl)

@@ -81,14 +81,14 @@ Namespace Global.ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             ' Breadcrumb for the navigator placeholder. The order in which parts are added is the
             ' order they render.
-            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    首页 &gt;<a href=""booklist.aspx"">电子书管理</a>&gt;"))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    ��ҳ &gt;<a href=""booklist.aspx"">���������</a>&gt;"))
             ' Neither the link's URL and text nor the literal's text is set here.
             Dim chapterListLink As System.Web.UI.WebControls.HyperLink = __BuildControlHyperLinkChapterList()
             parser.AddParsedSubObject(chapterListLink)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(" &gt;"))
             Dim chapterTitle As System.Web.UI.WebControls.Literal = __BuildControlLiteralChapterTitle()
             parser.AddParsedSubObject(chapterTitle)
-            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("&gt;新增文章" & vbCrLf))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("&gt;�������" & vbCrLf))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -116,7 +116,7 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control3() As Tordevik.Control.Validator.InputStringClientValidator
             Dim validator As Tordevik.Control.Validator.InputStringClientValidator = New Tordevik.Control.Validator.InputStringClientValidator()
-            validator.ErrorMessage = "章节名称不能为空。"
+            validator.ErrorMessage = "�½����Ʋ���Ϊ�ա�"
             Return validator
         End Function
 
@@ -135,7 +135,7 @@ Namespace Global.ASP
             ' Nullable = False makes an empty title fail validation.
             ctrl.Nullable = False
             ctrl.ID = "ValidatorContainer19"
-            ctrl.Description = "请填写章节名称"
+            ctrl.Description = "����д�½�����"
             ' This must equal the title box's ID, "TextBoxTitle". A renamed ID is not caught at
             ' build time.
             ctrl.ControlToValidate = "TextBoxTitle"
@@ -173,7 +173,7 @@ Namespace Global.ASP
             ' Client checks run when Save is clicked, limited to the "default" group.
             ctrl.EnableClientValidate = True
             ctrl.ValidateGroup = "default"
-            ctrl.Text = "提 交"
+            ctrl.Text = "�� ��"
             ' RemoveHandler on a handler that is not attached does nothing. Removing first
             ' guarantees btnSave_Click is attached exactly once.
             RemoveHandler ctrl.Click, AddressOf MyBase.btnSave_Click
@@ -190,7 +190,7 @@ Namespace Global.ASP
             ctrl.ID = "btnBack"
             ' Back skips client validation so it still works with an empty title.
             ctrl.EnableClientValidate = False
-            ctrl.Text = "返 回"
+            ctrl.Text = "�� ��"
             RemoveHandler ctrl.Click, AddressOf MyBase.btnBack_Click
             AddHandler ctrl.Click, AddressOf MyBase.btnBack_Click
             Return ctrl
@@ -222,7 +222,7 @@ Namespace Global.ASP
             parser.AddParsedSubObject(titleValidator)
             ' This markup closes the cell and row that hold the title controls and opens the
             ' content row. The pieces must stay in this order.
-            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                </td>" & vbCrLf & "            </tr>" & vbCrLf & "             <tr>" & vbCrLf & "                <td class=""textright"" style=""width: 100px"">" & vbCrLf & "                    内容" & vbCrLf & "                </td>" & vbCrLf & "                <td>" & vbCrLf & "                    "))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                </td>" & vbCrLf & "            </tr>" & vbCrLf & "             <tr>" & vbCrLf & "                <td class=""textright"" style=""width: 100px"">" & vbCrLf & "                    ����" & vbCrLf & "                </td>" & vbCrLf & "                <td>" & vbCrLf & "                    "))
             Dim contentTextBox As Tordevik.Control.TextBox = __BuildControlTextBoxContent()
             parser.AddParsedSubObject(contentTextBox)
             ' This closes the table and opens the submitWrap div that holds the buttons.

@@ -26,6 +26,13 @@ Namespace Manage
         ''' <summary>The user signed in for this session.</summary>
         Protected Property CurrentUser As Tordevik.MembershipModule.Entity.UserInfo
 
+        ''' <summary>The page whose right opens this one (its path under ~/admin/): the page itself, or, for a dialog, the page it serves.</summary>
+        Protected Overridable ReadOnly Property RightPage As String
+            Get
+                Return AppRelativeVirtualPath.Replace("~/admin/", "")
+            End Get
+        End Property
+
         ''' <summary>
         ''' Sends a visitor who has not signed in to the sign-in page, and a user whose roles do not hold
         ''' the page's right (its row in the admin menu) to the message page.
@@ -35,7 +42,7 @@ Namespace Manage
                 CurrentUser = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
                 If CurrentUser Is Nothing Then
                     Response.Redirect("~/admin/login.aspx")
-                ElseIf Not New Tordevik.MembershipModule.BLL.Modules().HasRight(CurrentUser.UserId, AppRelativeVirtualPath.Replace("~/admin/", "")) Then
+                ElseIf Not New Tordevik.MembershipModule.BLL.Modules().HasRight(CurrentUser.UserId, RightPage) Then
                     ShowMessage("没有权限", "您所在的用户组没有打开此页的权限。", "~/admin/desktop.aspx")
                 End If
             End If

@@ -5,7 +5,7 @@ Partial Public Class comment
     ''' comments, by the signed-in member (or a guest) from the visitor's address, waiting for the audit where the
     ''' article asks for one; then goes back to the article.
     ''' </summary>
-    Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub comment_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         If Request.HttpMethod <> "POST" Then Return
         Dim article As DataRow = New Tordevik.DAL.NewsBll().GetNews(CInt(Val(Request.Form("newsId"))))
         If article Is Nothing OrElse Not CBool(article("AllowComment")) Then

@@ -4,7 +4,7 @@ Namespace register
     Partial Public Class activeuser
         Inherits System.Web.UI.Page
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub activeuser_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim userId As Integer = RegisterMail.LinkedUserId(Request)
             If userId = 0 Then
                 Response.Write("激活链接无效")

@@ -4,7 +4,7 @@ Namespace register
     Partial Public Class forgetpassword
         Inherits System.Web.UI.Page
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub forgetpassword_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Request.HttpMethod <> "POST" Then
                 Response.Write(FrontTemplate.Text(Me, "forgetpassword.tordevik", Function(name) Nothing))
                 Return

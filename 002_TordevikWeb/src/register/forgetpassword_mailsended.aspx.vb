@@ -6,7 +6,7 @@ Namespace register
 
         Protected WithEvents form1 As HtmlForm
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub forgetpassword_mailsended_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             form1.Controls.Add(New LiteralControl("重设密码的链接已发到您的电子邮箱。"))
         End Sub
 

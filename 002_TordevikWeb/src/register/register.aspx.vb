@@ -9,7 +9,7 @@ Namespace register
     Partial Public Class register
         Inherits System.Web.UI.Page
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub register_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Request.HttpMethod <> "POST" Then
                 Response.Write(FrontTemplate.Text(Me, "register.tordevik", Function(name) Nothing))
                 Return

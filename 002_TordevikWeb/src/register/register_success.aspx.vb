@@ -4,7 +4,7 @@ Namespace register
     Partial Public Class register_success
         Inherits System.Web.UI.Page
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub register_success_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Response.Write("注册成功。网站要求邮件激活时，请打开激活邮件中的链接激活您的帐号。")
         End Sub
 

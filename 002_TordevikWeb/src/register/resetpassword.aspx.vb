@@ -6,7 +6,7 @@ Namespace register
 
         Protected WithEvents form1 As HtmlForm
 
-        Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub resetpassword_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim userId As Integer = RegisterMail.LinkedUserId(Request)
             If userId = 0 Then
                 form1.Controls.Add(New LiteralControl("重设密码的链接无效"))

@@ -11,6 +11,12 @@ Namespace Manage.Dialog
         Protected WithEvents txtNewsName As Tordevik.Control.TextBox
         Protected WithEvents txtNewsNameTip As HtmlGenericControl
 
+        Protected Overrides ReadOnly Property RightPage As String
+            Get
+                Return "TempletFile/filelist.aspx"
+            End Get
+        End Property
+
         Private Sub Add_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then hiddenPath.Value = Request.QueryString("path")
         End Sub
@@ -53,6 +59,12 @@ Namespace Manage.Dialog
         Protected WithEvents FileUpload2 As FileUpload
         Protected WithEvents cancelButton As Tordevik.Control.Button
         Protected WithEvents okButton As Tordevik.Control.Button
+
+        Protected Overrides ReadOnly Property RightPage As String
+            Get
+                Return "TempletFile/filelist.aspx"
+            End Get
+        End Property
 
         Protected Sub okButton_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not FileUpload2.HasFile Then Return

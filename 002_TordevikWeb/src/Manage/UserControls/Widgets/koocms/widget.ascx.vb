@@ -1,6 +1,6 @@
 Namespace Manage.UserControls.Widgets.koocms
 
-    ''' <summary>~/admin/UserControls/Widgets/koocms/widget.ascx: a desktop widget of markup alone.</summary>
+    ''' <summary>A desktop widget of markup alone.</summary>
     Public Class widget
         Inherits UserControlBase
     End Class
