@@ -1,5 +1,5 @@
 Imports Tordevik.Web
-Imports Tordevik.Web.Manage.ReleaseSettings
+Imports Tordevik.Web.Manage.ReleaseAdvanceSettings
 
 Namespace Global.ASP
 ''' <summary>

@@ -1,4 +1,4 @@
-Namespace Manage.ReleaseSettings
+Namespace Manage.ReleaseAdvanceSettings
 Partial Public Class list
 
     '''<summary>

@@ -18,7 +18,7 @@ Imports Tordevik.Common.Configuration
 Imports Tordevik.Web.Manage.Templates
 Imports Tordevik.Common
 
-Namespace Manage.ReleaseSettings
+Namespace Manage.ReleaseAdvanceSettings
 Partial Class list
     Inherits Tordevik.Web.Manage.Base
 

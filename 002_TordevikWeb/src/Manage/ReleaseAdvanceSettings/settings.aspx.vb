@@ -16,7 +16,7 @@ Imports Tordevik.Common.Configuration
 Imports Tordevik.Web.Manage.Templates
 Imports Tordevik.Common
 
-Namespace Manage.ReleaseSettings
+Namespace Manage.ReleaseAdvanceSettings
 Partial Class settings
     Inherits Tordevik.Web.Manage.Base
 
