@@ -27,7 +27,7 @@ Public Class AccessorieTests
         Assert.Equal("~/files2/", site.Scalar("SELECT PhysicalPath FROM tordevik_AccessorieServer WHERE ServerId = @p0 AND ServerName = 'Old files'", id))
 
         list = client.Get("admin/AccessorieServer/accessorieserverlist.aspx")
-        client.PostBack("admin/AccessorieServer/accessorieserverlist.aspx", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "btnDel", "Old files"))
+        client.PostBack("admin/AccessorieServer/accessorieserverlist.aspx", Nothing, eventTarget:=Target(list, "btnDel", "Old files"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_AccessorieServer WHERE ServerId = @p0", id))
     End Sub
 
@@ -59,7 +59,7 @@ Public Class AccessorieTests
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.Equal("second", IO.File.ReadAllText(IO.Path.Combine(folder, "note.txt")))
 
-        client.PostBack("admin/AccessorieFile/filelist.aspx?serverId=" & id & "&path=docs", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "delLink"))
+        client.PostBack("admin/AccessorieFile/filelist.aspx?serverId=" & id & "&path=docs", Nothing, eventTarget:=Target(list, "delLink"))
         Assert.False(IO.File.Exists(IO.Path.Combine(folder, "note.txt")))
     End Sub
 

@@ -8,12 +8,6 @@ Public Class AdsTests
         Me.site = site
     End Sub
 
-    ''' <summary>The full name of the first control named <paramref name="id"/> that posts back through a link (a grid row's button), in the row holding <paramref name="rowText"/> if given.</summary>
-    Public Shared Function PostBackTarget(html As String, id As String, Optional rowText As String = "") As String
-        If rowText <> "" Then html = Regex.Match(html, "<tr>(?:(?!</tr>).)*" & Regex.Escape(rowText) & ".*?</tr>", RegexOptions.Singleline).Value
-        Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
-    End Function
-
     Private Shared Function PositionFields(guid As String, name As String) As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {{"txtGuid", guid}, {"txtName", name}, {"txtWidth", "468"}, {"txtHeight", "60"}, {"txtTips", "top"}}
     End Function
@@ -36,7 +30,7 @@ Public Class AdsTests
         Assert.Equal("Banner B", site.Scalar("SELECT PositionName FROM tordevik_AdsPosition WHERE PositionId = @p0 AND PositionGuid = 'pos_b' AND Width = 468", id))
 
         list = client.Get("admin/Advertisement/adpostionlist.aspx")
-        client.PostBack("admin/Advertisement/adpostionlist.aspx", Nothing, eventTarget:=PostBackTarget(list, "btnDel"))
+        client.PostBack("admin/Advertisement/adpostionlist.aspx", Nothing, eventTarget:=Target(list, "btnDel"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_AdsPosition WHERE PositionId = @p0", id))
     End Sub
 
@@ -91,11 +85,11 @@ Public Class AdsTests
         Assert.Equal(11L, site.Scalar("SELECT ViewCount * 10 + ClickCount FROM tordevik_Ads WHERE AdsId = @p0", id))
 
         list = client.Get("admin/Advertisement/adlist.aspx")
-        client.PostBack("admin/Advertisement/adlist.aspx", Nothing, eventTarget:=PostBackTarget(list, "btnNotEnable"))
+        client.PostBack("admin/Advertisement/adlist.aspx", Nothing, eventTarget:=Target(list, "btnNotEnable"))
         Assert.False(CBool(site.Scalar("SELECT IsEnable FROM tordevik_Ads WHERE AdsId = @p0", id)))
         Assert.DoesNotContain("document.write", New SiteClient().Get("ads/show.aspx?id=pos_ad"))
         list = client.Get("admin/Advertisement/adlist.aspx")
-        client.PostBack("admin/Advertisement/adlist.aspx", Nothing, eventTarget:=PostBackTarget(list, "btnDel"))
+        client.PostBack("admin/Advertisement/adlist.aspx", Nothing, eventTarget:=Target(list, "btnDel"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Ads WHERE AdsId = @p0", id))
     End Sub
 

@@ -8,11 +8,6 @@ Public Class ColumnTests
         Me.site = site
     End Sub
 
-    ''' <summary>The name that a link button posts back under (a link has no name attribute).</summary>
-    Friend Shared Function LinkName(html As String, id As String) As String
-        Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
-    End Function
-
     Private Function ColumnId(name As String) As Integer
         Return CInt(site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name))
     End Function
@@ -40,9 +35,9 @@ Public Class ColumnTests
         Assert.Equal(name & "x", site.Scalar("SELECT ColumnName FROM tordevik_Columns WHERE ColumnId = @p0", id))
 
         Dim list = client.Get("admin/Column/columnlist.aspx")
-        client.PostBack("admin/Column/columnlist.aspx", New Dictionary(Of String, String) From {{"hiddenIds", id.ToString()}}, eventTarget:=LinkName(list, "btnUnEnable"))
+        client.PostBack("admin/Column/columnlist.aspx", New Dictionary(Of String, String) From {{"hiddenIds", id.ToString()}}, eventTarget:=Target(list, "btnUnEnable"))
         Assert.False(CBool(site.Scalar("SELECT IsEnable FROM tordevik_Columns WHERE ColumnId = @p0", id)))
-        client.PostBack("admin/Column/columnlist.aspx", New Dictionary(Of String, String) From {{"hiddenIds", id.ToString()}}, eventTarget:=LinkName(list, "btnDelete"))
+        client.PostBack("admin/Column/columnlist.aspx", New Dictionary(Of String, String) From {{"hiddenIds", id.ToString()}}, eventTarget:=Target(list, "btnDelete"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", id))
     End Sub
 

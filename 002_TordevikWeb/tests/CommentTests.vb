@@ -8,26 +8,13 @@ Public Class CommentTests
         Me.site = site
     End Sub
 
-    ''' <summary>Runs a statement (parameters @p0, @p1, ...) on the installed database, as the site's visitors' comments would be
-    ''' written by the front pages; returns the new row's id.</summary>
-    Private Function Insert(sql As String, ParamArray values() As Object) As Long
-        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
-        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, InstalledSite.Catalog & ".db")),
-              cmd As New Mono.Data.Sqlite.SqliteCommand(sql & "; SELECT last_insert_rowid()", conn)
-            conn.Open()
-            For i = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Return CLng(cmd.ExecuteScalar())
-        End Using
-    End Function
-
     <Fact>
     Public Sub CommentIsListedAuditedMarkedWonderfulRepliesShownAndDeleted()
-        Const Insertion = "INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (1, @p0, 'reader', '127.0.0.1', @p1)"
+        ' Written as the front pages write a visitor's comment; gives the new row's id.
+        Const Insertion = "INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (1, @p0, 'reader', '127.0.0.1', @p1); SELECT last_insert_rowid()"
         Dim text = "Comment " & Guid.NewGuid().ToString("N")
-        Dim id = Insert(Insertion, 0, text)
-        Insert(Insertion, id, "Reply to " & text)
+        Dim id = CLng(site.Execute(Insertion, 0, text))
+        site.Execute(Insertion, id, "Reply to " & text)
         Dim client = site.AdminClient()
         Dim html = client.Get("admin/Comment/commentlist.aspx")
         Assert.Contains(text, html)
@@ -36,7 +23,7 @@ Public Class CommentTests
 
         html = client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String)), eventTarget:=item & "btnStatePass")
         Assert.Equal(1L, site.Scalar("SELECT State FROM tordevik_Comments WHERE CommentId = @p0", id))
-        client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String) From {{item & "CheckBox1", "on"}}), eventTarget:=NewsTests.Target(html, "LinkButtonWonderful"))
+        client.PostBack("admin/Comment/commentlist.aspx", Forms.Fields(html, New Dictionary(Of String, String) From {{item & "CheckBox1", "on"}}), eventTarget:=Target(html, "LinkButtonWonderful"))
         Assert.Equal(True, site.Scalar("SELECT IsWonderful FROM tordevik_Comments WHERE CommentId = @p0", id))
 
         Assert.Contains("Reply to " & text, client.Get("admin/Comment/commentreplylist.aspx?commentId=" & id))

@@ -27,7 +27,8 @@ Public Class LicenceTests
 
         Dim log = IO.Path.Combine(site.SiteDir, "..", "nginx", "access.log")
         Dim asked = IO.File.ReadAllLines(log).Count(Function(line) line.Contains("POST /licence-server.axd"))
-        Dim ended = PostFile(client, client.LastUrl, html, New Dictionary(Of String, String), "fileLicence", Encoding.UTF8.GetBytes("LICENCE " & code), "btnUpload")
+        client.PostBack(client.LastUrl, Nothing, "btnUpload", file:=Tuple.Create("fileLicence", "file.bin", "LICENCE " & code))
+        Dim ended = client.LastUrl
         Assert.Contains("/admin/Dialog/message.aspx", ended)
         Assert.Contains("许可证无效", client.Get(ended))
         Assert.Equal(asked + 1, IO.File.ReadAllLines(log).Count(Function(line) line.Contains("POST /licence-server.axd")))

@@ -31,7 +31,7 @@ Public Class LinkTests
         Assert.Equal(name & "-2", site.Scalar("SELECT ClassName FROM tordevik_FriendLinkClasses WHERE ClassId = @p0", id))
 
         Dim list = client.Get(Folder & "classlist.aspx")
-        client.PostBack(Folder & "classlist.aspx", Nothing, eventTarget:=PrivateMessageTests.ControlName(list, "LinkButtonDelete", name & "-2"))
+        client.PostBack(Folder & "classlist.aspx", Nothing, eventTarget:=Target(list, "LinkButtonDelete", name & "-2"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FriendLinkClasses WHERE ClassId = @p0", id))
         Assert.DoesNotContain(name, client.Get(Folder & "classlist.aspx"))
     End Sub

@@ -50,7 +50,7 @@ Public Class LogTests
 
     ''' <summary>An entry of the system log (no page writes one); its id.</summary>
     Private Function AddSystemLog(logType As Integer, content As String) As Long
-        Return CLng(Execute(site, "INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@p0, '/default.aspx', '127.0.0.1', @p1); SELECT last_insert_rowid()", logType, content))
+        Return CLng(site.Execute("INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@p0, '/default.aspx', '127.0.0.1', @p1); SELECT last_insert_rowid()", logType, content))
     End Function
 
 End Class

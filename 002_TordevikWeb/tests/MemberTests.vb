@@ -10,7 +10,8 @@ Public Class MemberTests
         Me.site = site
     End Sub
 
-    Private Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
+    ''' <summary>Signs in on the front's login.aspx with the code read from the drawn image, as <paramref name="typed"/> types it.</summary>
+    Friend Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
         Dim code = typed(ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx")))
         Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
     End Function

@@ -8,16 +8,6 @@ Public Class MenuRolesTests
         Me.site = site
     End Sub
 
-    ''' <summary>The event target of the (first) link button <paramref name="id"/> in <paramref name="html"/>.</summary>
-    Private Shared Function Target(html As String, id As String) As String
-        Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
-    End Function
-
-    ''' <summary>The event target of the link button <paramref name="id"/> in the row that shows <paramref name="text"/>.</summary>
-    Private Shared Function RowButton(html As String, text As String, id As String) As String
-        Return Target(Regex.Split(html, "<tr").First(Function(r) r.Contains(">" & text & "<")), id)
-    End Function
-
     <Fact>
     Public Sub RoleIsAddedEditedAndDeleted()
         Dim client = site.AdminClient()
@@ -45,7 +35,7 @@ Public Class MenuRolesTests
         Assert.EndsWith("/admin/Roles/list.aspx", client.LastUrl)
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Roles WHERE RoleId = @p0 AND RoleName = @p1 AND Description = 'writers'", roleId, name & "x"))
 
-        html = client.PostBack("admin/Roles/list.aspx", Nothing, eventTarget:=RowButton(client.Get("admin/Roles/list.aspx"), name & "x", "LinkDelete"))
+        html = client.PostBack("admin/Roles/list.aspx", Nothing, eventTarget:=Target(client.Get("admin/Roles/list.aspx"), "LinkDelete", ">" & name & "x<"))
         Assert.DoesNotContain(">" & name & "x<", html)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Roles WHERE RoleId = @p0", roleId))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Roles WHERE RoleId = 1"))
@@ -187,7 +177,7 @@ Public Class MenuRolesTests
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE RoleId = 1 AND OperationId = @p0", id))
         Assert.Contains("value=""" & id & """ checked=""checked"" />Print", client.Get(path))
 
-        html = client.PostBack(list, Nothing, eventTarget:=RowButton(client.Get(list), code, "btnDel"))
+        html = client.PostBack(list, Nothing, eventTarget:=Target(client.Get(list), "btnDel", ">" & code & "<"))
         Assert.DoesNotContain(">" & code & "<", html)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_ModuleOperations WHERE OperationId = @p0", id))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_OperationsInRoles WHERE OperationId = @p0", id))

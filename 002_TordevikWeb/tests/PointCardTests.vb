@@ -23,7 +23,7 @@ Public Class PointCardTests
         Assert.Equal("Platinum", site.Scalar("SELECT CardTypeName FROM tordevik_PointCardType WHERE CardTypeId = @p0", id))
 
         list = client.Get("admin/PointCard/cardtypelist.aspx")
-        client.PostBack("admin/PointCard/cardtypelist.aspx", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "btnDel", "Platinum"))
+        client.PostBack("admin/PointCard/cardtypelist.aspx", Nothing, eventTarget:=Target(list, "btnDel", "Platinum"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCardType WHERE CardTypeId = @p0", id))
     End Sub
 
@@ -65,12 +65,12 @@ Public Class PointCardTests
 
         list = client.Get("admin/PointCard/cardlist.aspx")
         Dim tick = Regex.Match(list, "name=""([^""]*\$ctl02\$CheckBox1)""").Groups(1).Value
-        client.PostBack("admin/PointCard/cardlist.aspx", New Dictionary(Of String, String) From {{tick, "on"}}, eventTarget:=AdsTests.PostBackTarget(list, "btnLock"))
+        client.PostBack("admin/PointCard/cardlist.aspx", New Dictionary(Of String, String) From {{tick, "on"}}, eventTarget:=Target(list, "btnLock"))
         Assert.True(CBool(site.Scalar("SELECT IsLock FROM tordevik_PointCard WHERE CardId = @p0", id)))
 
         Assert.Contains("CARD-001,secret,10,250", client.PostBack("admin/PointCard/cardlist.aspx", Nothing, "ButtonExport"))
         list = client.Get("admin/PointCard/cardlist.aspx")
-        client.PostBack("admin/PointCard/cardlist.aspx", Nothing, eventTarget:=AdsTests.PostBackTarget(list, "btnDel"))
+        client.PostBack("admin/PointCard/cardlist.aspx", Nothing, eventTarget:=Target(list, "btnDel"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCard WHERE CardId = @p0", id))
     End Sub
 

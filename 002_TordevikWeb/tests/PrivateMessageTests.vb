@@ -15,13 +15,6 @@ Public Class PrivateMessageTests
             {"txtSendToUser", recipient}, {"txtSubject", subject}, {"txtContent", "Hello <b>there</b>"}, {"chkSave", "on"}}, button, file:=file)
     End Function
 
-    ''' <summary>The name (for a link button: its post-back target) of control <paramref name="id"/>, in the table row that
-    ''' shows <paramref name="rowText"/> when given.</summary>
-    Friend Shared Function ControlName(html As String, id As String, Optional rowText As String = Nothing) As String
-        If rowText IsNot Nothing Then html = Regex.Matches(html, "<tr[^>]*>(?:(?!</tr>).)*</tr>", RegexOptions.Singleline).Cast(Of Match)().First(Function(r) r.Value.Contains(rowText)).Value
-        Return Regex.Match(html, "(?:name=""|__doPostBack\((?:'|&#39;))([^""'&]*\$" & id & ")[""'&]").Groups(1).Value
-    End Function
-
     <Fact>
     Public Sub SentMessageIsReadInTheInboxKeptInTheOutboxAndDeleted()
         Dim client = site.AdminClient()
@@ -45,7 +38,7 @@ Public Class PrivateMessageTests
         Dim outbox = client.Get(Folder & "messagesendlist.aspx")
         Assert.Contains(">" & subject & "</a>", outbox)
         Assert.Contains("Hello &lt;b&gt;there&lt;/b&gt;", client.Get(Folder & "messagesendview.aspx?id=" & id))
-        client.PostBack(Folder & "messagesendlist.aspx", New Dictionary(Of String, String) From {{ControlName(outbox, "CheckBox1", subject), "on"}}, eventTarget:=ControlName(outbox, "btnDelete"))
+        client.PostBack(Folder & "messagesendlist.aspx", New Dictionary(Of String, String) From {{Target(outbox, "CheckBox1", subject), "on"}}, eventTarget:=Target(outbox, "btnDelete"))
         Assert.DoesNotContain(subject, client.Get(Folder & "messagesendlist.aspx"))
     End Sub
 
@@ -61,7 +54,7 @@ Public Class PrivateMessageTests
         Assert.DoesNotContain(subject, client.Get(Folder & "messagedraft.aspx"))
         Dim inbox = client.Get(Folder & "messagelist.aspx")
         Assert.Contains(">" & subject & "</a>", inbox)
-        client.PostBack(Folder & "messagelist.aspx", Nothing, eventTarget:=ControlName(inbox, "btnClear"))
+        client.PostBack(Folder & "messagelist.aspx", Nothing, eventTarget:=Target(inbox, "btnClear"))
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PrivateMessages WHERE Recipient = @p0 AND RecipientDeleted = 0", site.AdminName))
     End Sub
 

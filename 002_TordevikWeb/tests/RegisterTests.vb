@@ -19,11 +19,6 @@ Public Class RegisterTests
             {"username", name}, {"password", password}, {"repassword", repassword}, {"email", name & "@example.com"}, {"code", code}})
     End Function
 
-    Private Shared Function SignIn(client As SiteClient, name As String, password As String) As String
-        Dim code = ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx"))
-        Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
-    End Function
-
     ''' <summary>Saves the registration settings as the administrator does, with registration open or closed and activation by mail or none.</summary>
     Private Sub SaveSettings(open As Boolean, activate As Boolean)
         Const Path = "admin/Settings/registersetting.aspx"
@@ -55,13 +50,13 @@ Public Class RegisterTests
         Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
         Assert.Equal(False, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
 
-        Assert.Contains("用户名或密码不正确", SignIn(client, name, "Member-Pass-1"))
+        Assert.Contains("用户名或密码不正确", MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code))
         Dim link = MailedLink(name & "@example.com", "activeuser.aspx")
         Assert.Contains("激活链接无效", client.Get(link & "0"))
         client.Get(link)
         Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
         Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
-        SignIn(client, name, "Member-Pass-1")
+        MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code)
         Assert.EndsWith("/member/default.aspx", client.LastUrl)
     End Sub
 
@@ -77,7 +72,7 @@ Public Class RegisterTests
         End Try
         Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
         Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
-        SignIn(client, name, "Member-Pass-1")
+        MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code)
         Assert.EndsWith("/member/default.aspx", client.LastUrl)
     End Sub
 

@@ -87,7 +87,7 @@ Public Class SettingsTests
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFormula", "{@ExtScore1};DELETE FROM tordevik_Users"}}), "btnSave")
         Assert.Contains("公式不正确", client.Get(client.LastUrl))
         Assert.Null(Setting("scoressetting.txtFormula"))
-        Execute(site, "UPDATE tordevik_Users SET ExtScore1 = 3, ExtScore2 = 4 WHERE UserName = @p0", site.AdminName)
+        site.Execute("UPDATE tordevik_Users SET ExtScore1 = 3, ExtScore2 = 4 WHERE UserName = @p0", site.AdminName)
         form = client.Get(Path)
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtFormula", "({@ExtScore1}+{@ExtScore2})*2"}, {"chkUpdate", "on"}}), "btnSave")
         Assert.Equal("({@ExtScore1}+{@ExtScore2})*2", Setting("scoressetting.txtFormula"))

@@ -100,7 +100,7 @@ Public Class SiteClient
         Return If(m.Success, m.Groups(1).Value, name)
     End Function
 
-    Private Shared Function Attr(tag As String, name As String) As String
+    Friend Shared Function Attr(tag As String, name As String) As String
         Dim m = Regex.Match(tag, "\b" & name & "=""([^""]*)""", RegexOptions.IgnoreCase)
         Return If(m.Success, m.Groups(1).Value, Nothing)
     End Function

@@ -18,11 +18,6 @@ Public Class UsersTests
         Return CInt(site.Scalar("SELECT UserId FROM tordevik_Users WHERE UserName = @p0", name))
     End Function
 
-    ''' <summary>The name that a link button with this ID posts back as (link buttons have no name attribute).</summary>
-    Private Shared Function Target(html As String, id As String) As String
-        Return Regex.Match(html, "__doPostBack\(&#39;([^&]*\$" & id & ")&#39;").Groups(1).Value
-    End Function
-
     Private Shared Function NewName() As String
         Return "user" & Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
