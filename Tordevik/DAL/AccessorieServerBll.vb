@@ -8,8 +8,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetServer(ByVal serverId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_AccessorieServer WHERE ServerId = @ServerId").AddInputParameter("ServerId", serverId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_AccessorieServer WHERE ServerId = @ServerId").AddInputParameter("ServerId", serverId))
         End Function
 
         ''' <summary>Adds a place (<paramref name="serverId"/> 0) or updates it; a new default takes that from the others.</summary>

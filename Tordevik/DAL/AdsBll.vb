@@ -10,7 +10,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetPosition(ByVal positionId As Integer) As DataRow
-            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_AdsPosition WHERE PositionId = @PositionId").AddInputParameter("PositionId", positionId).ToDataTable())
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_AdsPosition WHERE PositionId = @PositionId").AddInputParameter("PositionId", positionId))
         End Function
 
         Public Function PositionExists(ByVal guid As String) As Boolean
@@ -47,7 +47,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetAd(ByVal adsId As Integer) As DataRow
-            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_Ads WHERE AdsId = @AdsId").AddInputParameter("AdsId", adsId).ToDataTable())
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_Ads WHERE AdsId = @AdsId").AddInputParameter("AdsId", adsId))
         End Function
 
         ''' <summary>The positions (PositionGuid, PositionName) of an ad.</summary>
@@ -114,10 +114,6 @@ Namespace Tordevik.DAL
                 Case Else
                     Return link & ">" & HttpUtility.HtmlEncode(Convert.ToString(ad("LinkText"))) & "</a> " & HttpUtility.HtmlEncode(Convert.ToString(ad("Code")))
             End Select
-        End Function
-
-        Private Shared Function FirstRow(ByVal table As DataTable) As DataRow
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
         End Function
 
     End Class

@@ -9,8 +9,7 @@ Namespace Tordevik.DAL
 
         ''' <summary>The content survey's row, or Nothing when there is none.</summary>
         Public Function GetSurvey(ByVal surveyId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_ContentSurveys WHERE SurveyId = @SurveyId").AddInputParameter("SurveyId", surveyId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_ContentSurveys WHERE SurveyId = @SurveyId").AddInputParameter("SurveyId", surveyId))
         End Function
 
         ''' <summary>Saves the content survey, a new one when surveyId is 0.</summary>
@@ -34,8 +33,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetItem(ByVal itemId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_ContentSurveyItems WHERE ItemId = @ItemId").AddInputParameter("ItemId", itemId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_ContentSurveyItems WHERE ItemId = @ItemId").AddInputParameter("ItemId", itemId))
         End Function
 
         ''' <summary>Saves the item, a new one of survey <paramref name="surveyId"/> when itemId is 0.</summary>

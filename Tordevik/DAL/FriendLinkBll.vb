@@ -48,11 +48,6 @@ Namespace Tordevik.DAL
                 .AddInputParameter("LogoUrl", logoUrl).AddInputParameter("LinkType", linkType).AddInputParameter("ShowOrder", showOrder).ExecuteNonQuery()
         End Sub
 
-        Private Shared Function FirstRow(ByVal sql As Data.CustomSqlBuilder) As DataRow
-            Dim table As DataTable = sql.ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
-        End Function
-
     End Class
 
 End Namespace

@@ -22,8 +22,7 @@ Namespace Tordevik.DAL
 
         ''' <summary>The article, or Nothing.</summary>
         Public Function GetNews(ByVal newsId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId))
         End Function
 
         ''' <summary>Adds an article to the column with the values of <see cref="EditColumns"/>, made by <paramref name="userName"/>.</summary>

@@ -33,8 +33,7 @@ Namespace Tordevik.DAL
 
         ''' <summary>The row, or Nothing.</summary>
         Public Function GetItem(ByVal id As Integer) As DataRow
-            Dim rows As DataTable = New Data.Database().CustomSql("SELECT * FROM " & table & " WHERE " & key & " = @Id").AddInputParameter("Id", id).ToDataTable()
-            Return If(rows.Rows.Count = 0, Nothing, rows.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM " & table & " WHERE " & key & " = @Id").AddInputParameter("Id", id))
         End Function
 
         ''' <summary>Whether a row other than <paramref name="exceptId"/> has <paramref name="value"/> in <paramref name="column"/>.</summary>

@@ -11,8 +11,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetCardType(ByVal cardTypeId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_PointCardType WHERE CardTypeId = @CardTypeId").AddInputParameter("CardTypeId", cardTypeId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_PointCardType WHERE CardTypeId = @CardTypeId").AddInputParameter("CardTypeId", cardTypeId))
         End Function
 
         ''' <summary>Adds a card type (<paramref name="cardTypeId"/> 0, made by <paramref name="creator"/>) or renames it.</summary>
@@ -37,8 +36,7 @@ Namespace Tordevik.DAL
         End Function
 
         Public Function GetCard(ByVal cardId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_PointCard WHERE CardId = @CardId").AddInputParameter("CardId", cardId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_PointCard WHERE CardId = @CardId").AddInputParameter("CardId", cardId))
         End Function
 
         Public Function CardExists(ByVal cardGuid As String) As Boolean

@@ -48,9 +48,8 @@ Namespace Tordevik.DAL
 
         ''' <summary>The message (all its columns) if the user is its sender or its recipient, else Nothing.</summary>
         Public Function GetMessage(ByVal messageId As Integer, ByVal userName As String) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_PrivateMessages WHERE MessageId = @MessageId AND (Sender = @UserName OR Recipient = @UserName)") _
-                .AddInputParameter("MessageId", messageId).AddInputParameter("UserName", userName).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_PrivateMessages WHERE MessageId = @MessageId AND (Sender = @UserName OR Recipient = @UserName)") _
+                .AddInputParameter("MessageId", messageId).AddInputParameter("UserName", userName))
         End Function
 
         ''' <summary>Marks the message sent to the user as read.</summary>

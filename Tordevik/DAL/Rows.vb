@@ -32,6 +32,12 @@ Namespace Tordevik.DAL
             Return builder
         End Function
 
+        ''' <summary>The first row of the command's result, or Nothing when it has none.</summary>
+        Public Function FirstRow(ByVal command As Data.CustomSqlBuilder) As DataRow
+            Dim table As DataTable = command.ToDataTable()
+            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+        End Function
+
     End Module
 
 End Namespace

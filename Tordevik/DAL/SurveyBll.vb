@@ -121,11 +121,6 @@ Namespace Tordevik.DAL
                 .AddInputParameter("QuestionId", questionId).ToDataTable()
         End Function
 
-        Private Shared Function FirstRow(ByVal command As Data.CustomSqlBuilder) As DataRow
-            Dim table As DataTable = command.ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
-        End Function
-
     End Class
 
 End Namespace

@@ -5,9 +5,8 @@ Namespace Tordevik.DAL
 
         ''' <summary>The settings of the widget (Title, DisplayMode, ShowCount), or Nothing when it has none.</summary>
         Public Function GetWidget(ByVal widgetName As String) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT Title, DisplayMode, ShowCount FROM tordevik_Widgets WHERE WidgetName = @WidgetName") _
-                .AddInputParameter("WidgetName", widgetName).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return FirstRow(New Data.Database().CustomSql("SELECT Title, DisplayMode, ShowCount FROM tordevik_Widgets WHERE WidgetName = @WidgetName") _
+                .AddInputParameter("WidgetName", widgetName))
         End Function
 
         Public Sub Update(ByVal widgetName As String, ByVal title As String, ByVal displayMode As Integer, ByVal showCount As Integer)

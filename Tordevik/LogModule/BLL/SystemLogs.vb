@@ -26,8 +26,7 @@ Namespace Tordevik.LogModule.BLL
 
         ''' <summary>The entry, or Nothing when there is none.</summary>
         Public Function GetSystemLog(ByVal logId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_SystemLogs WHERE LogId = @LogId").AddInputParameter("LogId", logId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return DAL.FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_SystemLogs WHERE LogId = @LogId").AddInputParameter("LogId", logId))
         End Function
 
         Public Sub Delete(ByVal logId As Integer)

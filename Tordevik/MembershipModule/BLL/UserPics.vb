@@ -9,8 +9,7 @@ Namespace Tordevik.MembershipModule.BLL
 
         ''' <summary>The avatar's row, or Nothing.</summary>
         Public Function GetPic(ByVal picId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT PicId, Url, [Order] FROM tordevik_UserPics WHERE PicId = @PicId").AddInputParameter("PicId", picId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return DAL.FirstRow(New Data.Database().CustomSql("SELECT PicId, Url, [Order] FROM tordevik_UserPics WHERE PicId = @PicId").AddInputParameter("PicId", picId))
         End Function
 
         ''' <summary>Adds an avatar (<paramref name="picId"/> 0) or saves the avatar.</summary>

@@ -13,8 +13,7 @@ Namespace Tordevik.MembershipModule.BLL
 
         ''' <summary>Every column of the user's record, or Nothing.</summary>
         Public Function GetUserRow(ByVal userId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_Users WHERE UserId = @UserId").AddInputParameter("UserId", userId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return DAL.FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_Users WHERE UserId = @UserId").AddInputParameter("UserId", userId))
         End Function
 
         ''' <summary>Saves the given columns (name and value) of the user's record.</summary>

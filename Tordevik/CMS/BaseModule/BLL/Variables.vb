@@ -11,8 +11,7 @@ Namespace Tordevik.CMS.BaseModule.BLL
 
         ''' <summary>The constant, or Nothing when there is none.</summary>
         Public Function GetVariable(ByVal variableId As Integer) As DataRow
-            Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_Variables WHERE VariableId = @VariableId").AddInputParameter("VariableId", variableId).ToDataTable()
-            Return If(table.Rows.Count = 0, Nothing, table.Rows(0))
+            Return DAL.FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_Variables WHERE VariableId = @VariableId").AddInputParameter("VariableId", variableId))
         End Function
 
         ''' <summary>Adds the constant; False when its name is taken in the same collection (or at the top).</summary>
