@@ -22,23 +22,10 @@ Namespace Tordevik.CMS.BaseModule.BLL
 
         ''' <summary>Saves the site's settings (its release settings stay as they are).</summary>
         Public Sub UpdateSite(ByVal site As Entity.SiteInfo)
-            Call New Data.Database().CustomSql(
+            Call WithSettings(New Data.Database().CustomSql(
                 "UPDATE tordevik_Sites SET SiteName = @SiteName, VirtualPath = @VirtualPath, PhysicalPath = @PhysicalPath, AbsoluteUrl = @AbsoluteUrl, IsAbsoluteUrl = @IsAbsoluteUrl, " &
                 "IsDynamicView = @IsDynamicView, TemplatePath = @TemplatePath, IndexTempatePage = @IndexTempatePage, DefaultHtmlPage = @DefaultHtmlPage, ColumnPathType = @ColumnPathType, " &
-                "ColumnDefaultName = @ColumnDefaultName, SpecialPathType = @SpecialPathType, SpecialDefaultName = @SpecialDefaultName WHERE SiteId = @SiteId") _
-                .AddInputParameter("SiteName", site.SiteName) _
-                .AddInputParameter("VirtualPath", site.VirtualPath) _
-                .AddInputParameter("PhysicalPath", site.PhysicalPath) _
-                .AddInputParameter("AbsoluteUrl", site.AbsoluteUrl) _
-                .AddInputParameter("IsAbsoluteUrl", site.IsAbsoluteUrl) _
-                .AddInputParameter("IsDynamicView", site.IsDynamicView) _
-                .AddInputParameter("TemplatePath", site.TemplatePath) _
-                .AddInputParameter("IndexTempatePage", site.IndexTempatePage) _
-                .AddInputParameter("DefaultHtmlPage", site.DefaultHtmlPage) _
-                .AddInputParameter("ColumnPathType", site.ColumnPathType) _
-                .AddInputParameter("ColumnDefaultName", site.ColumnDefaultName) _
-                .AddInputParameter("SpecialPathType", site.SpecialPathType) _
-                .AddInputParameter("SpecialDefaultName", site.SpecialDefaultName) _
+                "ColumnDefaultName = @ColumnDefaultName, SpecialPathType = @SpecialPathType, SpecialDefaultName = @SpecialDefaultName WHERE SiteId = @SiteId"), site) _
                 .AddInputParameter("SiteId", site.SiteId) _
                 .ExecuteNonQuery()
         End Sub

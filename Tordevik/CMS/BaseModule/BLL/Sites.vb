@@ -12,9 +12,17 @@ Namespace Tordevik.CMS.BaseModule.BLL
         Public Function CreateSite(ByVal site As Entity.SiteInfo) As Entity.SiteInfo
             Dim releaseConfig As New StringWriter()
             Call New Xml.Serialization.XmlSerializer(GetType(Config.ReleaseConfigInfoCollection)).Serialize(releaseConfig, site.ReleaseConfigInfoCollection)
-            site.SiteId = CInt(New Data.Database().CustomSql(
+            site.SiteId = CInt(WithSettings(New Data.Database().CustomSql(
                 "INSERT INTO tordevik_Sites (SiteName, VirtualPath, PhysicalPath, AbsoluteUrl, IsAbsoluteUrl, IsDynamicView, TemplatePath, IndexTempatePage, DefaultHtmlPage, ColumnPathType, ColumnDefaultName, SpecialPathType, SpecialDefaultName, ReleaseConfig) " &
-                "VALUES (@SiteName, @VirtualPath, @PhysicalPath, @AbsoluteUrl, @IsAbsoluteUrl, @IsDynamicView, @TemplatePath, @IndexTempatePage, @DefaultHtmlPage, @ColumnPathType, @ColumnDefaultName, @SpecialPathType, @SpecialDefaultName, @ReleaseConfig); SELECT SCOPE_IDENTITY()") _
+                "VALUES (@SiteName, @VirtualPath, @PhysicalPath, @AbsoluteUrl, @IsAbsoluteUrl, @IsDynamicView, @TemplatePath, @IndexTempatePage, @DefaultHtmlPage, @ColumnPathType, @ColumnDefaultName, @SpecialPathType, @SpecialDefaultName, @ReleaseConfig); SELECT SCOPE_IDENTITY()"), site) _
+                .AddInputParameter("ReleaseConfig", releaseConfig.ToString()) _
+                .ToScalar())
+            Return site
+        End Function
+
+        ''' <summary>The command with the site's settings (all but its id and release settings) as parameters.</summary>
+        Private Shared Function WithSettings(ByVal command As Data.CustomSqlBuilder, ByVal site As Entity.SiteInfo) As Data.CustomSqlBuilder
+            Return command _
                 .AddInputParameter("SiteName", site.SiteName) _
                 .AddInputParameter("VirtualPath", site.VirtualPath) _
                 .AddInputParameter("PhysicalPath", site.PhysicalPath) _
@@ -27,10 +35,7 @@ Namespace Tordevik.CMS.BaseModule.BLL
                 .AddInputParameter("ColumnPathType", site.ColumnPathType) _
                 .AddInputParameter("ColumnDefaultName", site.ColumnDefaultName) _
                 .AddInputParameter("SpecialPathType", site.SpecialPathType) _
-                .AddInputParameter("SpecialDefaultName", site.SpecialDefaultName) _
-                .AddInputParameter("ReleaseConfig", releaseConfig.ToString()) _
-                .ToScalar())
-            Return site
+                .AddInputParameter("SpecialDefaultName", site.SpecialDefaultName)
         End Function
 
     End Class
