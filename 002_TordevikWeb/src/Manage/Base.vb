@@ -1,20 +1,26 @@
+''' <summary>
+''' Base of the pages. The compiled pages read their static markup from a string resource
+''' that this source does not hold, so the two members that read it are shadowed: the pages
+''' show their controls without that markup.
+''' </summary>
+Public Class PageBase
+    Inherits System.Web.UI.Page
+
+    Protected Shadows Function ReadStringResource() As Object
+        Return Nothing
+    End Function
+
+    Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
+        Return New LiteralControl()
+    End Function
+
+End Class
+
 Namespace Manage
 
-    ''' <summary>
-    ''' Base of the admin pages. The compiled pages read their static markup from a string resource
-    ''' that this source does not hold, so the two members that read it are shadowed: the pages
-    ''' show their controls without that markup.
-    ''' </summary>
+    ''' <summary>Base of the admin pages.</summary>
     Public Class Base
-        Inherits System.Web.UI.Page
-
-        Protected Shadows Function ReadStringResource() As Object
-            Return Nothing
-        End Function
-
-        Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
-            Return New LiteralControl()
-        End Function
+        Inherits PageBase
 
         ''' <summary>The pages' markup sets AutoEventWireup="false": their handlers are wired with Handles only.</summary>
         Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
@@ -63,7 +69,7 @@ Namespace Manage
 
     End Class
 
-    ''' <summary>Base of the admin master pages; see <see cref="Base"/> for the string resource.</summary>
+    ''' <summary>Base of the admin master pages; see <see cref="PageBase"/> for the string resource.</summary>
     Public Class MasterBase
         Inherits System.Web.UI.MasterPage
 
@@ -88,7 +94,7 @@ Namespace Manage
 
     End Class
 
-    ''' <summary>Base of the admin user controls; see <see cref="Base"/> for the string resource.</summary>
+    ''' <summary>Base of the admin user controls; see <see cref="PageBase"/> for the string resource.</summary>
     Public Class UserControlBase
         Inherits System.Web.UI.UserControl
 

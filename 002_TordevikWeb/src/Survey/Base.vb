@@ -1,17 +1,8 @@
 Namespace Survey
 
-    ''' <summary>Base of the front's survey pages: a page whose two string-resource members are shadowed, as
-    ''' <see cref="Manage.Base"/>'s are, without the admin's sign-in.</summary>
+    ''' <summary>Base of the front's survey pages: a <see cref="PageBase"/> without the admin's sign-in.</summary>
     Public Class Base
-        Inherits System.Web.UI.Page
-
-        Protected Shadows Function ReadStringResource() As Object
-            Return Nothing
-        End Function
-
-        Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
-            Return New LiteralControl()
-        End Function
+        Inherits PageBase
 
         ''' <summary>The survey of query string id, or Nothing when there is none.</summary>
         Protected Function GetSurvey() As DataRow
