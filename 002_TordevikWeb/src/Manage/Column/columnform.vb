@@ -45,13 +45,14 @@ Namespace Manage.Column
             node.ShowInNavigator = rblShowInNavigator.SelectedValue <> "0"
         End Sub
 
-        ''' <summary>Shows the column of the query's columnId, or tells that there is none; returns it.</summary>
-        Protected Function ShowQueried() As Tordevik.Entity.Node
+        ''' <summary>Shows the column of the query's columnId, its code in <paramref name="code"/>, or tells that there is none; returns it.</summary>
+        Protected Function ShowQueried(ByVal code As Label) As Tordevik.Entity.Node
             Dim node As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(CInt(Val(Request.QueryString("columnId"))))
             If node Is Nothing Then
                 ShowMessage("编辑栏目", "栏目不存在。", "columnlist.aspx")
             Else
                 ShowNode(node)
+                code.Text = node.ColumnCode
             End If
             Return node
         End Function

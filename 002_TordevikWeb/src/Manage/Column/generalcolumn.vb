@@ -160,10 +160,9 @@ Namespace Manage.Column
 
         Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
-                Dim node As Tordevik.Entity.Node = ShowQueried()
+                Dim node As Tordevik.Entity.Node = ShowQueried(txtColumnCode)
                 If node Is Nothing Then Return
                 showColumnName.InnerText = node.ColumnName
-                txtColumnCode.Text = node.ColumnCode
                 hidModelId.Value = node.ModelId.ToString()
                 Dim model As DataRow = New Tordevik.DAL.NodeBll().GetModels().Select("ModelId = " & node.ModelId).FirstOrDefault()
                 lblModel.Text = If(model Is Nothing, "", model("ModelName").ToString())

@@ -47,10 +47,7 @@ Namespace Manage.Column
         Protected WithEvents txtColumnCode As Label
 
         Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then
-                Dim node As Tordevik.Entity.Node = ShowQueried()
-                If node IsNot Nothing Then txtColumnCode.Text = node.ColumnCode
-            End If
+            If Not IsPostBack Then ShowQueried(txtColumnCode)
         End Sub
 
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
