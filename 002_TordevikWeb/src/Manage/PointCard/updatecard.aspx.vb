@@ -25,7 +25,7 @@ Namespace Manage.PointCard
 
         Protected Shadows Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Call New Tordevik.DAL.PointCardBll().SaveCard(CInt(Val(Request.QueryString("id"))), Nothing, txtPwd.Text.Trim(), CInt(drpCardType.SelectedValue), CInt(drpScoreType.SelectedValue), CDec(Val(txtMoney.Text)), CInt(Val(txtPoint.Text)), radBtnLstIsLock.SelectedValue = "1", ExpireDate())
+            SaveCard(CInt(Val(Request.QueryString("id"))), Nothing, txtPwd.Text.Trim(), ExpireDate())
             Response.Redirect("cardlist.aspx")
         End Sub
 
