@@ -1,23 +1,20 @@
 Namespace Manage.[Module]
 
-    ''' <summary>~/admin/Menu/addmenu.aspx?moduleId=PARENT&amp;optionType=admin|user&amp;returnUrl=URL: a new menu row under PARENT (0: a root menu of the admin or front menu), then back to URL.</summary>
-    Public Class addmenu
+    ''' <summary>What the add and edit pages of a menu row share: the form's controls, the menus and the way back.</summary>
+    Public MustInherit Class menuform
         Inherits Base
 
-        Protected WithEvents Div1 As HtmlGenericControl
         Protected WithEvents ValidatorContainer1 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer2 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents ValidatorContainer7 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents btnOk As Tordevik.Control.Button
         Protected WithEvents btnReturn As Tordevik.Control.Button
         Protected WithEvents labParentName As Label
-        Protected WithEvents menuManage As HtmlAnchor
         Protected WithEvents radModuleStateNo As RadioButton
         Protected WithEvents radModuleStateYes As RadioButton
         Protected WithEvents rad_0 As RadioButton
         Protected WithEvents rad_1 As RadioButton
         Protected WithEvents rad_1Tip As HtmlGenericControl
-        Protected WithEvents showAddMenu As HtmlGenericControl
         Protected WithEvents sumMenu As Tordevik.Control.Validator.ValidatorSummary
         Protected WithEvents txtBigPictureUrl As Tordevik.Control.TextBox
         Protected WithEvents txtMenuName As Tordevik.Control.TextBox
@@ -29,7 +26,28 @@ Namespace Manage.[Module]
         Protected WithEvents txtSmallPictureUrl As Tordevik.Control.TextBox
         Protected WithEvents txtTarget As Tordevik.Control.TextBox
 
-        Private ReadOnly modules As New Tordevik.MembershipModule.BLL.Modules()
+        Protected ReadOnly modules As New Tordevik.MembershipModule.BLL.Modules()
+
+        ''' <summary>The list the page came from (returnUrl), the admin menu's by default.</summary>
+        Protected ReadOnly Property ReturnUrl As String
+            Get
+                Return If(Request.QueryString("returnUrl"), "adminmenulist.aspx")
+            End Get
+        End Property
+
+        Protected Sub btnReturn_Click(ByVal sender As Object, ByVal e As EventArgs)
+            Response.Redirect(ReturnUrl)
+        End Sub
+
+    End Class
+
+    ''' <summary>~/admin/Menu/addmenu.aspx?moduleId=PARENT&amp;optionType=admin|user&amp;returnUrl=URL: a new menu row under PARENT (0: a root menu of the admin or front menu), then back to URL.</summary>
+    Public Class addmenu
+        Inherits menuform
+
+        Protected WithEvents Div1 As HtmlGenericControl
+        Protected WithEvents menuManage As HtmlAnchor
+        Protected WithEvents showAddMenu As HtmlGenericControl
 
         Private ReadOnly Property ParentId As Integer
             Get
@@ -49,10 +67,6 @@ Namespace Manage.[Module]
             modules.SaveModule(0, If(parent Is Nothing, 0, ParentId), txtMenuName.Text.Trim(), txtNavigateUrl.Text.Trim(), Val(txtShowOrder.Text), radModuleStateYes.Checked,
                 If(parent Is Nothing, Request.QueryString("optionType") <> "user", parent("IsAdminModule")), If(rad_1.Checked, 1, 0), txtTarget.Text, txtBigPictureUrl.Text, txtSmallPictureUrl.Text)
             btnReturn_Click(sender, e)
-        End Sub
-
-        Protected Sub btnReturn_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Response.Redirect(If(Request.QueryString("returnUrl"), "adminmenulist.aspx"))
         End Sub
 
     End Class
