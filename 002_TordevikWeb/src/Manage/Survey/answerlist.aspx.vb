@@ -2,31 +2,17 @@ Namespace Manage.Survey
 
     ''' <summary>~/admin/Survey/answerlist.aspx?surveyId=N: the answer sheets given to survey N, 30 a page.</summary>
     Public Class answerlist
-        Inherits Base
+        Inherits surveypage
 
         Protected WithEvents GridView1 As Tordevik.Control.GridView
-        Protected WithEvents LiteralSurveyName As Literal
         Protected WithEvents btnDel As LinkButton
         Protected WithEvents pager As Wuqi.Webdiyer.AspNetPager
 
-        Private ReadOnly Property SurveyId As Integer
-            Get
-                Return GetInt("surveyId", 0)
-            End Get
-        End Property
-
         Private Sub answerlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If IsPostBack Then Return
-            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
-            If survey Is Nothing Then
-                ShowMessage("答卷管理", "该问卷调查不存在。", "surveylist.aspx")
-                Return
-            End If
-            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
-            Bind()
+            If Not IsPostBack Then ShowSurvey("答卷管理")
         End Sub
 
-        Private Sub Bind()
+        Protected Overrides Sub Bind()
             GridView1.DataSource = PageOf(New Tordevik.DAL.SurveyBll().GetAnswers(SurveyId), pager)
             GridView1.DataBind()
         End Sub

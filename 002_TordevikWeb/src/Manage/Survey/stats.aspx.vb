@@ -2,30 +2,16 @@ Namespace Manage.Survey
 
     ''' <summary>~/admin/Survey/stats.aspx?surveyId=N: survey N's choice questions with the answers counted by option.</summary>
     Public Class stats
-        Inherits Base
+        Inherits surveypage
 
         Protected WithEvents Button1, btnBack As Tordevik.Control.Button
-        Protected WithEvents LiteralSurveyName As Literal
         Protected WithEvents Repeater1 As Repeater
 
-        Private ReadOnly Property SurveyId As Integer
-            Get
-                Return GetInt("surveyId", 0)
-            End Get
-        End Property
-
         Private Sub stats_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If IsPostBack Then Return
-            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
-            If survey Is Nothing Then
-                ShowMessage("调查统计", "该问卷调查不存在。", "surveylist.aspx")
-                Return
-            End If
-            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
-            Bind()
+            If Not IsPostBack Then ShowSurvey("调查统计")
         End Sub
 
-        Private Sub Bind()
+        Protected Overrides Sub Bind()
             Repeater1.DataSource = New Tordevik.DAL.SurveyBll().GetQuestions(SurveyId)
             Repeater1.DataBind()
         End Sub

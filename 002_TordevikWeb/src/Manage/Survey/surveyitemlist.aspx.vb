@@ -1,11 +1,37 @@
 Namespace Manage.Survey
 
-    ''' <summary>~/admin/Survey/surveyitemlist.aspx?surveyId=N: the questions of survey N.</summary>
-    Public Class surveyitemlist
+    ''' <summary>What the pages of one survey (query surveyId) share: its id, its title and the page's binding once it is found.</summary>
+    Public MustInherit Class surveypage
         Inherits Base
 
-        Protected WithEvents AddSurveyItem As HyperLink
         Protected WithEvents LiteralSurveyName As Literal
+
+        Protected ReadOnly Property SurveyId As Integer
+            Get
+                Return GetInt("surveyId", 0)
+            End Get
+        End Property
+
+        ''' <summary>Shows the survey's title and binds the page, or tells under <paramref name="title"/> that there is no such survey.</summary>
+        Protected Sub ShowSurvey(ByVal title As String)
+            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
+            If survey Is Nothing Then
+                ShowMessage(title, "该问卷调查不存在。", "surveylist.aspx")
+                Return
+            End If
+            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
+            Bind()
+        End Sub
+
+        Protected MustOverride Sub Bind()
+
+    End Class
+
+    ''' <summary>~/admin/Survey/surveyitemlist.aspx?surveyId=N: the questions of survey N.</summary>
+    Public Class surveyitemlist
+        Inherits surveypage
+
+        Protected WithEvents AddSurveyItem As HyperLink
         Protected WithEvents btnDel As LinkButton
         Protected WithEvents gvSurveyItemList As Tordevik.Control.GridView
 
@@ -13,25 +39,12 @@ Namespace Manage.Survey
         Friend Shared ReadOnly QuestionTypes As New Dictionary(Of String, String) From {
             {"radioList", "单项选择"}, {"checklist", "多项选择"}, {"singleText", "单行文本"}, {"multiText", "多行文本"}}
 
-        Private ReadOnly Property SurveyId As Integer
-            Get
-                Return GetInt("surveyId", 0)
-            End Get
-        End Property
-
         Private Sub surveyitemlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             AddSurveyItem.NavigateUrl = "surveyitemadd.aspx?surveyId=" & SurveyId
-            If IsPostBack Then Return
-            Dim survey As DataRow = New Tordevik.DAL.SurveyBll().GetSurvey(SurveyId)
-            If survey Is Nothing Then
-                ShowMessage("问题管理", "该问卷调查不存在。", "surveylist.aspx")
-                Return
-            End If
-            LiteralSurveyName.Text = Server.HtmlEncode(survey("SurveyTitle"))
-            Bind()
+            If Not IsPostBack Then ShowSurvey("问题管理")
         End Sub
 
-        Private Sub Bind()
+        Protected Overrides Sub Bind()
             gvSurveyItemList.DataSource = New Tordevik.DAL.SurveyBll().GetQuestions(SurveyId)
             gvSurveyItemList.DataBind()
         End Sub
