@@ -61,6 +61,11 @@ Namespace Manage
             Response.Redirect("~/admin/Dialog/message.aspx?title=" & Server.UrlEncode(title) & "&message=" & Server.UrlEncode(message) & "&url=" & Server.UrlEncode(ResolveUrl(backUrl)))
         End Sub
 
+        ''' <summary>The data keys of the grid's rows whose CheckBox1 is checked.</summary>
+        Protected Function CheckedKeys(ByVal grid As GridView) As List(Of Object)
+            Return (From row As GridViewRow In grid.Rows Where CType(row.FindControl("CheckBox1"), CheckBox).Checked Select grid.DataKeys(row.RowIndex).Value).ToList()
+        End Function
+
         ''' <summary>The whole number that the query string holds under <paramref name="name"/>, else <paramref name="defaultValue"/>.</summary>
         Protected Function GetInt(ByVal name As String, ByVal defaultValue As Integer) As Integer
             Dim value As Integer

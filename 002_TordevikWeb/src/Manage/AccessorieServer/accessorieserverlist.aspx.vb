@@ -18,8 +18,8 @@ Namespace Manage.AccessoriesServer
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdAccessorieServers.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Call New Tordevik.DAL.AccessorieServerBll().DeleteServer(CInt(grdAccessorieServers.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdAccessorieServers)
+                Call New Tordevik.DAL.AccessorieServerBll().DeleteServer(CInt(key))
             Next
             BindServers()
         End Sub

@@ -60,8 +60,8 @@ Namespace Manage.Advertisement
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdAD.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Call New Tordevik.DAL.AdsBll().DeleteAd(CInt(grdAD.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdAD)
+                Call New Tordevik.DAL.AdsBll().DeleteAd(CInt(key))
             Next
             BindAds()
         End Sub

@@ -32,8 +32,8 @@ Namespace Manage.Advertisement
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdADPostion.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Call New Tordevik.DAL.AdsBll().DeletePosition(CStr(grdADPostion.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdADPostion)
+                Call New Tordevik.DAL.AdsBll().DeletePosition(CStr(key))
             Next
             BindPositions()
         End Sub

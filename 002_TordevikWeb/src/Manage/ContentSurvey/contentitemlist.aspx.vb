@@ -49,10 +49,8 @@ Namespace Manage.ContentSurvey
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In contentSurveyItemList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.ContentSurveyBll().DeleteItem(CInt(contentSurveyItemList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(contentSurveyItemList)
+                Call New Tordevik.DAL.ContentSurveyBll().DeleteItem(CInt(key))
             Next
             Bind()
         End Sub

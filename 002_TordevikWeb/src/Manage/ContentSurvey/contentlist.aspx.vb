@@ -36,10 +36,8 @@ Namespace Manage.ContentSurvey
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In contentSurveyList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.ContentSurveyBll().DeleteSurvey(CInt(contentSurveyList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(contentSurveyList)
+                Call New Tordevik.DAL.ContentSurveyBll().DeleteSurvey(CInt(key))
             Next
             Bind()
         End Sub

@@ -42,10 +42,8 @@ Namespace Manage.CustomFields
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In classList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.CustomFieldBll().DeleteClass(CInt(classList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(classList)
+                Call New Tordevik.DAL.CustomFieldBll().DeleteClass(CInt(key))
             Next
             Bind()
         End Sub

@@ -47,10 +47,8 @@ Namespace Manage.CustomFields
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In fieldList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.CustomFieldBll().DeleteField(CStr(fieldList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(fieldList)
+                Call New Tordevik.DAL.CustomFieldBll().DeleteField(CStr(key))
             Next
             Bind()
         End Sub

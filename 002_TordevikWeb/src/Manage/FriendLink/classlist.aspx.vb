@@ -50,8 +50,8 @@ Namespace Manage.FriendLink
         End Sub
 
         Protected Sub btnDelClass_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In LinkClassGrid.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Links.DeleteClass(CInt(LinkClassGrid.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(LinkClassGrid)
+                Links.DeleteClass(CInt(key))
             Next
             Bind(LinkClassPage.CurrentPageIndex)
         End Sub

@@ -69,8 +69,7 @@ Namespace Manage.Log
         End Sub
 
         Private Function CheckedIds() As List(Of Integer)
-            Return (From row As GridViewRow In grdLog.Rows Where CType(row.FindControl("CheckBox1"), CheckBox).Checked
-                    Select CInt(grdLog.DataKeys(row.RowIndex).Value)).ToList()
+            Return CheckedKeys(grdLog).ConvertAll(Function(key) CInt(key))
         End Function
 
         ''' <summary>Sends the entries as a CSV file (UTF-8), a line an entry.</summary>

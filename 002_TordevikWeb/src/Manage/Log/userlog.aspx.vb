@@ -53,8 +53,8 @@ Namespace Manage.Log
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdUserLog.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then logs.Delete(CInt(grdUserLog.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdUserLog)
+                logs.Delete(CInt(key))
             Next
             BindLogs(userLogPage.CurrentPageIndex)
         End Sub

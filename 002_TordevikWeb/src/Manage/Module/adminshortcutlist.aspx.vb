@@ -52,8 +52,8 @@ Namespace Manage.[Module]
         End Sub
 
         Protected Sub btnUnLock_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In ShortcutGrid.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then shortcuts.DeleteShortcut(ShortcutGrid.DataKeys(row.RowIndex).Value)
+            For Each key As Object In CheckedKeys(ShortcutGrid)
+                shortcuts.DeleteShortcut(key)
             Next
             Bind()
         End Sub

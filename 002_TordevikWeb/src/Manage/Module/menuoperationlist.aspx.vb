@@ -56,8 +56,8 @@ Namespace Manage.[Module]
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In menuOperation.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then operations.DeleteOperation(menuOperation.DataKeys(row.RowIndex).Value)
+            For Each key As Object In CheckedKeys(menuOperation)
+                operations.DeleteOperation(key)
             Next
             Bind()
         End Sub

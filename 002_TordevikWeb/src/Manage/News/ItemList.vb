@@ -20,8 +20,8 @@ Namespace Manage.News
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In Grid.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Items.Delete(CInt(Grid.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(Grid)
+                Items.Delete(CInt(key))
             Next
             BindItems()
         End Sub

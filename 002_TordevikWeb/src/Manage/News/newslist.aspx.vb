@@ -74,11 +74,7 @@ Namespace Manage.News
 
         ''' <summary>The ids of the rows whose box is checked.</summary>
         Private Function CheckedIds() As List(Of Integer)
-            Dim ids As New List(Of Integer)
-            For Each row As GridViewRow In grdNews.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then ids.Add(CInt(grdNews.DataKeys(row.RowIndex).Value))
-            Next
-            Return ids
+            Return CheckedKeys(grdNews).ConvertAll(Function(key) CInt(key))
         End Function
 
         Protected Sub btnDeleteDown_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -52,10 +52,8 @@ Namespace Manage.PersonalizedForm
         End Sub
 
         Protected Sub btnDelClass_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In PersonalizedFormItemGrid.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.FormBll().DeleteField(GetInt("schemaId", 0), CStr(PersonalizedFormItemGrid.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(PersonalizedFormItemGrid)
+                Call New Tordevik.DAL.FormBll().DeleteField(GetInt("schemaId", 0), CStr(key))
             Next
             Bind()
         End Sub

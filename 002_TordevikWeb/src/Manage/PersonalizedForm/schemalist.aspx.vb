@@ -41,10 +41,8 @@ Namespace Manage.PersonalizedForm
         End Sub
 
         Protected Sub btnDelClass_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In PersonalizedFormSchemaGrid.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.FormBll().DeleteSchema(CInt(PersonalizedFormSchemaGrid.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(PersonalizedFormSchemaGrid)
+                Call New Tordevik.DAL.FormBll().DeleteSchema(CInt(key))
             Next
             Bind()
         End Sub

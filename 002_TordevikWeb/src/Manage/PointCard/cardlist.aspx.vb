@@ -58,8 +58,8 @@ Namespace Manage.PointCard
 
         ''' <summary>Does <paramref name="action"/> with the id of each ticked card, then shows the list again.</summary>
         Private Sub ForTicked(ByVal action As Action(Of Integer))
-            For Each row As GridViewRow In grdCard.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then action(CInt(grdCard.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdCard)
+                action(CInt(key))
             Next
             BindCards()
         End Sub

@@ -25,8 +25,8 @@ Namespace Manage.PointCard
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdCardType.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Call New Tordevik.DAL.PointCardBll().DeleteCardType(CInt(grdCardType.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdCardType)
+                Call New Tordevik.DAL.PointCardBll().DeleteCardType(CInt(key))
             Next
             BindCardTypes()
         End Sub

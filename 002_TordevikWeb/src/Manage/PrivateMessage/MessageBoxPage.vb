@@ -58,8 +58,8 @@ Namespace Manage.PrivateMessage
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdMessage.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Messages.Delete(Box, CurrentUser.UserName, CInt(grdMessage.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdMessage)
+                Messages.Delete(Box, CurrentUser.UserName, CInt(key))
             Next
             Bind(Pager.CurrentPageIndex)
         End Sub

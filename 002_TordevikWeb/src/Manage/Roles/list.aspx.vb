@@ -24,8 +24,8 @@ Namespace Manage.Roles
         End Function
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In roleList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then roles.DeleteRole(roleList.DataKeys(row.RowIndex).Value)
+            For Each key As Object In CheckedKeys(roleList)
+                roles.DeleteRole(key)
             Next
             Bind()
         End Sub

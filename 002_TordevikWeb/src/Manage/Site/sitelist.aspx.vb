@@ -37,8 +37,8 @@ Namespace Manage.Site
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdSite.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then sites.DeleteSite(CInt(grdSite.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdSite)
+                sites.DeleteSite(CInt(key))
             Next
             BindSites()
         End Sub

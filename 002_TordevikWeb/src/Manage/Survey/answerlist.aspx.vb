@@ -50,10 +50,8 @@ Namespace Manage.Survey
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In GridView1.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.SurveyBll().DeleteAnswer(CInt(GridView1.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(GridView1)
+                Call New Tordevik.DAL.SurveyBll().DeleteAnswer(CInt(key))
             Next
             Bind()
         End Sub

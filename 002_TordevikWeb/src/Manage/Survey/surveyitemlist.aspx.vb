@@ -71,10 +71,8 @@ Namespace Manage.Survey
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In gvSurveyItemList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.SurveyBll().DeleteQuestion(CInt(gvSurveyItemList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(gvSurveyItemList)
+                Call New Tordevik.DAL.SurveyBll().DeleteQuestion(CInt(key))
             Next
             Bind()
         End Sub

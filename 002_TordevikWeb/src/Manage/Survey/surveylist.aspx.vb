@@ -42,10 +42,8 @@ Namespace Manage.Survey
         End Sub
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In gvSurveyList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then
-                    Call New Tordevik.DAL.SurveyBll().DeleteSurvey(CInt(gvSurveyList.DataKeys(row.RowIndex).Value))
-                End If
+            For Each key As Object In CheckedKeys(gvSurveyList)
+                Call New Tordevik.DAL.SurveyBll().DeleteSurvey(CInt(key))
             Next
             Bind()
         End Sub

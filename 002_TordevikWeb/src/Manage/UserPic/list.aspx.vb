@@ -34,8 +34,8 @@ Namespace Manage.UserPic
 
         Protected Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs)
             Dim pics As New Tordevik.MembershipModule.BLL.UserPics()
-            For Each row As GridViewRow In picList.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then pics.DeletePic(CInt(picList.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(picList)
+                pics.DeletePic(CInt(key))
             Next
             BindPics()
         End Sub

@@ -74,8 +74,7 @@ Namespace Manage.Users
 
         ''' <summary>The users whose rows are checked.</summary>
         Private Function CheckedUserIds() As Integer()
-            Return userList.Rows.Cast(Of GridViewRow)().Where(Function(row) CType(row.FindControl("CheckBox1"), CheckBox).Checked) _
-                .Select(Function(row) CInt(userList.DataKeys(row.RowIndex).Value)).ToArray()
+            Return CheckedKeys(userList).ConvertAll(Function(key) CInt(key)).ToArray()
         End Function
 
         Private Sub UpdateChecked(ByVal column As String, ByVal value As Boolean)

@@ -47,8 +47,8 @@ Namespace Manage.ebook
         End Sub
 
         Protected Sub btnDeleteDown_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In GridView1.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then DeleteItem(CInt(GridView1.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(GridView1)
+                DeleteItem(CInt(key))
             Next
             BindItems()
         End Sub

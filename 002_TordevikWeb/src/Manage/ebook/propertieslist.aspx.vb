@@ -31,8 +31,8 @@ Namespace Manage.ebook
         End Sub
 
         Protected Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs)
-            For Each row As GridViewRow In grdProperties.Rows
-                If CType(row.FindControl("CheckBox1"), CheckBox).Checked Then Tordevik.DAL.EbookBll.Properties.Delete(CInt(grdProperties.DataKeys(row.RowIndex).Value))
+            For Each key As Object In CheckedKeys(grdProperties)
+                Tordevik.DAL.EbookBll.Properties.Delete(CInt(key))
             Next
             Bind()
         End Sub
