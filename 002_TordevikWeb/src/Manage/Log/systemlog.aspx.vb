@@ -13,7 +13,7 @@ Namespace Manage.Log
         Protected WithEvents grdLog As WebControls.GridView
         Protected WithEvents txtKey As WebControls.TextBox
 
-        Private Shared ReadOnly TypeNames() As String = {"", "信息", "警告", "错误"}
+        Friend Shared ReadOnly TypeNames() As String = {"", "信息", "警告", "错误"}
         Private ReadOnly logs As New Tordevik.LogModule.BLL.SystemLogs()
 
         Private Sub systemlog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

@@ -20,7 +20,7 @@ Namespace Manage
                 Return
             End If
             labID.Text = log("LogId")
-            labType.Text = {"", "信息", "警告", "错误"}(log("LogType"))
+            labType.Text = Manage.Log.systemlog.TypeNames(log("LogType"))
             labTime.Text = CDate(log("LogTime")).ToString("yyyy-MM-dd HH:mm:ss")
             labUrl.Text = Server.HtmlEncode(log("Url"))
             labContent.Text = Server.HtmlEncode(log("Content"))
