@@ -1,20 +1,26 @@
+''' <summary>
+''' Base of the pages. The compiled pages read their static markup from a string resource
+''' that this source does not hold, so the two members that read it are shadowed: the pages
+''' show their controls without that markup.
+''' </summary>
+Public Class PageBase
+    Inherits System.Web.UI.Page
+
+    Protected Shadows Function ReadStringResource() As Object
+        Return Nothing
+    End Function
+
+    Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
+        Return New LiteralControl()
+    End Function
+
+End Class
+
 Namespace Manage
 
-    ''' <summary>
-    ''' Base of the admin pages. The compiled pages read their static markup from a string resource
-    ''' that this source does not hold, so the two members that read it are shadowed: the pages
-    ''' show their controls without that markup.
-    ''' </summary>
+    ''' <summary>Base of the admin pages.</summary>
     Public Class Base
-        Inherits System.Web.UI.Page
-
-        Protected Shadows Function ReadStringResource() As Object
-            Return Nothing
-        End Function
-
-        Protected Shadows Function CreateResourceBasedLiteralControl(ByVal offset As Integer, ByVal size As Integer, ByVal fAsciiOnly As Boolean) As LiteralControl
-            Return New LiteralControl()
-        End Function
+        Inherits PageBase
 
         ''' <summary>The pages' markup sets AutoEventWireup="false": their handlers are wired with Handles only.</summary>
         Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
@@ -55,6 +61,11 @@ Namespace Manage
             Response.Redirect("~/admin/Dialog/message.aspx?title=" & Server.UrlEncode(title) & "&message=" & Server.UrlEncode(message) & "&url=" & Server.UrlEncode(ResolveUrl(backUrl)))
         End Sub
 
+        ''' <summary>The data keys of the grid's rows whose CheckBox1 is checked.</summary>
+        Protected Function CheckedKeys(ByVal grid As GridView) As List(Of Object)
+            Return (From row As GridViewRow In grid.Rows Where CType(row.FindControl("CheckBox1"), CheckBox).Checked Select grid.DataKeys(row.RowIndex).Value).ToList()
+        End Function
+
         ''' <summary>The whole number that the query string holds under <paramref name="name"/>, else <paramref name="defaultValue"/>.</summary>
         Protected Function GetInt(ByVal name As String, ByVal defaultValue As Integer) As Integer
             Dim value As Integer
@@ -63,7 +74,7 @@ Namespace Manage
 
     End Class
 
-    ''' <summary>Base of the admin master pages; see <see cref="Base"/> for the string resource.</summary>
+    ''' <summary>Base of the admin master pages; see <see cref="PageBase"/> for the string resource.</summary>
     Public Class MasterBase
         Inherits System.Web.UI.MasterPage
 
@@ -88,7 +99,7 @@ Namespace Manage
 
     End Class
 
-    ''' <summary>Base of the admin user controls; see <see cref="Base"/> for the string resource.</summary>
+    ''' <summary>Base of the admin user controls; see <see cref="PageBase"/> for the string resource.</summary>
     Public Class UserControlBase
         Inherits System.Web.UI.UserControl
 

@@ -13,7 +13,7 @@ Namespace Manage.Log
         Protected WithEvents grdLog As WebControls.GridView
         Protected WithEvents txtKey As WebControls.TextBox
 
-        Private Shared ReadOnly TypeNames() As String = {"", "信息", "警告", "错误"}
+        Friend Shared ReadOnly TypeNames() As String = {"", "信息", "警告", "错误"}
         Private ReadOnly logs As New Tordevik.LogModule.BLL.SystemLogs()
 
         Private Sub systemlog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -69,8 +69,7 @@ Namespace Manage.Log
         End Sub
 
         Private Function CheckedIds() As List(Of Integer)
-            Return (From row As GridViewRow In grdLog.Rows Where CType(row.FindControl("CheckBox1"), CheckBox).Checked
-                    Select CInt(grdLog.DataKeys(row.RowIndex).Value)).ToList()
+            Return CheckedKeys(grdLog).ConvertAll(Function(key) CInt(key))
         End Function
 
         ''' <summary>Sends the entries as a CSV file (UTF-8), a line an entry.</summary>
