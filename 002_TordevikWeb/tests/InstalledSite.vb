@@ -37,10 +37,13 @@ Public Class InstalledSite
         WrongPasswordPage = client.PostBack(SetupPath, DatabaseFields("not-" & saPassword), "Button2")
         Assert.Equal(3, StepOf(client.PostBack(SetupPath, DatabaseFields(saPassword), "Button2")))
         ' Saving web.config restarts the site, and Mono loses a request that comes while it restarts:
-        ' like a person filling in the next step, go on once the site answers again (now refusing a new install).
+        ' like a person filling in the next step, go on once the site answers again (now refusing a new install)
+        ' and still does two seconds later, when the restart is over.
+        Dim refusals = 0
         For attempt = 1 To 60
             Threading.Thread.Sleep(500)
-            If New SiteClient().Get(SetupPath).Contains(Refusal) Then Exit For
+            refusals = If(New SiteClient().Get(SetupPath).Contains(Refusal), refusals + 1, 0)
+            If refusals = 4 Then Exit For
         Next
         InstalledPage = client.PostBack(SetupPath, New Dictionary(Of String, String) From {
             {"admin_username", AdminName}, {"admin_password", AdminPassword}, {"site_title", SiteTitle}, {"site_domain", "/"}}, "Button3")
