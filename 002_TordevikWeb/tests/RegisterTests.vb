@@ -33,7 +33,7 @@ Public Class RegisterTests
     End Sub
 
     ''' <summary>The link to <paramref name="page"/> in the last mail sent to <paramref name="email"/>, its body decoded.</summary>
-    Private Function MailedLink(email As String, page As String) As String
+    Friend Function MailedLink(email As String, page As String) As String
         Dim mail = IO.Directory.GetFiles(IO.Path.Combine(site.SiteDir, "..", "mail"), "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTimeUtc(f)) _
             .Select(Function(f) IO.File.ReadAllText(f)).Last(Function(text) text.Contains("To: " & email))
         Dim parts = mail.Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)

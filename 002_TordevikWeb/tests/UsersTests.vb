@@ -73,6 +73,19 @@ Public Class UsersTests
     End Sub
 
     <Fact>
+    Public Sub RowMenuMailsTheActivationLinkAndOpensTheCardRecharge()
+        Dim client = site.AdminClient()
+        Dim name = NewName()
+        AddUser(client, name, "User-Pass-1")
+        Dim list = client.Get("admin/Users/list.aspx")
+        client.PostBack("admin/Users/list.aspx", Nothing, eventTarget:=Forms.Target(list, "linkSetJiHuoEmial", ">" & name & "<"))
+        Assert.StartsWith("register/activeuser.aspx?username=" & name & "&code=", New RegisterTests(site).MailedLink(name & "@example.com", "activeuser.aspx"))
+        client.PostBack("admin/Users/list.aspx", Nothing, eventTarget:=Forms.Target(list, "linkAddValue", ">" & name & "<"))
+        Assert.Contains("/admin/PointCard/usecard.aspx?userId=", client.LastUrl)
+        Assert.Equal(name, Forms.Fields(client.Get(New Uri(client.LastUrl).PathAndQuery.TrimStart("/"c))).Single(Function(field) field.Key.EndsWith("$txtUserName")).Value)
+    End Sub
+
+    <Fact>
     Public Sub SendMailLandsInTheMailFolder()
         Dim client = site.AdminClient()
         Dim name = NewName()

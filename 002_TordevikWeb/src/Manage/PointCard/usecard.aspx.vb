@@ -15,7 +15,10 @@ Namespace Manage.PointCard
         Protected WithEvents sumSiteSetting As Tordevik.Control.Validator.ValidatorSummary
 
         Private Sub usercard_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If IsPostBack OrElse Request.QueryString("id") Is Nothing Then Return
+            If IsPostBack Then Return
+            Dim user As Tordevik.MembershipModule.Entity.UserInfo = New Tordevik.MembershipModule.BLL.Users().GetUserInfo(GetInt("userId", 0))
+            If user IsNot Nothing Then txtUserName.Text = user.UserName
+            If Request.QueryString("id") Is Nothing Then Return
             Dim card As DataRow = New Tordevik.DAL.PointCardBll().GetCard(CInt(Val(Request.QueryString("id"))))
             If card Is Nothing Then Return
             txtCardGuid.Text = CStr(card("CardGuid"))

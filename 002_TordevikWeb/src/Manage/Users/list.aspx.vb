@@ -58,7 +58,7 @@ Namespace Manage.Users
             Dim userId As Integer = CInt(userList.DataKeys(row.RowIndex).Value)
             Dim pages As New Dictionary(Of String, String) From {
                 {"ViewItem", "viewuser.aspx"}, {"EditItem", "edituser.aspx"}, {"SetRoleItem", "setuserinroles.aspx"}, {"ScoreItem", "viewscore.aspx"},
-                {"AddScoreItem", "addminusscore.aspx?type=add&"}, {"DeleteScoreItem", "addminusscore.aspx?type=minus&"}, {"SetEmialItem", "sendmail.aspx"}}
+                {"AddScoreItem", "addminusscore.aspx?type=add&"}, {"DeleteScoreItem", "addminusscore.aspx?type=minus&"}, {"SetEmialItem", "sendmail.aspx"}, {"AddValueItem", "../PointCard/usecard.aspx"}}
             If pages.ContainsKey(e.CommandName) Then
                 Dim url As String = pages(e.CommandName)
                 Response.Redirect(url & If(url.EndsWith("&"), "", "?") & "userId=" & userId)
@@ -68,6 +68,7 @@ Namespace Manage.Users
                 Case "LockItem" : users.UpdateUser(userId, New Dictionary(Of String, Object) From {{"IsLockedOut", True}})
                 Case "UnLocktem" : users.UpdateUser(userId, New Dictionary(Of String, Object) From {{"IsLockedOut", False}})
                 Case "DelItem" : users.DeleteUser(userId)
+                Case "SetJiHuoEmialItem" : register.RegisterMail.Send(users.GetUserInfo(userId), "txtEmailTitle", "激活您的帐号", "txtEmailContent", "../../register/activeuser.aspx", Request)
             End Select
             BindUsers()
         End Sub
