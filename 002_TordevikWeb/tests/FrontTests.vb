@@ -45,6 +45,22 @@ Public Class FrontTests
     End Sub
 
     <Fact>
+    Public Sub SinglePageColumnIsShownAndLinkColumnGoesToItsAddress()
+        Dim admin = site.AdminClient()
+        Dim name = "one" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const SingleAdd = "admin/Column/singlecolumnadd.aspx"
+        admin.PostBack(SingleAdd, Fields(admin.Get(SingleAdd), New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}}), "Button3")
+        Const LinkAdd = "admin/Column/linkcolumnadd.aspx"
+        admin.PostBack(LinkAdd, Fields(admin.Get(LinkAdd), New Dictionary(Of String, String) From {{"txtColumnCName", name & "l"}, {"txtColumnCode", name & "l"}, {"txtUrlAddress", "/default.aspx?from=" & name}}), "Button7")
+
+        Dim visitor As New SiteClient()
+        Assert.Contains("<title>Tordevik</title>", visitor.Get("column.aspx?id=" & site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 2", name).ToString()))
+        Assert.Equal(HttpStatusCode.OK, visitor.LastStatus)
+        visitor.Get("column.aspx?id=" & site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 1", name & "l").ToString())
+        Assert.EndsWith("/default.aspx?from=" & name, visitor.LastUrl)
+    End Sub
+
+    <Fact>
     Public Sub SpecialShowsItsTemplate()
         Dim admin = site.AdminClient()
         Dim name = "sp" & Guid.NewGuid().ToString("N").Substring(0, 6)
