@@ -27,6 +27,8 @@ Public Class PublishTests
         Assert.True(CBool(site.Scalar("SELECT ReleaseColumnPage FROM tordevik_Columns WHERE ColumnId = @p0", id)))
         Assert.False(CBool(site.Scalar("SELECT ReleaseSpecialPage FROM tordevik_Columns WHERE ColumnId = @p0", id)))
         Assert.Equal(id.ToString(), site.Scalar("SELECT RelationColumns FROM tordevik_Columns WHERE ColumnId = @p0", id))
+        client.Get("admin/ReleaseSettings/settings.aspx?columnId=0")
+        Assert.Contains("栏目不存在。", WebUtility.UrlDecode(client.LastUrl))
     End Sub
 
     <Fact>

@@ -25,6 +25,7 @@ Partial Class settings
 
     Sub InitData()
         Dim node As Node = _nodeBll.GetNode(CInt(Val(Request.QueryString("columnId"))))
+        If node Is Nothing Then ShowMessage("生成配置", "栏目不存在。", "list.aspx")
         LiteralColumnName.Text = HttpUtility.HtmlEncode(node.ColumnName)
         CheckBoxReleaseColumnPage.Checked = node.ReleaseColumnPage
         CheckBoxReleaseSpecialPage.Checked = node.ReleaseSpecialPage
