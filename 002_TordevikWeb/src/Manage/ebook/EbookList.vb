@@ -35,15 +35,13 @@ Namespace Manage.ebook
             BindItems()
         End Sub
 
+        ''' <summary>The rows' Delete command goes on to <see cref="GridView1_RowDeleting"/>.</summary>
         Protected Sub GridView1_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs)
-            If e.CommandName <> "Delete" Then Return
-            DeleteItem(CInt(GridView1.DataKeys(CType(CType(e.CommandSource, System.Web.UI.Control).NamingContainer, GridViewRow).RowIndex).Value))
-            BindItems()
         End Sub
 
-        ''' <summary>The grid asks for its Delete command once more; the row is deleted by <see cref="GridView1_RowCommand"/>.</summary>
         Private Sub GridView1_RowDeleting(ByVal sender As Object, ByVal e As GridViewDeleteEventArgs) Handles GridView1.RowDeleting
-            e.Cancel = True
+            DeleteItem(CInt(GridView1.DataKeys(e.RowIndex).Value))
+            BindItems()
         End Sub
 
         Protected Sub btnDeleteDown_Click(ByVal sender As Object, ByVal e As EventArgs)
