@@ -68,6 +68,10 @@ Public Class AdsTests
         Dim edit = client.Get("admin/Advertisement/updatead.aspx?id=" & id.ToString())
         Assert.Contains("value=""/images/ad.gif""", edit)
         Assert.Contains("value=""pos_ad""", edit)
+        Dim malformed = AdFields("Summer sale", "pos_ad")
+        malformed("txtExpireDate") = "not a date"
+        Assert.Contains("<li>开始日期或结束日期不是日期。</li>", client.PostBack("admin/Advertisement/updatead.aspx?id=" & id.ToString(), malformed, "btnSave"))
+        Assert.Equal("Spring sale", site.Scalar("SELECT AdsName FROM tordevik_Ads WHERE AdsId = @p0", id))
         client.PostBack("admin/Advertisement/updatead.aspx?id=" & id.ToString(), AdFields("Summer sale", "pos_ad"), "btnSave")
         Assert.EndsWith("/admin/Advertisement/adlist.aspx", client.LastUrl)
         Assert.Equal("Summer sale", site.Scalar("SELECT AdsName FROM tordevik_Ads WHERE AdsId = @p0", id))
@@ -94,7 +98,7 @@ Public Class AdsTests
     End Sub
 
     <Fact>
-    Public Sub AdWithoutNameIsRefused()
+    Public Sub AdWithoutNameOrWithAMalformedDateIsRefused()
         Dim client = site.AdminClient()
         client.Get("admin/Advertisement/addad.aspx")
         Dim fields = AdFields("", "")
@@ -102,6 +106,11 @@ Public Class AdsTests
         Assert.Contains("广告名称不能为空", client.PostBack("admin/Advertisement/addad.aspx", fields, "btnSave"))
         Assert.EndsWith("/admin/Advertisement/addad.aspx", client.LastUrl)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Ads WHERE AdsName = ''"))
+        fields = AdFields("Dateless sale", "")
+        fields("adstype") = "1"
+        fields("txtExpireDate") = "not a date"
+        Assert.Contains("<li>开始日期或结束日期不是日期。</li>", client.PostBack("admin/Advertisement/addad.aspx", fields, "btnSave"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Ads WHERE AdsName = 'Dateless sale'"))
     End Sub
 
     <Fact>

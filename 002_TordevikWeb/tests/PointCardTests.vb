@@ -55,6 +55,14 @@ Public Class PointCardTests
 
         client.Get("admin/PointCard/cardcreat.aspx")
         Assert.Contains("点卡序号已经存在", client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave"))
+        client.Get("admin/PointCard/cardcreat.aspx")
+        fields("txtGuid") = "CARD-002"
+        fields("txtExpireDate") = "someday"
+        Assert.Contains("结束日期不是日期。", client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCard WHERE CardGuid = 'CARD-002'"))
+        client.Get("admin/PointCard/updatecard.aspx?id=" & id)
+        Assert.Contains("结束日期不是日期。", client.PostBack("admin/PointCard/updatecard.aspx?id=" & id, fields, "btnSave"))
+        fields("txtExpireDate") = "2099-01-01"
 
         Assert.Contains("value=""secret""", client.Get("admin/PointCard/updatecard.aspx?id=" & id))
         fields.Remove("txtGuid")
@@ -78,11 +86,16 @@ Public Class PointCardTests
     Public Sub BatchMakesNumberedCards()
         Dim client = site.AdminClient()
         Dim typeId = CardType(client, "Bronze")
-        client.Get("admin/PointCard/cardcreatbatch.aspx")
-        client.PostBack("admin/PointCard/cardcreatbatch.aspx", New Dictionary(Of String, String) From {
+        Dim fields As New Dictionary(Of String, String) From {
             {"drpCardType", typeId}, {"drpScoreType", "1"}, {"txtMoney", "5"}, {"txtPoint", "50"}, {"radBtnLstIsLock", "0"}, {"txtPwdCount", "8"},
             {"creatGuid", "radBtnGuidRule"}, {"txtPrefix", "B"}, {"txtSuffix", "X"}, {"txtInitialValue", "9"}, {"txtCardCount", "3"},
-            {"radBtnIsFillBlankSpaceWithZero", "是"}}, "btnSave")
+            {"radBtnIsFillBlankSpaceWithZero", "是"}, {"txtExpireDate", "someday"}}
+        client.Get("admin/PointCard/cardcreatbatch.aspx")
+        Assert.Contains("结束日期不是日期。", client.PostBack("admin/PointCard/cardcreatbatch.aspx", fields, "btnSave"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCard WHERE CardTypeId = @p0", typeId))
+        fields("txtExpireDate") = ""
+        client.Get("admin/PointCard/cardcreatbatch.aspx")
+        client.PostBack("admin/PointCard/cardcreatbatch.aspx", fields, "btnSave")
         Assert.EndsWith("/admin/PointCard/cardlist.aspx", client.LastUrl)
         Assert.Equal("B09X,B10X,B11X", site.Scalar("SELECT group_concat(CardGuid) FROM (SELECT CardGuid FROM tordevik_PointCard WHERE CardTypeId = @p0 AND length(CardPassword) = 8 ORDER BY CardGuid)", typeId))
     End Sub

@@ -77,6 +77,11 @@ Namespace Manage.Advertisement
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
             If AdsType < 1 OrElse AdsType > 5 Then ShowMessage("提示", "请选择广告类型！", Request.RawUrl)
+            If Not IsDate(txtExpireDate.Text) OrElse txtStartDate.Text <> "" AndAlso Not IsDate(txtStartDate.Text) Then
+                ValidatorContainer5.IsValid = False
+                ValidatorContainer5.ErrorMessage = "开始日期或结束日期不是日期。"
+                Return
+            End If
             Dim values As New Dictionary(Of String, Object) From {
                 {"AdsName", txtName.Text.Trim()}, {"AdsType", AdsType}, {"StatViewCount", CheckBoxStatViewCount.Checked}, {"IsEnable", chkIsEnable.Checked},
                 {"StartDate", If(txtStartDate.Text = "", DBNull.Value, CObj(CDate(txtStartDate.Text)))}, {"ExpireDate", CDate(txtExpireDate.Text)},

@@ -31,6 +31,7 @@ Namespace Manage.PointCard
 
         ''' <summary>The end date entered, or DBNull when none.</summary>
         Protected Function ExpireDate() As Object
+            If txtExpireDate.Text.Trim() <> "" AndAlso Not IsDate(txtExpireDate.Text) Then ShowMessage("点卡", "结束日期不是日期。", Request.RawUrl)
             Return If(txtExpireDate.Text.Trim() = "", DBNull.Value, CObj(CDate(txtExpireDate.Text)))
         End Function
 
