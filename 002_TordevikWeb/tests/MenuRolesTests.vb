@@ -77,9 +77,9 @@ Public Class MenuRolesTests
     End Sub
 
     ''' <summary>Adds a row to a menu through addmenu.aspx at <paramref name="path"/>; its id.</summary>
-    Private Function AddMenu(client As SiteClient, path As String, name As String, url As String) As Integer
+    Private Function AddMenu(client As SiteClient, path As String, name As String, url As String, Optional showOrder As String = "0") As Integer
         client.Get(path)
-        client.PostBack(path, New Dictionary(Of String, String) From {{"txtMenuName", name}, {"txtNavigateUrl", url}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateYes"}}, "btnOk")
+        client.PostBack(path, New Dictionary(Of String, String) From {{"txtMenuName", name}, {"txtNavigateUrl", url}, {"txtShowOrder", showOrder}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateYes"}}, "btnOk")
         Return CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE ModuleName = @p0", name))
     End Function
 
@@ -115,13 +115,15 @@ Public Class MenuRolesTests
     End Sub
 
     <Fact>
-    Public Sub CheckedMenuRowsAreDeletedFromTheList()
+    Public Sub MenuRowsShowInTheirOrderAndCheckedOnesAreDeleted()
         Dim client = site.AdminClient()
         Dim name = "menu" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim id = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=0&optionType=admin&returnUrl=adminmenulist.aspx", name, "Test/a.aspx")
-        Dim child = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & id & "&returnUrl=adminmenulist.aspx", name & "c", "Test/b.aspx")
+        Dim child = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & id & "&returnUrl=adminmenulist.aspx", name & "c", "Test/b.aspx", "2")
+        AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & id & "&returnUrl=adminmenulist.aspx", name & "d", "Test/c.aspx", "1")
         Dim html = client.Get("admin/Menu/adminmenulist.aspx")
-        Assert.Contains(">" & name & "c<", html)
+        Assert.Matches(">" & name & "d<[\s\S]*>" & name & "c<", html)
+        Assert.Equal({"Test/c.aspx", "Test/b.aspx"}, Regex.Matches(client.Get("admin/left.aspx?id=" & id), "javascript:go\(&#39;([^&]+)&#39;").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
         html = client.PostBack("admin/Menu/adminmenulist.aspx", New Dictionary(Of String, String) From {{"moduleId", id.ToString()}}, eventTarget:=Target(html, "LinkButtonDelete"))
         Assert.DoesNotContain(">" & name, html)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId IN (@p0, @p1)", id, child))

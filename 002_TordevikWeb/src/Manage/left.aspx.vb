@@ -7,7 +7,7 @@ Namespace Manage
         Protected WithEvents browser As Tordevik.Control.TreeView
 
         Private Sub left_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId).Select()
+            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId).Rows.Cast(Of DataRow)().ToArray()
             Dim groupId As String = Request.QueryString("id")
             For Each group As DataRow In menu.Where(Function(row) row("ParentId") = 0 AndAlso (groupId Is Nothing OrElse row("ModuleId").ToString() = groupId))
                 Dim node As New TreeNode(Server.HtmlEncode(group("ModuleName")))

@@ -32,7 +32,7 @@ Namespace Manage.SM
         End Sub
 
         Private Sub Bind()
-            menu = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Select()
+            menu = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Rows.Cast(Of DataRow)().ToArray()
             repeater.DataSource = menu.Where(Function(row) row("ParentId") = 0)
             repeater.DataBind()
         End Sub

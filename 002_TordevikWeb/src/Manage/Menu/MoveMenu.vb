@@ -26,7 +26,7 @@ Namespace SM
         End Sub
 
         Private Sub Bind()
-            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Select()
+            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Rows.Cast(Of DataRow)().ToArray()
             leftMenuList.Items.Clear()
             rightMenuList.Items.Clear()
             rightMenuList.Items.Add(New ListItem("根菜单", "0"))

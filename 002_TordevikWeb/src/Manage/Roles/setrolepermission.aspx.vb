@@ -39,7 +39,7 @@ Namespace Manage.Roles
             If role Is Nothing Then Response.Redirect("list.aspx")
             LiteralRoleName.Text = Server.HtmlEncode(role("RoleName"))
             Dim held() As Integer = roles.GetModuleIds(RoleId, IsAdminModule)
-            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Select()
+            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetModules(IsAdminModule).Rows.Cast(Of DataRow)().ToArray()
             For Each group As DataRow In menu.Where(Function(row) row("ParentId") = 0)
                 Dim node As TreeNode = CheckNode(group, held)
                 For Each page As DataRow In menu.Where(Function(row) row("ParentId") = group("ModuleId"))
