@@ -147,7 +147,7 @@ Namespace Stubs.SqlServer
             New KeyValuePair(Of String, String)("\bmaster\.\.sysprocesses\b", "(SELECT 0 AS spid, 0 AS dbid WHERE 0 = 1)"),
             New KeyValuePair(Of String, String)("\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()"),
             New KeyValuePair(Of String, String)("\bGETDATE\s*\(\s*\)", "datetime('now', 'localtime')"),
-            New KeyValuePair(Of String, String)("\bint\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)", "INTEGER"),
+            New KeyValuePair(Of String, String)("\bint\s+IDENTITY\s*\(\s*\d+\s*,\s*\d+\s*\)\s+NOT\s+NULL\s+PRIMARY\s+KEY\b", "INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT"),
             New KeyValuePair(Of String, String)("(?<![\w'])N'", "'"),
             New KeyValuePair(Of String, String)("^\s*SELECT\s+TOP\s*\(?\s*(\d+|@\w+)\s*\)?\s+(.*?);?\s*$", "SELECT $2 LIMIT $1")}
 

@@ -59,7 +59,7 @@ Namespace Manage.News
             Dim editUrl As String = "updatenews.aspx?newsId=" & news("NewsId").ToString()
             CType(e.Row.FindControl("hyperLinkUpdate"), HyperLink).NavigateUrl = editUrl
             CType(e.Row.FindControl("hyperLinkUpdateNews"), HyperLink).NavigateUrl = editUrl
-            CType(e.Row.FindControl("hyperLinkViewNews"), HyperLink).NavigateUrl = "~/news.aspx?newsId=" & news("NewsId").ToString()
+            CType(e.Row.FindControl("hyperLinkViewNews"), HyperLink).NavigateUrl = "~/news.aspx?id=" & news("NewsId").ToString()
             CType(e.Row.FindControl("btnDel"), LinkButton).CommandArgument = news("NewsId").ToString()
             CType(e.Row.FindControl("LiteralPro"), Literal).Text = Server.HtmlEncode(news("Properties"))
             CType(e.Row.FindControl("LiteralState"), Literal).Text = Choose(CInt(news("State")), "内容草稿", "等待审核", "审核通过")
