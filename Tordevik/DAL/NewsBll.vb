@@ -4,7 +4,8 @@ Namespace Tordevik.DAL
     Public Class NewsBll
 
         ''' <summary>The columns an article is saved from the edit pages' controls, in this order.</summary>
-        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "Properties", "AllCount", "DayCount", "WeekCount", "MonthCount", "PurView", "ViewRoles", "LastEditUser"}
+        Public Shared ReadOnly EditColumns() As String = {"Title", "SubTitle", "NewsType", "OpenUrl", "Author", "Source", "Tags", "ImageUrl", "Thumbnails", "Intro", "Content", "MetaKeywords", "MetaDescription", "ShowOrder", "State", "AllowComment", "CommentRequireAudit", "Properties", "AllCount", "DayCount", "WeekCount", "MonthCount", "PurView", "ViewRoles", "LastEditUser",
+            "MinScoreType", "MinScore", "ChargeMode", "RepeatMode", "ChargeHours", "ChargeTimes", "ScoreType", "SpendScore", "IsDynamicView", "DynamicTempletPage", "HtmlTempletPage"}
 
         ''' <summary>The number of news articles, or of those of the column when <paramref name="columnId"/> is not 0.</summary>
         Public Function Count(ByVal columnId As Integer) As Integer
@@ -25,15 +26,15 @@ Namespace Tordevik.DAL
             Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId))
         End Function
 
-        ''' <summary>Adds an article to the column with the values of <see cref="EditColumns"/>, made by <paramref name="userName"/>.</summary>
-        Public Sub Add(ByVal columnId As Integer, ByVal userName As String, ByVal values As Dictionary(Of String, Object))
-            Dim sql As Data.CustomSqlBuilder = New Data.Database().CustomSql("INSERT INTO tordevik_News (ColumnId, CreateUser, CreateDate, " & String.Join(", ", EditColumns) & ") VALUES (@ColumnId, @CreateUser, GETDATE(), @" & String.Join(", @", EditColumns) & ")")
+        ''' <summary>Adds an article to the column with the values of <see cref="EditColumns"/>, made by <paramref name="userName"/>; its id.</summary>
+        Public Function Add(ByVal columnId As Integer, ByVal userName As String, ByVal values As Dictionary(Of String, Object)) As Integer
+            Dim sql As Data.CustomSqlBuilder = New Data.Database().CustomSql("INSERT INTO tordevik_News (ColumnId, CreateUser, CreateDate, " & String.Join(", ", EditColumns) & ") VALUES (@ColumnId, @CreateUser, GETDATE(), @" & String.Join(", @", EditColumns) & "); SELECT SCOPE_IDENTITY()")
             sql.AddInputParameter("ColumnId", columnId).AddInputParameter("CreateUser", userName)
             For Each name As String In EditColumns
                 sql.AddInputParameter(name, values(name))
             Next
-            sql.ExecuteNonQuery()
-        End Sub
+            Return CInt(sql.ToScalar())
+        End Function
 
         ''' <summary>Saves the values of <see cref="EditColumns"/> of the article.</summary>
         Public Sub Update(ByVal newsId As Integer, ByVal values As Dictionary(Of String, Object))

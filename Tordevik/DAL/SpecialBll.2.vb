@@ -37,6 +37,22 @@ Namespace Tordevik.DAL
             Call New Data.Database().CustomSql("DELETE FROM tordevik_SpecialContents WHERE ID = @ID").AddInputParameter("ID", id).ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The special topics that hold the article, their ids joined by commas.</summary>
+        Public Function GetNewsSpecials(ByVal newsId As Integer) As String
+            Return String.Join(",", New Data.Database().CustomSql("SELECT SpecialId FROM tordevik_SpecialContents WHERE NewsId = @NewsId ORDER BY SpecialId").AddInputParameter("NewsId", newsId) _
+                .ToDataTable().Rows.Cast(Of DataRow)().Select(Function(row) row("SpecialId").ToString()))
+        End Function
+
+        ''' <summary>Puts the article in the special topics <paramref name="specialIds"/> (ids joined by commas; those of no topic are left out) and in no others.</summary>
+        Public Sub SetNewsSpecials(ByVal newsId As Integer, ByVal specialIds As String)
+            Dim db As New Data.Database()
+            db.CustomSql("DELETE FROM tordevik_SpecialContents WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ExecuteNonQuery()
+            For Each specialId As Integer In specialIds.Split(","c).Select(Function(id) CInt(Val(id))).Distinct()
+                db.CustomSql("INSERT INTO tordevik_SpecialContents (SpecialId, NewsId) SELECT SpecialId, @NewsId FROM tordevik_Specials WHERE SpecialId = @SpecialId") _
+                    .AddInputParameter("NewsId", newsId).AddInputParameter("SpecialId", specialId).ExecuteNonQuery()
+            Next
+        End Sub
+
         ''' <summary>Takes all content out of the special topic.</summary>
         Public Sub DeleteContents(ByVal specialId As Integer)
             Call New Data.Database().CustomSql("DELETE FROM tordevik_SpecialContents WHERE SpecialId = @SpecialId").AddInputParameter("SpecialId", specialId).ExecuteNonQuery()

@@ -72,6 +72,55 @@ Namespace Manage
             Return If(Integer.TryParse(Request.QueryString(name), value), value, defaultValue)
         End Function
 
+        ''' <summary>Saves the file posted in <paramref name="upload"/> under a new name in <paramref name="folder"/>; returns its url.</summary>
+        Protected Function SaveUpload(ByVal upload As FileUpload, ByVal folder As String) As String
+            IO.Directory.CreateDirectory(Server.MapPath(folder))
+            Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & IO.Path.GetExtension(upload.FileName).ToLowerInvariant()
+            upload.SaveAs(IO.Path.Combine(Server.MapPath(folder), name))
+            Return ResolveUrl(folder & name)
+        End Function
+
+        ''' <summary>Saves the image posted in <paramref name="upload"/> shrunk to fit <paramref name="width"/> x <paramref name="height"/> (0: by the other side)
+        ''' in <paramref name="folder"/>, with the watermark of admin/Settings/basesetting.aspx when <paramref name="watermark"/>; returns its url.</summary>
+        Protected Function SaveThumbnail(ByVal upload As FileUpload, ByVal folder As String, ByVal width As Integer, ByVal height As Integer, Optional ByVal watermark As Boolean = False) As String
+            IO.Directory.CreateDirectory(Server.MapPath(folder))
+            Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & "_s.jpg"
+            Using image As Drawing.Image = Drawing.Image.FromStream(New IO.MemoryStream(upload.FileBytes))
+                If width = 0 Then width = Math.Max(1, image.Width * height \ image.Height)
+                If height = 0 Then height = Math.Max(1, image.Height * width \ image.Width)
+                Using thumbnail As New Drawing.Bitmap(image, width, height)
+                    If watermark Then DrawWatermark(thumbnail)
+                    thumbnail.Save(IO.Path.Combine(Server.MapPath(folder), name), Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+            End Using
+            Return ResolveUrl(folder & name)
+        End Function
+
+        ''' <summary>Draws basesetting's watermark on the picture: its picture (type 图片, when the file is there) or else the site's host name
+        ''' in its font and size, at its position (1 to 9: the corners, sides and middle, row by row) and transparency (0 to 100).</summary>
+        Private Sub DrawWatermark(ByVal picture As Drawing.Bitmap)
+            Dim settings As Dictionary(Of String, String) = New Tordevik.Config.Settings().GetValues("basesetting.")
+            Dim setting As Func(Of String, String) = Function(id) If(settings.ContainsKey("basesetting." & id), settings("basesetting." & id), "")
+            Dim position As Integer = Math.Max(1, Math.Min(9, CInt(Val(setting("rdbPosition")))))
+            Dim alpha As Single = Math.Max(0, Math.Min(100, 100 - CSng(Val(setting("txtTransparency"))))) / 100
+            Dim markFile As String = If(setting("drpWaterMarkType") = "图片" AndAlso setting("txtPictureUrl") <> "", Server.MapPath(setting("txtPictureUrl")), "")
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(picture)
+                Dim place As Func(Of Drawing.SizeF, Drawing.PointF) = Function(size) New Drawing.PointF((picture.Width - size.Width) * ((position - 1) Mod 3) / 2, (picture.Height - size.Height) * ((position - 1) \ 3) / 2)
+                If IO.File.Exists(markFile) Then
+                    Using mark As Drawing.Image = Drawing.Image.FromFile(markFile), attributes As New Drawing.Imaging.ImageAttributes()
+                        attributes.SetColorMatrix(New Drawing.Imaging.ColorMatrix With {.Matrix33 = alpha})
+                        Dim at As Drawing.PointF = place(mark.Size)
+                        g.DrawImage(mark, New Drawing.Rectangle(CInt(at.X), CInt(at.Y), mark.Width, mark.Height), 0, 0, mark.Width, mark.Height, Drawing.GraphicsUnit.Pixel, attributes)
+                    End Using
+                Else
+                    Dim fontSize As Single = CSng(Val(setting("txtFontSize")))
+                    Using font As New Drawing.Font(If(setting("txtFontName") = "", "DejaVu Sans", setting("txtFontName")), If(fontSize > 0, fontSize, 11)), brush As New Drawing.SolidBrush(Drawing.Color.FromArgb(CInt(alpha * 255), Drawing.Color.White))
+                        g.DrawString(Request.Url.Host, font, brush, place(g.MeasureString(Request.Url.Host, font)))
+                    End Using
+                End If
+            End Using
+        End Sub
+
     End Class
 
     ''' <summary>Base of the admin master pages; see <see cref="PageBase"/> for the string resource.</summary>

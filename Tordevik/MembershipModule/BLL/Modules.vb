@@ -85,6 +85,13 @@ Namespace Tordevik.MembershipModule.BLL
                 .AddInputParameter("Url", url).AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).ToScalar()) = 0
         End Function
 
+        ''' <summary>Whether the user's roles hold the operation <paramref name="operationCode"/> of the admin menu's page <paramref name="url"/> (its path under ~/admin/); the system administrators hold every one.</summary>
+        Public Function HasOperation(ByVal userId As Integer, ByVal url As String, ByVal operationCode As String) As Boolean
+            Return CInt(New Data.Database().CustomSql("SELECT COUNT(*) FROM tordevik_UsersInRoles WHERE UserId = @UserId AND (RoleId = @RoleId OR RoleId IN (SELECT r.RoleId FROM tordevik_OperationsInRoles r " &
+                "INNER JOIN tordevik_ModuleOperations o ON o.OperationId = r.OperationId INNER JOIN tordevik_Modules m ON m.ModuleId = o.ModuleId WHERE m.IsAdminModule = 1 AND m.NavigateUrl = @Url AND o.OperationCode = @OperationCode))") _
+                .AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).AddInputParameter("Url", url).AddInputParameter("OperationCode", operationCode).ToScalar()) > 0
+        End Function
+
     End Class
 
 End Namespace

@@ -1,4 +1,5 @@
--- News: the articles of the columns (counted on the admin desktop), their authors, sources, tags and properties
+-- News: the articles of the columns (counted on the admin desktop; ChargeMode the edit form's least score, single or repeated charge,
+-- RepeatMode its repeated charge's kind, in the form's order), their authors, sources, tags and properties
 CREATE TABLE [tordevik_News] (
     [NewsId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ColumnId] int NOT NULL,
@@ -26,6 +27,17 @@ CREATE TABLE [tordevik_News] (
     [MonthCount] int NOT NULL DEFAULT 0,
     [PurView] int NOT NULL DEFAULT 0,
     [ViewRoles] nvarchar(200) NOT NULL DEFAULT N'',
+    [MinScoreType] int NOT NULL DEFAULT 1,
+    [MinScore] int NOT NULL DEFAULT 0,
+    [ChargeMode] int NOT NULL DEFAULT 0,
+    [RepeatMode] int NOT NULL DEFAULT 0,
+    [ChargeHours] int NOT NULL DEFAULT 0,
+    [ChargeTimes] int NOT NULL DEFAULT 0,
+    [ScoreType] int NOT NULL DEFAULT 1,
+    [SpendScore] int NOT NULL DEFAULT 0,
+    [IsDynamicView] bit NOT NULL DEFAULT 1,
+    [DynamicTempletPage] nvarchar(256) NOT NULL DEFAULT N'',
+    [HtmlTempletPage] nvarchar(256) NOT NULL DEFAULT N'',
     [CreateUser] nvarchar(50) NOT NULL DEFAULT N'',
     [LastEditUser] nvarchar(50) NOT NULL DEFAULT N'',
     [CreateDate] datetime NOT NULL DEFAULT (getdate())

@@ -293,6 +293,10 @@ INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOr
     (20, N'缓存管理', N'CacheManage/cache.aspx', 5, 1, 1, '120aee23-1658-5ed4-bfa6-3a44b263a3bb'),
     (20, N'服务器参数', N'Tools/serverparameter.aspx', 6, 1, 1, 'bda6d1ec-420d-5072-b759-a3d1b3fdb18b'),
     (20, N'重启应用程序池', N'Tools/resetAppPool.aspx', 7, 1, 1, '53c571d6-df99-5db0-b9eb-b3cd3c42b685');
+INSERT INTO [tordevik_ModuleOperations] ([ModuleId], [OperationCode], [OperationName], [Description], [ResGuid])
+    SELECT [ModuleId], N'AddToSpecial', N'添加到专题', N'把文章放入专题', CASE [NavigateUrl] WHEN N'News/addnews.aspx' THEN 'd2dd2ed4-f7b5-4219-b4f9-bf8e3968db4a'
+        WHEN N'News/addtitlenews.aspx' THEN '8b3e925b-611e-49fc-8e18-59dd38d0f360' ELSE 'd3a38d2e-b704-459d-97c4-f05a79b1cda3' END
+    FROM [tordevik_Modules] WHERE [NavigateUrl] IN (N'News/addnews.aspx', N'News/addtitlenews.aspx', N'News/updatenews.aspx') ORDER BY [ModuleId];
 GO
 -- System: the site's settings (a text value a key, "page.ControlID", kept by the admin's Settings pages) and the templates' constants
 CREATE TABLE [tordevik_Settings] (

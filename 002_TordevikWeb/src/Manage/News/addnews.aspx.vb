@@ -80,12 +80,15 @@ Namespace Manage.News
         Protected WithEvents txtWeekCountTip As HtmlGenericControl
         Protected WithEvents txtintro As Global.Tordevik.Control.TextBox
 
-        ''' <summary>Whether the user may put the article in special topics (holds the right to their list): the page shows that part only then.</summary>
+        ''' <summary>Whether the user may put the article in special topics (the page's operation AddToSpecial): the page shows that part only then.</summary>
         Protected ReadOnly Property Operation_AddToSpecial As Boolean
             Get
-                Return New Tordevik.MembershipModule.BLL.Modules().HasRight(CurrentUser.UserId, "Special/speciallist.aspx")
+                Return New Tordevik.MembershipModule.BLL.Modules().HasOperation(CurrentUser.UserId, RightPage, "AddToSpecial")
             End Get
         End Property
+
+        ''' <summary>Where the pictures uploaded with the articles are kept.</summary>
+        Private Const UploadFolder As String = "~/upload/news/"
 
         ''' <summary>The column whose articles the page goes back to.</summary>
         Protected Property ColumnId As Integer
@@ -104,6 +107,10 @@ Namespace Manage.News
                 chkProList.DataBind()
                 chkLstUser.DataSource = New Tordevik.MembershipModule.BLL.Roles().GetRoles()
                 chkLstUser.DataBind()
+                For Each scoreType As Integer In Tordevik.DAL.PointCardBll.ScoreTypes
+                    drpScoreMin.Items.Add(New ListItem("ExtScore" & scoreType, scoreType.ToString()))
+                    drpSpendScore.Items.Add(New ListItem("ExtScore" & scoreType, scoreType.ToString()))
+                Next
                 LoadNews()
                 litColumn.Text = Server.HtmlEncode(New Tordevik.DAL.NewsBll().GetColumnName(ColumnId))
                 hyperLinkNewsList.NavigateUrl = "newslist.aspx?columnId=" & ColumnId
@@ -128,7 +135,20 @@ Namespace Manage.News
                 {"AllowComment", radLstAllowComment.SelectedIndex = 0}, {"CommentRequireAudit", RadioButtonListCommentRequireAudit.SelectedValue = "1"},
                 {"Properties", Checked(chkProList)}, {"AllCount", CInt(txtAllCount.Text)}, {"DayCount", CInt(txtDayCount.Text)},
                 {"WeekCount", CInt(txtWeekCount.Text)}, {"MonthCount", CInt(txtMonthCount.Text)}, {"PurView", CInt(rdpurView.SelectedValue)},
-                {"ViewRoles", Checked(chkLstUser)}, {"LastEditUser", CurrentUser.UserName}}
+                {"ViewRoles", Checked(chkLstUser)}, {"LastEditUser", CurrentUser.UserName}, {"MinScoreType", CInt(Val(drpScoreMin.SelectedValue))}, {"MinScore", CInt(Val(txtMinScore.Text))},
+                {"ChargeMode", Array.FindIndex(ChargeChoices(), Function(choice) choice.Checked)}, {"RepeatMode", Array.FindIndex(RepeatChoices(), Function(choice) choice.Checked)},
+                {"ChargeHours", CInt(Val(txtHours.Text))}, {"ChargeTimes", CInt(Val(txtTimes.Text))}, {"ScoreType", CInt(Val(drpSpendScore.SelectedValue))}, {"SpendScore", CInt(Val(txtSpendScore.Text))},
+                {"IsDynamicView", radLstView Is Nothing OrElse radLstView.SelectedIndex = 0}, {"DynamicTempletPage", If(txtDyModel Is Nothing, "", txtDyModel.Text)}, {"HtmlTempletPage", If(txtSilenceModel Is Nothing, "", txtSilenceModel.Text)}}
+        End Function
+
+        ''' <summary>The choices of how reading is charged (a least score, once, repeated), by the article's ChargeMode.</summary>
+        Protected Function ChargeChoices() As RadioButton()
+            Return {radMinScore, radOnce, radRepeat}
+        End Function
+
+        ''' <summary>The kinds of a repeated charge (every N hours, every N reads, the two together, the two once), by the article's RepeatMode.</summary>
+        Protected Function RepeatChoices() As RadioButton()
+            Return {radHours, radRead, radAll, radOnceOk}
         End Function
 
         ''' <summary>The values of the list's checked items, joined by commas.</summary>
@@ -159,14 +179,22 @@ Namespace Manage.News
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            SaveNews()
+            If FileUploadImage.HasFile Then txtImgUrl.Text = SaveUpload(FileUploadImage, UploadFolder)
+            If FileUploadThumbnails.HasFile Then
+                txtThumbnails.Text = SaveUpload(FileUploadThumbnails, UploadFolder)
+            ElseIf CheckBoxAutoReleaseThumbnails.Checked AndAlso FileUploadImage.HasFile Then
+                Dim settings As DataRow = New Tordevik.DAL.NewsBll().GetUploadSettings()
+                txtThumbnails.Text = SaveThumbnail(FileUploadImage, UploadFolder, CInt(settings("ThumbnailWidth")), CInt(settings("ThumbnailHeight")), CBool(settings("EnableWaterMark")))
+            End If
+            Call New Tordevik.DAL.SpecialBll().SetNewsSpecials(SaveNews(), hiddenFieldSpecialID.Value)
             RememberNames()
             Response.Redirect("newslist.aspx?columnId=" & ColumnId)
         End Sub
 
-        Protected Overridable Sub SaveNews()
-            Call New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(1, ""))
-        End Sub
+        ''' <summary>Stores the article; its id.</summary>
+        Protected Overridable Function SaveNews() As Integer
+            Return New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(1, ""))
+        End Function
 
         Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
             Response.Redirect("newslist.aspx?columnId=" & ColumnId)

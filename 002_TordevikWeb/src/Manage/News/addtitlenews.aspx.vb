@@ -28,9 +28,9 @@ Namespace Manage.News
         Protected WithEvents txtOpenUrl As Global.Tordevik.Control.TextBox
         Protected WithEvents txtOpenUrlTip As HtmlGenericControl
 
-        Protected Overrides Sub SaveNews()
-            Call New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(0, txtOpenUrl.Text))
-        End Sub
+        Protected Overrides Function SaveNews() As Integer
+            Return New Tordevik.DAL.NewsBll().Add(ColumnId, CurrentUser.UserName, ReadNews(0, txtOpenUrl.Text))
+        End Function
 
     End Class
 

@@ -45,11 +45,28 @@ Namespace Manage.News
             txtMonthCount.Text = news("MonthCount").ToString()
             rdpurView.SelectedValue = news("PurView").ToString()
             Check(chkLstUser, news("ViewRoles"))
+            drpScoreMin.SelectedValue = news("MinScoreType").ToString()
+            txtMinScore.Text = news("MinScore").ToString()
+            For i As Integer = 0 To ChargeChoices().Length - 1
+                ChargeChoices()(i).Checked = i = CInt(news("ChargeMode"))
+            Next
+            For i As Integer = 0 To RepeatChoices().Length - 1
+                RepeatChoices()(i).Checked = i = CInt(news("RepeatMode"))
+            Next
+            txtHours.Text = news("ChargeHours").ToString()
+            txtTimes.Text = news("ChargeTimes").ToString()
+            drpSpendScore.SelectedValue = news("ScoreType").ToString()
+            txtSpendScore.Text = news("SpendScore").ToString()
+            radLstView.SelectedIndex = If(CBool(news("IsDynamicView")), 0, 1)
+            txtDyModel.Text = news("DynamicTempletPage")
+            txtSilenceModel.Text = news("HtmlTempletPage")
+            hiddenFieldSpecialID.Value = New Tordevik.DAL.SpecialBll().GetNewsSpecials(NewsId)
         End Sub
 
-        Protected Overrides Sub SaveNews()
+        Protected Overrides Function SaveNews() As Integer
             Call New Tordevik.DAL.NewsBll().Update(NewsId, ReadNews(CInt(radNewsType.SelectedValue), txtOpenUrl.Text))
-        End Sub
+            Return NewsId
+        End Function
 
     End Class
 

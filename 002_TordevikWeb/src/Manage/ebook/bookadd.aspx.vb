@@ -79,15 +79,6 @@ Namespace Manage.ebook
             Next
         End Sub
 
-        ''' <summary>Saves the file posted in <paramref name="upload"/> under a new name in the upload folder; returns its url.</summary>
-        Private Function Save(ByVal upload As FileUpload) As String
-            Dim folder As String = Server.MapPath(UploadFolder)
-            IO.Directory.CreateDirectory(folder)
-            Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & IO.Path.GetExtension(upload.FileName).ToLowerInvariant()
-            upload.SaveAs(IO.Path.Combine(folder, name))
-            Return ResolveUrl(UploadFolder & name)
-        End Function
-
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
             Dim settings As DataRow = Tordevik.DAL.EbookBll.Settings.GetItem(1)
@@ -97,13 +88,13 @@ Namespace Manage.ebook
                     ShowMessage("电子书", "附件只能是 " & settings("AllowFiles").ToString() & " 文件，且不能大于 " & settings("MaxFileSize").ToString() & "KB。", "booklist.aspx")
                     Return
                 End If
-                FilePath = Save(FileUpload1)
+                FilePath = SaveUpload(FileUpload1, UploadFolder)
             End If
-            If FileUploadImage.HasFile Then txtImgUrl.Text = Save(FileUploadImage)
+            If FileUploadImage.HasFile Then txtImgUrl.Text = SaveUpload(FileUploadImage, UploadFolder)
             If FileUploadThumbnails.HasFile Then
-                txtThumbnails.Text = Save(FileUploadThumbnails)
+                txtThumbnails.Text = SaveUpload(FileUploadThumbnails, UploadFolder)
             ElseIf CheckBoxAutoReleaseThumbnails.Checked AndAlso FileUploadImage.HasFile Then
-                txtThumbnails.Text = SaveThumbnail(CInt(settings("ThumbnailWidth")), CInt(settings("ThumbnailHeight")))
+                txtThumbnails.Text = SaveThumbnail(FileUploadImage, UploadFolder, CInt(settings("ThumbnailWidth")), CInt(settings("ThumbnailHeight")))
             End If
             Dim values As New Dictionary(Of String, Object) From {
                 {"CategoryId", CInt(DropDownListCategory.SelectedValue)}, {"BookName", TextBoxBookName.Text}, {"Publisher", TextBoxPublisher.Text},
@@ -115,19 +106,6 @@ Namespace Manage.ebook
             Tordevik.DAL.EbookBll.Books.Save(BookId, values)
             Response.Redirect("booklist.aspx")
         End Sub
-
-        ''' <summary>Saves the posted image shrunk to fit <paramref name="width"/> x <paramref name="height"/> (0: by the other side); returns its url.</summary>
-        Private Function SaveThumbnail(ByVal width As Integer, ByVal height As Integer) As String
-            Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & "_s.jpg"
-            Using image As Drawing.Image = Drawing.Image.FromStream(New IO.MemoryStream(FileUploadImage.FileBytes))
-                If width = 0 Then width = Math.Max(1, image.Width * height \ image.Height)
-                If height = 0 Then height = Math.Max(1, image.Height * width \ image.Width)
-                Using thumbnail As New Drawing.Bitmap(image, width, height)
-                    thumbnail.Save(IO.Path.Combine(Server.MapPath(UploadFolder), name), Drawing.Imaging.ImageFormat.Jpeg)
-                End Using
-            End Using
-            Return ResolveUrl(UploadFolder & name)
-        End Function
 
         Protected Sub btnBack_Click(ByVal sender As Object, ByVal e As EventArgs)
             Response.Redirect("booklist.aspx")
