@@ -134,7 +134,7 @@ Namespace Manage.News
                 {"MetaDescription", txtMetaDis.Text}, {"ShowOrder", CInt(txtShowOrder.Text)}, {"State", CInt(RadState.SelectedValue)},
                 {"AllowComment", radLstAllowComment.SelectedIndex = 0}, {"CommentRequireAudit", RadioButtonListCommentRequireAudit.SelectedValue = "1"},
                 {"Properties", Checked(chkProList)}, {"AllCount", CInt(txtAllCount.Text)}, {"DayCount", CInt(txtDayCount.Text)},
-                {"WeekCount", CInt(txtWeekCount.Text)}, {"MonthCount", CInt(txtMonthCount.Text)}, {"PurView", CInt(rdpurView.SelectedValue)},
+                {"WeekCount", CInt(txtWeekCount.Text)}, {"MonthCount", CInt(Val(txtMonthCount.Text))}, {"PurView", CInt(rdpurView.SelectedValue)},
                 {"ViewRoles", Checked(chkLstUser)}, {"LastEditUser", CurrentUser.UserName}, {"MinScoreType", CInt(Val(drpScoreMin.SelectedValue))}, {"MinScore", CInt(Val(txtMinScore.Text))},
                 {"ChargeMode", Array.FindIndex(ChargeChoices(), Function(choice) choice.Checked)}, {"RepeatMode", Array.FindIndex(RepeatChoices(), Function(choice) choice.Checked)},
                 {"ChargeHours", CInt(Val(txtHours.Text))}, {"ChargeTimes", CInt(Val(txtTimes.Text))}, {"ScoreType", CInt(Val(drpSpendScore.SelectedValue))}, {"SpendScore", CInt(Val(txtSpendScore.Text))},
