@@ -1,4 +1,4 @@
-''' <summary>The Log pages: the users' log (which the sign-in writes) and the system log, listed, searched, viewed, exported and deleted.</summary>
+''' <summary>The Log pages: the users' log (which the sign-in writes, signed in or refused) and the system log (which the site's unhandled errors write), listed, searched, viewed, exported and deleted.</summary>
 <Collection("site")>
 Public Class LogTests
 
@@ -48,7 +48,23 @@ Public Class LogTests
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SystemLogs WHERE LogId = @p0", warningId))
     End Sub
 
-    ''' <summary>An entry of the system log (no page writes one); its id.</summary>
+    <Fact>
+    Public Sub UnhandledErrorAndFailedSignInAreLogged()
+        Dim page = "/admin/login.aspx?" & Guid.NewGuid().ToString("N")
+        Dim visitor As New SiteClient()
+        visitor.PostBack(page, New Dictionary(Of String, String) From {{"__VIEWSTATE", "not a view state"}})
+        Assert.Equal(HttpStatusCode.InternalServerError, visitor.LastStatus)
+        Dim logId = site.Scalar("SELECT LogId FROM tordevik_SystemLogs WHERE LogType = 3 AND Url = @p0", page)
+        Dim client = site.AdminClient()
+        Assert.Matches(">" & logId.ToString() & "</td><td[^>]*>\s*错误\s*</td><td[^>]*>[^<]*</td><td>" & Regex.Escape(page) & "</td><td[^>]*>127.0.0.1</td>", client.Get("admin/Log/systemlog.aspx?type=3&key=FormatException"))
+        Assert.Contains("FormatException", client.Get("admin/Log/viewsysloginfo.aspx?id=" & logId.ToString()))
+
+        Dim name = "nobody" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ShellTests.SignIn(New SiteClient(), name, "wrong", Function(code) code)
+        Assert.Matches(">" & name & "</td><td[^>]*>\s*后台\s*</td><td[^>]*>\s*失败\s*</td>", client.Get("admin/Log/userlog.aspx?type=0&key=" & name))
+    End Sub
+
+    ''' <summary>An entry of the system log, of any type; its id.</summary>
     Private Function AddSystemLog(logType As Integer, content As String) As Long
         Return CLng(site.Execute("INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@p0, '/default.aspx', '127.0.0.1', @p1); SELECT last_insert_rowid()", logType, content))
     End Function

@@ -26,6 +26,7 @@ Namespace Manage
             Dim users As New Tordevik.MembershipModule.BLL.Users()
             If Not users.ValidateUser(username.Text, password.Text) Then
                 CustomValidator2.IsValid = False
+                Call New Tordevik.LogModule.BLL.UserLogs().Add(username.Text, "登录", "登录后台", "用户登录后台", True, False, Request.UserHostAddress)
                 Return
             End If
             Dim user As Tordevik.MembershipModule.Entity.UserInfo = users.GetUserInfo(username.Text)

@@ -29,6 +29,11 @@ Namespace Tordevik.LogModule.BLL
             Return DAL.FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_SystemLogs WHERE LogId = @LogId").AddInputParameter("LogId", logId))
         End Function
 
+        Public Sub Add(ByVal logType As Integer, ByVal url As String, ByVal ip As String, ByVal content As String)
+            Call New Data.Database().CustomSql("INSERT INTO tordevik_SystemLogs (LogType, Url, Ip, Content) VALUES (@LogType, @Url, @Ip, @Content)") _
+                .AddInputParameter("LogType", logType).AddInputParameter("Url", url).AddInputParameter("Ip", ip).AddInputParameter("Content", content).ExecuteNonQuery()
+        End Sub
+
         Public Sub Delete(ByVal logId As Integer)
             Call New Data.Database().CustomSql("DELETE FROM tordevik_SystemLogs WHERE LogId = @LogId").AddInputParameter("LogId", logId).ExecuteNonQuery()
         End Sub
