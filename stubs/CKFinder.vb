@@ -3,7 +3,8 @@
 ' CKFinder.Settings.ConfigFile, the base of the site's ~/admin/ckfinder/config.ascx. Only the members that those two
 ' callers use, written from them. It answers, in the connector's protocol, the commands that the file browser sends:
 ' GetFolders and GetFiles (XML: the sub-folders, or the files, of a folder of a resource type) and FileUpload (the
-' file posted as NewFile, saved in that folder; the answer is a script calling window.parent.OnUploadCompleted).
+' file posted as NewFile, of an allowed extension and size, saved in that folder; the answer is a script calling
+' window.parent.OnUploadCompleted).
 ' Any other command gets error 10; a session that config.ascx's CheckAuthentication refuses gets error 500.
 
 Namespace CKFinder.Settings
@@ -29,6 +30,8 @@ Namespace CKFinder.Settings
         Public Property Name As String
         Public Property Folder As String
         Public Property AllowedExtensions As String()
+        ''' <summary>The largest file that an upload takes, in bytes (0: any size).</summary>
+        Public Property MaxSize As Long
     End Class
 
 End Namespace
@@ -107,6 +110,7 @@ Namespace CKFinder.Connector
             Dim extension As String = Path.GetExtension(name).TrimStart("."c).ToLowerInvariant()
             If name.StartsWith(".") OrElse name.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then Return 102
             If Not resourceType.AllowedExtensions.Contains(extension) Then Return 105
+            If resourceType.MaxSize > 0 AndAlso file.ContentLength > resourceType.MaxSize Then Return 203
             Dim errorNumber As Integer = 0
             Dim baseName As String = Path.GetFileNameWithoutExtension(name)
             Dim number As Integer = 0

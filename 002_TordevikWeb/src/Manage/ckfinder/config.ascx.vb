@@ -12,12 +12,23 @@ Namespace Manage.ckfinder
             Return user IsNot Nothing AndAlso New Tordevik.MembershipModule.BLL.Roles().GetRoleIdsForUser(user.UserId).Contains(AdministratorsRoleId)
         End Function
 
+        ''' <summary>The types and sizes that admin/Settings/basesetting.aspx saves for uploads (the pictures' types are
+        ''' fixed); a field saved empty or never saved allows what it did before there were settings.</summary>
         Public Overrides Sub SetConfig()
+            Dim settings As Dictionary(Of String, String) = New Tordevik.Config.Settings().GetValues("basesetting.")
+            Dim setting = Function(id As String, unset As String) As String
+                              Dim value As String = Nothing
+                              Return If(settings.TryGetValue("basesetting." & id, value) AndAlso value.Trim() <> "", value, unset)
+                          End Function
+            Dim types = Function(id As String, unset As String) setting(id, unset).ToLowerInvariant().Split(","c).Select(Function(type) type.Trim()).ToArray()
+            Dim size = Function(id As String, unitId As String) CLng(Val(setting(id, "1024"))) * If(setting(unitId, "KB") = "MB", 1048576, 1024)
             BaseUrl = ResolveUrl("~/upload/")
-            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Files", .Folder = "files",
-                .AllowedExtensions = {"7z", "csv", "doc", "docx", "gz", "pdf", "ppt", "pptx", "rar", "rtf", "txt", "xls", "xlsx", "zip", "bmp", "gif", "jpg", "jpeg", "png", "swf", "flv", "mp3"}})
-            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Images", .Folder = "images", .AllowedExtensions = {"bmp", "gif", "jpg", "jpeg", "png"}})
-            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Flash", .Folder = "flash", .AllowedExtensions = {"swf", "flv"}})
+            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Files", .Folder = "files", .MaxSize = size("txtMaxFileSize", "drpFileSizeType"),
+                .AllowedExtensions = types("txtAllowFiles", "7z,csv,doc,docx,gz,pdf,ppt,pptx,rar,rtf,txt,xls,xlsx,zip,bmp,gif,jpg,jpeg,png,swf,flv,mp3")})
+            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Images", .Folder = "images", .AllowedExtensions = {"bmp", "gif", "jpg", "jpeg", "png"},
+                .MaxSize = size("txtMaxPictureSize", "drpPictureSizeType")})
+            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Flash", .Folder = "flash", .AllowedExtensions = types("txtAllowFlash", "swf,flv"),
+                .MaxSize = size("txtFlashSize", "drpFlashSizeType")})
         End Sub
 
     End Class
