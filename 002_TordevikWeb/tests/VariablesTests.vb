@@ -1,4 +1,4 @@
-''' <summary>The variables pages: the templates' constants, text constants and collections of them, added, listed, edited and deleted.</summary>
+''' <summary>The variables pages: the templates' constants, text constants and collections of them, added, listed, edited and deleted; the text constants filled into the front templates.</summary>
 <Collection("site")>
 Public Class VariablesTests
 
@@ -40,6 +40,23 @@ Public Class VariablesTests
         list = client.Get("admin/variables/list.aspx")
         client.PostBack("admin/variables/list.aspx", New Dictionary(Of String, String) From {{"HiddenFieldId", parentId.ToString()}}, eventTarget:=Regex.Match(list, "[\w$]+\$LinkButtonDel").Value)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Variables WHERE VariableId IN (@p0, @p1)", parentId, memberId))
+    End Sub
+
+    <Fact>
+    Public Sub TextConstantsAreFilledIntoTheFrontTemplates()
+        Dim client = site.AdminClient()
+        Dim name = "note" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        For Each constant In {Tuple.Create(name, "<em>constant</em>"), Tuple.Create("SpecialName", "not the special's name")}
+            client.PostBack("admin/variables/add.aspx", Fields(client.Get("admin/variables/add.aspx"), New Dictionary(Of String, String) From {{"txtName", constant.Item1}, {"txtContent", constant.Item2}}), "btnOk")
+        Next
+        Dim upload = WebUtility.HtmlDecode(Regex.Match(client.Get("admin/TempletFile/filelist.aspx"), "href=""(\.\./Dialog/uploadtemplefile\.aspx\?path=[^""]+)""").Groups(1).Value).Replace("../", "admin/")
+        client.Get(upload)
+        client.PostBack(upload, New Dictionary(Of String, String), "okButton", file:=Tuple.Create("FileUpload2", name & ".tordevik", "<h1>{SpecialName}</h1><p>{" & name & "}</p><p>{nosuch}</p>"))
+        Const Add = "admin/Special/special_add.aspx?returnUrl=speciallist.aspx"
+        client.PostBack(Add, Fields(client.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtSpecialHtmlPageName", "index.html"}, {"txtListHtmlTempletPage", name & ".tordevik"}}), "btnSave")
+
+        Dim special = New SiteClient().Get("special.aspx?id=" & site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name).ToString())
+        Assert.Equal("<h1>" & name & "</h1><p><em>constant</em></p><p>{nosuch}</p>", special)
     End Sub
 
 End Class

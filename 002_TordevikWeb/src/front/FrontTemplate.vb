@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The front site's pages show a template file of the site's template folder (the site's TemplatePath): its text
-''' with each {Name} replaced by the page's field Name, and the part between {list} and {/list} repeated for each
-''' row of the page's list with {Name} replaced by the row's column Name as HTML text. A name the page lacks stays as it is.
+''' with each {Name} replaced by the page's field Name, or else by the content of the top-level text constant Name (of
+''' admin/variables/), and the part between {list} and {/list} repeated for each row of the page's list with {Name}
+''' replaced by the row's column Name as HTML text. A name that neither has stays as it is.
 ''' </summary>
 Public NotInheritable Class FrontTemplate
 
@@ -13,7 +14,8 @@ Public NotInheritable Class FrontTemplate
             template = Global.System.Text.RegularExpressions.Regex.Replace(template, "\{list\}([\s\S]*?)\{/list\}",
                 Function(m) String.Concat(From row As DataRow In list.Rows Select Fill(m.Groups(1).Value, Function(name) If(row.Table.Columns.Contains(name), HttpUtility.HtmlEncode(row(name).ToString()), Nothing))))
         End If
-        Return Fill(template, fields)
+        Dim constants As IEnumerable(Of DataRow) = New CMS.BaseModule.BLL.Variables().GetVariables().Rows.Cast(Of DataRow)().Where(Function(row) CInt(row("ParentId")) = 0 AndAlso Not CBool(row("IsParent")))
+        Return Fill(template, Function(name) If(fields(name), constants.FirstOrDefault(Function(row) String.Equals(CStr(row("VariableName")), name, StringComparison.OrdinalIgnoreCase))?("Content")))
     End Function
 
     ''' <summary>The row's columns by name.</summary>
