@@ -47,4 +47,30 @@ Public Class CommentTests
             End Sub, "btnOk", "LinkButtonDelte")
     End Sub
 
+    <Fact>
+    Public Sub NewMemberGetsTheStartPointsAndEarnsTheCommentPoints()
+        Const EditPath = "admin/Settings/updatescoresetting.aspx?score=5"
+        Dim admin = site.AdminClient()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim form = admin.Get(EditPath)
+        admin.PostBack(EditPath, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtName", "贡献"}, {"txtUnit", "点"}, {"txtStart", "7"}, {"txtComment", "2"}}), "btnSave")
+        Dim member As New SiteClient()
+        Try
+            RegisterTests.Register(member, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+            Assert.Equal(7L, site.Scalar("SELECT ExtScore5 FROM tordevik_Users WHERE UserName = @p0", name))
+            Dim newsId = New FrontTests(site).AddColumnAndArticle(admin, name)(1)
+            MemberTests.SignIn(member, name, "Member-Pass-1", Function(code) code)
+            Dim comment = New Dictionary(Of String, String) From {{"newsId", newsId}, {"content", " "}}
+            Assert.Contains("评论内容不能为空", member.PostBack("comment.aspx", comment))
+            comment("content") = name & " comment"
+            member.PostBack("comment.aspx", comment)
+            Assert.EndsWith("/news.aspx?id=" & newsId, member.LastUrl)
+        Finally
+            form = admin.Get(EditPath)
+            admin.PostBack(EditPath, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtStart", "0"}, {"txtComment", "0"}}), "btnSave")
+        End Try
+        Assert.Equal(9L, site.Scalar("SELECT ExtScore5 FROM tordevik_Users WHERE UserName = @p0", name))
+        Assert.Equal("发表评论|2|9", site.Scalar("SELECT Reason || '|' || ScoreChanged || '|' || NewScore FROM tordevik_ScoreLogs WHERE ScoreType = 5 AND UserId = (SELECT UserId FROM tordevik_Users WHERE UserName = @p0) ORDER BY ScoreLogId DESC LIMIT 1", name))
+    End Sub
+
 End Class

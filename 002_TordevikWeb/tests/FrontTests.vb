@@ -8,18 +8,24 @@ Public Class FrontTests
         Me.site = site
     End Sub
 
-    <Fact>
-    Public Sub IndexColumnAndArticleShowTheirTemplatesAndTheArticleTakesComments()
-        Dim admin = site.AdminClient()
-        Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 6)
+    ''' <summary>Adds a column of articles named <paramref name="name"/> and in it the article "name article" (body "Front body"); gives their ids.</summary>
+    Friend Function AddColumnAndArticle(admin As SiteClient, name As String) As String()
         Dim form = admin.Get("admin/Column/generalcolumnadd.aspx")
         Dim model = Regex.Match(form, "<option value=""(\d+)"">文章</option>").Groups(1).Value
         admin.PostBack("admin/Column/generalcolumnadd.aspx", Forms.Fields(form, New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"dplModel", model}}), "Button5")
         Dim columnId = site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0", name).ToString()
         form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
         admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtTitle", name & " article"}, {"FCKContent", "<p>Front body</p>"}}), "btnSave")
-        Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " article").ToString()
-        form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
+        Return {columnId, site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " article").ToString()}
+    End Function
+
+    <Fact>
+    Public Sub IndexColumnAndArticleShowTheirTemplatesAndTheArticleTakesComments()
+        Dim admin = site.AdminClient()
+        Dim name = "front" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim ids = AddColumnAndArticle(admin, name)
+        Dim columnId = ids(0), newsId = ids(1)
+        Dim form = admin.Get("admin/News/addnews.aspx?columnId=" & columnId)
         admin.PostBack("admin/News/addnews.aspx?columnId=" & columnId, Forms.Fields(form, New Dictionary(Of String, String) From {{"txtTitle", name & " draft"}, {"RadState", "1"}}), "btnSave")
         Dim draftId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0 AND State = 1", name & " draft").ToString()
 

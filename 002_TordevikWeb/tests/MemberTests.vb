@@ -10,9 +10,10 @@ Public Class MemberTests
         Me.site = site
     End Sub
 
-    ''' <summary>Signs in on the front's login.aspx with the code read from the drawn image, as <paramref name="typed"/> types it.</summary>
+    ''' <summary>Signs in with the form of the front's login.aspx, the code read from its drawn image as <paramref name="typed"/> types it.</summary>
     Friend Shared Function SignIn(client As SiteClient, name As String, password As String, typed As Func(Of String, String)) As String
-        Dim code = typed(ShellTests.ReadCode(client.GetBytes("admin/antibot.ashx")))
+        Dim form = client.Get("login.aspx")
+        Dim code = typed(ShellTests.ReadCode(client.GetBytes(Regex.Match(form, "<img src=""([^""]+)""").Groups(1).Value)))
         Return client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", password}, {"code", code}})
     End Function
 
@@ -20,6 +21,7 @@ Public Class MemberTests
     Public Sub MemberSignsInOpensTheMemberAreaAndSignsOut()
         Dim name = New ShellTests(site).CreateUserInNoRole("Member-Pass-1")
         Dim client As New SiteClient()
+        Assert.Contains("<form method=""post"" action=""login.aspx"">", client.Get("login.aspx"))
         SignIn(client, name, "Member-Pass-1", Function(code) code)
         Assert.EndsWith("/member/default.aspx", client.LastUrl)
         For Each page In Pages.Split(" "c)
@@ -41,6 +43,55 @@ Public Class MemberTests
         Assert.Contains("验证码不正确", client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", site.AdminName}, {"password", site.AdminPassword}, {"code", ""}}))
         client.Get("member/default.aspx")
         Assert.EndsWith("/login.aspx", client.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub MemberChangesThePasswordGivingTheOldOne()
+        Const Path = "member/profile/changepassword.aspx"
+        Dim name = New ShellTests(site).CreateUserInNoRole("Member-Pass-1")
+        Dim client As New SiteClient()
+        SignIn(client, name, "Member-Pass-1", Function(code) code)
+        Dim before = site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name)
+        Assert.Contains("name=""oldpassword""", client.Get(Path))
+        Assert.Contains("旧密码不正确", client.PostBack(Path, New Dictionary(Of String, String) From {{"oldpassword", "Member-Pass-9"}, {"password", "Member-Pass-2"}, {"repassword", "Member-Pass-2"}}))
+        client.Get(Path)
+        Assert.Contains("密码至少要", client.PostBack(Path, New Dictionary(Of String, String) From {{"oldpassword", "Member-Pass-1"}, {"password", "Pass2"}, {"repassword", "Pass2"}}))
+        Assert.Equal(before, site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name))
+        client.Get(Path)
+        Assert.Contains("密码已修改", client.PostBack(Path, New Dictionary(Of String, String) From {{"oldpassword", "Member-Pass-1"}, {"password", "Member-Pass-2"}, {"repassword", "Member-Pass-2"}}))
+        Dim other As New SiteClient()
+        Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-1", Function(code) code))
+        SignIn(other, name, "Member-Pass-2", Function(code) code)
+        Assert.EndsWith("/member/default.aspx", other.LastUrl)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsCloseTheSignInOrDropItsCodeAndWrongPasswordsLockTheMemberOut()
+        Dim name = New ShellTests(site).CreateUserInNoRole("Member-Pass-1")
+        Dim settings As New RegisterTests(site)
+        Dim client As New SiteClient()
+        settings.SaveSettings(New Dictionary(Of String, String) From {{"RadioButtonListAllowLogin", "0"}, {"chkRequireCodeWhenLogin", Nothing}, {"txtMaxFailedPasswordCount", "3"}})
+        Try
+            Assert.Contains("网站已关闭登录", SignIn(client, name, "Member-Pass-1", Function(code) code))
+            settings.SaveSettings(New Dictionary(Of String, String) From {{"RadioButtonListAllowLogin", "1"}})
+            Assert.Contains("<span style=""display:none"">验证码", client.Get("login.aspx"))
+            client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", "Member-Pass-1"}})
+            Assert.EndsWith("/member/default.aspx", client.LastUrl)
+            Dim other As New SiteClient()
+            For attempt = 1 To 2
+                Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-9", Function(code) code))
+            Next
+            SignIn(other, name, "Member-Pass-1", Function(code) code)
+            Assert.EndsWith("/member/default.aspx", other.LastUrl)
+            For attempt = 1 To 3
+                Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-9", Function(code) code))
+            Next
+            Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-1", Function(code) code))
+            Assert.Equal(True, site.Scalar("SELECT IsLockedOut FROM tordevik_Users WHERE UserName = @p0", name))
+        Finally
+            settings.SaveSettings(New Dictionary(Of String, String) From {{"RadioButtonListAllowLogin", "1"}, {"chkRequireCodeWhenLogin", "on"}, {"txtMaxFailedPasswordCount", "5"}})
+        End Try
+        Assert.Contains("验证码不正确", client.PostBack("login.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", "Member-Pass-1"}}))
     End Sub
 
 End Class

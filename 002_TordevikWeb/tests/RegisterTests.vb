@@ -12,7 +12,7 @@ Public Class RegisterTests
         Me.site = site
     End Sub
 
-    Private Shared Function Register(client As SiteClient, name As String, password As String, repassword As String, typed As Func(Of String, String)) As String
+    Friend Shared Function Register(client As SiteClient, name As String, password As String, repassword As String, typed As Func(Of String, String)) As String
         Dim form = client.Get("register/register.aspx")
         Dim code = typed(ShellTests.ReadCode(client.GetBytes("register/" & Regex.Match(form, "<img src=""([^""]+)""").Groups(1).Value)))
         Return client.PostBack("register/register.aspx", New Dictionary(Of String, String) From {
@@ -21,13 +21,19 @@ Public Class RegisterTests
 
     ''' <summary>Saves the registration settings as the administrator does, with registration open or closed and activation by mail or none.</summary>
     Private Sub SaveSettings(open As Boolean, activate As Boolean)
+        SaveSettings(New Dictionary(Of String, String) From {{"RadioButtonListAllowRegister", If(open, "1", "0")}, {"chkActiveEmail", If(activate, "on", Nothing)}})
+    End Sub
+
+    ''' <summary>Saves the registration settings as the administrator does, the given fields (by their short names) changed; Nothing clears a check box.</summary>
+    Friend Sub SaveSettings(changes As Dictionary(Of String, String))
         Const Path = "admin/Settings/registersetting.aspx"
         Dim admin = site.AdminClient()
         Dim html = admin.Get(Path)
-        Dim form = Fields(html, New Dictionary(Of String, String) From {{"RadioButtonListAllowRegister", If(open, "1", "0")},
-            {"txtPort", "0"}, {"txtFailedCountMinutes", "30"}, {"txtMaxFailedPasswordCount", "5"}, {"txtMaxAsking", "3"}, {"txtPasswordLenth", "6"}})
-        Dim box = Regex.Match(html, "name=""([^""]*\$chkActiveEmail)""").Groups(1).Value
-        If activate Then form(box) = "on" Else form.Remove(box)
+        Dim form = Fields(html)
+        For Each change In changes
+            Dim name = Regex.Match(html, "name=""([^""]*\$" & change.Key & ")""").Groups(1).Value
+            If change.Value Is Nothing Then form.Remove(name) Else form(name) = change.Value
+        Next
         admin.PostBack(Path, form, "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", admin.LastUrl)
     End Sub
@@ -107,6 +113,61 @@ Public Class RegisterTests
         Assert.Contains("密码已重设", client.PostBack(link, New Dictionary(Of String, String) From {{"password", "Member-Pass-2"}, {"repassword", "Member-Pass-2"}}))
         Assert.NotEqual(before, site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name))
         Assert.Contains("重设密码的链接无效", client.Get(link))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsDropTheCodeAskTheSafetyQuestionShowTheAgreementAndRefuseARepeatedEmail()
+        Dim agreement = "Agreement " & Guid.NewGuid().ToString("N")
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim client As New SiteClient()
+        SaveSettings(New Dictionary(Of String, String) From {{"chkRequireCodeWhenRegister", Nothing}, {"chkEnableAsking", "on"}, {"txtAgreement", agreement & " <b>"}})
+        Try
+            Dim form = client.Get("register/register.aspx")
+            Assert.Contains(agreement & " &lt;b&gt;", form)
+            Assert.Contains("<span style=""display:none"">验证码", form)
+            Assert.Contains("<span style="""">安全问题", form)
+            Dim fields = New Dictionary(Of String, String) From {{"username", name}, {"password", "Member-Pass-1"}, {"repassword", "Member-Pass-1"}, {"email", name & "@example.com"}, {"question", "Pet?"}, {"answer", " "}}
+            Assert.Contains("请填写安全问题和答案", client.PostBack("register/register.aspx", fields))
+            fields("answer") = "Cat"
+            client.PostBack("register/register.aspx", fields)
+            Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
+            Assert.Equal("Pet?|Cat", site.Scalar("SELECT PasswordQuestion || '|' || PasswordAnswer FROM tordevik_Users WHERE UserName = @p0", name))
+            fields("username") = name & "b"
+            Assert.Contains("电子邮件已被注册", client.PostBack("register/register.aspx", fields))
+            SaveSettings(New Dictionary(Of String, String) From {{"chkReEmail", "on"}})
+            client.PostBack("register/register.aspx", fields)
+            Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
+        Finally
+            SaveSettings(New Dictionary(Of String, String) From {{"chkRequireCodeWhenRegister", "on"}, {"chkEnableAsking", Nothing}, {"chkReEmail", Nothing}, {"txtAgreement", ""}})
+        End Try
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_Users WHERE Email = @p0", name & "@example.com"))
+        Assert.Contains("<span style="""">验证码", client.Get("register/register.aspx"))
+    End Sub
+
+    <Fact>
+    Public Sub NewPasswordsAreStoredInTheFormatAndHashOfTheSettings()
+        Dim users As New ShellTests(site)
+        Dim names As New List(Of String)
+        Try
+            For Each choice In {({"明文", "SHA1加密"}), ({"哈希", "MD532位加密"}), ({"加密", "SHA1加密"})}
+                SaveSettings(New Dictionary(Of String, String) From {{"drpPasswordType", choice(0)}, {"drpPasswordFormat", choice(1)}})
+                names.Add(users.CreateUserInNoRole("Member-Pass-1"))
+            Next
+        Finally
+            SaveSettings(New Dictionary(Of String, String) From {{"drpPasswordType", "哈希"}, {"drpPasswordFormat", "SHA1加密"}})
+        End Try
+        names.Add(users.CreateUserInNoRole("Member-Pass-1"))
+        Dim stored = names.Select(Function(name) CStr(site.Scalar("SELECT Password FROM tordevik_Users WHERE UserName = @p0", name))).ToList()
+        Assert.Equal("Member-Pass-1", stored(0))
+        Assert.Matches("^[0-9A-F]{32}$", stored(1))
+        Assert.DoesNotContain("Member-Pass-1", stored(2))
+        Assert.Matches("^[0-9A-F]{40}$", stored(3))
+        For Each name In names
+            Dim client As New SiteClient()
+            Assert.Contains("用户名或密码不正确", MemberTests.SignIn(client, name, "Member-Pass-2", Function(code) code))
+            MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code)
+            Assert.EndsWith("/member/default.aspx", client.LastUrl)
+        Next
     End Sub
 
 End Class

@@ -64,7 +64,7 @@ Public Class SettingsTests
         Dim client = site.AdminClient()
         Const Path = "admin/Settings/registersetting.aspx"
         Dim form = client.Get(Path)
-        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"chkRequireCodeWhenLogin", "on"}, {"CheckBoxListAllowFields$7", "QQ"}, {"txtPasswordLenth", "8"}, {"txtPort", "0"}, {"txtFailedCountMinutes", "30"}, {"txtMaxFailedPasswordCount", "5"}, {"txtMaxAsking", "3"}}), "btnSave")
+        client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"chkRequireCodeWhenLogin", "on"}, {"CheckBoxListAllowFields$7", "QQ"}, {"txtPasswordLenth", "8"}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.Equal("True", Setting("registersetting.chkRequireCodeWhenLogin"))
         Assert.Equal("QQ", Setting("registersetting.CheckBoxListAllowFields"))

@@ -14,6 +14,12 @@ Namespace Tordevik.Config
                 .ToDictionary(Function(row) CStr(row("SettingKey")), Function(row) CStr(row("SettingValue")), StringComparer.OrdinalIgnoreCase)
         End Function
 
+        ''' <summary>The setting <paramref name="key"/>, or <paramref name="unset"/> when none was saved.</summary>
+        Public Function GetValue(ByVal key As String, ByVal unset As String) As String
+            Dim value As String = Nothing
+            Return If(GetValues(key).TryGetValue(key, value), value, unset)
+        End Function
+
         Public Sub Save(ByVal values As Dictionary(Of String, String))
             For Each setting As KeyValuePair(Of String, String) In values
                 Call New Data.Database().CustomSql("UPDATE tordevik_Settings SET SettingValue = @SettingValue WHERE SettingKey = @SettingKey; " &

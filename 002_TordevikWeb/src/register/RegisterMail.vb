@@ -10,8 +10,7 @@ Namespace register
 
         ''' <summary>The registration setting of the control <paramref name="controlId"/>, or <paramref name="unset"/> when none was saved.</summary>
         Public Function Setting(ByVal controlId As String, ByVal unset As String) As String
-            Dim value As String = Nothing
-            Return If(New Config.Settings().GetValues("registersetting." & controlId).TryGetValue("registersetting." & controlId, value), value, unset)
+            Return New Config.Settings().GetValue("registersetting." & controlId, unset)
         End Function
 
         ''' <summary>The shortest password that registration and a reset take: the setting, and never under the 6 characters that a user's password needs.</summary>

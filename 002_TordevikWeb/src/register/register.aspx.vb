@@ -1,17 +1,22 @@
 Namespace register
 
     ''' <summary>
-    ''' ~/register/register.aspx: shows the site's register template; registers a member from the form posted to it (username, password, repassword, email
-    ''' and code, the code that admin/antibot.ashx last drew for this session, which serves one try only) while the
-    ''' settings keep registration open. Where the settings ask for activation by mail, the new member waits for the
-    ''' link of the activation mail.
+    ''' ~/register/register.aspx: shows the site's register template with the settings' agreement; registers a member from the form posted to it
+    ''' (username, password, repassword, email; question and answer where the settings ask for them; code where the settings ask for it, the
+    ''' code that admin/antibot.ashx last drew for this session, which serves one try only) while the settings keep registration open. An
+    ''' e-mail that another member has is refused unless the settings allow repeats. Where the settings ask for activation by mail, the new
+    ''' member waits for the link of the activation mail.
     ''' </summary>
     Partial Public Class register
         Inherits System.Web.UI.Page
 
         Private Sub register_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            Dim askCode As Boolean = CBool(Setting("chkRequireCodeWhenRegister", "True"))
+            Dim asking As Boolean = CBool(Setting("chkEnableAsking", "False"))
             If Request.HttpMethod <> "POST" Then
-                Response.Write(FrontTemplate.Text(Me, "register.tordevik", Function(name) Nothing))
+                Dim fields As New Dictionary(Of String, String) From {{"CodeStyle", If(askCode, "", "display:none")}, {"AskingStyle", If(asking, "", "display:none")},
+                    {"Agreement", HttpUtility.HtmlEncode(Setting("txtAgreement", ""))}}
+                Response.Write(FrontTemplate.Text(Me, "register.tordevik", Function(name) If(fields.ContainsKey(name), fields(name), Nothing)))
                 Return
             End If
             Dim code As String = TryCast(Session(Manage.antibot.SessionKey), String)
@@ -20,7 +25,7 @@ Namespace register
             Dim status As MembershipModule.UserCreateUpdateStatus
             If Setting("RadioButtonListAllowRegister", "1") = "0" Then
                 Response.Write("网站已关闭注册")
-            ElseIf code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase) Then
+            ElseIf askCode AndAlso (code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase)) Then
                 Response.Write("验证码不正确")
             ElseIf Request.Form("password") <> Request.Form("repassword") Then
                 Response.Write("两次输入的密码不一致")
@@ -28,9 +33,13 @@ Namespace register
                 Response.Write("密码至少要" & MinPasswordLength() & "位")
             ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
                 Response.Write("电子邮件不正确")
+            ElseIf Not CBool(Setting("chkReEmail", "False")) AndAlso New MembershipModule.BLL.Users().EmailExists(email) Then
+                Response.Write("电子邮件已被注册")
+            ElseIf asking AndAlso (Trim(Request.Form("question")) = "" OrElse Trim(Request.Form("answer")) = "") Then
+                Response.Write("请填写安全问题和答案")
             Else
                 Dim activate As Boolean = CBool(Setting("chkActiveEmail", "False"))
-                Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, "", "", Not activate, Request.UserHostAddress, status)
+                Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, If(asking, Trim(Request.Form("question")), ""), If(asking, Trim(Request.Form("answer")), ""), Not activate, Request.UserHostAddress, status)
                 Select Case status
                     Case MembershipModule.UserCreateUpdateStatus.Created
                         If activate Then RegisterMail.Send(user, "txtEmailTitle", "激活您的帐号", "txtEmailContent", "activeuser.aspx", Request)

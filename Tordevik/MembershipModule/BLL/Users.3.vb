@@ -26,10 +26,11 @@ Namespace Tordevik.MembershipModule.BLL
             sql.AddInputParameter("UserId", userId).ExecuteNonQuery()
         End Sub
 
-        ''' <summary>Gives the user a new password.</summary>
+        ''' <summary>Gives the user a new password, stored in the format that the registration settings name.</summary>
         Public Sub SetPassword(ByVal userId As Integer, ByVal password As String)
             Dim salt As String = Common.StringHelper.GenRandomString(16)
-            UpdateUser(userId, New Dictionary(Of String, Object) From {{"Password", HashPassword(password, salt)}, {"PasswordSalt", salt}})
+            Dim format As String = NewPasswordFormat()
+            UpdateUser(userId, New Dictionary(Of String, Object) From {{"Password", EncodePassword(password, salt, format)}, {"PasswordSalt", salt}, {"PasswordFormat", format}})
         End Sub
 
         ''' <summary>Removes the user and the user's places in the roles.</summary>

@@ -14,6 +14,15 @@ Namespace Tordevik.MembershipModule.BLL
             Call New Data.Database().CustomSql("UPDATE tordevik_Users SET Score = " & expression).ExecuteNonQuery()
         End Sub
 
+        ''' <summary>Gives the user each score type's points of the setting <paramref name="field"/> (scoreN.txtStart for a new user, scoreN.txtComment for a comment) and logs them with the reason.</summary>
+        Public Sub AddScores(ByVal userId As Integer, ByVal field As String, ByVal reason As String)
+            Dim values As Dictionary(Of String, String) = New Config.Settings().GetValues("score")
+            For scoreType As Integer = 1 To 8
+                Dim points As String = Nothing
+                If values.TryGetValue("score" & scoreType & "." & field, points) AndAlso CInt(Val(points)) <> 0 Then ChangeScore(userId, scoreType, CInt(Val(points)), reason, True)
+            Next
+        End Sub
+
     End Class
 
 End Namespace

@@ -300,6 +300,14 @@ CREATE TABLE [tordevik_Settings] (
     [SettingValue] ntext NOT NULL
 )
 GO
+-- The registration settings of a new site (admin/Settings/registersetting.aspx): registration and sign-in open, the code asked at both
+INSERT INTO [tordevik_Settings] ([SettingKey], [SettingValue]) VALUES
+    (N'registersetting.RadioButtonListAllowRegister', N'1'), (N'registersetting.RadioButtonListAllowLogin', N'1'), (N'registersetting.CheckBoxListAllowFields', N''),
+    (N'registersetting.txtPort', N'10'), (N'registersetting.txtFailedCountMinutes', N'30'), (N'registersetting.txtMaxFailedPasswordCount', N'5'), (N'registersetting.txtMaxAsking', N'3'),
+    (N'registersetting.chkReEmail', N'False'), (N'registersetting.chkActiveEmail', N'False'), (N'registersetting.chkRequireCodeWhenRegister', N'True'),
+    (N'registersetting.chkRequireCodeWhenLogin', N'True'), (N'registersetting.chkEnableAsking', N'False'), (N'registersetting.txtPasswordLenth', N'6'),
+    (N'registersetting.drpPasswordType', N'哈希'), (N'registersetting.drpPasswordFormat', N'SHA1加密');
+GO
 CREATE TABLE [tordevik_Variables] (
     [VariableId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ParentId] int NOT NULL,
