@@ -1,13 +1,13 @@
 Namespace Tordevik.MembershipModule.BLL
 
-    ''' <summary>The site's users, kept in tordevik_Users with salted password hashes.</summary>
+    ''' <summary>The site's users, kept in tordevik_Users with their passwords in the format (PasswordFormat) that the registration settings named.</summary>
     Partial Public Class Users
 
         Private Const MaxUserNameLength As Integer = 50
         Private Const MinPasswordLength As Integer = 6
         Private Const UserColumns As String = "UserId, UserName, Email, IsApproved, CreateDate, LastLoginDate, LastLoginIp"
 
-        ''' <summary>Creates a user; <paramref name="status"/> tells why none was created (then Nothing is returned).</summary>
+        ''' <summary>Creates a user with each score type's start points; <paramref name="status"/> tells why none was created (then Nothing is returned).</summary>
         Public Function CreateUser(ByVal userName As String, ByVal password As String, ByVal email As String, ByVal question As String, ByVal answer As String, ByVal isApproved As Boolean, ByVal ip As String, ByRef status As UserCreateUpdateStatus) As Entity.UserInfo
             If String.IsNullOrWhiteSpace(userName) OrElse userName.Length > MaxUserNameLength Then
                 status = UserCreateUpdateStatus.InvalidUserName
@@ -22,13 +22,14 @@ Namespace Tordevik.MembershipModule.BLL
                 Return Nothing
             End If
             Dim salt As String = Common.StringHelper.GenRandomString(16)
+            Dim format As String = NewPasswordFormat()
             Dim userId As Object = New Data.Database().CustomSql(
                 "INSERT INTO tordevik_Users (UserName, Password, PasswordSalt, PasswordFormat, Email, PasswordQuestion, PasswordAnswer, IsApproved, LastLoginIp) " &
                 "VALUES (@UserName, @Password, @PasswordSalt, @PasswordFormat, @Email, @PasswordQuestion, @PasswordAnswer, @IsApproved, @LastLoginIp); SELECT SCOPE_IDENTITY()") _
                 .AddInputParameter("UserName", userName) _
-                .AddInputParameter("Password", EncodePassword(password, salt, NewPasswordFormat())) _
+                .AddInputParameter("Password", EncodePassword(password, salt, format)) _
                 .AddInputParameter("PasswordSalt", salt) _
-                .AddInputParameter("PasswordFormat", NewPasswordFormat()) _
+                .AddInputParameter("PasswordFormat", format) _
                 .AddInputParameter("Email", email) _
                 .AddInputParameter("PasswordQuestion", question) _
                 .AddInputParameter("PasswordAnswer", answer) _
