@@ -62,6 +62,29 @@ copy_files 001_TordevikInstall/src "$SITE/install"
 printf '<?xml version="1.0"?>\n<precompiledApp version="2" updatable="false"/>\n' > "$SITE/PrecompiledApp.config"
 mono 002_TordevikWeb/build/bin/Debug/Precompile.exe "$SITE"
 
+# The admin pages that have markup only (no .compiled file): deployed as they are and compiled by the
+# server at run time. The master pages and user controls that they name are compiled ones; an empty
+# file at each such path is all their parsing needs.
+for page in $(cd 002_TordevikWeb/src/Admin && find . -iname '*.aspx'); do
+    page=${page#./}
+    grep -qi "virtualPath=\"/admin/$page\"" "$SITE"/bin/*.compiled && continue
+    mkdir -p "$(dirname "$SITE/admin/$page")"
+    cp "002_TordevikWeb/src/Admin/$page" "$SITE/admin/$page"
+    for ref in $(grep -oiE '(MasterPageFile|Src)="[^"]+"' "$SITE/admin/$page" | cut -d'"' -f2); do
+        case $ref in
+            "~/"*) file=$SITE/${ref#"~/"} ;;
+            *) file=$(dirname "$SITE/admin/$page")/$ref ;;
+        esac
+        mkdir -p "$(dirname "$file")"
+        [ -e "$file" ] || : > "$file"
+    done
+done
+# Mono compiles Visual Basic with the "vbnc" on PATH: here Roslyn's vbc.exe (from the NuGet package that
+# the Precompile project brings).
+mkdir -p "$OUT/vbc"
+printf '#!/bin/sh\nexec mono "%s/002_TordevikWeb/build/bin/Debug/roslyn/vbc.exe" "$@"\n' "$ROOT" > "$OUT/vbc/vbnc"
+chmod +x "$OUT/vbc/vbnc"
+
 # This machine's web.config: the product's, with the SQL Server stand-in registered and named.
 if [ ! -d "$DATA" ] || [ ! -f "$SITE/web.config" ]; then
     mkdir -p "$DATA"
@@ -70,6 +93,7 @@ if [ ! -d "$DATA" ] || [ ! -f "$SITE/web.config" ]; then
         -e "s|<network host=\"[^\"]*\" port=\"[^\"]*\"|<network host=\"127.0.0.1\" port=\"$SMTP_PORT\"|" \
         -e "s|key=\"LicenceServerUrl\" value=\"[^\"]*\"|key=\"LicenceServerUrl\" value=\"http://127.0.0.1:$PORT/licence-server.axd\"|" \
         -e 's|<system.web>|<system.web>\n    <httpHandlers>\n      <add verb="*" path="licence-server.axd" type="Stubs.Licence.LicenceServerStandIn, Stubs" />\n    </httpHandlers>|' \
+        -e 's|assembly="AspNetPager"|assembly="Stubs"|' \
         -e 's|</configuration>|  <system.data>\n    <DbProviderFactories>\n      <add name="SQL Server stand-in" invariant="Tordevik.Stubs.SqlServer" description="SQL Server stand-in" type="Stubs.SqlServer.SqlServerStandInFactory, Stubs" />\n    </DbProviderFactories>\n  </system.data>\n</configuration>|' \
         002_TordevikWeb/src/web.config > "$SITE/web.config"
 fi
@@ -106,7 +130,7 @@ EOF
 
 setsid mono stubs/Smtp/bin/Debug/SmtpStandIn.exe "$SMTP_PORT" "$MAIL" >"$OUT/smtp.log" 2>&1 </dev/null &
 echo $! > "$OUT/smtp.pid"
-MONO_IOMAP=all setsid fastcgi-mono-server4 /applications=/:"$SITE"/ /socket=tcp:127.0.0.1:$((PORT + 1000)) \
+PATH=$OUT/vbc:$PATH MONO_IOMAP=all setsid fastcgi-mono-server4 /applications=/:"$SITE"/ /socket=tcp:127.0.0.1:$((PORT + 1000)) \
     >"$OUT/fastcgi.log" 2>&1 </dev/null &
 echo $! > "$OUT/fastcgi.pid"
 nginx -e "$OUT/nginx/error.log" -c "$OUT/nginx/nginx.conf"

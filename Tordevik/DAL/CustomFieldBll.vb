@@ -46,6 +46,21 @@ Namespace Tordevik.DAL
             command.ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The field with the id, or Nothing when there is no such field.</summary>
+        Public Function GetField(ByVal fieldId As Integer) As DataRow
+            Return Rows.FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_CustomFields WHERE FieldId = @FieldId").AddInputParameter("FieldId", fieldId))
+        End Function
+
+        ''' <summary>Sets the field's values named as its columns.</summary>
+        Public Sub UpdateField(ByVal fieldId As Integer, ByVal values As Dictionary(Of String, Object))
+            Dim command As Data.CustomSqlBuilder = New Data.Database().CustomSql("UPDATE tordevik_CustomFields SET " &
+                String.Join(", ", values.Keys.Select(Function(name) name & " = @" & name)) & " WHERE FieldId = @FieldId").AddInputParameter("FieldId", fieldId)
+            For Each pair As KeyValuePair(Of String, Object) In values
+                command.AddInputParameter(pair.Key, pair.Value)
+            Next
+            command.ExecuteNonQuery()
+        End Sub
+
         Public Sub DeleteField(ByVal fieldName As String)
             Call New Data.Database().CustomSql("DELETE FROM tordevik_CustomFields WHERE FieldName = @FieldName").AddInputParameter("FieldName", fieldName).ExecuteNonQuery()
         End Sub

@@ -35,16 +35,33 @@ Namespace Manage.CustomFields
         ''' <summary>The default value that the form gives a field with the control <paramref name="controlType"/>:
         ''' from the box of that control, found in <paramref name="form"/>.</summary>
         Friend Shared Function DefaultValue(ByVal controlType As String, ByVal form As System.Web.UI.Control) As String
-            Dim box As Func(Of String, String) = Function(id) CType(form.FindControl(id), TextBox).Text
+            If controlType = "CheckBox" AndAlso Not CType(form.FindControl("checkBox"), CheckBox).Checked Then Return ""
+            Return CType(form.FindControl(DefaultBox(controlType)), TextBox).Text
+        End Function
+
+        ''' <summary>The ID of the box that holds the default value of a field with the control <paramref name="controlType"/>
+        ''' (a check box's when it is checked).</summary>
+        Friend Shared Function DefaultBox(ByVal controlType As String) As String
             Select Case controlType
-                Case "MultiLineText", "EditorControl" : Return box("txtMultiLine")
-                Case "PassWordText" : Return box("txtPwd")
-                Case "DateSelectBox" : Return box("txtDateDefaultValue")
-                Case "TimeSelectBox" : Return box("txtTimeDefautValue")
-                Case "UploadFile", "UploadSelectFile" : Return box("txtUrl")
-                Case "CheckBox" : Return If(CType(form.FindControl("checkBox"), CheckBox).Checked, box("txtChkValue"), "")
-                Case Else : Return box("txtDefaultValue")
+                Case "MultiLineText", "EditorControl" : Return "txtMultiLine"
+                Case "PassWordText" : Return "txtPwd"
+                Case "DateSelectBox" : Return "txtDateDefaultValue"
+                Case "TimeSelectBox" : Return "txtTimeDefautValue"
+                Case "UploadFile", "UploadSelectFile" : Return "txtUrl"
+                Case "CheckBox" : Return "txtChkValue"
+                Case Else : Return "txtDefaultValue"
             End Select
+        End Function
+
+        ''' <summary>The field's values that the form in <paramref name="form"/> gives, named as their columns (all but its class and name).</summary>
+        Friend Shared Function FormValues(ByVal form As System.Web.UI.Control) As Dictionary(Of String, Object)
+            Dim box As Func(Of String, String) = Function(id) CType(form.FindControl(id), TextBox).Text
+            Dim choice As Func(Of String, String) = Function(id) CType(form.FindControl(id), ListControl).SelectedValue
+            Return New Dictionary(Of String, Object) From {
+                {"Name", box("txtName")}, {"ToolTip", box("txtTool")}, {"IsRequired", choice("rdRequired") = "0"}, {"Sequence", CInt(Val(box("txtOrder")))},
+                {"FieldType", choice("dplDataType")}, {"ControlType", choice("dplControl")}, {"Size", CInt(Val(box("txtSize")))}, {"Width", CInt(Val(box("txtWidth")))},
+                {"Height", CInt(Val(box("txtHeight")))}, {"Direction", CInt(Val(choice("dplDirectory")))},
+                {"DefaultValue", DefaultValue(choice("dplControl"), form)}, {"Options", Options(choice("dplControl"), form)}}
         End Function
 
         ''' <summary>The options that the form gives a field with the control <paramref name="controlType"/>, a line
@@ -71,12 +88,10 @@ Namespace Manage.CustomFields
                 ShowMessage("新增自定义字段", "字段名称已被占用", "fieldadd.aspx?classId=" & hiddenClassId.Value)
                 Return
             End If
-            bll.AddField(New Dictionary(Of String, Object) From {
-                {"FieldClassId", CInt(hiddenClassId.Value)}, {"FieldName", txtFieldName.Text}, {"Name", txtName.Text}, {"ToolTip", txtTool.Text},
-                {"IsRequired", rdRequired.SelectedValue = "0"}, {"Sequence", CInt(Val(txtOrder.Text))}, {"FieldType", dplDataType.SelectedValue},
-                {"ControlType", dplControl.SelectedValue}, {"Size", CInt(Val(txtSize.Text))}, {"Width", CInt(Val(txtWidth.Text))}, {"Height", CInt(Val(txtHeight.Text))},
-                {"Direction", CInt(Val(dplDirectory.SelectedValue))}, {"DefaultValue", DefaultValue(dplControl.SelectedValue, txtFieldName.NamingContainer)},
-                {"Options", Options(dplControl.SelectedValue, txtFieldName.NamingContainer)}})
+            Dim values As Dictionary(Of String, Object) = FormValues(txtFieldName.NamingContainer)
+            values.Add("FieldClassId", CInt(hiddenClassId.Value))
+            values.Add("FieldName", txtFieldName.Text)
+            bll.AddField(values)
             Response.Redirect("fieldlist.aspx?classId=" & hiddenClassId.Value)
         End Sub
 

@@ -33,10 +33,12 @@ Namespace Manage.CustomFields
         Protected Sub fieldList_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
             If e.Row.RowType <> DataControlRowType.DataRow Then Return
             CType(e.Row.FindControl("LinkDelete"), LinkButton).CommandArgument = CType(e.Row.DataItem, DataRowView)("FieldName").ToString()
+            CType(e.Row.FindControl("linkEdit"), LinkButton).CommandArgument = CType(e.Row.DataItem, DataRowView)("FieldId").ToString()
         End Sub
 
-        ''' <summary>DeleteItem deletes the field. (EditItem would open fieldedit.aspx, a page that this build does not hold.)</summary>
+        ''' <summary>EditItem opens the field in fieldedit.aspx; DeleteItem deletes the field.</summary>
         Protected Sub fieldList_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs)
+            If e.CommandName = "EditItem" Then Response.Redirect("fieldedit.aspx?fieldId=" & CStr(e.CommandArgument))
             If e.CommandName <> "DeleteItem" Then Return
             Call New Tordevik.DAL.CustomFieldBll().DeleteField(CStr(e.CommandArgument))
             Bind()

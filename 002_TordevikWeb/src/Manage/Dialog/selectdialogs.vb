@@ -109,10 +109,15 @@ Namespace Manage.Dialog
                     LiteralNowColumn.Text = HttpUtility.HtmlEncode(now.ColumnName)
                 End If
                 drpColumnPurpose.Items.Add(New ListItem("请选择栏目", "0"))
-                For Each node As Tordevik.Entity.Node In nodes.Where(Function(n) n.ColumnType = 0)
-                    drpColumnPurpose.Items.Add(New ListItem(New String("　"c, node.Depth * 2) & node.ColumnName, node.ColumnId.ToString()))
-                Next
+                AddContentColumns(drpColumnPurpose, nodes)
             End If
+        End Sub
+
+        ''' <summary>Adds the content columns of <paramref name="nodes"/> to the list, each indented by its depth.</summary>
+        Friend Shared Sub AddContentColumns(ByVal list As ListControl, ByVal nodes As List(Of Tordevik.Entity.Node))
+            For Each node As Tordevik.Entity.Node In nodes.Where(Function(n) n.ColumnType = 0)
+                list.Items.Add(New ListItem(New String("　"c, node.Depth * 2) & node.ColumnName, node.ColumnId.ToString()))
+            Next
         End Sub
 
     End Class

@@ -1,6 +1,6 @@
 Namespace Manage.Special
 
-    ''' <summary>The special topics, a page of the pager at a time, each linked to its edit page and its content.</summary>
+    ''' <summary>The special topics, a page of the pager at a time, each linked to its edit page and its content (base of the dialog that chooses one).</summary>
     Public Class speciallist
         Inherits Base
 
@@ -31,10 +31,15 @@ Namespace Manage.Special
         Private Sub repeater_ItemDataBound(ByVal sender As Object, ByVal e As RepeaterItemEventArgs) Handles repeater.ItemDataBound
             Dim special As Tordevik.Entity.Special = TryCast(e.Item.DataItem, Tordevik.Entity.Special)
             If special Is Nothing Then Return
-            CType(e.Item.FindControl("childs"), Literal).Text = String.Format(
+            CType(e.Item.FindControl("childs"), Literal).Text = Row(special)
+        End Sub
+
+        ''' <summary>The special's row in the list.</summary>
+        Protected Overridable Function Row(ByVal special As Tordevik.Entity.Special) As String
+            Return String.Format(
                 "<input type=""checkbox"" name=""specialId"" value=""{0}"" /> <a href=""updatespecial.aspx?specialId={0}"">{1}</a>{2}{3}<br />",
                 special.SpecialId, HttpUtility.HtmlEncode(special.SpecialName), If(special.IsLink, " (链接)", " <a href=""specialcontentlist.aspx?specialId=" & special.SpecialId & """>内容</a>"), If(special.IsEnable, "", " (停用)"))
-        End Sub
+        End Function
 
     End Class
 

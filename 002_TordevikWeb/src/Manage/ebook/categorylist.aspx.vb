@@ -32,7 +32,7 @@ Namespace Manage.ebook
             CType(e.Item.FindControl("childs"), Literal).Text = "<tr><td>" & String.Concat(Enumerable.Repeat("&nbsp;&nbsp;&nbsp;&nbsp;", item.Key)) &
                 Server.HtmlEncode(item.Value("CategoryName").ToString()) & "</td><td>" & item.Value("ShowOrder").ToString() & "</td><td>" &
                 If(CBool(item.Value("IsEnable")), "启用", "停用") & "</td><td><a href=""categoryadd.aspx?parnetId=" & id & "&amp;returnUrl=categorylist.aspx"">新增子类别</a> " &
-                "<a href=""categoryadd.aspx?categoryId=" & id & "&amp;returnUrl=categorylist.aspx"">修改</a></td></tr>"
+                "<a href=""categoryedit.aspx?categoryId=" & id & "&amp;returnUrl=categorylist.aspx"">修改</a></td></tr>"
         End Sub
 
     End Class

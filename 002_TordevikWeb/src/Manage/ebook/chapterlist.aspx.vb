@@ -38,7 +38,7 @@ Namespace Manage.ebook
             CType(e.Row.FindControl("LabelTitle"), Label).Text = Server.HtmlEncode(chapter("Title").ToString())
             CType(e.Row.FindControl("hyperLinkArticlesAdd"), HyperLink).NavigateUrl = "articleadd.aspx?chapterId=" & id
             CType(e.Row.FindControl("hyperLinkArticles"), HyperLink).NavigateUrl = "articlelist.aspx?chapterId=" & id
-            CType(e.Row.FindControl("hyperLinkUpdate"), HyperLink).NavigateUrl = "chapteradd.aspx?chapterId=" & id
+            CType(e.Row.FindControl("hyperLinkUpdate"), HyperLink).NavigateUrl = "chapteredit.aspx?chapterId=" & id
         End Sub
 
     End Class

@@ -1,0 +1,1 @@
+<%@ WebService Language="VB" Class="Tordevik.Web.Manage.service.common" %>
