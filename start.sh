@@ -78,6 +78,19 @@ for page in $(cd 002_TordevikWeb/src/Admin && find . -iname '*.aspx'); do
         mkdir -p "$(dirname "$file")"
         [ -e "$file" ] || : > "$file"
     done
+    # Its meta:resourcekey attributes need a local resource file, which this source lacks: an empty one.
+    if grep -q 'meta:resourcekey' "$SITE/admin/$page"; then
+        mkdir -p "$(dirname "$SITE/admin/$page")/App_LocalResources"
+        cat > "$(dirname "$SITE/admin/$page")/App_LocalResources/$(basename "$page").resx" <<EOF
+<?xml version="1.0" encoding="utf-8"?>
+<root>
+  <resheader name="resmimetype"><value>text/microsoft-resx</value></resheader>
+  <resheader name="version"><value>2.0</value></resheader>
+  <resheader name="reader"><value>System.Resources.ResXResourceReader, System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089</value></resheader>
+  <resheader name="writer"><value>System.Resources.ResXResourceWriter, System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089</value></resheader>
+</root>
+EOF
+    fi
 done
 # Mono compiles Visual Basic with the "vbnc" on PATH: here Roslyn's vbc.exe (from the NuGet package that
 # the Precompile project brings).
