@@ -63,4 +63,29 @@ Public Class AccessorieTests
         Assert.False(IO.File.Exists(IO.Path.Combine(folder, "note.txt")))
     End Sub
 
+    <Fact>
+    Public Sub FileIsRenamedAndANameWithASlashRefused()
+        Dim client = site.AdminClient()
+        client.Get("admin/AccessorieServer/addaccessorieserver.aspx")
+        client.PostBack("admin/AccessorieServer/addaccessorieserver.aspx", ServerFields("Renamed files", "renamed"), "btnSave")
+        Dim id = site.Scalar("SELECT ServerId FROM tordevik_AccessorieServer WHERE ServerName = 'Renamed files'").ToString()
+        Dim folder = IO.Path.Combine(site.SiteDir, "renamed", "docs")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "old.txt"), "text")
+
+        Dim dialog = "admin/Dialog/editfilename.aspx?serverId=" & id & "&path=docs%2fold.txt"
+        Dim form = client.Get(dialog)
+        Assert.Contains(">old.txt</span>", form)
+        Assert.Contains("value=""old""", form)
+        Assert.Equal("{""d"":false}", client.PostJson("admin/service/common.asmx/checkFileName", "{""fileName"":""a/b.txt""}"))
+        client.PostBack(dialog, Fields(form, New Dictionary(Of String, String) From {{"txtNewsName", "a/b"}}), "btnOk")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
+        client.PostBack(dialog, Fields(client.Get(dialog), New Dictionary(Of String, String) From {{"txtNewsName", "new"}}), "btnOk")
+        Assert.Equal("text", IO.File.ReadAllText(IO.Path.Combine(folder, "new.txt")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
+        Assert.Contains(">new.txt</a>", client.Get("admin/AccessorieFile/filelist.aspx?serverId=" & id & "&path=docs"))
+    End Sub
+
+
 End Class

@@ -87,6 +87,7 @@ Public Class ColumnTests
         Dim change = client.Get("admin/Dialog/changeColumn.aspx?columnId=" & id)
         Assert.Contains("value=""" & id & """", change)
         Assert.Contains("<option value=""" & id & """>", change)
+        Assert.Contains("<option value=""" & id & """>", client.Get("admin/Dialog/selectcolumn.aspx"))
     End Sub
 
     <Fact>

@@ -52,4 +52,32 @@ Public Class CustomFieldsTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_CustomFields WHERE FieldClassId = @p0", id))
     End Sub
 
+    <Fact>
+    Public Sub FieldIsEditedFromTheListAndAnEmptyLabelRefused()
+        Dim client = site.AdminClient()
+        client.Get("admin/CustomFields/fieldclassadd.aspx")
+        client.PostBack("admin/CustomFields/fieldclassadd.aspx", New Dictionary(Of String, String) From {{"txtClassName", "Music fields"}}, "btnOk")
+        Dim classId = CInt(site.Scalar("SELECT FieldClassId FROM tordevik_CustomFieldClasses WHERE ClassName = 'Music fields'"))
+        Dim add = "admin/CustomFields/fieldadd.aspx?classId=" & classId
+        client.PostBack(add, Fields(client.Get(add), New Dictionary(Of String, String) From {{"txtFieldName", "label"}, {"txtName", "Label"}, {"txtTool", "Its label"}, {"dplControl", "SingleLineText"}, {"txtDefaultValue", "none"}}), "btnOk")
+        Dim id = site.Scalar("SELECT FieldId FROM tordevik_CustomFields WHERE FieldName = 'label'").ToString()
+
+        Dim list = "admin/CustomFields/fieldlist.aspx?classId=" & classId
+        Dim form = client.PostBack(list, Nothing, eventTarget:=Target(client.Get(list), "linkEdit", ">label</td>"))
+        Assert.EndsWith("/admin/CustomFields/fieldedit.aspx?fieldId=" & id, client.LastUrl)
+        Assert.Contains("value=""Label""", form)
+        Assert.Contains("value=""none""", form)
+        Dim edit = "admin/CustomFields/fieldedit.aspx?fieldId=" & id
+        Assert.Contains("<li>显示名称不能为空。</li>", client.PostBack(edit, Fields(form, New Dictionary(Of String, String) From {{"txtName", ""}}), "btnOk"))
+        Dim rows = client.PostBack(edit, Fields(form, New Dictionary(Of String, String) From {{"txtName", "Record label"}, {"dplDataType", "Int32"}, {"dplControl", "RadioBoxList"}, {"txtNum", "2"}}), "btnSet")
+        Dim titles = Regex.Matches(rows, "name=""([^""]+\$txtTitle)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        client.PostBack(edit, Fields(rows, New Dictionary(Of String, String) From {{titles(0), "Indie"}, {titles(1), "Major"}}), "btnOk")
+        Assert.EndsWith("/admin/CustomFields/fieldlist.aspx?classId=" & classId, client.LastUrl)
+        Assert.Equal("label|Record label|Int32|RadioBoxList|1|Indie" & vbLf & "2|Major",
+            site.Scalar("SELECT FieldName || '|' || Name || '|' || FieldType || '|' || ControlType || '|' || Options FROM tordevik_CustomFields WHERE FieldId = @p0", id))
+        client.Get("admin/CustomFields/fieldedit.aspx?fieldId=999999")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+    End Sub
+
+
 End Class

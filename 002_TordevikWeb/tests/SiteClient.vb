@@ -57,6 +57,11 @@ Public Class SiteClient
         Return Remember(path, Encoding.UTF8.GetString(Send(path, body)))
     End Function
 
+    ''' <summary>Posts <paramref name="json"/> to a web service method as a page's script does; returns the answer (LastStatus tells whether it failed).</summary>
+    Public Function PostJson(path As String, json As String) As String
+        Return Encoding.UTF8.GetString(Send(path, json, "application/json; charset=utf-8"))
+    End Function
+
     Private Function Send(path As String, body As String, Optional contentType As String = "application/x-www-form-urlencoded") As Byte()
         Dim request = CType(WebRequest.Create(New Uri(New Uri(BaseUrl), path)), HttpWebRequest)
         request.CookieContainer = cookies

@@ -67,4 +67,22 @@ Public Class SpecialTests
         Assert.Equal("http://127.0.0.1/s", site.Scalar("SELECT UrlAddress FROM tordevik_Specials WHERE SpecialName = @p0 AND IsLink = 1", name))
     End Sub
 
+    <Fact>
+    Public Sub SpecialDialogListsTheSpecialsTenAPage()
+        Dim client = site.AdminClient()
+        Dim name = "sd" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Const Add = "admin/Special/speciallink_add.aspx?returnUrl=speciallist.aspx"
+        For i = 1 To 11
+            client.PostBack(Add, Fields(client.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name & i}, {"txtSpecialCode", name & i}, {"txtUrlAddress", "http://127.0.0.1/s"}}), "btnSave")
+        Next
+        Dim count = CInt(site.Scalar("SELECT COUNT(*) FROM tordevik_Specials"))
+        Dim pages = Enumerable.Range(1, (count + 9) \ 10).Select(Function(page) client.Get("admin/Dialog/selectspecial.aspx?page=" & page)).ToList()
+        Assert.Equal(10, Regex.Matches(pages(0), "name=""specialId""").Count)
+        Assert.Equal(count, pages.Sum(Function(page) Regex.Matches(page, "name=""specialId""").Count))
+        For i = 1 To 11
+            Assert.Contains(" " & name & i & "</td>", String.Concat(pages))
+        Next
+    End Sub
+
+
 End Class

@@ -10,6 +10,7 @@ Namespace Tordevik.Control.Validator
     ''' "Tip", which shows Description until a check runs) and to the
     ''' <see cref="ValidatorSummary"/> whose ID is ContainerId.
     ''' </summary>
+    <ParseChildren(True), PersistChildren(False)>
     Public Class ValidatorContainer
         Inherits WebControls.BaseValidator
 
@@ -17,6 +18,7 @@ Namespace Tordevik.Control.Validator
             EnableClientScript = False
         End Sub
 
+        <PersistenceMode(PersistenceMode.InnerProperty)>
         Public ReadOnly Property Validators As New ClientValidatorCollection()
         Public Property ContainerId As String
         Public Property Nullable As Boolean = True
