@@ -34,6 +34,30 @@ Public Class MemberTests
     End Sub
 
     <Fact>
+    Public Sub HomeShowsTheFrontMenuRowsOfTheMembersRolesAndTheShortcuts()
+        Dim admin = site.AdminClient()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Call New MenuRolesTests(site).AddShortcut(admin, "admin/Menu/usershortcutlist.aspx", name & "sc")
+        admin.Get("admin/Roles/add.aspx")
+        admin.PostBack("admin/Roles/add.aspx", New Dictionary(Of String, String) From {{"txtRoleName", name}}, "btnOk")
+        Dim roleId = site.Scalar("SELECT RoleId FROM tordevik_Roles WHERE RoleName = @p0", name).ToString()
+        Dim path = "admin/Roles/setfrontrolepermission.aspx?roleid=" & roleId
+        Dim inbox = site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE NavigateUrl = 'member/message/inbox.aspx' AND IsAdminModule = 0").ToString()
+        admin.PostBack(path, New Dictionary(Of String, String) From {{"moduleId", inbox}}, eventTarget:=Target(admin.Get(path), "btnOk"))
+        Dim inRoles = "admin/Users/setuserinroles.aspx?userId=" & New UsersTests(site).AddUser(admin, name, "Member-Pass-1")
+        Dim box = Regex.Match(admin.Get(inRoles), "name=""([^""]*chkList\w+\$\d+)"" value=""" & roleId & """").Groups(1).Value
+        admin.PostBack(inRoles, New Dictionary(Of String, String) From {{box, roleId}}, "btnOk")
+
+        Dim home = SignIn(New SiteClient(), name, "Member-Pass-1", Function(code) code)
+        Assert.Contains("<h1>" & name & "</h1>", home)
+        Assert.Contains("站内信：<a href=""../member/message/inbox.aspx"">收件箱</a>", home)
+        Assert.Contains("快捷方式：<a href=""../News/newslist.aspx"">" & name & "sc</a>", home)
+        ' The rows that the member's role does not hold are not shown.
+        Assert.DoesNotContain("outbox.aspx", home)
+        Assert.DoesNotContain("changepassword.aspx", home)
+    End Sub
+
+    <Fact>
     Public Sub WrongCodeWrongPasswordAndNoCodeAreRefused()
         Dim client As New SiteClient()
         Assert.Contains("验证码不正确", SignIn(client, site.AdminName, site.AdminPassword, Function(code) StrReverse(code) & "x"))

@@ -184,7 +184,7 @@ Public Class MenuRolesTests
     End Sub
 
     ''' <summary>Adds a shortcut through the list's add button; its id.</summary>
-    Private Function AddShortcut(client As SiteClient, list As String, name As String) As Integer
+    Friend Function AddShortcut(client As SiteClient, list As String, name As String) As Integer
         client.PostBack(list, Nothing, eventTarget:=Target(client.Get(list), "btnAdd"))
         Dim add = client.LastUrl.Substring(SiteClient.BaseUrl.Length)
         client.PostBack(add, New Dictionary(Of String, String) From {{"txtShortcutName", name}, {"txtNavigateUrl", "News/newslist.aspx"}, {"ShowOrder", "3"}}, "btnOk")

@@ -46,9 +46,9 @@ Namespace Tordevik.DAL
                 .AddInputParameter("Skip", (pageIndex - 1) * pageSize).AddInputParameter("PageSize", pageSize).ToDataTable()
         End Function
 
-        ''' <summary>The message (all its columns) if the user is its sender or its recipient, else Nothing.</summary>
+        ''' <summary>The message (all its columns) if the user is its sender or the recipient of a sent one, else Nothing.</summary>
         Public Function GetMessage(ByVal messageId As Integer, ByVal userName As String) As DataRow
-            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_PrivateMessages WHERE MessageId = @MessageId AND (Sender = @UserName OR Recipient = @UserName)") _
+            Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_PrivateMessages WHERE MessageId = @MessageId AND (Sender = @UserName OR Recipient = @UserName AND IsDraft = 0)") _
                 .AddInputParameter("MessageId", messageId).AddInputParameter("UserName", userName))
         End Function
 

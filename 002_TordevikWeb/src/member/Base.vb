@@ -7,8 +7,12 @@ Namespace member
     Public Class Base
         Inherits PageBase
 
+        ''' <summary>The member signed in for this session.</summary>
+        Protected Property CurrentUser As Tordevik.MembershipModule.Entity.UserInfo
+
         Protected Overrides Sub OnInit(ByVal e As EventArgs)
-            If New Tordevik.MembershipModule.BLL.Users().GetCurrentUser() Is Nothing Then Response.Redirect("~/login.aspx")
+            CurrentUser = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
+            If CurrentUser Is Nothing Then Response.Redirect("~/login.aspx")
             MyBase.OnInit(e)
         End Sub
 

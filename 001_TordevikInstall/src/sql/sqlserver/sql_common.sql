@@ -1,4 +1,5 @@
 -- Menu: the admin menu (a group, ParentId 0 and no NavigateUrl, holds the admin pages, named by their path under ~/admin/;
+-- the front menu, IsAdminModule 0, likewise holds the member area's pages;
 -- ModuleState 0 keeps a page out of the menu tree; ModuleType 1 a normal menu, 0 an extra one), the roles' rights to open its pages, its rows' operations and the roles' rights to them,
 -- and the shortcuts (ShortcutType admin, user, or me: the Creator's own); role 1 holds every right
 CREATE TABLE [tordevik_Modules] (
@@ -71,6 +72,9 @@ INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOr
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'系统设置', N'', 18, 1, 1, 'af062851-fe67-57e1-8e65-2710c0e5ba46');
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'菜单管理', N'', 19, 1, 1, '12e71c54-6a42-52eb-b7cd-b96ebcbc107a');
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'系统维护', N'', 20, 1, 1, 'ded8f027-1800-551e-a6a8-11a9e9a790a6');
+-- The front menu's groups (21, 22): the member area's pages, named by their path from the site's root, are at the end
+INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'站内信', N'', 1, 1, 0, '087c6859-0590-5c6f-90ae-d69f708e1d5e');
+INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES (0, N'个人资料', N'', 2, 1, 0, 'aa647a1a-bbe7-50f7-9980-9b4823d5f07d');
 INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES
     (1, N'附件管理', N'AccessorieFile/filelist.aspx', 1, 1, 1, 'c12f250e-0cc6-5eeb-9412-fb84b6ee3a8d'),
     (1, N'编辑附件', N'AccessorieFile/edit.aspx', 2, 0, 1, '76beef71-d9a3-565d-891c-f86b48e05861');
@@ -293,6 +297,16 @@ INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOr
     (20, N'缓存管理', N'CacheManage/cache.aspx', 5, 1, 1, '120aee23-1658-5ed4-bfa6-3a44b263a3bb'),
     (20, N'服务器参数', N'Tools/serverparameter.aspx', 6, 1, 1, 'bda6d1ec-420d-5072-b759-a3d1b3fdb18b'),
     (20, N'重启应用程序池', N'Tools/resetAppPool.aspx', 7, 1, 1, '53c571d6-df99-5db0-b9eb-b3cd3c42b685');
+INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES
+    (21, N'收件箱', N'member/message/inbox.aspx', 1, 1, 0, '15d61006-b994-5959-b198-9cc3bab87bd3'),
+    (21, N'发件箱', N'member/message/outbox.aspx', 2, 1, 0, 'acc60e36-c88e-59f8-b044-b5a8b026d8ca'),
+    (21, N'草稿箱', N'member/message/draftbox.aspx', 3, 1, 0, 'd8d727fd-28ef-55da-bb30-d725c7e42567'),
+    (21, N'发送短消息', N'member/message/sendmessage.aspx', 4, 1, 0, 'fb439815-48cf-585e-b392-5a96b14059c5'),
+    (21, N'发送草稿', N'member/message/editmessage.aspx', 5, 0, 0, '6f221344-c2ef-5374-89d4-c3ab9d4c6356'),
+    (21, N'阅读短消息', N'member/message/viewmessage.aspx', 6, 0, 0, 'ccfe0956-ae67-5188-b9d5-20d6331f7bb0'),
+    (21, N'下载附件', N'member/message/downloadfile.aspx', 7, 0, 0, '2f386cb0-9312-53ab-9a9c-a4494965358d');
+INSERT INTO [tordevik_Modules] ([ParentId], [ModuleName], [NavigateUrl], [ShowOrder], [ModuleState], [IsAdminModule], [ResGuid]) VALUES
+    (22, N'修改密码', N'member/profile/changepassword.aspx', 1, 1, 0, '833b1834-401a-5bb6-9950-e2cd9bf045b3');
 GO
 -- System: the site's settings (a text value a key, "page.ControlID", kept by the admin's Settings pages) and the templates' constants
 CREATE TABLE [tordevik_Settings] (

@@ -25,37 +25,40 @@ Namespace Manage.PrivateMessage
 
         Protected ReadOnly Messages As New Tordevik.DAL.PrivateMessageBll()
 
-        ''' <summary>The distinct user names typed as recipients.</summary>
-        Protected ReadOnly Property Recipients As List(Of String)
-            Get
-                Return txtSendToUser.Text.Split(","c, "，"c).Select(Function(name) name.Trim()).Where(Function(name) name <> "").Distinct(StringComparer.OrdinalIgnoreCase).ToList()
-            End Get
-        End Property
-
         ''' <summary>Sends the message when the page is valid and every recipient is a user (else the page says which is not),
         ''' with the uploaded attachment or else <paramref name="accessorie"/>; True when sent.</summary>
         Protected Function Send(ByVal accessorie As String) As Boolean
             If Not Page.IsValid Then Return False
-            Dim names As List(Of String) = Recipients
+            Dim refusal As String = Nothing
+            Dim found As List(Of Tordevik.MembershipModule.Entity.UserInfo) = FindRecipients(txtSendToUser.Text, refusal)
+            If found Is Nothing Then
+                ValidatorContainer19.IsValid = False
+                ValidatorContainer19.ErrorMessage = refusal
+                Return False
+            End If
+            Messages.Send(CurrentUser.UserName, found.Select(Function(user) user.UserName), txtSubject.Text, txtContent.Text, SaveAccessorie(FileUpload1.PostedFile, accessorie), chkSave.Checked)
+            Return True
+        End Function
+
+        ''' <summary>The users that the typed recipients name (user names split by commas, each once); Nothing, with
+        ''' <paramref name="refusal"/> saying which name is no user's, when one is not (or none is typed).</summary>
+        Friend Shared Function FindRecipients(ByVal typed As String, ByRef refusal As String) As List(Of Tordevik.MembershipModule.Entity.UserInfo)
+            Dim names As List(Of String) = typed.Split(","c, "，"c).Select(Function(name) name.Trim()).Where(Function(name) name <> "").Distinct(StringComparer.OrdinalIgnoreCase).ToList()
             Dim users As New Tordevik.MembershipModule.BLL.Users()
             Dim found As List(Of Tordevik.MembershipModule.Entity.UserInfo) = names.Select(Function(name) users.GetUserInfo(name)).ToList()
             Dim unknown As Integer = If(names.Count = 0, 0, found.IndexOf(Nothing))
-            If unknown >= 0 Then
-                ValidatorContainer19.IsValid = False
-                ValidatorContainer19.ErrorMessage = "收件人" & ChrW(&H201C) & If(names.Count = 0, "", names(unknown)) & ChrW(&H201D) & "不存在。"
-                Return False
-            End If
-            Messages.Send(CurrentUser.UserName, found.Select(Function(user) user.UserName), txtSubject.Text, txtContent.Text, SaveAccessorie(accessorie), chkSave.Checked)
-            Return True
+            If unknown < 0 Then Return found
+            refusal = "收件人" & ChrW(&H201C) & If(names.Count = 0, "", names(unknown)) & ChrW(&H201D) & "不存在。"
+            Return Nothing
         End Function
 
         ''' <summary>The uploaded attachment, kept under ~/App_Data/PrivateMessage/ by its own name (served by dowloadfile.aspx),
         ''' or <paramref name="accessorie"/> when none was uploaded.</summary>
-        Protected Function SaveAccessorie(ByVal accessorie As String) As String
-            If Not FileUpload1.HasFile Then Return accessorie
-            Dim path As String = "~/App_Data/PrivateMessage/" & Guid.NewGuid().ToString("N") & "/" & IO.Path.GetFileName(FileUpload1.FileName)
-            IO.Directory.CreateDirectory(Server.MapPath(VirtualPathUtility.GetDirectory(path)))
-            FileUpload1.SaveAs(Server.MapPath(path))
+        Friend Shared Function SaveAccessorie(ByVal file As HttpPostedFile, ByVal accessorie As String) As String
+            If file Is Nothing OrElse file.ContentLength = 0 Then Return accessorie
+            Dim path As String = "~/App_Data/PrivateMessage/" & Guid.NewGuid().ToString("N") & "/" & IO.Path.GetFileName(file.FileName)
+            IO.Directory.CreateDirectory(HttpContext.Current.Server.MapPath(VirtualPathUtility.GetDirectory(path)))
+            file.SaveAs(HttpContext.Current.Server.MapPath(path))
             Return path
         End Function
 

@@ -9,10 +9,15 @@ Namespace Manage.PrivateMessage
             If message Is Nothing OrElse CStr(message("Accessorie")) = "" Then
                 ShowMessage("附件不存在", "此短消息没有附件。", "messagelist.aspx")
             End If
-            Response.ContentType = "application/octet-stream"
-            Response.AddHeader("Content-Disposition", "attachment; filename=" & Server.UrlPathEncode(IO.Path.GetFileName(message("Accessorie"))))
-            Response.TransmitFile(Server.MapPath(message("Accessorie")))
-            Response.End()
+            Transmit(Response, message("Accessorie"))
+        End Sub
+
+        ''' <summary>Sends the attachment <paramref name="accessorie"/> (its virtual path) by its own name, and ends the response.</summary>
+        Friend Shared Sub Transmit(ByVal response As HttpResponse, ByVal accessorie As String)
+            response.ContentType = "application/octet-stream"
+            response.AddHeader("Content-Disposition", "attachment; filename=" & HttpUtility.UrlPathEncode(IO.Path.GetFileName(accessorie)))
+            response.TransmitFile(HttpContext.Current.Server.MapPath(accessorie))
+            response.End()
         End Sub
 
     End Class

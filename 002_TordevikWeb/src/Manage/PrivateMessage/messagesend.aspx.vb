@@ -20,7 +20,7 @@ Namespace Manage.PrivateMessage
 
         Protected Sub btnDraft_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Messages.SaveDraft(CurrentUser.UserName, txtSendToUser.Text, txtSubject.Text, txtContent.Text, SaveAccessorie(""))
+            Messages.SaveDraft(CurrentUser.UserName, txtSendToUser.Text, txtSubject.Text, txtContent.Text, SaveAccessorie(FileUpload1.PostedFile, ""))
             ShowMessage("保存成功", "短消息已存入草稿箱。", "messagedraft.aspx")
         End Sub
 

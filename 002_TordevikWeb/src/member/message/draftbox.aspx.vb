@@ -1,10 +1,16 @@
 Namespace member.message
 
-    ''' <summary>~/member/message/draftbox.aspx, a page of the member area (its markup: an empty form).</summary>
+    ''' <summary>~/member/message/draftbox.aspx[?page=N]: the member's drafts, each opened on editmessage.aspx to be sent (see <see cref="BoxPage"/>).</summary>
     Public Class draftbox
-        Inherits Base
+        Inherits BoxPage
 
         Protected WithEvents form1 As HtmlForm
+
+        Protected Overrides ReadOnly Property Box As Tordevik.DAL.PrivateMessageBll.MessageBox
+            Get
+                Return Tordevik.DAL.PrivateMessageBll.MessageBox.Drafts
+            End Get
+        End Property
 
     End Class
 

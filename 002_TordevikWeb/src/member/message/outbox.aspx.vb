@@ -1,10 +1,16 @@
 Namespace member.message
 
-    ''' <summary>~/member/message/outbox.aspx, a page of the member area (its markup: an empty form).</summary>
+    ''' <summary>~/member/message/outbox.aspx[?page=N]: the messages that the member has sent and keeps (see <see cref="BoxPage"/>).</summary>
     Public Class outbox
-        Inherits Base
+        Inherits BoxPage
 
         Protected WithEvents form1 As HtmlForm
+
+        Protected Overrides ReadOnly Property Box As Tordevik.DAL.PrivateMessageBll.MessageBox
+            Get
+                Return Tordevik.DAL.PrivateMessageBll.MessageBox.Outbox
+            End Get
+        End Property
 
     End Class
 
