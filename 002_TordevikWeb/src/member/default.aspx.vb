@@ -1,7 +1,7 @@
 Namespace member
 
     ''' <summary>
-    ''' ~/member/default.aspx: the member's home, the site's member template with the member's fields and, as its list, the
+    ''' ~/member/default.aspx: the member's home, the page's template (member/default.tordevik) with the member's fields and, as its list, the
     ''' pages of the front menu that the member's roles hold (GroupName, Name, NavigateUrl: a path from the site's root), each
     ''' group's in turn as in the admin's menu tree, then the front's shortcuts (group 快捷方式).
     ''' </summary>
@@ -22,7 +22,7 @@ Namespace member
             For Each shortcut As DataRow In New Tordevik.MembershipModule.BLL.Shortcuts().GetShortcuts("user", CurrentUser.UserName, "").Rows
                 links.Rows.Add("快捷方式", shortcut("ShortcutName"), shortcut("NavigateUrl"))
             Next
-            writer.Write(FrontTemplate.Text(Me, "member.tordevik", Function(name) HttpUtility.HtmlEncode(GetType(Tordevik.MembershipModule.Entity.UserInfo).GetProperty(name)?.GetValue(CurrentUser)), links))
+            writer.Write(FrontTemplate.Text(Me, TemplateFile, Function(name) HttpUtility.HtmlEncode(GetType(Tordevik.MembershipModule.Entity.UserInfo).GetProperty(name)?.GetValue(CurrentUser)), links))
         End Sub
 
     End Class

@@ -1,7 +1,7 @@
 Namespace member.message
 
     ''' <summary>
-    ''' Base of the member's three message boxes (inbox, outbox, drafts): the site's template named as the page, with a page
+    ''' Base of the member's three message boxes (inbox, outbox, drafts): the page's template (member/message/inbox.tordevik and so on), with a page
     ''' (?page=N, from 1) of the box's messages as its list (each with its read mark, ReadState) and the fields PageIndex,
     ''' PageCount, RecordCount, PreviousPage and NextPage; a form posted with delete takes the messages ticked (id) out of the box.
     ''' </summary>
@@ -30,7 +30,7 @@ Namespace member.message
             Dim pageCount As Integer = Math.Max(1, (count + PageSize - 1) \ PageSize)
             Dim fields As New Dictionary(Of String, Object) From {{"PageIndex", pageIndex}, {"PageCount", pageCount}, {"RecordCount", count},
                 {"PreviousPage", Math.Max(1, pageIndex - 1)}, {"NextPage", Math.Min(pageCount, pageIndex + 1)}}
-            writer.Write(FrontTemplate.Text(Me, IO.Path.GetFileNameWithoutExtension(AppRelativeVirtualPath) & ".tordevik", Function(name) If(fields.ContainsKey(name), fields(name), Nothing), messages))
+            writer.Write(FrontTemplate.Text(Me, TemplateFile, Function(name) If(fields.ContainsKey(name), fields(name), Nothing), messages))
         End Sub
 
     End Class

@@ -1,8 +1,8 @@
 Namespace member.message
 
     ''' <summary>
-    ''' Base of the two pages that send a message of the member's (sendmessage.aspx, editmessage.aspx): the site's template
-    ''' named as the page, whose form posts recipients (user names split by commas), subject, content, attachment (a file)
+    ''' Base of the two pages that send a message of the member's (sendmessage.aspx, editmessage.aspx): the page's template
+    ''' (member/message/sendmessage.tordevik, editmessage.tordevik), whose form posts recipients (user names split by commas), subject, content, attachment (a file)
     ''' and save (the outbox keeps the message); its fields Recipients, Subject, Content, AccessorieCue and Message (why a
     ''' post was refused) are HTML text.
     ''' </summary>
@@ -49,7 +49,7 @@ Namespace member.message
         End Function
 
         Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
-            writer.Write(FrontTemplate.Text(Me, IO.Path.GetFileNameWithoutExtension(AppRelativeVirtualPath) & ".tordevik", Function(name) If(Fields.ContainsKey(name), HttpUtility.HtmlEncode(Fields(name)), Nothing)))
+            writer.Write(FrontTemplate.Text(Me, TemplateFile, Function(name) If(Fields.ContainsKey(name), HttpUtility.HtmlEncode(Fields(name)), Nothing)))
         End Sub
 
     End Class

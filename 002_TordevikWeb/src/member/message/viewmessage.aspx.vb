@@ -1,7 +1,7 @@
 Namespace member.message
 
     ''' <summary>
-    ''' ~/member/message/viewmessage.aspx?id=: a message of the member's (received or sent) through the site's viewmessage template,
+    ''' ~/member/message/viewmessage.aspx?id=: a message of the member's (received or sent) through the page's template,
     ''' its fields HTML text and its attachment (Accessorie) a link to downloadfile.aspx; one received is marked read. The
     ''' template's reply opens sendmessage.aspx?replyid=.
     ''' </summary>
@@ -26,7 +26,7 @@ Namespace member.message
             Dim fields As Func(Of String, Object) = FrontTemplate.RowFields(message)
             Dim accessorie As String = If(CStr(message("Accessorie")) = "", "",
                 "<a href=""downloadfile.aspx?id=" & message("MessageId") & """>" & Server.HtmlEncode(IO.Path.GetFileName(message("Accessorie"))) & "</a>")
-            writer.Write(FrontTemplate.Text(Me, "viewmessage.tordevik", Function(name) If(name = "Accessorie", accessorie, HttpUtility.HtmlEncode(fields(name)))))
+            writer.Write(FrontTemplate.Text(Me, TemplateFile, Function(name) If(name = "Accessorie", accessorie, HttpUtility.HtmlEncode(fields(name)))))
         End Sub
 
     End Class
