@@ -35,6 +35,7 @@ Public Class CommentTests
     <Fact>
     Public Sub VoteGroupAndItsItemsAreAddedEditedAndDeletedAndAnEmptyNameRefused()
         Dim client = site.AdminClient()
+        Assert.Contains("href=""addgroup.aspx""", client.Get("admin/Comment/votegrouplist.aspx"))
         Dim refused = client.PostBack("admin/Comment/addgroup.aspx", Forms.Fields(client.Get("admin/Comment/addgroup.aspx"), New Dictionary(Of String, String) From {{"txtGroupName", ""}}), "btnOk")
         Assert.Contains("<li>名称不能为空</li>", refused)
         NewsTests.AddEditDelete(client, "admin/Comment/", "votegrouplist.aspx", "addgroup.aspx", "editgroup.aspx", "txtGroupName", New Dictionary(Of String, String),

@@ -22,6 +22,11 @@ Public Class FileTests
         client.Get(upload)
         client.PostBack(upload, New Dictionary(Of String, String), "okButton", file:=Tuple.Create("FileUpload2", name & ".css", "p { color: red }"))
         Assert.Contains("color: red", client.Get("template/default/" & name & ".css"))
+        ' A path outside the template folder (here the site's root) is refused.
+        client.Get("admin/Dialog/uploadtemplefile.aspx?path=~/")
+        client.PostBack("admin/Dialog/uploadtemplefile.aspx?path=~/", New Dictionary(Of String, String), "okButton", file:=Tuple.Create("FileUpload2", name & ".aspx", "<%= 1 %>"))
+        client.PostBack("admin/Dialog/addtemplefile.aspx?path=~/", Fields(client.Get("admin/Dialog/addtemplefile.aspx?path=~/"), New Dictionary(Of String, String) From {{"txtNewsName", name}}), "btnAdd")
+        Assert.False(IO.File.Exists(IO.Path.Combine(site.SiteDir, name & ".aspx")) OrElse IO.File.Exists(IO.Path.Combine(site.SiteDir, name & ".tordevik")))
 
         list = client.Get("admin/TempletFile/filelist.aspx")
         Assert.Contains(">" & name & ".tordevik</a>", list)

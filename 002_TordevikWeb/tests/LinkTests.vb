@@ -1,4 +1,4 @@
-''' <summary>The friend links: their classes (list, search, add, edit, delete) and the links of a class (add, edit).</summary>
+''' <summary>The friend links: their classes (list, search, add, edit, delete) and the links of a class (list, add, edit, delete).</summary>
 <Collection("site")>
 Public Class LinkTests
 
@@ -55,6 +55,31 @@ Public Class LinkTests
         fields("txtShowOrder") = "5"
         client.PostBack(page, fields, "btnSave")
         Assert.Equal("http://example.org/|5", site.Scalar("SELECT SiteUrl || '|' || ShowOrder FROM tordevik_FriendLinks WHERE LinkId = @p0", linkId))
+    End Sub
+
+    <Fact>
+    Public Sub ClassListOpensTheClassLinksAPageAtATimeEachEditedOrDeleted()
+        Dim client = site.AdminClient()
+        Dim name = "Listed " & Guid.NewGuid().ToString("N")
+        Dim classId = AddClass(client, name)
+        For i = 1 To 11
+            site.Execute("INSERT INTO tordevik_FriendLinks (ClassId, SiteName, SiteUrl, LogoUrl, LinkType, ShowOrder) VALUES (@p0, @p1, 'http://example.com/', '', 0, @p2)", classId, "Site " & i & " of " & name, i)
+        Next
+        client.Get(Folder & "classlist.aspx")
+        Dim found = client.PostBack(Folder & "classlist.aspx", New Dictionary(Of String, String) From {{"txtSearch", name}}, "btnSearch")
+        Dim list = Folder & WebUtility.HtmlDecode(Regex.Match(found, "href=""([^""]+)""[^>]*>链接列表<").Groups(1).Value)
+        Assert.Contains(">Site 11 of " & name & "<", client.Get(list & "&page=2"))
+        Dim html = client.Get(list)
+        Assert.Contains(">Site 10 of " & name & "<", html)
+        Assert.DoesNotContain(">Site 11 of " & name & "<", html)
+
+        Dim row = Regex.Match(html, "<tr[^>]*>(?:(?!</tr>).)*>Site 3 of " & name & "<(?:(?!</tr>).)*</tr>", RegexOptions.Singleline).Value
+        Dim edit = Folder & WebUtility.HtmlDecode(Regex.Match(row, "href=""([^""#]+)""").Groups(1).Value)
+        Assert.Contains("value=""Site 3 of " & name & """", client.Get(edit))
+        Dim delete = Regex.Match(row, "__doPostBack\(&#39;([^&]+)&#39;,&#39;([^&]*)&#39;\)")
+        client.PostBack(list, New Dictionary(Of String, String) From {{"__EVENTARGUMENT", delete.Groups(2).Value}}, eventTarget:=delete.Groups(1).Value)
+        Assert.DoesNotContain(">Site 3 of " & name & "<", client.Get(list))
+        Assert.Equal(10L, site.Scalar("SELECT COUNT(*) FROM tordevik_FriendLinks WHERE ClassId = @p0", classId))
     End Sub
 
 End Class

@@ -96,7 +96,9 @@ Public Class SurveyTests
         Dim answers = client.Get("admin/Survey/answerlist.aspx?surveyId=" & surveyId)
         Assert.Contains(">127.0.0.1</td>", answers)
         Dim answerId = CInt(site.Scalar("SELECT ID FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
-        Assert.Matches("Remarks\s*</td>\s*<td colspan=""3"">\s*Hot please", client.Get("admin/Survey/viewanswer.aspx?id=" & answerId))
+        Dim sheet = client.Get("admin/Survey/viewanswer.aspx?id=" & answerId)
+        Assert.Matches("Remarks\s*</td>\s*<td colspan=""3"">\s*Hot please", sheet)
+        Assert.Matches("Main dish\?\s*</td>\s*<td colspan=""3"">\s*Noodles", sheet)
         Assert.Contains("Noodles: 1", client.Get("admin/Survey/stats.aspx?surveyId=" & surveyId))
         Dim delete = Regex.Match(answers, "__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
         client.PostBack("admin/Survey/answerlist.aspx?surveyId=" & surveyId, Nothing, eventTarget:=delete)
@@ -104,16 +106,19 @@ Public Class SurveyTests
     End Sub
 
     <Fact>
-    Public Sub SurveyRefusesAnIpThatHasAnsweredAsOftenAsAllowed()
+    Public Sub SurveyRefusesAnIpThatHasAnsweredAsOftenAsAllowedWithinTheMinutesSet()
         Dim client = site.AdminClient()
-        Dim surveyId = AddSurvey(client, "Once a day survey")
+        Dim surveyId = AddSurvey(client, "Once in half an hour survey")
         client.Get("admin/Survey/surveyedit.aspx?surveyId=" & surveyId)
-        client.PostBack("admin/Survey/surveyedit.aspx?surveyId=" & surveyId, New Dictionary(Of String, String) From {{"txtIpRepeatNum", "1"}, {"txtIpRepeatTimes", "24"}}, "btnOk")
+        client.PostBack("admin/Survey/surveyedit.aspx?surveyId=" & surveyId, New Dictionary(Of String, String) From {{"txtIpRepeatNum", "1"}, {"txtIpRepeatTimes", "30"}}, "btnOk")
         Dim visitor As New SiteClient()
         visitor.Get("Survey/show.aspx?id=" & surveyId)
         Assert.Contains("Thanks", visitor.PostBack("Survey/show.aspx?id=" & surveyId, Nothing))
         Assert.Contains("您的IP投票次数已满。 Refused", visitor.PostBack("Survey/show.aspx?id=" & surveyId, Nothing))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
+        site.Execute("UPDATE tordevik_SurveyAnswers SET VoteDate = datetime(VoteDate, '-40 minutes') WHERE SurveyId = @p0", surveyId)
+        Assert.Contains("Thanks", visitor.PostBack("Survey/show.aspx?id=" & surveyId, Nothing))
+        Assert.Equal(2L, site.Scalar("SELECT COUNT(*) FROM tordevik_SurveyAnswers WHERE SurveyId = @p0", surveyId))
     End Sub
 
     <Fact>

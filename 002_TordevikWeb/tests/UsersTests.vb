@@ -168,6 +168,35 @@ Public Class UsersTests
         Assert.Single(Regex.Matches(found, "CheckBox1""").Cast(Of Match)())
     End Sub
 
+    ''' <summary>The users list, and the other lists whose pager opens a page by its address, keep their search in that address:
+    ''' page 2 of a search is page 2 of what it found.</summary>
+    <Fact>
+    Public Sub ListsKeepTheSearchInTheAddressThatTheirPagesOpen()
+        Dim client = site.AdminClient()
+        Dim key = "paged" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        For i = 1 To 11
+            site.Execute("INSERT INTO tordevik_Users (UserName, Password, PasswordSalt, Email, PasswordQuestion, PasswordAnswer, IsApproved, LastLoginIp) VALUES (@p0, '', '', @p1, '', '', 1, '')", key & i, key & i & "@example.com")
+        Next
+        client.Get("admin/Users/list.aspx")
+        Dim found = client.PostBack("admin/Users/list.aspx", New Dictionary(Of String, String) From {{"txtKey", key}, {"useDetail", "0"}, {"groupList", "0"}}, "btnSearch")
+        Dim second = client.Get("admin/Users/list.aspx" & WebUtility.HtmlDecode(Regex.Match(found, "href=""(\?[^""]*page=2[^""]*)""").Groups(1).Value))
+        Assert.Single(Regex.Matches(second, "CheckBox1""").Cast(Of Match)())
+        Assert.Contains(">" & key, second)
+        Assert.Contains("value=""" & key & """", second)
+
+        Const SpecialAdd = "admin/Special/speciallink_add.aspx"
+        client.PostBack(SpecialAdd, Fields(client.Get(SpecialAdd), New Dictionary(Of String, String) From {{"txtSpecialName", key}, {"txtSpecialCode", key}, {"txtUrlAddress", "http://127.0.0.1/"}}), "btnSave")
+        For Each list In {"Advertisement/adlist.aspx", "Advertisement/adpostionlist.aspx", "ebook/booklist.aspx", "PointCard/cardlist.aspx", "Comment/commentlist.aspx", "News/newsauthorlist.aspx",
+                          "News/newslist.aspx", "Menu/proprtyshortcut.aspx", "Dialog/selectmodelcontent.aspx?moduleId=1",
+                          "Special/specialcontentlist.aspx?specialId=" & site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", key).ToString()}
+            Dim html = client.Get("admin/" & list)
+            Dim box = Regex.Match(html, "name=""([^""]*\$(?:txtKey|TextBoxKey|txtSearch))""").Groups(1).Value
+            html = client.PostBack("admin/" & list, Fields(html, New Dictionary(Of String, String) From {{box, key}}), "btnSearch")
+            Assert.Contains("key=" & key, client.LastUrl)
+            Assert.Contains("value=""" & key & """", html)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ScoreAddedShowsInTheScoreLog()
         Dim client = site.AdminClient()

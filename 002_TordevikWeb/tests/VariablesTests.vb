@@ -25,7 +25,7 @@ Public Class VariablesTests
         Dim memberId = CLng(site.Scalar("SELECT VariableId FROM tordevik_Variables WHERE ParentId = @p0 AND VariableName = 'red' AND Content = '#f00'", parentId))
         form = client.Get(memberPath)
         client.PostBack(memberPath, Fields(form, New Dictionary(Of String, String) From {{"txtName", "red"}, {"txtContent", "#e00"}}), "btnOk")
-        Assert.Contains("已存在", client.Get(client.LastUrl))
+        Assert.Contains("常量名称" & ChrW(&H201C) & "red" & ChrW(&H201D) & "已存在。", client.Get(client.LastUrl))
 
         Dim list = client.Get("admin/variables/list.aspx")
         Assert.Contains("add.aspx?parentId=" & parentId & """", list)

@@ -34,6 +34,15 @@ Namespace Tordevik.DAL
                 .AddInputParameter("ClassId", classId).ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The class's links in their order.</summary>
+        Public Function GetLinks(ByVal classId As Integer) As DataTable
+            Return New Data.Database().CustomSql("SELECT * FROM tordevik_FriendLinks WHERE ClassId = @ClassId ORDER BY ShowOrder, LinkId").AddInputParameter("ClassId", classId).ToDataTable()
+        End Function
+
+        Public Sub DeleteLink(ByVal linkId As Integer)
+            Call New Data.Database().CustomSql("DELETE FROM tordevik_FriendLinks WHERE LinkId = @LinkId").AddInputParameter("LinkId", linkId).ExecuteNonQuery()
+        End Sub
+
         ''' <summary>The link, or Nothing.</summary>
         Public Function GetLink(ByVal linkId As Integer) As DataRow
             Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_FriendLinks WHERE LinkId = @LinkId").AddInputParameter("LinkId", linkId))

@@ -88,9 +88,10 @@ Namespace Tordevik.DAL
             Return FirstRow(New Data.Database().CustomSql("SELECT * FROM tordevik_SurveyAnswers WHERE ID = @ID").AddInputParameter("ID", answerId))
         End Function
 
-        ''' <summary>The answers of the sheet, a row a question answered or an option chosen (QuestionTitle, Answer).</summary>
+        ''' <summary>The answers of the sheet, a row a question answered or an option chosen (QuestionTitle, Answer: the text, or the option's title).</summary>
         Public Function GetAnswerItems(ByVal answerId As Integer) As DataTable
-            Return New Data.Database().CustomSql("SELECT q.QuestionTitle, a.Answer FROM tordevik_SurveyAnswerItems a INNER JOIN tordevik_SurveyQuestions q ON q.QuestionId = a.QuestionId WHERE a.AnswerId = @AnswerId ORDER BY q.ShowOrder, q.QuestionId, a.AnswerItemId") _
+            Return New Data.Database().CustomSql("SELECT q.QuestionTitle, COALESCE(o.OptionTitle, a.Answer) AS Answer FROM tordevik_SurveyAnswerItems a INNER JOIN tordevik_SurveyQuestions q ON q.QuestionId = a.QuestionId " &
+                "LEFT JOIN tordevik_SurveyOptions o ON o.QuestionId = a.QuestionId AND o.OptionValue = a.Answer WHERE a.AnswerId = @AnswerId ORDER BY q.ShowOrder, q.QuestionId, a.AnswerItemId") _
                 .AddInputParameter("AnswerId", answerId).ToDataTable()
         End Function
 

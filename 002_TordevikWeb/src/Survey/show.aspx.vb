@@ -3,7 +3,7 @@ Namespace Survey
     ''' <summary>~/Survey/show.aspx?id=N: a visitor answers survey N. The survey is open from its begin to its end
     ''' time while enabled; it may ask for a sign-in (and a role), the code drawn by ~/admin/antibot.ashx, refuse
     ''' the IPs of LockIp (a line or comma each) and take at most IpRepeatNum answers from an IP within
-    ''' IpRepeatTimes hours (0: no limit; 0 hours: ever).</summary>
+    ''' IpRepeatTimes minutes (0: no limit; 0 minutes: ever).</summary>
     Public Class show
         Inherits Base
 
@@ -41,9 +41,9 @@ Namespace Survey
                 If code Is Nothing OrElse Not String.Equals(Request.Form("code"), code, StringComparison.OrdinalIgnoreCase) Then Return "验证码不正确。"
             End If
             If survey("LockIp").ToString().Split(New Char() {","c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Any(Function(ip) ip.Trim() = Request.UserHostAddress) Then Return "您的IP不能参与此调查。"
-            Dim hours As Integer = CInt(survey("IpRepeatTimes"))
+            Dim minutes As Integer = CInt(survey("IpRepeatTimes"))
             If CInt(survey("IpRepeatNum")) > 0 AndAlso New Tordevik.DAL.SurveyBll().CountAnswersFromIp(CInt(survey("SurveyId")), Request.UserHostAddress,
-                If(hours > 0, Date.Now.AddHours(-hours), Date.MinValue)) >= CInt(survey("IpRepeatNum")) Then Return "您的IP投票次数已满。"
+                If(minutes > 0, Date.Now.AddMinutes(-minutes), Date.MinValue)) >= CInt(survey("IpRepeatNum")) Then Return "您的IP投票次数已满。"
             Return Nothing
         End Function
 

@@ -40,7 +40,11 @@ Namespace Manage.Advertisement
         Protected WithEvents adPage As Wuqi.Webdiyer.AspNetPager
 
         Private Sub adlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then BindAds()
+            If IsPostBack Then Return
+            drpSerachType.SelectedValue = Request.QueryString("type")
+            txtKey.Text = Request.QueryString("key")
+            drpDate.SelectedIndex = CInt(Val(Request.QueryString("date")))
+            BindAds()
         End Sub
 
         Private Sub BindAds()
@@ -51,8 +55,7 @@ Namespace Manage.Advertisement
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            adPage.CurrentPageIndex = 1
-            BindAds()
+            Response.Redirect("adlist.aspx?isEnable=" & Server.UrlEncode(Request.QueryString("isEnable")) & "&type=" & drpSerachType.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text) & "&date=" & drpDate.SelectedIndex)
         End Sub
 
         Protected Sub adPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)

@@ -12,7 +12,9 @@ Namespace Manage.Advertisement
         Protected WithEvents adPostionPage As Wuqi.Webdiyer.AspNetPager
 
         Private Sub adpostionlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then BindPositions()
+            If IsPostBack Then Return
+            txtKey.Text = Request.QueryString("key")
+            BindPositions()
         End Sub
 
         Private Sub BindPositions()
@@ -23,8 +25,7 @@ Namespace Manage.Advertisement
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            adPostionPage.CurrentPageIndex = 1
-            BindPositions()
+            Response.Redirect("adpostionlist.aspx?key=" & Server.UrlEncode(txtKey.Text))
         End Sub
 
         Protected Sub adPostionPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)

@@ -26,6 +26,12 @@ Namespace Manage.Comment
         End Sub
 
         Protected Overridable Sub BindComments()
+            If Not IsPostBack Then
+                drpSearchType.SelectedValue = Request.QueryString("type")
+                txtKey.Text = Request.QueryString("key")
+                drpCheckState.SelectedValue = Request.QueryString("state")
+                CheckBoxWonderful.Checked = Request.QueryString("wonderful") = "1"
+            End If
             Dim pages As New PagedDataSource()
             pages.DataSource = New Tordevik.DAL.CommentBll().GetList(0, CInt(drpSearchType.SelectedValue), txtKey.Text,
                 If(drpCheckState.SelectedValue = "", -1, CInt(drpCheckState.SelectedValue)), CheckBoxWonderful.Checked).DefaultView
@@ -42,8 +48,7 @@ Namespace Manage.Comment
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            CommentPage.CurrentPageIndex = 1
-            BindComments()
+            Response.Redirect("commentlist.aspx?type=" & drpSearchType.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text) & "&state=" & drpCheckState.SelectedValue & "&wonderful=" & If(CheckBoxWonderful.Checked, "1", "0"))
         End Sub
 
         Protected Sub Repeater1_ItemDataBound(ByVal sender As Object, ByVal e As RepeaterItemEventArgs)

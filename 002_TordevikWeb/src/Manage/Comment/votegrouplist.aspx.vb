@@ -26,6 +26,10 @@ Namespace Manage.Comment
             End Get
         End Property
 
+        Private Sub votegrouplist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            HyperLinkAdd.NavigateUrl = "addgroup.aspx"
+        End Sub
+
         ''' <summary>The rows' Delete command goes on to <see cref="GridView1_RowDeleting"/>.</summary>
         Protected Sub GridView1_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs)
         End Sub

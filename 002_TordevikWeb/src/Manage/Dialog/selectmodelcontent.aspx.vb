@@ -19,6 +19,9 @@ Namespace Manage.Dialog
                 For Each node As Tordevik.Entity.Node In New Tordevik.DAL.NodeBll().List().Where(Function(n) n.ModelId.ToString() = hiddenModuleId.Value)
                     drpChangeColumn.Items.Add(New ListItem(New String("　"c, node.Depth * 2) & node.ColumnName, node.ColumnId.ToString()))
                 Next
+                drpChangeColumn.SelectedValue = Request.QueryString("columnId")
+                drpSearchType.SelectedValue = Request.QueryString("type")
+                txtKey.Text = Request.QueryString("key")
                 Bind()
             End If
         End Sub
@@ -36,8 +39,7 @@ Namespace Manage.Dialog
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            NewPage.CurrentPageIndex = 1
-            Bind()
+            Response.Redirect("selectmodelcontent.aspx?moduleId=" & hiddenModuleId.Value & "&columnId=" & drpChangeColumn.SelectedValue & "&type=" & drpSearchType.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text))
         End Sub
 
         Protected Sub NewPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)

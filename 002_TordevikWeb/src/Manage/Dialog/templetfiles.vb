@@ -1,8 +1,31 @@
 Namespace Manage.Dialog
 
+    ''' <summary>Base of the dialogs that add a file to the folder of the query's "path" (app-relative), which lies in the site's template folder.</summary>
+    Public MustInherit Class templetfiledialog
+        Inherits TempletFile.filespage
+
+        Protected Overrides ReadOnly Property RootPath As String
+            Get
+                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property RightPage As String
+            Get
+                Return "TempletFile/filelist.aspx"
+            End Get
+        End Property
+
+        ''' <summary>The file <paramref name="name"/> in the folder of the app-relative <paramref name="path"/>; one outside the template folder is refused.</summary>
+        Protected Function TemplateFile(ByVal path As String, ByVal name As String) As String
+            Return MapFile(IO.Path.Combine(Server.MapPath(path), name).Replace("\", "/"))
+        End Function
+
+    End Class
+
     ''' <summary>Adds an empty template (its name followed by ".tordevik") to the folder of the query's "path" (app-relative).</summary>
     Public Class addtemplefile
-        Inherits Base
+        Inherits templetfiledialog
 
         Protected WithEvents ValidatorContainer2 As Tordevik.Control.Validator.ValidatorContainer
         Protected WithEvents btnAdd As Tordevik.Control.Button
@@ -11,19 +34,13 @@ Namespace Manage.Dialog
         Protected WithEvents txtNewsName As Tordevik.Control.TextBox
         Protected WithEvents txtNewsNameTip As HtmlGenericControl
 
-        Protected Overrides ReadOnly Property RightPage As String
-            Get
-                Return "TempletFile/filelist.aspx"
-            End Get
-        End Property
-
         Private Sub Add_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then hiddenPath.Value = Request.QueryString("path")
         End Sub
 
         Protected Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
-            Dim file As String = IO.Path.Combine(Server.MapPath(hiddenPath.Value), IO.Path.GetFileName(txtNewsName.Text.Trim() & ".tordevik"))
+            Dim file As String = TemplateFile(hiddenPath.Value, IO.Path.GetFileName(txtNewsName.Text.Trim() & ".tordevik"))
             If IO.File.Exists(file) Then
                 ShowMessage("新增模板", "模板 " & IO.Path.GetFileName(file) & " 已经存在。", "~/admin/TempletFile/filelist.aspx")
                 Return
@@ -54,22 +71,16 @@ Namespace Manage.Dialog
 
     ''' <summary>Uploads a file into the folder of the query's "path" (app-relative).</summary>
     Public Class uploadtemplefile
-        Inherits Base
+        Inherits templetfiledialog
 
         Protected WithEvents FileUpload2 As FileUpload
         Protected WithEvents cancelButton As Tordevik.Control.Button
         Protected WithEvents okButton As Tordevik.Control.Button
 
-        Protected Overrides ReadOnly Property RightPage As String
-            Get
-                Return "TempletFile/filelist.aspx"
-            End Get
-        End Property
-
         Protected Sub okButton_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not FileUpload2.HasFile Then Return
             Dim name As String = IO.Path.GetFileName(FileUpload2.FileName)
-            FileUpload2.SaveAs(IO.Path.Combine(Server.MapPath(Request.QueryString("path")), name))
+            FileUpload2.SaveAs(TemplateFile(Request.QueryString("path"), name))
             ShowMessage("上传文件", "文件 " & name & " 已上传。", "~/admin/TempletFile/filelist.aspx")
         End Sub
 

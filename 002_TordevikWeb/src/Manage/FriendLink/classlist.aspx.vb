@@ -37,6 +37,7 @@ Namespace Manage.FriendLink
         Protected Sub menuOperation_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
             If e.Row.RowType <> DataControlRowType.DataRow Then Return
             Dim classId As Object = CType(e.Row.DataItem, DataRowView)("ClassId")
+            CType(e.Row.FindControl("HyperLinkLinkList"), HyperLink).NavigateUrl = "linklist.aspx?classid=" & classId
             CType(e.Row.FindControl("HyperLinkAddLink"), HyperLink).NavigateUrl = "linkadd.aspx?classid=" & classId
             CType(e.Row.FindControl("HyperLinkEdit"), HyperLink).NavigateUrl = "classedit.aspx?classid=" & classId
             CType(e.Row.FindControl("LinkButtonDelete"), LinkButton).CommandArgument = classId

@@ -31,7 +31,9 @@ Namespace Manage.[Module]
         End Property
 
         Private Sub adminshortcutlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then Bind()
+            If IsPostBack Then Return
+            txtSearch.Text = Request.QueryString("key")
+            Bind()
         End Sub
 
         Protected Overridable Sub Bind()
@@ -44,7 +46,7 @@ Namespace Manage.[Module]
         End Function
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Bind()
+            Response.Redirect(IO.Path.GetFileName(Request.Path) & "?key=" & Server.UrlEncode(txtSearch.Text))
         End Sub
 
         Protected Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -41,6 +41,13 @@ Namespace Manage.News
         ''' <summary>The columns searched, by the search type's value.</summary>
         Private Shared ReadOnly SearchFields() As String = {"AuthorName", "RealName", "Email", "Remark"}
 
+        ''' <summary>Shows the search of the page's address before the list's Load binds it.</summary>
+        Private Sub newsauthorlist_Init(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Init
+            If IsPostBack Then Return
+            drpSearchType.SelectedValue = Request.QueryString("type")
+            txtKey.Text = Request.QueryString("key")
+        End Sub
+
         Protected Overrides Sub BindItems()
             Dim pages As New PagedDataSource()
             pages.DataSource = Items.GetList(Nothing, SearchFields(CInt(drpSearchType.SelectedValue)), txtKey.Text).DefaultView
@@ -53,8 +60,7 @@ Namespace Manage.News
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            LogPage.CurrentPageIndex = 1
-            BindItems()
+            Response.Redirect("newsauthorlist.aspx?type=" & drpSearchType.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text))
         End Sub
 
         Private Sub LogPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs) Handles LogPage.PageChanging

@@ -29,6 +29,8 @@ Namespace Manage.News
                 literalColumn.Text = Server.HtmlEncode(New Tordevik.DAL.NewsBll().GetColumnName(ColumnId))
                 hyperLinkAdd.NavigateUrl = "addnews.aspx?columnId=" & ColumnId
                 hyperLinkAddTitle.NavigateUrl = "addtitlenews.aspx?columnId=" & ColumnId
+                drpSearchType.SelectedValue = Request.QueryString("type")
+                txtKey.Text = Request.QueryString("key")
                 BindNews()
             End If
         End Sub
@@ -49,8 +51,7 @@ Namespace Manage.News
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            NewPage.CurrentPageIndex = 1
-            BindNews()
+            Response.Redirect("newslist.aspx?columnId=" & ColumnId & "&type=" & drpSearchType.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text))
         End Sub
 
         Protected Sub grdNews_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)

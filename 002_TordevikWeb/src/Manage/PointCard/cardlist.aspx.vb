@@ -22,7 +22,12 @@ Namespace Manage.PointCard
         Protected WithEvents cardPage As Wuqi.Webdiyer.AspNetPager
 
         Private Sub cardlist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-            If Not IsPostBack Then BindCards()
+            If IsPostBack Then Return
+            txtKey.Text = Request.QueryString("key")
+            DropDownListLockState.SelectedValue = Request.QueryString("locked")
+            DropDownListExpired.SelectedValue = Request.QueryString("expired")
+            DropDownListUsed.SelectedValue = Request.QueryString("used")
+            BindCards()
         End Sub
 
         Private Function FindCards() As DataTable
@@ -37,8 +42,7 @@ Namespace Manage.PointCard
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            cardPage.CurrentPageIndex = 1
-            BindCards()
+            Response.Redirect("cardlist.aspx?key=" & Server.UrlEncode(txtKey.Text) & "&locked=" & DropDownListLockState.SelectedValue & "&expired=" & DropDownListExpired.SelectedValue & "&used=" & DropDownListUsed.SelectedValue)
         End Sub
 
         Protected Sub cardPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)

@@ -28,6 +28,7 @@ Namespace Manage.Special
                 For Each model As DataRow In New Tordevik.DAL.NodeBll().GetModels().Rows
                     dropChangeNews.Items.Add(New ListItem(model("ModelName").ToString(), model("ModelId").ToString()))
                 Next
+                txtSearch.Text = Request.QueryString("key")
                 Bind()
             End If
         End Sub
@@ -53,8 +54,7 @@ Namespace Manage.Special
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            specialPage.CurrentPageIndex = 1
-            Bind()
+            Response.Redirect("specialcontentlist.aspx?specialId=" & hiddenSpecialId.Value & "&key=" & Server.UrlEncode(txtSearch.Text))
         End Sub
 
         Protected Sub linMoveAll_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -27,6 +27,9 @@ Namespace Manage.Users
             groupList.DataValueField = "RoleId"
             groupList.DataBind()
             groupList.Items.Insert(0, New ListItem("所有用户组", "0"))
+            useDetail.SelectedValue = Request.QueryString("field")
+            groupList.SelectedValue = Request.QueryString("roleId")
+            txtKey.Text = Request.QueryString("key")
             BindUsers()
         End Sub
 
@@ -39,8 +42,7 @@ Namespace Manage.Users
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            userPage.CurrentPageIndex = 1
-            BindUsers()
+            Response.Redirect("list.aspx?field=" & useDetail.SelectedValue & "&roleId=" & groupList.SelectedValue & "&key=" & Server.UrlEncode(txtKey.Text))
         End Sub
 
         Protected Sub userPage_PageChanging(ByVal src As Object, ByVal e As Wuqi.Webdiyer.PageChangingEventArgs)

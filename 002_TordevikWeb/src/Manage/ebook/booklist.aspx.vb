@@ -9,6 +9,7 @@ Namespace Manage.ebook
 
         Private Sub Page_Init(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Init
             hyperLinkAdd.NavigateUrl = "bookadd.aspx"
+            If Not IsPostBack Then TextBoxKey.Text = Request.QueryString("key")
         End Sub
 
         Protected Overrides Function GetItems() As DataTable
@@ -25,8 +26,7 @@ Namespace Manage.ebook
         End Sub
 
         Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs)
-            NewPage.CurrentPageIndex = 1
-            BindItems()
+            Response.Redirect("booklist.aspx?key=" & Server.UrlEncode(TextBoxKey.Text))
         End Sub
 
         Protected Sub GridView1_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)

@@ -29,7 +29,7 @@ Namespace Manage.variables
             If Not Page.IsValid Then Return
             Dim isParent As Boolean = ParentId = 0 AndAlso RadioButtonListIsParent.SelectedValue = "1"
             If Not New Tordevik.CMS.BaseModule.BLL.Variables().Add(ParentId, txtName.Text, isParent, If(isParent, "", txtContent.Text), TextBoxDescription.Text) Then
-                ShowMessage("新增常量", "常量名称“" & txtName.Text & "”已存在。", "add.aspx" & If(ParentId = 0, "", "?parentId=" & ParentId))
+                ShowMessage("新增常量", "常量名称" & ChrW(&H201C) & txtName.Text & ChrW(&H201D) & "已存在。", "add.aspx" & If(ParentId = 0, "", "?parentId=" & ParentId))
                 Return
             End If
             Response.Redirect("list.aspx")
