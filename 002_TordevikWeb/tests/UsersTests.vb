@@ -175,7 +175,7 @@ Public Class UsersTests
         Dim client = site.AdminClient()
         Dim key = "paged" & Guid.NewGuid().ToString("N").Substring(0, 8)
         For i = 1 To 11
-            site.Execute("INSERT INTO tordevik_Users (UserName, Password, PasswordSalt, Email, PasswordQuestion, PasswordAnswer, IsApproved, LastLoginIp) VALUES (@p0, '', '', @p1, '', '', 1, '')", key & i, key & i & "@example.com")
+            site.Execute("INSERT INTO tordevik_Users (UserName, Password, PasswordSalt, PasswordFormat, Email, PasswordQuestion, PasswordAnswer, IsApproved, LastLoginIp) VALUES (@p0, '', '', '明文', @p1, '', '', 1, '')", key & i, key & i & "@example.com")
         Next
         client.Get("admin/Users/list.aspx")
         Dim found = client.PostBack("admin/Users/list.aspx", New Dictionary(Of String, String) From {{"txtKey", key}, {"useDetail", "0"}, {"groupList", "0"}}, "btnSearch")

@@ -13,7 +13,7 @@ Namespace Manage
             userName.Text = Server.HtmlEncode(CurrentUser.UserName)
             HyperLinkReturnToFront.NavigateUrl = "~/"
             HyperLinkReturnToFront.Target = "_blank"
-            For Each group As DataRow In New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId).Select("ParentId = 0")
+            For Each group As DataRow In New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId).Rows.Cast(Of DataRow)().Where(Function(row) row("ParentId") = 0)
                 t_nav_menu.Controls.Add(New HtmlAnchor() With {.HRef = "left.aspx?id=" & group("ModuleId"), .Target = "leftFrame", .InnerText = group("ModuleName")})
             Next
         End Sub

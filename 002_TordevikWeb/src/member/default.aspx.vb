@@ -9,7 +9,7 @@ Namespace member
         Inherits Base
 
         Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
-            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId, False).Select()
+            Dim menu As DataRow() = New Tordevik.MembershipModule.BLL.Modules().GetMenus(CurrentUser.UserId, False).Rows.Cast(Of DataRow)().ToArray()
             Dim links As New DataTable()
             links.Columns.Add("GroupName")
             links.Columns.Add("Name")
