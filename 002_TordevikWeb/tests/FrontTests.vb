@@ -55,12 +55,12 @@ Public Class FrontTests
         Dim admin = site.AdminClient()
         Dim name = "one" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Const SingleAdd = "admin/Column/singlecolumnadd.aspx"
-        admin.PostBack(SingleAdd, Fields(admin.Get(SingleAdd), New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}}), "Button3")
+        admin.PostBack(SingleAdd, Fields(admin.Get(SingleAdd), New Dictionary(Of String, String) From {{"txtColumnCName", name}, {"txtColumnCode", name}, {"txtIntroduction", "<p>About us</p>"}}), "Button3")
         Const LinkAdd = "admin/Column/linkcolumnadd.aspx"
         admin.PostBack(LinkAdd, Fields(admin.Get(LinkAdd), New Dictionary(Of String, String) From {{"txtColumnCName", name & "l"}, {"txtColumnCode", name & "l"}, {"txtUrlAddress", "/default.aspx?from=" & name}}), "Button7")
 
         Dim visitor As New SiteClient()
-        Assert.Contains("<title>Tordevik</title>", visitor.Get("column.aspx?id=" & site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 2", name).ToString()))
+        Assert.Matches("<h1>" & name & "</h1>\s*<div><p>About us</p></div>", visitor.Get("column.aspx?id=" & site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 2", name).ToString()))
         Assert.Equal(HttpStatusCode.OK, visitor.LastStatus)
         visitor.Get("column.aspx?id=" & site.Scalar("SELECT ColumnId FROM tordevik_Columns WHERE ColumnName = @p0 AND ColumnType = 1", name & "l").ToString())
         Assert.EndsWith("/default.aspx?from=" & name, visitor.LastUrl)
