@@ -45,14 +45,16 @@ Public Class MemberTests
         Dim roleId = site.Scalar("SELECT RoleId FROM tordevik_Roles WHERE RoleName = @p0", name).ToString()
         Dim path = "admin/Roles/setfrontrolepermission.aspx?roleid=" & roleId
         Dim inbox = site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE NavigateUrl = 'member/message/inbox.aspx' AND IsAdminModule = 0").ToString()
-        admin.PostBack(path, New Dictionary(Of String, String) From {{"moduleId", inbox}}, eventTarget:=Target(admin.Get(path), "btnOk"))
+        Dim first = New MenuRolesTests(site).AddMenu(admin, "admin/Menu/addmenu.aspx?moduleId=" & site.Scalar("SELECT ParentId FROM tordevik_Modules WHERE ModuleId = @p0", inbox).ToString() & "&returnUrl=usermenulist.aspx", name & "m", "member/" & name & ".aspx")
+        admin.PostBack(path, New Dictionary(Of String, String) From {{"moduleId", inbox & "," & first}}, eventTarget:=Target(admin.Get(path), "btnOk"))
         Dim inRoles = "admin/Users/setuserinroles.aspx?userId=" & New UsersTests(site).AddUser(admin, name, "Member-Pass-1")
         Dim box = Regex.Match(admin.Get(inRoles), "name=""([^""]*chkList\w+\$\d+)"" value=""" & roleId & """").Groups(1).Value
         admin.PostBack(inRoles, New Dictionary(Of String, String) From {{box, roleId}}, "btnOk")
 
         Dim home = SignIn(New SiteClient(), name, "Member-Pass-1", Function(code) code)
         Assert.Contains("<h1>" & name & "</h1>", home)
-        Assert.Contains("站内信：<a href=""../member/message/inbox.aspx"">收件箱</a>", home)
+        ' The group's rows in their order (the added row's 0 before the inbox's 1).
+        Assert.Matches("站内信：<a href=""../member/" & name & ".aspx"">" & name & "m</a></li>\s*<li>站内信：<a href=""../member/message/inbox.aspx"">收件箱</a>", home)
         Assert.Contains("快捷方式：<a href=""../News/newslist.aspx"">" & name & "sc</a>", home)
         ' The rows that the member's role does not hold are not shown.
         Assert.DoesNotContain("outbox.aspx", home)
@@ -112,6 +114,12 @@ Public Class MemberTests
             Next
             Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-1", Function(code) code))
             Assert.Equal(True, site.Scalar("SELECT IsLockedOut FROM tordevik_Users WHERE UserName = @p0", name))
+            ' Unlocked by the administrator, the member has the full number of tries again.
+            Dim admin = site.AdminClient(), list = admin.Get("admin/Users/list.aspx")
+            admin.PostBack("admin/Users/list.aspx", New Dictionary(Of String, String) From {{Regex.Match(list, "name=""([^""]*CheckBox1)""[^>]*/>\s*</td>\s*<td[^>]*>\s*<span[^>]*>" & name & "<").Groups(1).Value, "on"}}, eventTarget:=Target(list, "btnUnLock"))
+            Assert.Contains("用户名或密码不正确", SignIn(other, name, "Member-Pass-9", Function(code) code))
+            SignIn(other, name, "Member-Pass-1", Function(code) code)
+            Assert.EndsWith("/member/default.aspx", other.LastUrl)
         Finally
             settings.SaveSettings(New Dictionary(Of String, String) From {{"RadioButtonListAllowLogin", "1"}, {"chkRequireCodeWhenLogin", "on"}, {"txtMaxFailedPasswordCount", "5"}})
         End Try

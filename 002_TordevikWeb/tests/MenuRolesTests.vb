@@ -77,7 +77,7 @@ Public Class MenuRolesTests
     End Sub
 
     ''' <summary>Adds a row to a menu through addmenu.aspx at <paramref name="path"/>; its id.</summary>
-    Private Function AddMenu(client As SiteClient, path As String, name As String, url As String, Optional showOrder As String = "0") As Integer
+    Friend Function AddMenu(client As SiteClient, path As String, name As String, url As String, Optional showOrder As String = "0") As Integer
         client.Get(path)
         client.PostBack(path, New Dictionary(Of String, String) From {{"txtMenuName", name}, {"txtNavigateUrl", url}, {"txtShowOrder", showOrder}, {"ModuleType", "rad_1"}, {"ModuleState", "radModuleStateYes"}}, "btnOk")
         Return CInt(site.Scalar("SELECT ModuleId FROM tordevik_Modules WHERE ModuleName = @p0", name))

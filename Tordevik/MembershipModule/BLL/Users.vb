@@ -43,7 +43,8 @@ Namespace Tordevik.MembershipModule.BLL
 
         ''' <summary>
         ''' True when the user exists, is approved and not locked out, and the password is the user's. The registration settings'
-        ''' number of wrong passwords (txtMaxFailedPasswordCount, 0 for none) within their minutes (txtFailedCountMinutes) locks the user out.
+        ''' number of wrong passwords (txtMaxFailedPasswordCount, 0 for none) within their minutes (txtFailedCountMinutes) locks the user out,
+        ''' and the count starts again from there.
         ''' </summary>
         Public Function ValidateUser(ByVal userName As String, ByVal password As String) As Boolean
             Dim table As DataTable = New Data.Database().CustomSql("SELECT UserId, Password, PasswordSalt, PasswordFormat, IsApproved, IsLockedOut, FailedPasswordAttemptCount, FailedPasswordAttemptWindowStart FROM tordevik_Users WHERE UserName = @UserName") _
@@ -56,9 +57,10 @@ Namespace Tordevik.MembershipModule.BLL
             Dim windowStart As Date = CDate(row("FailedPasswordAttemptWindowStart"))
             Dim failed As Integer = If(valid, 0, If(CInt(row("FailedPasswordAttemptCount")) = 0 OrElse windowStart.AddMinutes(Val(settings.GetValue("registersetting.txtFailedCountMinutes", "30"))) < Date.Now, 1, CInt(row("FailedPasswordAttemptCount")) + 1))
             Dim maxFailed As Integer = CInt(Val(settings.GetValue("registersetting.txtMaxFailedPasswordCount", "5")))
+            Dim lockedOut As Boolean = maxFailed > 0 AndAlso failed >= maxFailed
             Call New Data.Database().CustomSql("UPDATE tordevik_Users SET FailedPasswordAttemptCount = @Failed, FailedPasswordAttemptWindowStart = @WindowStart, IsLockedOut = @IsLockedOut WHERE UserId = @UserId") _
-                .AddInputParameter("Failed", failed).AddInputParameter("WindowStart", If(failed = 1, Date.Now, windowStart)) _
-                .AddInputParameter("IsLockedOut", maxFailed > 0 AndAlso failed >= maxFailed).AddInputParameter("UserId", row("UserId")).ExecuteNonQuery()
+                .AddInputParameter("Failed", If(lockedOut, 0, failed)).AddInputParameter("WindowStart", If(failed = 1, Date.Now, windowStart)) _
+                .AddInputParameter("IsLockedOut", lockedOut).AddInputParameter("UserId", row("UserId")).ExecuteNonQuery()
             Return valid
         End Function
 
