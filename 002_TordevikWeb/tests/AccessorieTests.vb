@@ -78,14 +78,18 @@ Public Class AccessorieTests
         Assert.Contains(">old.txt</span>", form)
         Assert.Contains("value=""old""", form)
         Assert.Equal("{""d"":false}", client.PostJson("admin/service/common.asmx/checkFileName", "{""fileName"":""a/b.txt""}"))
-        client.PostBack(dialog, Fields(form, New Dictionary(Of String, String) From {{"txtNewsName", "a/b"}}), "btnOk")
-        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
+        IO.File.WriteAllText(IO.Path.Combine(folder, "taken.txt"), "taken")
+        For Each refused In {"a/b", "taken"}
+            client.PostBack(dialog, Fields(client.Get(dialog), New Dictionary(Of String, String) From {{"txtNewsName", refused}}), "btnOk")
+            Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+            Assert.True(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
+        Next
         client.PostBack(dialog, Fields(client.Get(dialog), New Dictionary(Of String, String) From {{"txtNewsName", "new"}}), "btnOk")
         Assert.Equal("text", IO.File.ReadAllText(IO.Path.Combine(folder, "new.txt")))
         Assert.False(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
         Assert.Contains(">new.txt</a>", client.Get("admin/AccessorieFile/filelist.aspx?serverId=" & id & "&path=docs"))
+        client.Get("admin/Dialog/editfilename.aspx?serverId=999999&path=docs%2fnew.txt")
+        Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
     End Sub
-
 
 End Class

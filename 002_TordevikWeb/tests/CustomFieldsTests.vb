@@ -79,5 +79,4 @@ Public Class CustomFieldsTests
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
     End Sub
 
-
 End Class

@@ -84,5 +84,4 @@ Public Class SpecialTests
         Next
     End Sub
 
-
 End Class

@@ -10,7 +10,7 @@ Namespace Manage.AccessorieFile
         Protected Root As String
 
         ''' <summary>The path asked for, relative to the place's folder, "" for the folder itself.</summary>
-        Protected RelativePath As String
+        Protected RelativePath As String = ""
 
         Private Sub FilePage_Init(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Init
             serverId = CInt(Val(Request.QueryString("serverId")))
@@ -25,6 +25,11 @@ Namespace Manage.AccessorieFile
         ''' <summary>The full path of <paramref name="relative"/> in the place's folder.</summary>
         Protected Function FullPath(ByVal relative As String) As String
             Return IO.Path.Combine(Root, relative)
+        End Function
+
+        ''' <summary>The folder that holds the path asked for, relative to the place's folder.</summary>
+        Protected Function FolderPath() As String
+            Return If(RelativePath.Contains("/"), RelativePath.Substring(0, RelativePath.LastIndexOf("/"c)), "")
         End Function
 
     End Class

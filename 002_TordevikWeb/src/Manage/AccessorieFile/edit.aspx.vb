@@ -21,10 +21,6 @@ Namespace Manage.AccessorieFile
             txtFileContent.Text = IO.File.ReadAllText(FullPath(RelativePath))
         End Sub
 
-        Private Function FolderPath() As String
-            Return If(RelativePath.Contains("/"), RelativePath.Substring(0, RelativePath.LastIndexOf("/"c)), "")
-        End Function
-
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
             IO.File.WriteAllText(FullPath(RelativePath), txtFileContent.Text)
             ShowMessage("编辑附件", "文件已保存。", "filelist.aspx?serverId=" & serverId & "&path=" & Server.UrlEncode(FolderPath()))

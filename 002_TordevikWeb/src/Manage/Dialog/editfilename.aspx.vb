@@ -21,7 +21,7 @@ Namespace Manage.Dialog
 
         ''' <summary>The list of the folder that holds the file.</summary>
         Private Function ListUrl() As String
-            Return "~/admin/AccessorieFile/filelist.aspx?serverId=" & serverId & "&path=" & Server.UrlEncode(If(RelativePath.Contains("/"), RelativePath.Substring(0, RelativePath.LastIndexOf("/"c)), ""))
+            Return "~/admin/AccessorieFile/filelist.aspx?serverId=" & serverId & "&path=" & Server.UrlEncode(FolderPath())
         End Function
 
         Private Sub editfilename_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -47,6 +47,10 @@ Namespace Manage.Dialog
                 Return
             End If
             Dim target As String = IO.Path.Combine(IO.Path.GetDirectoryName(FullPath(RelativePath)), name)
+            If IO.File.Exists(target) OrElse IO.Directory.Exists(target) Then
+                ShowMessage("修改名称", "该名称已被占用。", ListUrl())
+                Return
+            End If
             If isFolder Then
                 IO.Directory.Move(FullPath(RelativePath), target)
             Else
