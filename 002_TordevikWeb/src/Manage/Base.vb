@@ -96,28 +96,18 @@ Namespace Manage
             Return ResolveUrl(folder & name)
         End Function
 
-        ''' <summary>Draws basesetting's watermark on the picture: its picture (type 图片, when the file is there) or else the site's host name
-        ''' in its font and size, at its position (1 to 9: the corners, sides and middle, row by row) and transparency (0 to 100).</summary>
+        ''' <summary>Draws basesetting's watermark on the picture: its picture (type 图片, when the file is there), at its position
+        ''' (1 to 9: the corners, sides and middle, row by row) and transparency (0 to 100).</summary>
         Private Sub DrawWatermark(ByVal picture As Drawing.Bitmap)
-            Dim settings As Dictionary(Of String, String) = New Tordevik.Config.Settings().GetValues("basesetting.")
-            Dim setting As Func(Of String, String) = Function(id) If(settings.ContainsKey("basesetting." & id), settings("basesetting." & id), "")
-            Dim position As Integer = Math.Max(1, Math.Min(9, CInt(Val(setting("rdbPosition")))))
-            Dim alpha As Single = Math.Max(0, Math.Min(100, 100 - CSng(Val(setting("txtTransparency"))))) / 100
-            Dim markFile As String = If(setting("drpWaterMarkType") = "图片" AndAlso setting("txtPictureUrl") <> "", Server.MapPath(setting("txtPictureUrl")), "")
-            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(picture)
-                Dim place As Func(Of Drawing.SizeF, Drawing.PointF) = Function(size) New Drawing.PointF((picture.Width - size.Width) * ((position - 1) Mod 3) / 2, (picture.Height - size.Height) * ((position - 1) \ 3) / 2)
-                If IO.File.Exists(markFile) Then
-                    Using mark As Drawing.Image = Drawing.Image.FromFile(markFile), attributes As New Drawing.Imaging.ImageAttributes()
-                        attributes.SetColorMatrix(New Drawing.Imaging.ColorMatrix With {.Matrix33 = alpha})
-                        Dim at As Drawing.PointF = place(mark.Size)
-                        g.DrawImage(mark, New Drawing.Rectangle(CInt(at.X), CInt(at.Y), mark.Width, mark.Height), 0, 0, mark.Width, mark.Height, Drawing.GraphicsUnit.Pixel, attributes)
-                    End Using
-                Else
-                    Dim fontSize As Single = CSng(Val(setting("txtFontSize")))
-                    Using font As New Drawing.Font(If(setting("txtFontName") = "", "DejaVu Sans", setting("txtFontName")), If(fontSize > 0, fontSize, 11)), brush As New Drawing.SolidBrush(Drawing.Color.FromArgb(CInt(alpha * 255), Drawing.Color.White))
-                        g.DrawString(Request.Url.Host, font, brush, place(g.MeasureString(Request.Url.Host, font)))
-                    End Using
-                End If
+            Dim settings As New Tordevik.Config.Settings()
+            Dim markFile As String = settings.GetValue("basesetting.txtPictureUrl", "")
+            If settings.GetValue("basesetting.drpWaterMarkType", "") <> "图片" OrElse markFile = "" OrElse Not IO.File.Exists(Server.MapPath(markFile)) Then Return
+            Dim position As Integer = Math.Max(1, Math.Min(9, CInt(Val(settings.GetValue("basesetting.rdbPosition", "")))))
+            Dim alpha As Single = Math.Max(0, Math.Min(100, 100 - CSng(Val(settings.GetValue("basesetting.txtTransparency", ""))))) / 100
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(picture), mark As Drawing.Image = Drawing.Image.FromFile(Server.MapPath(markFile)), attributes As New Drawing.Imaging.ImageAttributes()
+                attributes.SetColorMatrix(New Drawing.Imaging.ColorMatrix With {.Matrix33 = alpha})
+                g.DrawImage(mark, New Drawing.Rectangle((picture.Width - mark.Width) * ((position - 1) Mod 3) \ 2, (picture.Height - mark.Height) * ((position - 1) \ 3) \ 2, mark.Width, mark.Height),
+                    0, 0, mark.Width, mark.Height, Drawing.GraphicsUnit.Pixel, attributes)
             End Using
         End Sub
 

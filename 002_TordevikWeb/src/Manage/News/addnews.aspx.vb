@@ -138,7 +138,7 @@ Namespace Manage.News
                 {"ViewRoles", Checked(chkLstUser)}, {"LastEditUser", CurrentUser.UserName}, {"MinScoreType", CInt(Val(drpScoreMin.SelectedValue))}, {"MinScore", CInt(Val(txtMinScore.Text))},
                 {"ChargeMode", Array.FindIndex(ChargeChoices(), Function(choice) choice.Checked)}, {"RepeatMode", Array.FindIndex(RepeatChoices(), Function(choice) choice.Checked)},
                 {"ChargeHours", CInt(Val(txtHours.Text))}, {"ChargeTimes", CInt(Val(txtTimes.Text))}, {"ScoreType", CInt(Val(drpSpendScore.SelectedValue))}, {"SpendScore", CInt(Val(txtSpendScore.Text))},
-                {"IsDynamicView", radLstView Is Nothing OrElse radLstView.SelectedIndex = 0}, {"DynamicTempletPage", If(txtDyModel Is Nothing, "", txtDyModel.Text)}, {"HtmlTempletPage", If(txtSilenceModel Is Nothing, "", txtSilenceModel.Text)}}
+                {"IsDynamicView", radLstView Is Nothing OrElse radLstView.SelectedValue.StartsWith("动态")}, {"DynamicTempletPage", If(txtDyModel Is Nothing, "", txtDyModel.Text)}, {"HtmlTempletPage", If(txtSilenceModel Is Nothing, "", txtSilenceModel.Text)}}
         End Function
 
         ''' <summary>The choices of how reading is charged (a least score, once, repeated), by the article's ChargeMode.</summary>

@@ -57,7 +57,7 @@ Namespace Manage.News
             txtTimes.Text = news("ChargeTimes").ToString()
             drpSpendScore.SelectedValue = news("ScoreType").ToString()
             txtSpendScore.Text = news("SpendScore").ToString()
-            radLstView.SelectedIndex = If(CBool(news("IsDynamicView")), 0, 1)
+            radLstView.SelectedValue = If(CBool(news("IsDynamicView")), "动态浏览", "静态浏览") & ChrW(160) & ChrW(160)
             txtDyModel.Text = news("DynamicTempletPage")
             txtSilenceModel.Text = news("HtmlTempletPage")
             hiddenFieldSpecialID.Value = New Tordevik.DAL.SpecialBll().GetNewsSpecials(NewsId)
