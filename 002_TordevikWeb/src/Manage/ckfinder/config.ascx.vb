@@ -13,7 +13,7 @@ Namespace Manage.ckfinder
         End Function
 
         ''' <summary>The types and sizes that admin/Settings/basesetting.aspx saves for uploads (the pictures' types are
-        ''' fixed); a field saved empty or never saved takes the form's size (1024 KB) or the types allowed before there were settings.</summary>
+        ''' fixed); a field saved empty or never saved takes the form's size (1024 KB) or the types listed here.</summary>
         Public Overrides Sub SetConfig()
             Dim settings As Dictionary(Of String, String) = New Tordevik.Config.Settings().GetValues("basesetting.")
             Dim setting = Function(id As String, unset As String) As String
