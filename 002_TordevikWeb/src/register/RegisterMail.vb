@@ -18,6 +18,13 @@ Namespace register
             Return Math.Max(6, CInt(Val(Setting("txtPasswordLenth", "6"))))
         End Function
 
+        ''' <summary>What is wrong with the new password that the form posts twice (password, repassword), or Nothing.</summary>
+        Public Function PasswordMistake(ByVal form As Specialized.NameValueCollection) As String
+            If form("password") <> form("repassword") Then Return "两次输入的密码不一致"
+            If Len(form("password")) < MinPasswordLength() Then Return "密码至少要" & MinPasswordLength() & "位"
+            Return Nothing
+        End Function
+
         Private Function Code(ByVal row As DataRow) As String
             Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create()
                 Return BitConverter.ToString(sha.ComputeHash(Encoding.UTF8.GetBytes(CStr(row("PasswordSalt")) & CStr(row("Password"))))).Replace("-", "")

@@ -27,10 +27,8 @@ Namespace register
                 Response.Write("网站已关闭注册")
             ElseIf askCode AndAlso (code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase)) Then
                 Response.Write("验证码不正确")
-            ElseIf Request.Form("password") <> Request.Form("repassword") Then
-                Response.Write("两次输入的密码不一致")
-            ElseIf Len(Request.Form("password")) < MinPasswordLength() Then
-                Response.Write("密码至少要" & MinPasswordLength() & "位")
+            ElseIf PasswordMistake(Request.Form) IsNot Nothing Then
+                Response.Write(PasswordMistake(Request.Form))
             ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
                 Response.Write("电子邮件不正确")
             ElseIf Not CBool(Setting("chkReEmail", "False")) AndAlso New MembershipModule.BLL.Users().EmailExists(email) Then

@@ -12,10 +12,8 @@ Namespace register
                 form1.Controls.Add(New LiteralControl("重设密码的链接无效"))
             ElseIf Not IsPostBack Then
                 form1.Controls.Add(New LiteralControl("新密码：<input type=""password"" name=""password"" /> 确认新密码：<input type=""password"" name=""repassword"" /> <input type=""submit"" value=""重设密码"" />"))
-            ElseIf Request.Form("password") <> Request.Form("repassword") Then
-                form1.Controls.Add(New LiteralControl("两次输入的密码不一致"))
-            ElseIf Len(Request.Form("password")) < MinPasswordLength() Then
-                form1.Controls.Add(New LiteralControl("密码至少要" & MinPasswordLength() & "位"))
+            ElseIf PasswordMistake(Request.Form) IsNot Nothing Then
+                form1.Controls.Add(New LiteralControl(PasswordMistake(Request.Form)))
             Else
                 Call New MembershipModule.BLL.Users().SetPassword(userId, Request.Form("password"))
                 form1.Controls.Add(New LiteralControl("密码已重设，现在可以用新密码登录了。"))

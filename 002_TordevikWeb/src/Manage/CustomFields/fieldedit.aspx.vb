@@ -57,8 +57,7 @@ Namespace Manage.CustomFields
             txtWidth.Text = field("Width").ToString()
             txtHeight.Text = field("Height").ToString()
             dplDirectory.SelectedValue = field("Direction").ToString()
-            Dim options As List(Of KeyValuePair(Of String, String)) = field("Options").ToString().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
-                Select(Function(line) New KeyValuePair(Of String, String)(line.Split("|"c)(0), line.Substring(line.IndexOf("|"c) + 1))).ToList()
+            Dim options As List(Of KeyValuePair(Of String, String)) = Survey.surveyitemadd.OptionRows(field("Options").ToString())
             If dplControl.SelectedValue = "CheckBox" Then
                 If options.Count > 0 Then
                     txtChkValue.Text = options(0).Key

@@ -60,8 +60,7 @@ Namespace Manage.PersonalizedForm
             txtWidth.Text = field("Width").ToString()
             txtHeight.Text = field("Height").ToString()
             txtDefaultValue.Text = field("DefaultValue")
-            Dim options As List(Of KeyValuePair(Of String, String)) = field("Options").ToString().Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries) _
-                .Select(Function(line) New KeyValuePair(Of String, String)(line.Split("|"c)(0), line.Substring(line.IndexOf("|"c) + 1))).ToList()
+            Dim options As List(Of KeyValuePair(Of String, String)) = Survey.surveyitemadd.OptionRows(field("Options").ToString())
             txtNum.Text = options.Count.ToString()
             Survey.surveyitemadd.ShowRows(rowsList, options)
         End Sub

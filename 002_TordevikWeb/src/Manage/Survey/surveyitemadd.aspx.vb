@@ -62,6 +62,12 @@ Namespace Manage.Survey
                 CType(item.FindControl("txtValue"), TextBox).Text, CType(item.FindControl("txtTitle"), TextBox).Text)).ToList()
         End Function
 
+        ''' <summary>The option rows of a field's options text, a line "value|title" each.</summary>
+        Friend Shared Function OptionRows(ByVal options As String) As List(Of KeyValuePair(Of String, String))
+            Return options.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
+                Select(Function(line) New KeyValuePair(Of String, String)(line.Split("|"c)(0), line.Substring(line.IndexOf("|"c) + 1))).ToList()
+        End Function
+
         Friend Shared Sub ShowRows(ByVal rowsList As Repeater, ByVal rows As List(Of KeyValuePair(Of String, String)))
             rowsList.DataSource = rows
             rowsList.DataBind()

@@ -17,10 +17,8 @@ Namespace member.profile
             Dim users As New Tordevik.MembershipModule.BLL.Users()
             If Not users.ValidateUser(CurrentUser.UserName, Request.Form("oldpassword")) Then
                 message = "旧密码不正确"
-            ElseIf Request.Form("password") <> Request.Form("repassword") Then
-                message = "两次输入的密码不一致"
-            ElseIf Len(Request.Form("password")) < register.MinPasswordLength() Then
-                message = "密码至少要" & register.MinPasswordLength() & "位"
+            ElseIf register.PasswordMistake(Request.Form) IsNot Nothing Then
+                message = register.PasswordMistake(Request.Form)
             Else
                 users.SetPassword(CurrentUser.UserId, Request.Form("password"))
                 message = "密码已修改。"
