@@ -1,4 +1,4 @@
-''' <summary>The front site's pages: the index, a column with its approved articles, an approved article and a special, each from the site's templates, and the comment a signed-in user posts from an article, shown there.</summary>
+''' <summary>The front site's pages: the index, a column with its approved articles, an approved article and a special with its approved articles, each from the site's templates, and the comment a signed-in user posts from an article, shown there.</summary>
 <Collection("site")>
 Public Class FrontTests
 
@@ -73,9 +73,16 @@ Public Class FrontTests
         Const Add = "admin/Special/special_add.aspx?returnUrl=speciallist.aspx"
         admin.PostBack(Add, Fields(admin.Get(Add), New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtSpecialHtmlPageName", "index.html"}, {"txtListHtmlTempletPage", "special.tordevik"}}), "btnSave")
         Dim id = site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0", name).ToString()
+        For Each state In {"3", "1"}
+            admin.PostBack("admin/News/addnews.aspx?columnId=7", Fields(admin.Get("admin/News/addnews.aspx?columnId=7"), New Dictionary(Of String, String) From {{"txtTitle", name & " " & state}, {"hiddenFieldSpecialID", id}, {"RadState", state}}), "btnSave")
+        Next
+        Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " 3").ToString()
 
         Dim visitor As New SiteClient()
-        Assert.Contains("<h1>" & name & "</h1>", visitor.Get("special.aspx?id=" & id))
+        Dim page = visitor.Get("special.aspx?id=" & id)
+        Assert.Contains("<h1>" & name & "</h1>", page)
+        Assert.Contains("<li><a href=""news.aspx?id=" & newsId & """>" & name & " 3</a></li>", page)
+        Assert.DoesNotContain(name & " 1", page)
         visitor.Get("special.aspx?id=0")
         Assert.Equal(HttpStatusCode.NotFound, visitor.LastStatus)
     End Sub

@@ -25,9 +25,9 @@ Namespace Tordevik.DAL
             End If
         End Sub
 
-        ''' <summary>The content of the special topic (ID of the pairing, Title, ShowOrder), with <paramref name="key"/> in its title when not empty.</summary>
+        ''' <summary>The content of the special topic (ID of the pairing, NewsId, Title, ShowOrder, State), with <paramref name="key"/> in its title when not empty.</summary>
         Public Function GetContents(ByVal specialId As Integer, ByVal key As String) As DataTable
-            Return New Data.Database().CustomSql("SELECT c.ID, n.Title, n.ShowOrder FROM tordevik_SpecialContents c INNER JOIN tordevik_News n ON n.NewsId = c.NewsId " &
+            Return New Data.Database().CustomSql("SELECT c.ID, n.NewsId, n.Title, n.ShowOrder, n.State FROM tordevik_SpecialContents c INNER JOIN tordevik_News n ON n.NewsId = c.NewsId " &
                 "WHERE c.SpecialId = @SpecialId AND n.Title LIKE @Key ORDER BY n.ShowOrder DESC, c.ID DESC") _
                 .AddInputParameter("SpecialId", specialId).AddInputParameter("Key", "%" & key & "%").ToDataTable()
         End Function
