@@ -55,12 +55,6 @@ Namespace Manage.Dialog
         Protected WithEvents fileList As DataList
         Protected WithEvents linkReturnForder As LinkButton
 
-        Protected Overrides ReadOnly Property RootPath As String
-            Get
-                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
-            End Get
-        End Property
-
         Private Sub Select_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 linkReturnForder.Visible = RelativePath <> ""

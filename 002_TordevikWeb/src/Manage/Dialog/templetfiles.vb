@@ -4,12 +4,6 @@ Namespace Manage.Dialog
     Public MustInherit Class templetfiledialog
         Inherits TempletFile.filespage
 
-        Protected Overrides ReadOnly Property RootPath As String
-            Get
-                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
-            End Get
-        End Property
-
         Protected Overrides ReadOnly Property RightPage As String
             Get
                 Return "TempletFile/filelist.aspx"

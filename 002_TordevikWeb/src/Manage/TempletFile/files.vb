@@ -4,7 +4,12 @@ Namespace Manage.TempletFile
     Public MustInherit Class filespage
         Inherits Base
 
-        Protected MustOverride ReadOnly Property RootPath As String
+        ''' <summary>The site's template folder (its TemplatePath), unless the page names another.</summary>
+        Protected Overridable ReadOnly Property RootPath As String
+            Get
+                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
+            End Get
+        End Property
 
         ''' <summary>The query's path, relative to RootPath with "/" between names ("" for the root itself).</summary>
         Protected ReadOnly Property RelativePath As String
@@ -144,12 +149,6 @@ Namespace Manage.TempletFile
 
         Protected WithEvents btnAddFile As HyperLink
 
-        Protected Overrides ReadOnly Property RootPath As String
-            Get
-                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
-            End Get
-        End Property
-
         Private Sub Templates_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then btnAddFile.NavigateUrl = "../Dialog/addtemplefile.aspx?path=" & HttpUtility.UrlEncode(FolderPath)
         End Sub
@@ -191,12 +190,6 @@ Namespace Manage.TempletFile
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents TextBoxContent As TextBox
-
-        Protected Overrides ReadOnly Property RootPath As String
-            Get
-                Return "~/" & New Tordevik.CMS.BaseModule.BLL.Sites().GetSite(0).TemplatePath.Trim("/"c) & "/"
-            End Get
-        End Property
 
         Protected Overrides Property Content As String
             Get
