@@ -41,9 +41,18 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub SiteFileIsListedAndEdited()
+    Public Sub SiteFileIsListedUploadedAndEdited()
         Dim client = site.AdminClient()
-        Assert.Contains("filelist.aspx?path=template"">template</a>", client.Get("admin/SiteFile/filelist.aspx"))
+        Dim list = client.Get("admin/SiteFile/filelist.aspx")
+        Assert.Contains("filelist.aspx?path=template"">template</a>", list)
+        ' The list's upload takes any folder of the site (here its root), and none outside it.
+        Dim name = "s" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".txt"
+        Dim upload = WebUtility.HtmlDecode(Regex.Match(list, "href=""(\.\./Dialog/uploadtemplefile\.aspx\?path=[^""]+)""").Groups(1).Value).Replace("../", "admin/")
+        client.PostBack(upload, Fields(client.Get(upload)), "okButton", file:=Tuple.Create("FileUpload2", name, "uploaded"))
+        Assert.Contains("/admin/SiteFile/filelist.aspx", WebUtility.UrlDecode(client.LastUrl))
+        Assert.Equal("uploaded", client.Get(name))
+        client.PostBack(Regex.Replace(upload, "path=[^&]*", "path=~/../"), Fields(client.Get(upload)), "okButton", file:=Tuple.Create("FileUpload2", name, "outside"))
+        Assert.False(IO.File.Exists(IO.Path.Combine(site.SiteDir, "..", name)))
         Dim folder = client.Get("admin/SiteFile/filelist.aspx?path=template%2fdefault")
         Assert.Contains("edit.aspx?path=template%2fdefault%2fdefault.tordevik", folder)
         Dim edit = "admin/SiteFile/edit.aspx?path=template%2fdefault%2fdefault.tordevik"

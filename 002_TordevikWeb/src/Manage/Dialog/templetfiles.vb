@@ -10,7 +10,7 @@ Namespace Manage.Dialog
             End Get
         End Property
 
-        ''' <summary>The file <paramref name="name"/> in the folder of the app-relative <paramref name="path"/>; one outside the template folder is refused.</summary>
+        ''' <summary>The file <paramref name="name"/> in the folder of the app-relative <paramref name="path"/>; one outside RootPath is refused.</summary>
         Protected Function TemplateFile(ByVal path As String, ByVal name As String) As String
             Return MapFile(IO.Path.Combine(Server.MapPath(path), name).Replace("\", "/"))
         End Function
@@ -63,7 +63,8 @@ Namespace Manage.Dialog
 
     End Class
 
-    ''' <summary>Uploads a file into the folder of the query's "path" (app-relative).</summary>
+    ''' <summary>Uploads a file into the folder of the query's "path" (app-relative), which lies in the folder of the list that opened
+    ''' the dialog (the query's "list"): anywhere in the site from the site-file list, else in the template folder.</summary>
     Public Class uploadtemplefile
         Inherits templetfiledialog
 
@@ -71,11 +72,23 @@ Namespace Manage.Dialog
         Protected WithEvents cancelButton As Tordevik.Control.Button
         Protected WithEvents okButton As Tordevik.Control.Button
 
+        Protected Overrides ReadOnly Property RightPage As String
+            Get
+                Return If(Request.QueryString("list") = "SiteFile/filelist.aspx", "SiteFile/filelist.aspx", MyBase.RightPage)
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property RootPath As String
+            Get
+                Return If(RightPage = "SiteFile/filelist.aspx", "~/", MyBase.RootPath)
+            End Get
+        End Property
+
         Protected Sub okButton_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not FileUpload2.HasFile Then Return
             Dim name As String = IO.Path.GetFileName(FileUpload2.FileName)
             FileUpload2.SaveAs(TemplateFile(Request.QueryString("path"), name))
-            ShowMessage("上传文件", "文件 " & name & " 已上传。", "~/admin/TempletFile/filelist.aspx")
+            ShowMessage("上传文件", "文件 " & name & " 已上传。", "~/admin/" & RightPage)
         End Sub
 
     End Class

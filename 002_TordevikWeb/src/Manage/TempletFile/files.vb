@@ -60,7 +60,7 @@ Namespace Manage.TempletFile
             If Not IsPostBack Then
                 thisForder.Text = HttpUtility.HtmlEncode(FolderPath)
                 btnAddForder.NavigateUrl = "../Dialog/createforder.aspx?path=" & HttpUtility.UrlEncode(FolderPath)
-                btnUpLoadFile.NavigateUrl = "../Dialog/uploadtemplefile.aspx?path=" & HttpUtility.UrlEncode(FolderPath)
+                btnUpLoadFile.NavigateUrl = "../Dialog/uploadtemplefile.aspx?path=" & HttpUtility.UrlEncode(FolderPath) & "&list=" & HttpUtility.UrlEncode(RightPage)
                 returnForder.Visible = RelativePath <> ""
                 Bind()
             End If
