@@ -64,7 +64,7 @@ Public Class AccessorieTests
     End Sub
 
     <Fact>
-    Public Sub FileIsRenamedAndANameWithASlashRefused()
+    Public Sub FileIsRenamedAndANameWithABackslashRefused()
         Dim client = site.AdminClient()
         client.Get("admin/AccessorieServer/addaccessorieserver.aspx")
         client.PostBack("admin/AccessorieServer/addaccessorieserver.aspx", ServerFields("Renamed files", "renamed"), "btnSave")
@@ -77,11 +77,12 @@ Public Class AccessorieTests
         Dim form = client.Get(dialog)
         Assert.Contains(">old.txt</span>", form)
         Assert.Contains("value=""old""", form)
-        Assert.Equal("{""d"":false}", client.PostJson("admin/service/common.asmx/checkFileName", "{""fileName"":""a/b.txt""}"))
+        ' Refused as they are on Windows, the site's own host, though a Linux file name holds them.
+        Assert.Equal("{""d"":false}", client.PostJson("admin/service/common.asmx/checkFileName", "{""fileName"":""a|b.txt""}"))
         IO.File.WriteAllText(IO.Path.Combine(folder, "taken.txt"), "taken")
-        For Each refused In {"a/b", "taken"}
+        For Each refused In {"papers\..\..\x", "taken"}
             client.PostBack(dialog, Fields(client.Get(dialog), New Dictionary(Of String, String) From {{"txtNewsName", refused}}), "btnOk")
-            Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
+            Assert.Contains(If(refused = "taken", "该名称已被占用。", "名称中含有非法字符。"), WebUtility.UrlDecode(client.LastUrl))
             Assert.True(IO.File.Exists(IO.Path.Combine(folder, "old.txt")))
         Next
         client.PostBack(dialog, Fields(client.Get(dialog), New Dictionary(Of String, String) From {{"txtNewsName", "new"}}), "btnOk")
