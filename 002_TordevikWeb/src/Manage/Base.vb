@@ -80,6 +80,14 @@ Namespace Manage
             Return ResolveUrl(folder & name)
         End Function
 
+        ''' <summary>Whether each file posted in <paramref name="uploads"/> (one not posted passes) is a picture of a type that the file browser
+        ''' takes (<see cref="ckfinder.config.ImageTypes"/>); if not, says so under <paramref name="title"/> with a link back to <paramref name="backUrl"/>.</summary>
+        Protected Function ArePictures(ByVal title As String, ByVal backUrl As String, ByVal ParamArray uploads As FileUpload()) As Boolean
+            If uploads.All(Function(upload) Not upload.HasFile OrElse ckfinder.config.ImageTypes.Contains(IO.Path.GetExtension(upload.FileName).TrimStart("."c).ToLowerInvariant())) Then Return True
+            ShowMessage(title, "图片只能是 " & String.Join(", ", ckfinder.config.ImageTypes) & " 文件。", backUrl)
+            Return False
+        End Function
+
         ''' <summary>Saves the image posted in <paramref name="upload"/> shrunk to fit <paramref name="width"/> x <paramref name="height"/> (0: by the other side)
         ''' in <paramref name="folder"/>, with the watermark of admin/Settings/basesetting.aspx when <paramref name="watermark"/>; returns its url.</summary>
         Protected Function SaveThumbnail(ByVal upload As FileUpload, ByVal folder As String, ByVal width As Integer, ByVal height As Integer, Optional ByVal watermark As Boolean = False) As String

@@ -178,7 +178,7 @@ Namespace Manage.News
         End Sub
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
+            If Not Page.IsValid OrElse Not ArePictures("文章", "newslist.aspx?columnId=" & ColumnId, FileUploadImage, FileUploadThumbnails) Then Return
             If FileUploadImage.HasFile Then txtImgUrl.Text = SaveUpload(FileUploadImage, UploadFolder)
             If FileUploadThumbnails.HasFile Then
                 txtThumbnails.Text = SaveUpload(FileUploadThumbnails, UploadFolder)

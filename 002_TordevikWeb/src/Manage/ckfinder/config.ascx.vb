@@ -7,6 +7,9 @@ Namespace Manage.ckfinder
 
         Private Const AdministratorsRoleId As Integer = 1
 
+        ''' <summary>The pictures' types (extensions, lower case), which the Images resource type takes.</summary>
+        Public Shared ReadOnly ImageTypes As String() = {"bmp", "gif", "jpg", "jpeg", "png"}
+
         Public Overrides Function CheckAuthentication() As Boolean
             Dim user As Tordevik.MembershipModule.Entity.UserInfo = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
             Return user IsNot Nothing AndAlso New Tordevik.MembershipModule.BLL.Roles().GetRoleIdsForUser(user.UserId).Contains(AdministratorsRoleId)
@@ -25,7 +28,7 @@ Namespace Manage.ckfinder
             BaseUrl = ResolveUrl("~/upload/")
             ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Files", .Folder = "files", .MaxSize = size("txtMaxFileSize", "drpFileSizeType"),
                 .AllowedExtensions = types("txtAllowFiles", "7z,csv,doc,docx,gz,pdf,ppt,pptx,rar,rtf,txt,xls,xlsx,zip,bmp,gif,jpg,jpeg,png,swf,flv,mp3")})
-            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Images", .Folder = "images", .AllowedExtensions = {"bmp", "gif", "jpg", "jpeg", "png"},
+            ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Images", .Folder = "images", .AllowedExtensions = ImageTypes,
                 .MaxSize = size("txtMaxPictureSize", "drpPictureSizeType")})
             ResourceType.Add(New Global.CKFinder.Settings.ResourceType With {.Name = "Flash", .Folder = "flash", .AllowedExtensions = types("txtAllowFlash", "swf,flv"),
                 .MaxSize = size("txtFlashSize", "drpFlashSizeType")})

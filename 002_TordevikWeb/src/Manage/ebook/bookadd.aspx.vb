@@ -80,7 +80,7 @@ Namespace Manage.ebook
         End Sub
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-            If Not Page.IsValid Then Return
+            If Not Page.IsValid OrElse Not ArePictures("电子书", "booklist.aspx", FileUploadImage, FileUploadThumbnails) Then Return
             Dim settings As DataRow = Tordevik.DAL.EbookBll.Settings.GetItem(1)
             If FileUpload1.HasFile Then
                 Dim extension As String = IO.Path.GetExtension(FileUpload1.FileName).TrimStart("."c).ToLowerInvariant()
