@@ -23,12 +23,13 @@ Namespace register
             Session.Remove(Manage.antibot.SessionKey)
             Dim email As String = Trim(Request.Form("email"))
             Dim status As MembershipModule.UserCreateUpdateStatus
+            Dim mistake As String = PasswordMistake(Request.Form)
             If Setting("RadioButtonListAllowRegister", "1") = "0" Then
                 Response.Write("网站已关闭注册")
             ElseIf askCode AndAlso (code Is Nothing OrElse Not String.Equals(Trim(Request.Form("code")), code, StringComparison.OrdinalIgnoreCase)) Then
                 Response.Write("验证码不正确")
-            ElseIf PasswordMistake(Request.Form) IsNot Nothing Then
-                Response.Write(PasswordMistake(Request.Form))
+            ElseIf mistake IsNot Nothing Then
+                Response.Write(mistake)
             ElseIf Not Text.RegularExpressions.Regex.IsMatch(email, "^[^@\s]+@[^@\s]+$") Then
                 Response.Write("电子邮件不正确")
             ElseIf Not CBool(Setting("chkReEmail", "False")) AndAlso New MembershipModule.BLL.Users().EmailExists(email) Then

@@ -39,7 +39,7 @@ Namespace Manage.AccessorieFile
         End Function
 
         Protected Sub returnForder_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Response.Redirect(ListUrl(If(RelativePath.Contains("/"), RelativePath.Substring(0, RelativePath.LastIndexOf("/"c)), "")))
+            Response.Redirect(ListUrl(FolderPath()))
         End Sub
 
         Protected Sub fileList_ItemCommand(ByVal source As Object, ByVal e As RepeaterCommandEventArgs)

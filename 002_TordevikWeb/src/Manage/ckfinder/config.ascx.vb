@@ -15,10 +15,9 @@ Namespace Manage.ckfinder
         ''' <summary>The types and sizes that admin/Settings/basesetting.aspx saves for uploads (the pictures' types are
         ''' fixed); a field saved empty or never saved takes the form's size (1024 KB) or the types listed here.</summary>
         Public Overrides Sub SetConfig()
-            Dim settings As Dictionary(Of String, String) = New Tordevik.Config.Settings().GetValues("basesetting.")
             Dim setting = Function(id As String, unset As String) As String
-                              Dim value As String = Nothing
-                              Return If(settings.TryGetValue("basesetting." & id, value) AndAlso value.Trim() <> "", value, unset)
+                              Dim value As String = New Tordevik.Config.Settings().GetValue("basesetting." & id, "")
+                              Return If(value.Trim() <> "", value, unset)
                           End Function
             Dim types = Function(id As String, unset As String) setting(id, unset).ToLowerInvariant().Split(","c).Select(Function(type) type.Trim()).ToArray()
             Dim size = Function(id As String, unitId As String) CLng(Val(setting(id, "1024"))) * If(setting(unitId, "KB") = "MB", 1048576, 1024)

@@ -15,10 +15,11 @@ Namespace member.profile
         Private Sub changepassword_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Request.HttpMethod <> "POST" Then Return
             Dim users As New Tordevik.MembershipModule.BLL.Users()
+            Dim mistake As String = register.PasswordMistake(Request.Form)
             If Not users.ValidateUser(CurrentUser.UserName, Request.Form("oldpassword")) Then
                 message = "旧密码不正确"
-            ElseIf register.PasswordMistake(Request.Form) IsNot Nothing Then
-                message = register.PasswordMistake(Request.Form)
+            ElseIf mistake IsNot Nothing Then
+                message = mistake
             Else
                 users.SetPassword(CurrentUser.UserId, Request.Form("password"))
                 message = "密码已修改。"
