@@ -9,7 +9,7 @@ Namespace Manage.FriendLink
 
         Private ReadOnly Links As New Tordevik.DAL.FriendLinkBll()
 
-        ''' <summary>Lists the first page; the pager lists the page of the address's page=N (binding the grid's link field twice fails under Mono).</summary>
+        ''' <summary>Lists the first page; an address with page=N is listed by the pager (its PageChanging), so the grid is bound once a request.</summary>
         Private Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack AndAlso Request.QueryString("page") Is Nothing Then Bind()
         End Sub
