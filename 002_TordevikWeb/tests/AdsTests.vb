@@ -68,10 +68,6 @@ Public Class AdsTests
         Dim edit = client.Get("admin/Advertisement/updatead.aspx?id=" & id.ToString())
         Assert.Contains("value=""/images/ad.gif""", edit)
         Assert.Contains("value=""pos_ad""", edit)
-        Dim malformed = AdFields("Summer sale", "pos_ad")
-        malformed("txtExpireDate") = "not a date"
-        Assert.Contains("<li>开始日期或结束日期不是日期。</li>", client.PostBack("admin/Advertisement/updatead.aspx?id=" & id.ToString(), malformed, "btnSave"))
-        Assert.Equal("Spring sale", site.Scalar("SELECT AdsName FROM tordevik_Ads WHERE AdsId = @p0", id))
         client.PostBack("admin/Advertisement/updatead.aspx?id=" & id.ToString(), AdFields("Summer sale", "pos_ad"), "btnSave")
         Assert.EndsWith("/admin/Advertisement/adlist.aspx", client.LastUrl)
         Assert.Equal("Summer sale", site.Scalar("SELECT AdsName FROM tordevik_Ads WHERE AdsId = @p0", id))

@@ -31,11 +31,15 @@ Public Class CKFinderTests
         Dim client = site.AdminClient()
         Const Settings = "admin/Settings/basesetting.aspx"
         client.PostBack(Settings, Fields(client.Get(Settings), New Dictionary(Of String, String) From {{"txtAllowFiles", "txt, MD"}, {"txtMaxFileSize", "1"}, {"drpFileSizeType", "KB"}, {"txtAllowFlash", "swf"}, {"txtTransparency", "30"}}), "btnSave")
-        Dim name = "notes" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".md"
-        Assert.Contains("OnUploadCompleted(0,'" & name & "')", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", name, "# Notes")))
-        Assert.Contains("OnUploadCompleted(105,", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "notes.zip", "PK")))
-        Assert.Contains("OnUploadCompleted(203,", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "long.txt", New String("x"c, 1025))))
-        Assert.Contains("OnUploadCompleted(105,", client.PostBack(Connector.Replace("type=Files", "type=Flash") & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "movie.flv", "FLV")))
+        Try
+            Dim name = "notes" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".md"
+            Assert.Contains("OnUploadCompleted(0,'" & name & "')", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", name, "# Notes")))
+            Assert.Contains("OnUploadCompleted(105,", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "notes.zip", "PK")))
+            Assert.Contains("OnUploadCompleted(203,", client.PostBack(Connector & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "long.txt", New String("x"c, 1025))))
+            Assert.Contains("OnUploadCompleted(105,", client.PostBack(Connector.Replace("type=Files", "type=Flash") & "FileUpload", Nothing, file:=Tuple.Create("NewFile", "movie.flv", "FLV")))
+        Finally
+            client.PostBack(Settings, Fields(client.Get(Settings), New Dictionary(Of String, String) From {{"txtAllowFiles", ""}, {"txtMaxFileSize", "1024"}, {"drpFileSizeType", "KB"}, {"txtAllowFlash", ""}}), "btnSave")
+        End Try
     End Sub
 
     <Fact>

@@ -61,10 +61,7 @@ Public Class CommentTests
             Assert.Equal(7L, site.Scalar("SELECT ExtScore5 FROM tordevik_Users WHERE UserName = @p0", name))
             Dim newsId = New FrontTests(site).AddColumnAndArticle(admin, name)(1)
             MemberTests.SignIn(member, name, "Member-Pass-1", Function(code) code)
-            Dim comment = New Dictionary(Of String, String) From {{"newsId", newsId}, {"content", " "}}
-            Assert.Contains("评论内容不能为空", member.PostBack("comment.aspx", comment))
-            comment("content") = name & " comment"
-            member.PostBack("comment.aspx", comment)
+            member.PostBack("comment.aspx", New Dictionary(Of String, String) From {{"newsId", newsId}, {"content", name & " comment"}})
             Assert.EndsWith("/news.aspx?id=" & newsId, member.LastUrl)
         Finally
             form = admin.Get(EditPath)

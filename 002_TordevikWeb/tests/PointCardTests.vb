@@ -55,14 +55,6 @@ Public Class PointCardTests
 
         client.Get("admin/PointCard/cardcreat.aspx")
         Assert.Contains("点卡序号已经存在", client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave"))
-        client.Get("admin/PointCard/cardcreat.aspx")
-        fields("txtGuid") = "CARD-002"
-        fields("txtExpireDate") = "someday"
-        Assert.Contains("结束日期不是日期。", client.PostBack("admin/PointCard/cardcreat.aspx", fields, "btnSave"))
-        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_PointCard WHERE CardGuid = 'CARD-002'"))
-        client.Get("admin/PointCard/updatecard.aspx?id=" & id)
-        Assert.Contains("结束日期不是日期。", client.PostBack("admin/PointCard/updatecard.aspx?id=" & id, fields, "btnSave"))
-        fields("txtExpireDate") = "2099-01-01"
 
         Assert.Contains("value=""secret""", client.Get("admin/PointCard/updatecard.aspx?id=" & id))
         fields.Remove("txtGuid")

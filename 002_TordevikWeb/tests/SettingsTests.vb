@@ -17,9 +17,10 @@ Public Class SettingsTests
         Dim client = site.AdminClient()
         Const Path = "admin/Settings/basesetting.aspx"
         Dim form = client.Get(Path)
+        Dim saved = Setting("basesetting.txtMaxPictureSize")
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtMaxPictureSize", "4096"}, {"txtTransparency", "150"}, {"txtAllowFlash", "swf"}, {"txtAllowFiles", "doc,txt"}}), "btnSave")
         Assert.EndsWith("/" & Path, client.LastUrl)
-        Assert.NotEqual("4096", Setting("basesetting.txtMaxPictureSize"))
+        Assert.Equal(saved, Setting("basesetting.txtMaxPictureSize"))
         client.PostBack(Path, Fields(form, New Dictionary(Of String, String) From {{"txtMaxPictureSize", "2048"}, {"txtTransparency", "30"}, {"txtAllowFlash", "swf"}, {"txtAllowFiles", "doc,txt"}, {"chkAutoRename", Nothing}, {"drpPictureSizeType", "MB"}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
         Assert.Equal("2048", Setting("basesetting.txtMaxPictureSize"))
