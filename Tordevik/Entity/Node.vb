@@ -40,7 +40,9 @@ Namespace Tordevik.Entity
         Public Property AwardScore As Integer
         Public Property SpendScore As Integer
         Public Property ScoreType As Integer
-        ''' <summary>How reading is charged: the number of the chosen choice (1 to 7) of the form's group.</summary>
+        ''' <summary>How reading the column's content is charged (SpendScore of ScoreType), the number of the form's choice: 1 once, 2 again after
+        ''' ChargeTimes reads, 3 again when ChargeHours hours and ChargeTimes reads are both past, 4 again after ChargeHours hours, 5 again when
+        ''' either is past, 6 again at each read; 7 no charge but a least score, MinScore of ScoreType.</summary>
         Public Property ChargeMode As Integer = 1
         Public Property ChargeHours As Integer
         Public Property ChargeTimes As Integer

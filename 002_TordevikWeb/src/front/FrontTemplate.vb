@@ -18,6 +18,12 @@ Public NotInheritable Class FrontTemplate
         Return Fill(template, Function(name) If(fields(name), constants.FirstOrDefault(Function(row) String.Equals(CStr(row("VariableName")), name, StringComparison.OrdinalIgnoreCase))?("Content")))
     End Function
 
+    ''' <summary>The template file of the column's model in <paramref name="field"/> (ListHtmlPage, ContentHtmlPage), or the first model's where the column has none.</summary>
+    Public Shared Function ModelTemplate(ByVal node As Tordevik.Entity.Node, ByVal field As String) As String
+        Dim models As DataTable = New Tordevik.DAL.NodeBll().GetModels()
+        Return CStr(If(models.Select("ModelId = " & node.ModelId).FirstOrDefault(), models.Rows(0))(field))
+    End Function
+
     ''' <summary>The row's columns by name.</summary>
     Public Shared Function RowFields(ByVal row As DataRow) As Func(Of String, Object)
         Return Function(name) If(row.Table.Columns.Contains(name), row(name), Nothing)

@@ -7,6 +7,7 @@ Partial Public Class special
             Response.StatusCode = 404
             Return
         End If
+        If Not ReadingRight.LetIn(Me, writer, item.PurviewType, item.UserGroups) Then Return
         writer.Write(FrontTemplate.Text(Me, If(item.ListDynamicTempletPage <> "", item.ListDynamicTempletPage, item.ListHtmlTempletPage), Function(name) GetType(Tordevik.Entity.Special).GetProperty(name)?.GetValue(item)))
     End Sub
 

@@ -86,6 +86,15 @@ CREATE TABLE [tordevik_ScoreLogs] (
     [IsSystem] bit NOT NULL
 )
 GO
+-- Membership: a user's last charge for reading an article, and the reads of it since (an article charged again)
+CREATE TABLE [tordevik_ReadCharges] (
+    [UserId] int NOT NULL,
+    [NewsId] int NOT NULL,
+    [ChargeDate] datetime NOT NULL,
+    [ReadTimes] int NOT NULL,
+    PRIMARY KEY ([UserId], [NewsId])
+)
+GO
 -- Membership: the avatars that users pick from
 CREATE TABLE [tordevik_UserPics] (
     [PicId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,

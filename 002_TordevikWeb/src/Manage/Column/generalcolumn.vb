@@ -77,6 +77,9 @@ Namespace Manage.Column
             dplFieldClass.SelectedValue = node.FieldClassId.ToString()
             txtAwardScord.Text = node.AwardScore.ToString()
             txtSpendScore.Text = node.SpendScore.ToString()
+            For Each scoreType As Integer In Tordevik.DAL.PointCardBll.ScoreTypes
+                dropScordType.Items.Add(New ListItem("ExtScore" & scoreType, scoreType.ToString()))
+            Next
             dropScordType.SelectedValue = node.ScoreType.ToString()
             ChargeChoices()(node.ChargeMode - 1).Checked = True
             txtHours.Text = node.ChargeHours.ToString()
