@@ -2,7 +2,7 @@
 ''' Who may read the front pages' content, by its view right (1 open, 2 signed-in members, 3 the members of the roles whose ids it
 ''' joins by commas), and what reading an article takes (tordevik_News's ChargeMode: 0 a least score, MinScore of MinScoreType; 1 SpendScore
 ''' of ScoreType charged once; 2 charged again by RepeatMode, see <see cref="Tordevik.MembershipModule.BLL.Users.ChargeReading"/>). A visitor
-''' who is refused is sent to ~/login.aspx; a member gets the refusal's message through the site's template message.tordevik.
+''' who is refused is sent to ~/login.aspx; a member gets the refusal's message through the site's template member/refusal.tordevik.
 ''' </summary>
 Public NotInheritable Class ReadingRight
 
@@ -12,7 +12,7 @@ Public NotInheritable Class ReadingRight
         Dim message As String = Refusal(user, purview, roleIds, article)
         If message Is Nothing Then Return True
         If user Is Nothing Then page.Response.Redirect("~/login.aspx")
-        writer.Write(FrontTemplate.Text(page, "message.tordevik", Function(name) If(name = "Message", message, Nothing)))
+        writer.Write(FrontTemplate.Text(page, "member/refusal.tordevik", Function(name) If(name = "Message", message, Nothing)))
         Return False
     End Function
 
