@@ -50,20 +50,24 @@ Public Class RegisterTests
     <Fact>
     Public Sub MemberRegistersAndActivatesThroughTheMailedLink()
         SaveSettings(True, True)
-        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim client As New SiteClient()
-        Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
-        Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
-        Assert.Equal(False, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+        Try
+            Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim client As New SiteClient()
+            Register(client, name, "Member-Pass-1", "Member-Pass-1", Function(code) code)
+            Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
+            Assert.Equal(False, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
 
-        Assert.Contains("用户名或密码不正确", MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code))
-        Dim link = MailedLink(name & "@example.com", "activeuser.aspx")
-        Assert.Contains("激活链接无效", client.Get(link & "0"))
-        client.Get(link)
-        Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
-        Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
-        MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code)
-        Assert.EndsWith("/member/default.aspx", client.LastUrl)
+            Assert.Contains("用户名或密码不正确", MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code))
+            Dim link = MailedLink(name & "@example.com", "activeuser.aspx")
+            Assert.Contains("激活链接无效", client.Get(link & "0"))
+            client.Get(link)
+            Assert.EndsWith("/register/activeuser_success.aspx", client.LastUrl)
+            Assert.Equal(True, site.Scalar("SELECT IsApproved FROM tordevik_Users WHERE UserName = @p0", name))
+            MemberTests.SignIn(client, name, "Member-Pass-1", Function(code) code)
+            Assert.EndsWith("/member/default.aspx", client.LastUrl)
+        Finally
+            SaveSettings(True, False)
+        End Try
     End Sub
 
     <Fact>
