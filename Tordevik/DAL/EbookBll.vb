@@ -38,14 +38,7 @@ Namespace Tordevik.DAL
 
         ''' <summary>Adds a row of the values (by column) when <paramref name="id"/> is 0, else saves them in row <paramref name="id"/>.</summary>
         Public Sub Save(ByVal id As Integer, ByVal values As Dictionary(Of String, Object))
-            Dim names As List(Of String) = values.Keys.ToList()
-            Dim sql As Data.CustomSqlBuilder = New Data.Database().CustomSql(If(id = 0,
-                "INSERT INTO " & table & " (" & String.Join(", ", names) & ") VALUES (@" & String.Join(", @", names) & ")",
-                "UPDATE " & table & " SET " & String.Join(", ", names.Select(Function(name) name & " = @" & name)) & " WHERE " & key & " = @Id"))
-            For Each name As String In names
-                sql.AddInputParameter(name, values(name))
-            Next
-            sql.AddInputParameter("Id", id).ExecuteNonQuery()
+            Rows.Save(table, key & " = @Id", id = 0, values).AddInputParameter("Id", id).ExecuteNonQuery()
         End Sub
 
         Public Sub Delete(ByVal id As Integer)

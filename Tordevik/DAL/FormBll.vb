@@ -105,17 +105,6 @@ Namespace Tordevik.DAL
                 .AddInputParameter("SchemaId", schemaId).ExecuteNonQuery()
         End Sub
 
-        ''' <summary>An INSERT of the values into the table, or an UPDATE of them where <paramref name="where"/>.</summary>
-        Private Shared Function Save(ByVal table As String, ByVal where As String, ByVal isNew As Boolean, ByVal values As Dictionary(Of String, Object)) As Data.CustomSqlBuilder
-            Dim command As Data.CustomSqlBuilder = New Data.Database().CustomSql(If(isNew,
-                "INSERT INTO " & table & " (" & String.Join(", ", values.Keys) & ") VALUES (" & String.Join(", ", values.Keys.Select(Function(name) "@" & name)) & ")",
-                "UPDATE " & table & " SET " & String.Join(", ", values.Keys.Select(Function(name) name & " = @" & name)) & " WHERE " & where))
-            For Each pair As KeyValuePair(Of String, Object) In values
-                command.AddInputParameter(pair.Key, pair.Value)
-            Next
-            Return command
-        End Function
-
     End Class
 
 End Namespace

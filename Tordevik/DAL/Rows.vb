@@ -32,6 +32,17 @@ Namespace Tordevik.DAL
             Return builder
         End Function
 
+        ''' <summary>An INSERT of the values into the table, or an UPDATE of them where <paramref name="where"/>.</summary>
+        Public Function Save(ByVal table As String, ByVal where As String, ByVal isNew As Boolean, ByVal values As Dictionary(Of String, Object)) As Data.CustomSqlBuilder
+            Dim command As Data.CustomSqlBuilder = New Data.Database().CustomSql(If(isNew,
+                "INSERT INTO " & table & " (" & String.Join(", ", values.Keys) & ") VALUES (" & String.Join(", ", values.Keys.Select(Function(name) "@" & name)) & ")",
+                "UPDATE " & table & " SET " & String.Join(", ", values.Keys.Select(Function(name) name & " = @" & name)) & " WHERE " & where))
+            For Each pair As KeyValuePair(Of String, Object) In values
+                command.AddInputParameter(pair.Key, pair.Value)
+            Next
+            Return command
+        End Function
+
         ''' <summary>The first row of the command's result, or Nothing when it has none.</summary>
         Public Function FirstRow(ByVal command As Data.CustomSqlBuilder) As DataRow
             Dim table As DataTable = command.ToDataTable()

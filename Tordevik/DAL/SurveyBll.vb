@@ -18,15 +18,8 @@ Namespace Tordevik.DAL
 
         ''' <summary>Saves the survey (a new one when SurveyId is 0) from the values named as its columns.</summary>
         Public Sub SaveSurvey(ByVal surveyId As Integer, ByVal values As Dictionary(Of String, Object))
-            Dim names As String() = SurveyColumns.Split(","c).Select(Function(n) n.Trim()).ToArray()
-            Dim sql As String = If(surveyId = 0,
-                "INSERT INTO tordevik_Surveys (" & SurveyColumns & ") VALUES (" & String.Join(", ", names.Select(Function(n) "@" & n)) & ")",
-                "UPDATE tordevik_Surveys SET " & String.Join(", ", names.Select(Function(n) n & " = @" & n)) & " WHERE SurveyId = @SurveyId")
-            Dim command As Data.CustomSqlBuilder = New Data.Database().CustomSql(sql).AddInputParameter("SurveyId", surveyId)
-            For Each name As String In names
-                command.AddInputParameter(name, values(name))
-            Next
-            command.ExecuteNonQuery()
+            Rows.Save("tordevik_Surveys", "SurveyId = @SurveyId", surveyId = 0, SurveyColumns.Split(","c).Select(Function(n) n.Trim()).ToDictionary(Function(n) n, Function(n) values(n))) _
+                .AddInputParameter("SurveyId", surveyId).ExecuteNonQuery()
         End Sub
 
         ''' <summary>Deletes the survey with its questions, their options and its answers.</summary>
