@@ -304,7 +304,7 @@ namespace Tordevik.Install
                     return;
                 }
             }
-            else
+            else if (!this.CheckDatabaseExists())
             {
                 this.errorInfo = string.Format("数据库名{0}不存在。", this.db_initial_catalog);
                 return;

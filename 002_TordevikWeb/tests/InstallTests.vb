@@ -27,6 +27,48 @@ Public Class InstallTests
     End Sub
 
     <Fact>
+    Public Sub InstallsIntoAnExistingDatabaseWhenToldNotToCreateIt()
+        Dim configPath = IO.Path.Combine(site.SiteDir, "web.config")
+        Dim config = IO.File.ReadAllBytes(configPath)
+        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
+        Const Existing = "tordevik_existing"
+        Try
+            ' The database stands empty before the install, as made by the server's administrator.
+            IO.File.WriteAllBytes(IO.Path.Combine(folder, Existing & ".db"), {})
+            Dim open = site.WebConfig()
+            open.Descendants("appSettings").Single().Add(New Xml.Linq.XElement("add", New Xml.Linq.XAttribute("key", "notInstall"), New Xml.Linq.XAttribute("value", "true")))
+            open.Save(configPath)
+            InstalledSite.WaitForRestart(False)
+            Dim client As New SiteClient()
+            client.Get(InstalledSite.SetupPath)
+            client.PostBack(InstalledSite.SetupPath, Nothing, "btnNext0")
+            client.PostBack(InstalledSite.SetupPath, Nothing, "Button1")
+            Assert.Equal(3, InstalledSite.StepOf(client.PostBack(InstalledSite.SetupPath, InstalledSite.DatabaseFields(site.SaPassword, Existing, False), "Button2")))
+            InstalledSite.WaitForRestart(True)
+            Dim html = client.PostBack(InstalledSite.SetupPath, New Dictionary(Of String, String) From {
+                {"admin_username", "existing_admin"}, {"admin_password", site.AdminPassword}, {"site_title", "Existing"}, {"site_domain", "/"}}, "Button3")
+            Assert.Equal(4, InstalledSite.StepOf(html))
+            Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, Existing & ".db") & ";Read Only=True"),
+                  cmd As New Mono.Data.Sqlite.SqliteCommand("SELECT COUNT(*) FROM tordevik_Users WHERE UserName = 'existing_admin'", conn)
+                conn.Open()
+                Assert.Equal(1L, cmd.ExecuteScalar())
+            End Using
+        Finally
+            IO.File.WriteAllBytes(configPath, config)
+            ' The site is back on its own database once its administrator signs in again.
+            Dim admin As New SiteClient()
+            For attempt = 1 To 60
+                Threading.Thread.Sleep(500)
+                Try
+                    ShellTests.SignIn(admin, site.AdminName, site.AdminPassword, Function(code) code)
+                Catch ex As Exception ' while it restarts
+                End Try
+                If If(admin.LastUrl, "").EndsWith("/admin/default.aspx") Then Exit For
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SetupRefusesOnceInstalled()
         Dim html = New SiteClient().Get(InstalledSite.SetupPath)
         Assert.Contains(InstalledSite.Refusal, html)

@@ -23,38 +23,45 @@ Public Class InstalledSite
     ''' <summary>The folder of the started site (env TORDEVIK_SITE_DIR, else out/site).</summary>
     Public ReadOnly Property SiteDir As String = If(Environment.GetEnvironmentVariable("TORDEVIK_SITE_DIR"),
         IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../out/site")))
+    ''' <summary>The stand-in's sa password (env TORDEVIK_SA_PASSWORD, as the start).</summary>
+    Public ReadOnly Property SaPassword As String = If(Environment.GetEnvironmentVariable("TORDEVIK_SA_PASSWORD"), "Sa-Pass-1")
     ''' <summary>The page that a wrong sa password gave at step 2.</summary>
     Public ReadOnly Property WrongPasswordPage As String
     ''' <summary>The page that ended the install.</summary>
     Public ReadOnly Property InstalledPage As String
 
     Public Sub New()
-        Dim saPassword = If(Environment.GetEnvironmentVariable("TORDEVIK_SA_PASSWORD"), "Sa-Pass-1")
         Dim client As New SiteClient()
         client.Get(SetupPath)
         client.PostBack(SetupPath, Nothing, "btnNext0")
         client.PostBack(SetupPath, Nothing, "Button1")
-        WrongPasswordPage = client.PostBack(SetupPath, DatabaseFields("not-" & saPassword), "Button2")
-        Assert.Equal(3, StepOf(client.PostBack(SetupPath, DatabaseFields(saPassword), "Button2")))
-        ' Saving web.config restarts the site, and Mono loses a request that comes while it restarts:
-        ' like a person filling in the next step, go on once the site answers again (now refusing a new install)
-        ' and still does two seconds later, when the restart is over.
-        Dim refusals = 0
-        For attempt = 1 To 60
-            Threading.Thread.Sleep(500)
-            refusals = If(New SiteClient().Get(SetupPath).Contains(Refusal), refusals + 1, 0)
-            If refusals = 4 Then Exit For
-        Next
+        WrongPasswordPage = client.PostBack(SetupPath, DatabaseFields("not-" & SaPassword), "Button2")
+        Assert.Equal(3, StepOf(client.PostBack(SetupPath, DatabaseFields(SaPassword), "Button2")))
+        WaitForRestart(True)
         InstalledPage = client.PostBack(SetupPath, New Dictionary(Of String, String) From {
             {"admin_username", AdminName}, {"admin_password", AdminPassword}, {"site_title", SiteTitle}, {"site_domain", "/"}}, "Button3")
         Assert.Equal(4, StepOf(InstalledPage))
     End Sub
 
-    Private Shared Function DatabaseFields(saPassword As String) As Dictionary(Of String, String)
+    ''' <summary>The database step's fields: with <paramref name="createDatabase"/> False, the installer's box to create the database is cleared.</summary>
+    Public Shared Function DatabaseFields(saPassword As String, Optional catalogName As String = Catalog, Optional createDatabase As Boolean = True) As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {
             {"db_server", "(local)"}, {"db_manager_userid", "sa"}, {"db_manager_password", saPassword},
-            {"db_initial_catalog", Catalog}, {"db_userid", DbUser}, {"db_password", "Db-Pass-1"}, {"db_createdb", "True"}}
+            {"db_initial_catalog", catalogName}, {"db_userid", DbUser}, {"db_password", "Db-Pass-1"}, {"db_createdb", createDatabase.ToString()}}
     End Function
+
+    ''' <summary>Saving web.config restarts the site, and Mono loses a request that comes while it restarts:
+    ''' like a person filling in the next step, go on once the site answers again (refusing a new install when
+    ''' <paramref name="installed"/>, else at the installer's first step) and still does two seconds later, when the restart is over.</summary>
+    Public Shared Sub WaitForRestart(installed As Boolean)
+        Dim answers = 0
+        For attempt = 1 To 60
+            Threading.Thread.Sleep(500)
+            Dim html = New SiteClient().Get(SetupPath)
+            answers = If(If(installed, html.Contains(Refusal), StepOf(html) = 0), answers + 1, 0)
+            If answers = 4 Then Exit For
+        Next
+    End Sub
 
     ''' <summary>The installer's step that a page shows: its menu marks the current step "onclick".</summary>
     Public Shared Function StepOf(html As String) As Integer
