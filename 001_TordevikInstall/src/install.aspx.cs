@@ -710,7 +710,7 @@ namespace Tordevik.Install
         protected void CreateDatabase()
         {
             string connectinoString = genDBStringForMasterByManager();
-            string commandText = string.Format(string.Format("Create Database {0}", QuoteIdentifier(this.db_initial_catalog)));
+            string commandText = string.Format("Create Database {0}", QuoteIdentifier(this.db_initial_catalog));
             ExcuteSQL(commandText, connectinoString);
         }
 
