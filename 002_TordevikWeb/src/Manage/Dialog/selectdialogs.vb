@@ -97,10 +97,10 @@ Namespace Manage.Dialog
         Private Sub Change_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             If Not IsPostBack Then
                 Dim nodes As List(Of Tordevik.Entity.Node) = New Tordevik.DAL.NodeBll().List()
-                Dim now As Tordevik.Entity.Node = nodes.FirstOrDefault(Function(n) n.ColumnId = CInt(Val(Request.QueryString("columnId"))))
-                If now IsNot Nothing Then
-                    hidNowColumnID.Value = now.ColumnId.ToString()
-                    LiteralNowColumn.Text = HttpUtility.HtmlEncode(now.ColumnName)
+                Dim current As Tordevik.Entity.Node = nodes.FirstOrDefault(Function(n) n.ColumnId = CInt(Val(Request.QueryString("columnId"))))
+                If current IsNot Nothing Then
+                    hidNowColumnID.Value = current.ColumnId.ToString()
+                    LiteralNowColumn.Text = HttpUtility.HtmlEncode(current.ColumnName)
                 End If
                 drpColumnPurpose.Items.Add(New ListItem("请选择栏目", "0"))
                 AddContentColumns(drpColumnPurpose, nodes)
