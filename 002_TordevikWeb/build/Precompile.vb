@@ -29,7 +29,7 @@ Module Precompile
         For Each c In t.GetConstructors(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
             Dim il = c.GetMethodBody().GetILAsByteArray()
             For i = 0 To il.Length - 10
-                If il(i) = &H72 AndAlso il(i + 4) = &H70 AndAlso (il(i + 5) = &H28 OrElse il(i + 5) = &H6F) AndAlso
+                If il(i) = Emit.OpCodes.Ldstr.Value AndAlso il(i + 4) = &H70 AndAlso (il(i + 5) = Emit.OpCodes.Call.Value OrElse il(i + 5) = Emit.OpCodes.Callvirt.Value) AndAlso
                    t.Module.ResolveMethod(BitConverter.ToInt32(il, i + 6)).Name = "set_AppRelativeVirtualPath" Then
                     Return t.Module.ResolveString(BitConverter.ToInt32(il, i + 1)).Substring(1)
                 End If
