@@ -7,7 +7,7 @@ Namespace Tordevik.MembershipModule.BLL
     ''' </summary>
     Public Class Modules
 
-        Private Const AdministratorsRoleId As Integer = 1
+        Public Const AdministratorsRoleId As Integer = 1
 
         ' The rows that a role of the user (@UserId) holds: every row for the system administrators (@RoleId).
         Private Const Held As String = "(EXISTS (SELECT * FROM tordevik_UsersInRoles WHERE UserId = @UserId AND RoleId = @RoleId) " &

@@ -5,14 +5,12 @@ Namespace Manage.ckfinder
     Public Class config
         Inherits Global.CKFinder.Settings.ConfigFile
 
-        Private Const AdministratorsRoleId As Integer = 1
-
         ''' <summary>The pictures' types (extensions, lower case), which the Images resource type takes.</summary>
         Public Shared ReadOnly ImageTypes As String() = {"bmp", "gif", "jpg", "jpeg", "png"}
 
         Public Overrides Function CheckAuthentication() As Boolean
             Dim user As Tordevik.MembershipModule.Entity.UserInfo = New Tordevik.MembershipModule.BLL.Users().GetCurrentUser()
-            Return user IsNot Nothing AndAlso New Tordevik.MembershipModule.BLL.Roles().GetRoleIdsForUser(user.UserId).Contains(AdministratorsRoleId)
+            Return user IsNot Nothing AndAlso New Tordevik.MembershipModule.BLL.Roles().GetRoleIdsForUser(user.UserId).Contains(Tordevik.MembershipModule.BLL.Modules.AdministratorsRoleId)
         End Function
 
         ''' <summary>The types and sizes that admin/Settings/basesetting.aspx saves for uploads (the pictures' types are
