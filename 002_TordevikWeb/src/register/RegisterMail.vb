@@ -13,9 +13,9 @@ Namespace register
             Return New Config.Settings().GetValue("registersetting." & controlId, unset)
         End Function
 
-        ''' <summary>The shortest password that registration and a reset take: the setting, and never under the 6 characters that a user's password needs.</summary>
+        ''' <summary>The shortest password that registration and a reset take: the setting, and never under Users.MinPasswordLength, which a user's password needs.</summary>
         Public Function MinPasswordLength() As Integer
-            Return Math.Max(6, CInt(Val(Setting("txtPasswordLenth", "6"))))
+            Return Math.Max(MembershipModule.BLL.Users.MinPasswordLength, CInt(Val(Setting("txtPasswordLenth", "6"))))
         End Function
 
         ''' <summary>What is wrong with the new password that the form posts twice (password, repassword), or Nothing.</summary>

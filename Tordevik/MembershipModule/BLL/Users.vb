@@ -4,7 +4,7 @@ Namespace Tordevik.MembershipModule.BLL
     Partial Public Class Users
 
         Private Const MaxUserNameLength As Integer = 50
-        Private Const MinPasswordLength As Integer = 6
+        Public Const MinPasswordLength As Integer = 6
         Private Const UserColumns As String = "UserId, UserName, Email, IsApproved, CreateDate, LastLoginDate, LastLoginIp"
 
         ''' <summary>Creates a user with each score type's start points; <paramref name="status"/> tells why none was created (then Nothing is returned).</summary>
