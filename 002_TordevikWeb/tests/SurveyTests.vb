@@ -35,8 +35,8 @@ Public Class SurveyTests
         Assert.Equal(False, site.Scalar("SELECT IsEnable FROM tordevik_Surveys WHERE SurveyId = @p0", id))
 
         Dim list = client.Get("admin/Survey/surveylist.aspx")
-        Dim row = Regex.Match(list, ">Dinner survey</span>[\s\S]*?__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
-        client.PostBack("admin/Survey/surveylist.aspx", Nothing, eventTarget:=row)
+        Dim delete = Regex.Match(list, ">Dinner survey</span>[\s\S]*?__doPostBack\(&#39;([^&]+LinkDelete)&#39;").Groups(1).Value
+        client.PostBack("admin/Survey/surveylist.aspx", Nothing, eventTarget:=delete)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Surveys WHERE SurveyId = @p0", id))
     End Sub
 
