@@ -11,7 +11,7 @@ Public Class UsersTests
     ''' <summary>Adds a user through admin/Users/adduser.aspx and gives its id.</summary>
     Friend Function AddUser(client As SiteClient, name As String, password As String) As Integer
         client.Get("admin/Users/adduser.aspx")
-        Dim html = client.PostBack("admin/Users/adduser.aspx", New Dictionary(Of String, String) From {
+        client.PostBack("admin/Users/adduser.aspx", New Dictionary(Of String, String) From {
             {"txtUserName", name}, {"txtPassword", password}, {"txtRePassword", password}, {"txtEmail", name & "@example.com"},
             {"txtSafeEmail", ""}, {"txtPasswordQuestion", "q"}, {"txtPasswordAnswer", "a"}, {"rblIsApproved", "0"}}, "btnOk")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
