@@ -30,11 +30,10 @@ Public Class InstallTests
     Public Sub InstallsIntoAnExistingDatabaseWhenToldNotToCreateIt()
         Dim configPath = IO.Path.Combine(site.SiteDir, "web.config")
         Dim config = IO.File.ReadAllBytes(configPath)
-        Dim folder = site.WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
         Const Existing = "tordevik_existing"
         Try
             ' The database stands empty before the install, as made by the server's administrator.
-            IO.File.WriteAllBytes(IO.Path.Combine(folder, Existing & ".db"), {})
+            IO.File.WriteAllBytes(site.DatabaseFile(Existing), {})
             Dim open = site.WebConfig()
             open.Descendants("appSettings").Single().Add(New Xml.Linq.XElement("add", New Xml.Linq.XAttribute("key", "notInstall"), New Xml.Linq.XAttribute("value", "true")))
             open.Save(configPath)
@@ -48,11 +47,7 @@ Public Class InstallTests
             Dim html = client.PostBack(InstalledSite.SetupPath, New Dictionary(Of String, String) From {
                 {"admin_username", "existing_admin"}, {"admin_password", site.AdminPassword}, {"site_title", "Existing"}, {"site_domain", "/"}}, "Button3")
             Assert.Equal(4, InstalledSite.StepOf(html))
-            Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, Existing & ".db") & ";Read Only=True"),
-                  cmd As New Mono.Data.Sqlite.SqliteCommand("SELECT COUNT(*) FROM tordevik_Users WHERE UserName = 'existing_admin'", conn)
-                conn.Open()
-                Assert.Equal(1L, cmd.ExecuteScalar())
-            End Using
+            Assert.Equal(1L, site.ScalarIn(Existing, "SELECT COUNT(*) FROM tordevik_Users WHERE UserName = @p0", "existing_admin"))
         Finally
             IO.File.WriteAllBytes(configPath, config)
             ' The site is back on its own database once its administrator signs in again.

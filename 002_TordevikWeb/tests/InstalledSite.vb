@@ -84,18 +84,28 @@ Public Class InstalledSite
     ''' <summary>The first value that a query (parameters @p0, @p1, ...) gives on the installed database,
     ''' read from the SQL Server stand-in's file for it.</summary>
     Public Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Return RunSql(sql, ";Read Only=True", values)
+        Return RunSql(Catalog, sql, ";Read Only=True", values)
     End Function
 
     ''' <summary>Runs SQLite SQL (parameters @p0, @p1, ...) on the installed database, to write there what the tests need
     ''' that no page of theirs writes; returns the first value it gives.</summary>
     Public Function Execute(sql As String, ParamArray values() As Object) As Object
-        Return RunSql(sql, "", values)
+        Return RunSql(Catalog, sql, "", values)
     End Function
 
-    Private Function RunSql(sql As String, options As String, values() As Object) As Object
+    ''' <summary>The first value that a query gives on another database of the stand-in.</summary>
+    Public Function ScalarIn(catalogName As String, sql As String, ParamArray values() As Object) As Object
+        Return RunSql(catalogName, sql, ";Read Only=True", values)
+    End Function
+
+    ''' <summary>The SQL Server stand-in's file for a database.</summary>
+    Public Function DatabaseFile(catalogName As String) As String
         Dim folder = WebConfig().Descendants("add").First(Function(a) CStr(a.Attribute("key")) = "SqlServerStandIn.DataFolder").Attribute("value").Value
-        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(folder, Catalog & ".db") & options),
+        Return IO.Path.Combine(folder, catalogName & ".db")
+    End Function
+
+    Private Function RunSql(catalogName As String, sql As String, options As String, values() As Object) As Object
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DatabaseFile(catalogName) & options),
               cmd As New Mono.Data.Sqlite.SqliteCommand(sql, conn)
             conn.Open()
             For i = 0 To values.Length - 1
