@@ -62,11 +62,14 @@ Public Class ColumnTests
     End Sub
 
     <Fact>
-    Public Sub ContentColumnsOfOneModelAreMerged()
+    Public Sub ContentColumnsOfOneModelAreMergedButNotIntoOneBelow()
         Dim client = site.AdminClient()
         Dim a = AddContentColumn(client), b = AddContentColumn(client)
         Const Merge = "admin/Column/columnmerge.aspx"
         Assert.Contains("不能是同一个栏目", client.PostBack(Merge, Fields(client.Get(Merge), New Dictionary(Of String, String) From {{"dplColumnSource", a.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk"))
+        client.PostBack("admin/Column/columnmove.aspx", Fields(client.Get("admin/Column/columnmove.aspx"), New Dictionary(Of String, String) From {{"dplColumnSource", b.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk")
+        Assert.Contains("下级栏目", client.PostBack(Merge, Fields(client.Get(Merge), New Dictionary(Of String, String) From {{"dplColumnSource", a.ToString()}, {"dplColumnPurpose", b.ToString()}}), "btnOk"))
+        Assert.Equal(CLng(a), site.Scalar("SELECT ParentId FROM tordevik_Columns WHERE ColumnId = @p0", b))
         client.PostBack(Merge, Fields(client.Get(Merge), New Dictionary(Of String, String) From {{"dplColumnSource", b.ToString()}, {"dplColumnPurpose", a.ToString()}}), "btnOk")
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", b))
         Assert.Equal(1L, site.Scalar("SELECT COUNT(*) FROM tordevik_Columns WHERE ColumnId = @p0", a))

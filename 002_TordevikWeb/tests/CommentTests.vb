@@ -33,6 +33,22 @@ Public Class CommentTests
     End Sub
 
     <Fact>
+    Public Sub DeletedArticleTakesItsCommentsAndTheirReplies()
+        Dim admin = site.AdminClient()
+        Dim name = "gone" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim ids = New FrontTests(site).AddColumnAndArticle(admin, name)
+        admin.PostBack("comment.aspx", New Dictionary(Of String, String) From {{"newsId", ids(1)}, {"content", name & " comment"}})
+        Dim commentId = site.Scalar("SELECT CommentId FROM tordevik_Comments WHERE NewsId = @p0", ids(1))
+        site.Execute("INSERT INTO tordevik_Comments (NewsId, ParentId, UserName, Ip, Content) VALUES (@p0, @p1, 'reader', '127.0.0.1', 'reply')", ids(1), commentId)
+        Assert.Contains(name & " comment", admin.Get("admin/Comment/commentlist.aspx"))
+        Dim list = admin.Get("admin/News/newslist.aspx?columnId=" & ids(0))
+        admin.PostBack("admin/News/newslist.aspx?columnId=" & ids(0), Forms.Fields(list, New Dictionary(Of String, String)), eventTarget:=Target(list, "btnDel", name & " article"))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_News WHERE NewsId = @p0", ids(1)))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Comments WHERE NewsId = @p0 OR ParentId = @p1", ids(1), commentId))
+        Assert.DoesNotContain(name & " comment", admin.Get("admin/Comment/commentlist.aspx"))
+    End Sub
+
+    <Fact>
     Public Sub VoteGroupAndItsItemsAreAddedEditedAndDeletedAndAnEmptyNameRefused()
         Dim client = site.AdminClient()
         Assert.Contains("href=""addgroup.aspx""", client.Get("admin/Comment/votegrouplist.aspx"))

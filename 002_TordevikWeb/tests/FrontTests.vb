@@ -51,6 +51,16 @@ Public Class FrontTests
     End Sub
 
     <Fact>
+    Public Sub ArticleWithItsOwnDynamicTemplateIsShownInIt()
+        Dim admin = site.AdminClient()
+        Dim name = "own" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim add = "admin/News/addnews.aspx?columnId=" & AddColumnAndArticle(admin, name)(0)
+        admin.PostBack(add, Fields(admin.Get(add), New Dictionary(Of String, String) From {{"txtTitle", name & " own"}, {"txtDyModel", "list.tordevik"}}), "btnSave")
+        ' The list template shows the column's name where the content template shows the title.
+        Assert.Contains("<h1>" & name & "</h1>", New SiteClient().Get("news.aspx?id=" & site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " own").ToString()))
+    End Sub
+
+    <Fact>
     Public Sub SinglePageColumnIsShownAndLinkColumnGoesToItsAddress()
         Dim admin = site.AdminClient()
         Dim name = "one" & Guid.NewGuid().ToString("N").Substring(0, 6)

@@ -57,14 +57,17 @@ Public Class SpecialTests
     End Sub
 
     <Fact>
-    Public Sub LinkSpecialIsAdded()
+    Public Sub LinkSpecialIsAddedAndGoesToItsAddress()
         Dim client = site.AdminClient()
         Dim name = "sl" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Const Add = "admin/Special/speciallink_add.aspx?returnUrl=speciallist.aspx"
         Dim form = client.Get(Add)
-        client.PostBack(Add, Fields(form, New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtUrlAddress", "http://127.0.0.1/s"}}), "btnSave")
+        client.PostBack(Add, Fields(form, New Dictionary(Of String, String) From {{"txtSpecialName", name}, {"txtSpecialCode", name}, {"txtUrlAddress", "/default.aspx?from=" & name}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Assert.Equal("http://127.0.0.1/s", site.Scalar("SELECT UrlAddress FROM tordevik_Specials WHERE SpecialName = @p0 AND IsLink = 1", name))
+        Dim id = site.Scalar("SELECT SpecialId FROM tordevik_Specials WHERE SpecialName = @p0 AND IsLink = 1", name).ToString()
+        Dim visitor As New SiteClient()
+        visitor.Get("special.aspx?id=" & id)
+        Assert.EndsWith("/default.aspx?from=" & name, visitor.LastUrl)
     End Sub
 
     <Fact>

@@ -46,8 +46,9 @@ Namespace Tordevik.DAL
             sql.ExecuteNonQuery()
         End Sub
 
+        ''' <summary>Deletes the article with its comments and their replies.</summary>
         Public Sub Delete(ByVal newsId As Integer)
-            Call New Data.Database().CustomSql("DELETE FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ExecuteNonQuery()
+            Call New Data.Database().CustomSql("DELETE FROM tordevik_Comments WHERE NewsId = @NewsId OR ParentId IN (SELECT CommentId FROM tordevik_Comments WHERE NewsId = @NewsId); DELETE FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ExecuteNonQuery()
         End Sub
 
         ''' <summary>Moves the article to another column.</summary>

@@ -29,9 +29,19 @@ Namespace Manage.Column
             Response.Redirect("columnlist.aspx")
         End Sub
 
+        ''' <summary>Whether column <paramref name="otherId"/> is column <paramref name="columnId"/> or a column below it.</summary>
+        Protected Function IsSelfOrBelow(ByVal otherId As Integer, ByVal columnId As Integer) As Boolean
+            Dim ancestor As Tordevik.Entity.Node = Bll.GetNode(otherId)
+            While ancestor IsNot Nothing
+                If ancestor.ColumnId = columnId Then Return True
+                ancestor = Bll.GetNode(ancestor.ParentId)
+            End While
+            Return False
+        End Function
+
     End Class
 
-    ''' <summary>Merges a content column into another of the same model.</summary>
+    ''' <summary>Merges a content column into another of the same model, not one below it.</summary>
     Public Class columnmerge
         Inherits columnpair
 
@@ -52,6 +62,8 @@ Namespace Manage.Column
                 refusal = "链接栏目和单页栏目不能执行合并。"
             ElseIf source.ColumnId = purpose.ColumnId Then
                 refusal = "源栏目和目的栏目不能是同一个栏目。"
+            ElseIf IsSelfOrBelow(purpose.ColumnId, source.ColumnId) Then
+                refusal = "目的栏目不能是源栏目的下级栏目。"
             ElseIf source.ModelId <> purpose.ModelId Then
                 refusal = "合并的源栏目和目的栏目的内容模型应一致。"
             End If
@@ -78,14 +90,10 @@ Namespace Manage.Column
             Dim columnId As Integer = CInt(dplColumnSource.SelectedValue)
             Dim parentId As Integer = CInt(dplColumnPurpose.SelectedValue)
             ' A column cannot go under itself or under a column below it.
-            Dim ancestor As Tordevik.Entity.Node = Bll.GetNode(parentId)
-            While ancestor IsNot Nothing
-                If ancestor.ColumnId = columnId Then
-                    ShowMessage("移动栏目", "栏目不能移动到它自己或它的下级栏目之下。", "columnmove.aspx")
-                    Return
-                End If
-                ancestor = Bll.GetNode(ancestor.ParentId)
-            End While
+            If IsSelfOrBelow(parentId, columnId) Then
+                ShowMessage("移动栏目", "栏目不能移动到它自己或它的下级栏目之下。", "columnmove.aspx")
+                Return
+            End If
             Bll.Move(columnId, parentId)
             ShowMessage("移动栏目", "栏目已移动。", "columnlist.aspx")
         End Sub
