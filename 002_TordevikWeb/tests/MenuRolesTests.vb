@@ -76,6 +76,18 @@ Public Class MenuRolesTests
         Assert.Contains("/admin/Dialog/message.aspx", user.LastUrl)
     End Sub
 
+    <Fact>
+    Public Sub RightsLinkOpensTheRightsPageOfTheRolesKind()
+        Dim client = site.AdminClient()
+        Dim name = "role" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        client.Get("admin/Roles/add.aspx")
+        client.PostBack("admin/Roles/add.aspx", New Dictionary(Of String, String) From {{"txtRoleName", name}}, "btnOk")
+        client.PostBack("admin/Roles/list.aspx", Nothing, eventTarget:=Target(client.Get("admin/Roles/list.aspx"), "linkPermission", ">" & name & "<"))
+        Assert.EndsWith("/admin/Roles/setfrontrolepermission.aspx?roleid=" & site.Scalar("SELECT RoleId FROM tordevik_Roles WHERE RoleName = @p0", name).ToString(), client.LastUrl)
+        client.PostBack("admin/Roles/list.aspx", Nothing, eventTarget:=Target(client.Get("admin/Roles/list.aspx"), "linkPermission", ">" & site.Scalar("SELECT RoleName FROM tordevik_Roles WHERE RoleId = 1").ToString() & "<"))
+        Assert.EndsWith("/admin/Roles/setrolepermission.aspx?roleid=1", client.LastUrl)
+    End Sub
+
     ''' <summary>Adds a row to a menu through addmenu.aspx at <paramref name="path"/>; its id.</summary>
     Friend Function AddMenu(client As SiteClient, path As String, name As String, url As String, Optional showOrder As String = "0") As Integer
         client.Get(path)
@@ -127,6 +139,21 @@ Public Class MenuRolesTests
         html = client.PostBack("admin/Menu/adminmenulist.aspx", New Dictionary(Of String, String) From {{"moduleId", id.ToString()}}, eventTarget:=Target(html, "LinkButtonDelete"))
         Assert.DoesNotContain(">" & name, html)
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId IN (@p0, @p1)", id, child))
+    End Sub
+
+    <Fact>
+    Public Sub HiddenGroupLeavesTheMenusWithItsPages()
+        Dim client = site.AdminClient()
+        Dim name = "menu" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim group = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=0&optionType=admin&returnUrl=adminmenulist.aspx", name, "Test/a.aspx")
+        AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & group & "&returnUrl=adminmenulist.aspx", name & "c", "Test/" & name & ".aspx")
+        Dim front = AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=0&optionType=user&returnUrl=usermenulist.aspx", name & "f", "member/a.aspx")
+        AddMenu(client, "admin/Menu/addmenu.aspx?moduleId=" & front & "&returnUrl=usermenulist.aspx", name & "fc", "member/" & name & ".aspx")
+        Dim menus = Function() client.Get("admin/top.aspx") & client.Get("admin/left.aspx") & client.Get("member/default.aspx")
+        Assert.Matches(">" & name & "<[\s\S]*Test/" & name & ".aspx[\s\S]*member/" & name & ".aspx", menus())
+        client.Get("admin/Menu/menu.aspx?type=loc&menuIdList=" & group & "," & front)
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_Modules WHERE ModuleId IN (@p0, @p1) AND ModuleState = 1", group, front))
+        Assert.DoesNotContain(name, menus())
     End Sub
 
     <Fact>

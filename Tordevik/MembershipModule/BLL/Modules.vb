@@ -13,11 +13,11 @@ Namespace Tordevik.MembershipModule.BLL
         Private Const Held As String = "(EXISTS (SELECT * FROM tordevik_UsersInRoles WHERE UserId = @UserId AND RoleId = @RoleId) " &
             "OR ModuleId IN (SELECT m.ModuleId FROM tordevik_ModulesInRoles m INNER JOIN tordevik_UsersInRoles u ON u.RoleId = m.RoleId WHERE u.UserId = @UserId))"
 
-        ''' <summary>The user's admin menu tree (or front menu tree), by parent and order: the pages shown in the menu that the user may open, and the groups (ParentId 0) that hold them.</summary>
+        ''' <summary>The user's admin menu tree (or front menu tree), by parent and order: the pages shown in the menu that the user may open, and the shown groups (ParentId 0) that hold them.</summary>
         Public Function GetMenus(ByVal userId As Integer, Optional ByVal isAdminModule As Boolean = True) As DataTable
             Const Shown As String = "IsAdminModule = @IsAdminModule AND ModuleState = 1 AND NavigateUrl <> '' AND "
             Return New Data.Database().CustomSql("SELECT ModuleId, ParentId, ModuleName, NavigateUrl, ResGuid FROM tordevik_Modules " &
-                "WHERE (" & Shown & Held & ") OR ModuleId IN (SELECT ParentId FROM tordevik_Modules WHERE " & Shown & Held & ") ORDER BY ParentId, ShowOrder") _
+                "WHERE (" & Shown & Held & ") OR ModuleState = 1 AND ModuleId IN (SELECT ParentId FROM tordevik_Modules WHERE " & Shown & Held & ") ORDER BY ParentId, ShowOrder") _
                 .AddInputParameter("UserId", userId).AddInputParameter("RoleId", AdministratorsRoleId).AddInputParameter("IsAdminModule", isAdminModule).ToDataTable()
         End Function
 

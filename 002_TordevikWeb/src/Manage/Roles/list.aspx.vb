@@ -1,6 +1,6 @@
 Namespace Manage.Roles
 
-    ''' <summary>~/admin/Roles/list.aspx: the roles, with their members' count; edit, rights and delete (one or the checked ones; system roles stay).</summary>
+    ''' <summary>~/admin/Roles/list.aspx: the roles, with their members' count; edit, rights (to the admin menu for an admin role, else to the front menu) and delete (one or the checked ones; system roles stay).</summary>
     Public Class list
         Inherits Base
 
@@ -42,7 +42,7 @@ Namespace Manage.Roles
                 Case "EditItem"
                     Response.Redirect("edit.aspx?roleid=" & e.CommandArgument)
                 Case "SetPermission"
-                    Response.Redirect("setrolepermission.aspx?roleid=" & e.CommandArgument)
+                    Response.Redirect(If(roles.GetRole(e.CommandArgument)("IsAdminRole"), "setrolepermission.aspx", "setfrontrolepermission.aspx") & "?roleid=" & e.CommandArgument)
                 Case "DeleteItem"
                     roles.DeleteRole(e.CommandArgument)
                     Bind()
