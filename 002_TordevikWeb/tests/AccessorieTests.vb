@@ -93,4 +93,19 @@ Public Class AccessorieTests
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
     End Sub
 
+    <Fact>
+    Public Sub PlaceInAFolderOfItsOwnListsItsFiles()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "place-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "papers"))
+        IO.File.WriteAllText(IO.Path.Combine(folder, "own.txt"), "own")
+        Dim client = site.AdminClient()
+        client.Get("admin/AccessorieServer/addaccessorieserver.aspx")
+        Dim fields = ServerFields("Own folder", "own")
+        fields("txtPhysicalPath") = folder
+        client.PostBack("admin/AccessorieServer/addaccessorieserver.aspx", fields, "btnSave")
+        Dim id = site.Scalar("SELECT ServerId FROM tordevik_AccessorieServer WHERE ServerName = 'Own folder'").ToString()
+        Assert.Matches(">papers</a>[\s\S]*>own.txt</a>", client.Get("admin/AccessorieFile/filelist.aspx?serverId=" & id))
+        IO.Directory.Delete(folder, True)
+    End Sub
+
 End Class

@@ -17,7 +17,7 @@ Namespace Manage.AccessorieFile
             Dim place As DataRow = New Tordevik.DAL.AccessorieServerBll().GetServer(serverId)
             If place Is Nothing Then Return
             Dim folder As String = CStr(place("PhysicalPath"))
-            Root = IO.Path.GetFullPath(If(folder.StartsWith("~") OrElse folder.StartsWith("/"), Server.MapPath(folder), folder)).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+            Root = IO.Path.GetFullPath(If(folder.StartsWith("~"), Server.MapPath(folder), folder)).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
             Dim path As String = IO.Path.GetFullPath(IO.Path.Combine(Root, If(Request.QueryString("path"), "").TrimStart("/"c, "\"c)))
             RelativePath = If(path.StartsWith(Root), path.Substring(Root.Length).Replace("\", "/"), "")
         End Sub
