@@ -109,4 +109,20 @@ Public Class PersonalizedFormTests
         Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_FormDataValues v INNER JOIN tordevik_FormData d ON d.Id = v.DataId WHERE d.SchemaId = @p0", id))
     End Sub
 
+    <Fact>
+    Public Sub EditKeepsTheDefaultInTheControlsOwnBox()
+        Dim client = site.AdminClient()
+        Dim id = AddSchema(client, "Form boxes", "boxes")
+        Dim add = "admin/PersonalizedForm/itemadd.aspx?schemaId=" & id
+        For Each field In {({"agree", "CheckBox", "txtChkValue"}), ({"note", "MultiLineText", "txtMultiLine"})}
+            client.Get(add)
+            client.PostBack(add, New Dictionary(Of String, String) From {{"txtFieldLabel", field(0)}, {"txtFieldName", field(0)}, {"txtSequence", "1"}, {"dplControl", field(1)},
+                {field(2), "yes"}, {"txtChkTitle", "I agree"}, {"checkBox", "on"}}, "btnSave")
+            Dim edit = "admin/PersonalizedForm/itemedit.aspx?schemaId=" & id & "&fieldName=" & field(0)
+            client.PostBack(edit, Fields(client.Get(edit), New Dictionary(Of String, String) From {{"txtFieldLabel", "Label " & field(0)}}), "btnSave")
+            Assert.Equal("yes", site.Scalar("SELECT DefaultValue FROM tordevik_FormFields WHERE SchemaId = @p0 AND FieldName = @p1 AND FieldLabel = @p2", id, field(0), "Label " & field(0)))
+        Next
+        Assert.Contains("value=""yes"" checked=""checked"" />I agree</label>", client.Get("admin/PersonalizedForm/dataadd.aspx?schemaId=" & id))
+    End Sub
+
 End Class

@@ -59,10 +59,17 @@ Namespace Manage.PersonalizedForm
             dplDirectory.SelectedValue = field("Direction").ToString()
             txtWidth.Text = field("Width").ToString()
             txtHeight.Text = field("Height").ToString()
-            txtDefaultValue.Text = field("DefaultValue")
+            Dim box As TextBox = CType(txtFieldLabel.NamingContainer.FindControl(CustomFields.fieldadd.DefaultBox(dplControl.SelectedValue)), TextBox)
+            box.Text = field("DefaultValue")
+            If box Is txtPwd Then txtPwd.Attributes("value") = box.Text
             Dim options As List(Of KeyValuePair(Of String, String)) = Survey.surveyitemadd.OptionRows(field("Options").ToString())
             txtNum.Text = options.Count.ToString()
             Survey.surveyitemadd.ShowRows(rowsList, options)
+            If box Is txtChkValue AndAlso options.Count > 0 Then
+                txtChkValue.Text = options(0).Key
+                txtChkTitle.Text = options(0).Value
+                checkBox.Checked = field("DefaultValue") <> ""
+            End If
         End Sub
 
         Protected Sub btnSet_Click(ByVal sender As Object, ByVal e As EventArgs)
