@@ -115,4 +115,14 @@ Public Class PointCardTests
         Assert.Contains("卡号或密码不正确。", client.PostBack("admin/PointCard/usecard.aspx", fields, "btnSave"))
     End Sub
 
+    <Fact>
+    Public Sub CardIsListedWhenItsTypeIsDeleted()
+        Dim client = site.AdminClient()
+        client.PostBack("admin/PointCard/cardcreat.aspx", New Dictionary(Of String, String) From {
+            {"drpCardType", CardType(client, "Gold")}, {"drpScoreType", "1"}, {"txtGuid", "GOLD-001"}, {"txtPwd", "pw"}, {"txtMoney", "1"}, {"txtPoint", "1"}, {"radBtnLstIsLock", "0"}}, "btnSave")
+        Dim types = client.Get("admin/PointCard/cardtypelist.aspx")
+        client.PostBack("admin/PointCard/cardtypelist.aspx", Nothing, eventTarget:=Target(types, "btnDel", "Gold"))
+        Assert.Contains("<td>GOLD-001</td>", client.Get("admin/PointCard/cardlist.aspx"))
+    End Sub
+
 End Class

@@ -5,7 +5,8 @@
 ' master database's syslogins); any other name or password is refused. Every login reaches every
 ' database, so sp_grantdbaccess and sp_addrolemember change nothing. The T-SQL that the project's SQL
 ' uses is rewritten into SQLite as it runs (see SqlServerStandInCommand); identity columns are written
-' "int IDENTITY(1,1) NOT NULL PRIMARY KEY".
+' "int IDENTITY(1,1) NOT NULL PRIMARY KEY". Its readers report the columns of a table on the outer side of an
+' outer join as ones that may be empty, as SQL Server does (see SqlServerStandInReader).
 
 Namespace Stubs.SqlServer
 
@@ -222,7 +223,15 @@ Namespace Stubs.SqlServer
 
         Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
             ToSqlite()
-            Return inner.ExecuteReader(behavior)
+            Return New SqlServerStandInReader(inner.ExecuteReader(behavior), OuterTables(inner.CommandText))
+        End Function
+
+        ''' <summary>The tables on the outer side of the outer joins of <paramref name="sql"/>: those after LEFT or FULL JOIN,
+        ''' and those before the last RIGHT or FULL JOIN.</summary>
+        Private Shared Function OuterTables(ByVal sql As String) As HashSet(Of String)
+            Dim before As String = Regex.Match(sql, "^.*\b(?:RIGHT|FULL)\s+(?:OUTER\s+)?JOIN\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Value
+            Return New HashSet(Of String)(Regex.Matches(sql, "\b(?:LEFT|FULL)\s+(?:OUTER\s+)?JOIN\s+" & Name, RegexOptions.IgnoreCase).Cast(Of Match)().
+                Concat(Regex.Matches(before, "\b(?:FROM|JOIN)\s+" & Name, RegexOptions.IgnoreCase).Cast(Of Match)()).Select(Function(m) Unquote(m.Groups(1).Value)), StringComparer.OrdinalIgnoreCase)
         End Function
 
         ''' <summary>
@@ -260,6 +269,171 @@ Namespace Stubs.SqlServer
 
         Private Shared Function Unquote(ByVal name As String) As String
             Return If(name.StartsWith("["), name.Substring(1, name.Length - 2).Replace("]]", "]"), name)
+        End Function
+
+    End Class
+
+    ''' <summary>A reader of the stand-in: the rows as SQLite reads them, and a schema table whose columns of a table on the
+    ''' outer side of an outer join may be empty (AllowDBNull), whatever the table's NOT NULL, as SQL Server reports them.</summary>
+    Public Class SqlServerStandInReader
+        Inherits DbDataReader
+
+        Private ReadOnly inner As DbDataReader
+        Private ReadOnly outerTables As HashSet(Of String)
+
+        Friend Sub New(ByVal inner As DbDataReader, ByVal outerTables As HashSet(Of String))
+            Me.inner = inner
+            Me.outerTables = outerTables
+        End Sub
+
+        Public Overrides Function GetSchemaTable() As DataTable
+            Dim schema As DataTable = inner.GetSchemaTable()
+            For Each column As DataRow In schema.Rows
+                If outerTables.Contains(column("BaseTableName").ToString()) Then column("AllowDBNull") = True
+            Next
+            Return schema
+        End Function
+
+        Public Overrides Sub Close()
+            inner.Close()
+        End Sub
+
+        Public Overrides ReadOnly Property Depth As Integer
+            Get
+                Return inner.Depth
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property FieldCount As Integer
+            Get
+                Return inner.FieldCount
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property HasRows As Boolean
+            Get
+                Return inner.HasRows
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property IsClosed As Boolean
+            Get
+                Return inner.IsClosed
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property RecordsAffected As Integer
+            Get
+                Return inner.RecordsAffected
+            End Get
+        End Property
+
+        Public Overrides Default ReadOnly Property Item(ByVal ordinal As Integer) As Object
+            Get
+                Return inner(ordinal)
+            End Get
+        End Property
+
+        Public Overrides Default ReadOnly Property Item(ByVal name As String) As Object
+            Get
+                Return inner(name)
+            End Get
+        End Property
+
+        Public Overrides Function GetBoolean(ByVal ordinal As Integer) As Boolean
+            Return inner.GetBoolean(ordinal)
+        End Function
+
+        Public Overrides Function GetByte(ByVal ordinal As Integer) As Byte
+            Return inner.GetByte(ordinal)
+        End Function
+
+        Public Overrides Function GetBytes(ByVal ordinal As Integer, ByVal dataOffset As Long, ByVal buffer As Byte(), ByVal bufferOffset As Integer, ByVal length As Integer) As Long
+            Return inner.GetBytes(ordinal, dataOffset, buffer, bufferOffset, length)
+        End Function
+
+        Public Overrides Function GetChar(ByVal ordinal As Integer) As Char
+            Return inner.GetChar(ordinal)
+        End Function
+
+        Public Overrides Function GetChars(ByVal ordinal As Integer, ByVal dataOffset As Long, ByVal buffer As Char(), ByVal bufferOffset As Integer, ByVal length As Integer) As Long
+            Return inner.GetChars(ordinal, dataOffset, buffer, bufferOffset, length)
+        End Function
+
+        Public Overrides Function GetDataTypeName(ByVal ordinal As Integer) As String
+            Return inner.GetDataTypeName(ordinal)
+        End Function
+
+        Public Overrides Function GetDateTime(ByVal ordinal As Integer) As DateTime
+            Return inner.GetDateTime(ordinal)
+        End Function
+
+        Public Overrides Function GetDecimal(ByVal ordinal As Integer) As Decimal
+            Return inner.GetDecimal(ordinal)
+        End Function
+
+        Public Overrides Function GetDouble(ByVal ordinal As Integer) As Double
+            Return inner.GetDouble(ordinal)
+        End Function
+
+        Public Overrides Function GetEnumerator() As IEnumerator
+            Return inner.GetEnumerator()
+        End Function
+
+        Public Overrides Function GetFieldType(ByVal ordinal As Integer) As Type
+            Return inner.GetFieldType(ordinal)
+        End Function
+
+        Public Overrides Function GetFloat(ByVal ordinal As Integer) As Single
+            Return inner.GetFloat(ordinal)
+        End Function
+
+        Public Overrides Function GetGuid(ByVal ordinal As Integer) As Guid
+            Return inner.GetGuid(ordinal)
+        End Function
+
+        Public Overrides Function GetInt16(ByVal ordinal As Integer) As Short
+            Return inner.GetInt16(ordinal)
+        End Function
+
+        Public Overrides Function GetInt32(ByVal ordinal As Integer) As Integer
+            Return inner.GetInt32(ordinal)
+        End Function
+
+        Public Overrides Function GetInt64(ByVal ordinal As Integer) As Long
+            Return inner.GetInt64(ordinal)
+        End Function
+
+        Public Overrides Function GetName(ByVal ordinal As Integer) As String
+            Return inner.GetName(ordinal)
+        End Function
+
+        Public Overrides Function GetOrdinal(ByVal name As String) As Integer
+            Return inner.GetOrdinal(name)
+        End Function
+
+        Public Overrides Function GetString(ByVal ordinal As Integer) As String
+            Return inner.GetString(ordinal)
+        End Function
+
+        Public Overrides Function GetValue(ByVal ordinal As Integer) As Object
+            Return inner.GetValue(ordinal)
+        End Function
+
+        Public Overrides Function GetValues(ByVal values As Object()) As Integer
+            Return inner.GetValues(values)
+        End Function
+
+        Public Overrides Function IsDBNull(ByVal ordinal As Integer) As Boolean
+            Return inner.IsDBNull(ordinal)
+        End Function
+
+        Public Overrides Function NextResult() As Boolean
+            Return inner.NextResult()
+        End Function
+
+        Public Overrides Function Read() As Boolean
+            Return inner.Read()
         End Function
 
     End Class
