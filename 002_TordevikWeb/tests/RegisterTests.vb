@@ -149,6 +149,29 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub TickedMemberFieldsAreAskedAndStoredAndNoOthers()
+        Dim name = "member" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim client As New SiteClient()
+        ' 真实姓名 (0) and 性别 (2) alone of the ten member fields ticked, each posting its value.
+        Dim ticks = Enumerable.Range(0, 10).ToDictionary(Function(i) "CheckBoxListAllowFields\$" & i, Function(i) {"RealName", Nothing, "Sex"}.ElementAtOrDefault(i))
+        ticks("chkRequireCodeWhenRegister") = Nothing
+        SaveSettings(ticks)
+        Try
+            Dim form = client.Get("register/register.aspx")
+            Assert.Contains("真实姓名：<input type=""text"" name=""RealName"" />", form)
+            Assert.Contains("性别：<select name=""Sex"">", form)
+            Assert.DoesNotContain("name=""Mobile""", form)
+            client.PostBack("register/register.aspx", New Dictionary(Of String, String) From {{"username", name}, {"password", "Member-Pass-1"}, {"repassword", "Member-Pass-1"},
+                {"email", name & "@example.com"}, {"RealName", "Ann Lee"}, {"Sex", "1"}, {"Mobile", "13800000000"}})
+            Assert.EndsWith("/register/register_success.aspx", client.LastUrl)
+        Finally
+            SaveSettings(New Dictionary(Of String, String) From {{"chkRequireCodeWhenRegister", "on"}, {"CheckBoxListAllowFields\$0", Nothing}, {"CheckBoxListAllowFields\$2", Nothing}})
+        End Try
+        Assert.Equal("Ann Lee|1|", site.Scalar("SELECT RealName || '|' || Sex || '|' || Mobile FROM tordevik_Users WHERE UserName = @p0", name))
+        Assert.Contains("Ann Lee", site.AdminClient().Get("admin/Users/viewuser.aspx?userId=" & site.Scalar("SELECT UserId FROM tordevik_Users WHERE UserName = @p0", name).ToString()))
+    End Sub
+
+    <Fact>
     Public Sub NewPasswordsAreStoredInTheFormatAndHashOfTheSettings()
         Dim users As New ShellTests(site)
         Dim names As New List(Of String)

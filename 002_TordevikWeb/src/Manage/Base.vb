@@ -72,8 +72,18 @@ Namespace Manage
             Return If(Integer.TryParse(Request.QueryString(name), value), value, defaultValue)
         End Function
 
-        ''' <summary>Saves the file posted in <paramref name="upload"/> under a new name in <paramref name="folder"/>; returns its url.</summary>
+        ''' <summary><paramref name="folder"/> and under it the folder of basesetting's folder rule (DropDownListFolderRule; none when unset) for today:
+        ''' {@year} four digits, {@month} and {@day} without a leading zero, {@month2} and {@day2} with two digits.</summary>
+        Private Shared Function RuleFolder(ByVal folder As String) As String
+            Dim rule As String = New Tordevik.Config.Settings().GetValue("basesetting.DropDownListFolderRule", "")
+            If rule = "" Then Return folder
+            Return folder & rule.Replace("{@year}", Date.Today.ToString("yyyy")).Replace("{@month}", CStr(Date.Today.Month)).Replace("{@day}", CStr(Date.Today.Day)) _
+                .Replace("{@month2}", Date.Today.ToString("MM")).Replace("{@day2}", Date.Today.ToString("dd")) & "/"
+        End Function
+
+        ''' <summary>Saves the file posted in <paramref name="upload"/> under a new name in <paramref name="folder"/> (in its rule's folder, see <see cref="RuleFolder"/>); returns its url.</summary>
         Protected Function SaveUpload(ByVal upload As FileUpload, ByVal folder As String) As String
+            folder = RuleFolder(folder)
             IO.Directory.CreateDirectory(Server.MapPath(folder))
             Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & IO.Path.GetExtension(upload.FileName).ToLowerInvariant()
             upload.SaveAs(IO.Path.Combine(Server.MapPath(folder), name))
@@ -89,8 +99,9 @@ Namespace Manage
         End Function
 
         ''' <summary>Saves the image posted in <paramref name="upload"/> shrunk to fit <paramref name="width"/> x <paramref name="height"/> (0: by the other side)
-        ''' in <paramref name="folder"/>, with the watermark of admin/Settings/basesetting.aspx when <paramref name="watermark"/>; returns its url.</summary>
+        ''' in <paramref name="folder"/> (in its rule's folder), with the watermark of admin/Settings/basesetting.aspx when <paramref name="watermark"/>; returns its url.</summary>
         Protected Function SaveThumbnail(ByVal upload As FileUpload, ByVal folder As String, ByVal width As Integer, ByVal height As Integer, Optional ByVal watermark As Boolean = False) As String
+            folder = RuleFolder(folder)
             IO.Directory.CreateDirectory(Server.MapPath(folder))
             Dim name As String = DateTime.Now.ToString("yyyyMMddHHmmssfff") & Guid.NewGuid().ToString("N").Substring(0, 6) & "_s.jpg"
             Using image As Drawing.Image = Drawing.Image.FromStream(New IO.MemoryStream(upload.FileBytes))

@@ -5,7 +5,7 @@ Namespace register
     ''' (username, password, repassword, email; question and answer where the settings ask for them; code where the settings ask for it, the
     ''' code that admin/antibot.ashx last drew for this session, which serves one try only) while the settings keep registration open. An
     ''' e-mail that another member has is refused unless the settings allow repeats. Where the settings ask for activation by mail, the new
-    ''' member waits for the link of the activation mail.
+    ''' member waits for the link of the activation mail. The member fields that the settings tick (CheckBoxListAllowFields) are asked for and stored.
     ''' </summary>
     Partial Public Class register
         Inherits System.Web.UI.Page
@@ -13,9 +13,13 @@ Namespace register
         Private Sub register_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim askCode As Boolean = CBool(Setting("chkRequireCodeWhenRegister", "True"))
             Dim asking As Boolean = CBool(Setting("chkEnableAsking", "False"))
+            Dim names(,) As String = Manage.Settings.registersetting.ProfileFields
+            Dim allowed() As String = Setting("CheckBoxListAllowFields", "").Split(","c)
+            Dim ticked As List(Of Integer) = Enumerable.Range(0, names.GetLength(0)).Where(Function(i) allowed.Contains(names(i, 1))).ToList()
             If Request.HttpMethod <> "POST" Then
                 Dim fields As New Dictionary(Of String, String) From {{"CodeStyle", If(askCode, "", "display:none")}, {"AskingStyle", If(asking, "", "display:none")},
-                    {"Agreement", HttpUtility.HtmlEncode(Setting("txtAgreement", ""))}}
+                    {"Agreement", HttpUtility.HtmlEncode(Setting("txtAgreement", ""))}, {"ProfileFields", String.Concat(ticked.Select(Function(i) names(i, 0) & "：" & If(names(i, 1) = "Sex",
+                        "<select name=""Sex""><option value=""0"">男</option><option value=""1"">女</option><option value=""2"" selected=""selected"">保密</option></select>", "<input type=""text"" name=""" & names(i, 1) & """ />") & "<br />"))}}
                 Response.Write(FrontTemplate.Text(Me, "register.tordevik", Function(name) If(fields.ContainsKey(name), fields(name), Nothing)))
                 Return
             End If
@@ -41,6 +45,7 @@ Namespace register
                 Dim user As MembershipModule.Entity.UserInfo = New MembershipModule.BLL.Users().CreateUser(Trim(Request.Form("username")), Request.Form("password"), email, If(asking, Trim(Request.Form("question")), ""), If(asking, Trim(Request.Form("answer")), ""), Not activate, Request.UserHostAddress, status)
                 Select Case status
                     Case MembershipModule.UserCreateUpdateStatus.Created
+                        If ticked.Count > 0 Then Call New MembershipModule.BLL.Users().UpdateUser(user.UserId, ticked.ToDictionary(Function(i) names(i, 1), Function(i) If(names(i, 1) = "Sex", CObj(CInt(Val(Request.Form("Sex")))), Trim(Request.Form(names(i, 1))))))
                         If activate Then RegisterMail.Send(user, "txtEmailTitle", "激活您的帐号", "txtEmailContent", "activeuser.aspx", Request)
                         Response.Redirect("register_success.aspx")
                     Case MembershipModule.UserCreateUpdateStatus.DuplicateUserName

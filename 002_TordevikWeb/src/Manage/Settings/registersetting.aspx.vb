@@ -41,7 +41,7 @@ Namespace Manage.Settings
         Protected WithEvents txtPortTip As HtmlGenericControl
 
         ''' <summary>The profile fields (columns of tordevik_Users) that registration may ask for.</summary>
-        Private Shared ReadOnly ProfileFields(,) As String = {{"真实姓名", "RealName"}, {"昵称", "Nickname"}, {"性别", "Sex"}, {"出生日期", "BirthDate"},
+        Friend Shared ReadOnly ProfileFields(,) As String = {{"真实姓名", "RealName"}, {"昵称", "Nickname"}, {"性别", "Sex"}, {"出生日期", "BirthDate"},
             {"电话", "Telphone"}, {"手机", "Mobile"}, {"地址", "Address"}, {"QQ", "QQ"}, {"MSN", "MSN"}, {"个人主页", "Website"}}
 
         Private Function Fields() As WebControl()
