@@ -79,4 +79,31 @@ Public Class CustomFieldsTests
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
     End Sub
 
+    <Fact>
+    Public Sub ColumnsFieldsAreShownOnItsArticleFormsSavedAndFilledIntoTheArticleAndARequiredOneLeftEmptyRefused()
+        Dim client = site.AdminClient()
+        Dim name = "cf" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        client.PostBack("admin/CustomFields/fieldclassadd.aspx", Fields(client.Get("admin/CustomFields/fieldclassadd.aspx"), New Dictionary(Of String, String) From {{"txtClassName", name}}), "btnOk")
+        Dim classId = site.Scalar("SELECT FieldClassId FROM tordevik_CustomFieldClasses WHERE ClassName = @p0", name).ToString()
+        Dim add = "admin/CustomFields/fieldadd.aspx?classId=" & classId
+        client.PostBack(add, Fields(client.Get(add), New Dictionary(Of String, String) From {{"txtFieldName", name}, {"txtName", "Isbn " & name}, {"txtTool", "Its number"}, {"dplControl", "SingleLineText"}, {"txtDefaultValue", "none"}, {"rdRequired", "0"}}), "btnOk")
+        Dim columnId = New FrontTests(site).AddColumnAndArticle(client, name)(0)
+        IO.File.WriteAllText(IO.Path.Combine(site.SiteDir, "template", "default", name & ".tordevik"), "<p>{Title}: {" & name & "}</p>")
+        Dim column = "admin/Column/generalcolumnedit.aspx?columnId=" & columnId
+        client.PostBack(column, Fields(client.Get(column), New Dictionary(Of String, String) From {{"dplFieldClass", classId}, {"txtContentDynamicTempletPage", name & ".tordevik"}}), "Button5")
+
+        Dim addNews = "admin/News/addnews.aspx?columnId=" & columnId
+        Dim form = client.Get(addNews)
+        Assert.Contains("Isbn " & name, form)
+        Assert.Contains("name=""f_" & name & """ value=""none""", form)
+        client.PostBack(addNews, Fields(form, New Dictionary(Of String, String) From {{"txtTitle", name & " refused"}, {"f_" & name, " "}}), "btnSave")
+        Assert.Contains("Isbn " & name & "不能为空。", WebUtility.UrlDecode(client.LastUrl))
+        Assert.Equal(0L, site.Scalar("SELECT COUNT(*) FROM tordevik_News WHERE Title = @p0", name & " refused"))
+        client.PostBack(addNews, Fields(client.Get(addNews), New Dictionary(Of String, String) From {{"txtTitle", name & " book"}, {"f_" & name, "978-7"}}), "btnSave")
+        Dim newsId = site.Scalar("SELECT NewsId FROM tordevik_News WHERE Title = @p0", name & " book").ToString()
+        Assert.Equal("978-7", site.Scalar("SELECT FieldValue FROM tordevik_NewsFieldValues WHERE NewsId = @p0 AND FieldName = @p1", newsId, name))
+        Assert.Contains("name=""f_" & name & """ value=""978-7""", client.Get("admin/News/updatenews.aspx?newsId=" & newsId))
+        Assert.Contains("<p>" & name & " book: 978-7</p>", New SiteClient().Get("news.aspx?id=" & newsId))
+    End Sub
+
 End Class

@@ -46,6 +46,21 @@ Namespace Tordevik.DAL
             sql.ExecuteNonQuery()
         End Sub
 
+        ''' <summary>The values of the article's custom fields (tordevik_NewsFieldValues), by field name.</summary>
+        Public Function GetFieldValues(ByVal newsId As Integer) As Dictionary(Of String, String)
+            Return New Data.Database().CustomSql("SELECT FieldName, FieldValue FROM tordevik_NewsFieldValues WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ToDataTable() _
+                .Rows.Cast(Of DataRow)().ToDictionary(Function(row) CStr(row("FieldName")), Function(row) CStr(row("FieldValue")))
+        End Function
+
+        ''' <summary>Saves the values (by field name) of the article's custom fields.</summary>
+        Public Sub SaveFieldValues(ByVal newsId As Integer, ByVal values As Dictionary(Of String, String))
+            For Each pair As KeyValuePair(Of String, String) In values
+                Call New Data.Database().CustomSql("DELETE FROM tordevik_NewsFieldValues WHERE NewsId = @NewsId AND FieldName = @FieldName; " &
+                    "INSERT INTO tordevik_NewsFieldValues (NewsId, FieldName, FieldValue) VALUES (@NewsId, @FieldName, @FieldValue)") _
+                    .AddInputParameter("NewsId", newsId).AddInputParameter("FieldName", pair.Key).AddInputParameter("FieldValue", pair.Value).ExecuteNonQuery()
+            Next
+        End Sub
+
         Public Sub Delete(ByVal newsId As Integer)
             Call New Data.Database().CustomSql("DELETE FROM tordevik_News WHERE NewsId = @NewsId").AddInputParameter("NewsId", newsId).ExecuteNonQuery()
         End Sub

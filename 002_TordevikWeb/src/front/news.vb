@@ -17,7 +17,8 @@ Partial Public Class news
         If template = "" Then template = FrontTemplate.ModelTemplate(node, "ContentHtmlPage")
         Dim comments As DataTable = New Tordevik.Data.Database().CustomSql("SELECT * FROM tordevik_Comments WHERE NewsId = @NewsId AND ParentId = 0 AND State = 1 ORDER BY CommentId") _
             .AddInputParameter("NewsId", article("NewsId")).ToDataTable()
-        writer.Write(FrontTemplate.Text(Me, template, Function(name) If(articleFields(name), GetType(Tordevik.Entity.Node).GetProperty(name)?.GetValue(node)), comments))
+        Dim fieldValues As Dictionary(Of String, String) = New Tordevik.DAL.NewsBll().GetFieldValues(CInt(article("NewsId")))
+        writer.Write(FrontTemplate.Text(Me, template, Function(name) If(articleFields(name), If(fieldValues.ContainsKey(name), fieldValues(name), GetType(Tordevik.Entity.Node).GetProperty(name)?.GetValue(node))), comments))
     End Sub
 
 End Class

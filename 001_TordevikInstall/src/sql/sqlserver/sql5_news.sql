@@ -43,6 +43,14 @@ CREATE TABLE [tordevik_News] (
     [CreateDate] datetime NOT NULL DEFAULT (getdate())
 )
 GO
+-- The values of the articles' custom fields (those of their column's field class, tordevik_CustomFields), a row a field
+CREATE TABLE [tordevik_NewsFieldValues] (
+    [ValueId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [NewsId] int NOT NULL,
+    [FieldName] nvarchar(50) NOT NULL,
+    [FieldValue] nvarchar(4000) NOT NULL
+)
+GO
 CREATE TABLE [tordevik_NewsAuthors] (
     [AuthorId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [AuthorName] nvarchar(50) NOT NULL,

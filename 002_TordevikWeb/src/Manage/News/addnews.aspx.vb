@@ -112,6 +112,10 @@ Namespace Manage.News
                     drpSpendScore.Items.Add(New ListItem("ExtScore" & scoreType, scoreType.ToString()))
                 Next
                 LoadNews()
+                If RepeaterCustomFields IsNot Nothing Then
+                    RepeaterCustomFields.DataSource = CustomFields()
+                    RepeaterCustomFields.DataBind()
+                End If
                 litColumn.Text = Server.HtmlEncode(New Tordevik.DAL.NewsBll().GetColumnName(ColumnId))
                 hyperLinkNewsList.NavigateUrl = "newslist.aspx?columnId=" & ColumnId
             End If
@@ -119,6 +123,25 @@ Namespace Manage.News
 
         ''' <summary>Fills the controls on the first request; a new article has the markup's defaults.</summary>
         Protected Overridable Sub LoadNews()
+        End Sub
+
+        ''' <summary>The values of the article's custom fields, by field name (none for a new article: their defaults are shown).</summary>
+        Protected FieldValues As New Dictionary(Of String, String)
+
+        ''' <summary>The custom fields of the column's field class, a row of RepeaterCustomFields each (none where the form has no such repeater).</summary>
+        Private Function CustomFields() As DataTable
+            Dim column As Tordevik.Entity.Node = New Tordevik.DAL.NodeBll().GetNode(ColumnId)
+            Return New Tordevik.DAL.CustomFieldBll().GetFields(If(column Is Nothing OrElse RepeaterCustomFields Is Nothing, 0, column.FieldClassId))
+        End Function
+
+        ''' <summary>A custom field's name and its control as a personalized form's field (<see cref="PersonalizedForm.dataadd"/>), holding its value or else its default.</summary>
+        Private Sub RepeaterCustomFields_ItemDataBound(ByVal sender As Object, ByVal e As RepeaterItemEventArgs) Handles RepeaterCustomFields.ItemDataBound
+            Dim field As DataRowView = TryCast(e.Item.DataItem, DataRowView)
+            If field Is Nothing Then Return
+            Dim value As String = Nothing
+            If Not FieldValues.TryGetValue(field("FieldName"), value) Then value = field("DefaultValue")
+            CType(e.Item.FindControl("LiteralCustomFieldLabel"), Literal).Text = Server.HtmlEncode(field("Name"))
+            CType(e.Item.FindControl("LiteralCustomFieldControl"), Literal).Text = PersonalizedForm.dataadd.FieldHtml(field.Row, value)
         End Sub
 
         ''' <summary>The article's values (<see cref="Tordevik.DAL.NewsBll.EditColumns"/>) as the controls hold them.</summary>
@@ -179,6 +202,14 @@ Namespace Manage.News
 
         Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid OrElse Not ArePictures("文章", "newslist.aspx?columnId=" & ColumnId, FileUploadImage, FileUploadThumbnails) Then Return
+            Dim values As New Dictionary(Of String, String)
+            For Each field As DataRow In CustomFields().Rows
+                values(field("FieldName").ToString()) = PersonalizedForm.dataadd.PostedValue(field)
+                If CBool(field("IsRequired")) AndAlso values(field("FieldName").ToString()).Trim() = "" Then
+                    ShowMessage("文章", field("Name").ToString() & "不能为空。", Request.RawUrl)
+                    Return
+                End If
+            Next
             If FileUploadImage.HasFile Then txtImgUrl.Text = SaveUpload(FileUploadImage, UploadFolder)
             If FileUploadThumbnails.HasFile Then
                 txtThumbnails.Text = SaveUpload(FileUploadThumbnails, UploadFolder)
@@ -186,7 +217,9 @@ Namespace Manage.News
                 Dim settings As DataRow = New Tordevik.DAL.NewsBll().GetUploadSettings()
                 txtThumbnails.Text = SaveThumbnail(FileUploadImage, UploadFolder, CInt(settings("ThumbnailWidth")), CInt(settings("ThumbnailHeight")), CBool(settings("EnableWaterMark")))
             End If
-            Call New Tordevik.DAL.SpecialBll().SetNewsSpecials(SaveNews(), hiddenFieldSpecialID.Value)
+            Dim newsId As Integer = SaveNews()
+            Call New Tordevik.DAL.SpecialBll().SetNewsSpecials(newsId, hiddenFieldSpecialID.Value)
+            Call New Tordevik.DAL.NewsBll().SaveFieldValues(newsId, values)
             RememberNames()
             Response.Redirect("newslist.aspx?columnId=" & ColumnId)
         End Sub

@@ -61,6 +61,7 @@ Namespace Manage.News
             txtDyModel.Text = news("DynamicTempletPage")
             txtSilenceModel.Text = news("HtmlTempletPage")
             hiddenFieldSpecialID.Value = New Tordevik.DAL.SpecialBll().GetNewsSpecials(NewsId)
+            FieldValues = New Tordevik.DAL.NewsBll().GetFieldValues(NewsId)
         End Sub
 
         Protected Overrides Function SaveNews() As Integer

@@ -51,7 +51,7 @@ Namespace Manage.PersonalizedForm
         End Sub
 
         ''' <summary>The html of the field's control holding <paramref name="value"/> (a list's chosen values joined by commas).</summary>
-        Private Shared Function FieldHtml(ByVal field As DataRow, ByVal value As String) As String
+        Friend Shared Function FieldHtml(ByVal field As DataRow, ByVal value As String) As String
             Dim name As String = "f_" & HttpUtility.HtmlAttributeEncode(field("FieldName"))
             Dim chosen As String() = value.Split(","c)
             Dim options As IEnumerable(Of String()) = field("Options").ToString().Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries) _
@@ -70,13 +70,18 @@ Namespace Manage.PersonalizedForm
             End Select
         End Function
 
+        ''' <summary>The value posted for the field's control (a list's chosen values joined by commas).</summary>
+        Friend Shared Function PostedValue(ByVal field As DataRow) As String
+            Return String.Join(",", If(HttpContext.Current.Request.Form.GetValues("f_" & field("FieldName").ToString()), New String() {}))
+        End Function
+
         ''' <summary>Saves the values posted for the fields (those editable, on dataedit.aspx); a required field left empty is refused.</summary>
         Protected Sub btnSave_Click1(ByVal sender As Object, ByVal e As EventArgs)
             Dim bll As New Tordevik.DAL.FormBll()
             Dim posted As New Dictionary(Of String, String)
             For Each field As DataRow In bll.GetFields(GetInt("schemaId", 0), "").Rows
                 If DataId <> 0 AndAlso Not CBool(field("Editable")) Then Continue For
-                Dim value As String = String.Join(",", If(Request.Form.GetValues("f_" & field("FieldName").ToString()), New String() {}))
+                Dim value As String = PostedValue(field)
                 If CBool(field("IsRequired")) AndAlso value.Trim() = "" Then
                     ShowMessage("表单数据", field("FieldLabel").ToString() & "不能为空。", Request.RawUrl)
                     Return
