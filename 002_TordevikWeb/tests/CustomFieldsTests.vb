@@ -88,7 +88,8 @@ Public Class CustomFieldsTests
         Dim add = "admin/CustomFields/fieldadd.aspx?classId=" & classId
         client.PostBack(add, Fields(client.Get(add), New Dictionary(Of String, String) From {{"txtFieldName", name}, {"txtName", "Isbn " & name}, {"txtTool", "Its number"}, {"dplControl", "SingleLineText"}, {"txtDefaultValue", "none"}, {"rdRequired", "0"}}), "btnOk")
         Dim columnId = New FrontTests(site).AddColumnAndArticle(client, name)(0)
-        IO.File.WriteAllText(IO.Path.Combine(site.SiteDir, "template", "default", name & ".tordevik"), "<p>{Title}: {" & name & "}</p>")
+        Dim template = IO.Path.Combine(site.SiteDir, "template", "default", name & ".tordevik")
+        IO.File.WriteAllText(template, "<p>{Title}: {" & name & "}</p>")
         Dim column = "admin/Column/generalcolumnedit.aspx?columnId=" & columnId
         client.PostBack(column, Fields(client.Get(column), New Dictionary(Of String, String) From {{"dplFieldClass", classId}, {"txtContentDynamicTempletPage", name & ".tordevik"}}), "Button5")
 
@@ -104,6 +105,8 @@ Public Class CustomFieldsTests
         Assert.Equal("978-7", site.Scalar("SELECT FieldValue FROM tordevik_NewsFieldValues WHERE NewsId = @p0 AND FieldName = @p1", newsId, name))
         Assert.Contains("name=""f_" & name & """ value=""978-7""", client.Get("admin/News/updatenews.aspx?newsId=" & newsId))
         Assert.Contains("<p>" & name & " book: 978-7</p>", New SiteClient().Get("news.aspx?id=" & newsId))
+        ' Removed, not to push another test's template off the template list's first page.
+        IO.File.Delete(template)
     End Sub
 
 End Class
