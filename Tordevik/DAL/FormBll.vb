@@ -87,10 +87,15 @@ Namespace Tordevik.DAL
                 dataId = CInt(New Data.Database().CustomSql("INSERT INTO tordevik_FormData (SchemaId, AddTime) VALUES (@SchemaId, GETDATE()); SELECT SCOPE_IDENTITY()") _
                     .AddInputParameter("SchemaId", schemaId).ToScalar())
             End If
+            SaveValues("tordevik_FormDataValues", "DataId", dataId, values)
+        End Sub
+
+        ''' <summary>Saves <paramref name="values"/> (by field name) in <paramref name="table"/>, a row a field, under <paramref name="keyColumn"/> = <paramref name="key"/>.</summary>
+        Friend Shared Sub SaveValues(ByVal table As String, ByVal keyColumn As String, ByVal key As Integer, ByVal values As Dictionary(Of String, String))
             For Each pair As KeyValuePair(Of String, String) In values
-                Call New Data.Database().CustomSql("DELETE FROM tordevik_FormDataValues WHERE DataId = @DataId AND FieldName = @FieldName; " &
-                    "INSERT INTO tordevik_FormDataValues (DataId, FieldName, FieldValue) VALUES (@DataId, @FieldName, @FieldValue)") _
-                    .AddInputParameter("DataId", dataId).AddInputParameter("FieldName", pair.Key).AddInputParameter("FieldValue", pair.Value).ExecuteNonQuery()
+                Call New Data.Database().CustomSql("DELETE FROM " & table & " WHERE " & keyColumn & " = @Key AND FieldName = @FieldName; " &
+                    "INSERT INTO " & table & " (" & keyColumn & ", FieldName, FieldValue) VALUES (@Key, @FieldName, @FieldValue)") _
+                    .AddInputParameter("Key", key).AddInputParameter("FieldName", pair.Key).AddInputParameter("FieldValue", pair.Value).ExecuteNonQuery()
             Next
         End Sub
 

@@ -54,11 +54,7 @@ Namespace Tordevik.DAL
 
         ''' <summary>Saves the values (by field name) of the article's custom fields.</summary>
         Public Sub SaveFieldValues(ByVal newsId As Integer, ByVal values As Dictionary(Of String, String))
-            For Each pair As KeyValuePair(Of String, String) In values
-                Call New Data.Database().CustomSql("DELETE FROM tordevik_NewsFieldValues WHERE NewsId = @NewsId AND FieldName = @FieldName; " &
-                    "INSERT INTO tordevik_NewsFieldValues (NewsId, FieldName, FieldValue) VALUES (@NewsId, @FieldName, @FieldValue)") _
-                    .AddInputParameter("NewsId", newsId).AddInputParameter("FieldName", pair.Key).AddInputParameter("FieldValue", pair.Value).ExecuteNonQuery()
-            Next
+            FormBll.SaveValues("tordevik_NewsFieldValues", "NewsId", newsId, values)
         End Sub
 
         ''' <summary>Deletes the article with its comments and their replies.</summary>
