@@ -217,7 +217,7 @@ Public Class admin_site_addsite_aspx
     Private Function __BuildControl__control10() As ListItem
         Dim item As New ListItem()
         item.Value = "1"
-        item.Selected = True
+        item.Selected = False
         item.Text = "使用绝对路径"
         Return item
     End Function
