@@ -67,8 +67,8 @@ Namespace Global.ASP
             AddContentSurvey = anchor
             anchor.TemplateControl = Me
             anchor.ID = "AddContentSurvey"
-            ' The anchor's HRef is kept exactly as this text.
-            anchor.HRef = "contentadd.aspx?ReturnUrl=<%=Request.Url %>"
+            ' The anchor's HRef carries the current request URL as the return address.
+            anchor.HRef = "contentadd.aspx?ReturnUrl=" & System.Web.HttpUtility.UrlEncode(Me.Request.Url.ToString())
             Dim parser As System.Web.UI.IParserAccessor = CType(anchor, System.Web.UI.IParserAccessor)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("新增调查"))
             Return anchor
