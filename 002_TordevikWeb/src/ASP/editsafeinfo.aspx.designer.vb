@@ -202,7 +202,6 @@ Namespace Global.ASP
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "txtPasswordQuestion"
-            ctrl.TextMode = System.Web.UI.WebControls.TextBoxMode.Password
             Return ctrl
         End Function
 
