@@ -124,7 +124,7 @@ Public Class admin_userpic_list_aspx
     Private Function __BuildControl__control3() As TemplateField
         Dim field As TemplateField = New TemplateField()
         field.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control4), Nothing)
-        field.HeaderText = "全选<input type='checkbox' onclick='checkAll(this);'"
+        field.HeaderText = "全选<input type='checkbox' onclick='checkAll(this);' />"
         __BuildControl__control6(field.ItemStyle)
         __BuildControl__control7(field.HeaderStyle)
         Return field
