@@ -129,7 +129,7 @@ Public Class admin_releasesettings_settings_aspx
         ctrl.Text = "�� ��"
         ' Cancel has no server Click handler. Its only action is this client-side navigation to
         ' list.aspx.
-        ctrl.OnClientClick = "location.href='list.aspx';return;"
+        ctrl.OnClientClick = "location.href='list.aspx';return false;"
         Return ctrl
     End Function
 
