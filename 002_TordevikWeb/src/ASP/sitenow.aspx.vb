@@ -248,7 +248,7 @@ Namespace Global.ASP
         Private Function __BuildControl__control10() As System.Web.UI.WebControls.ListItem
             Dim item As New System.Web.UI.WebControls.ListItem()
             item.Value = "1"
-            item.Selected = True
+            item.Selected = False
             item.Text = "使用绝对路径"
             Return item
         End Function
