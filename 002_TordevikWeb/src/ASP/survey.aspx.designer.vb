@@ -71,9 +71,13 @@ Public Class admin_dialog_survey_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "Button1"
         ctrl.Text = "���Ƶ�������"
-        ctrl.OnClientClick = "return copy('<%=txtSurveyItem.ClientID %>');"
+        AddHandler ctrl.PreRender, AddressOf __SetButton1ClientClick
         Return ctrl
     End Function
+
+    Private Sub __SetButton1ClientClick(ByVal sender As Object, ByVal e As EventArgs)
+        Button1.OnClientClick = "return copy('" & txtSurveyItem.ClientID & "');"
+    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlTextBoxUrl() As TextBox
