@@ -239,7 +239,6 @@ Public Class admin_site_updatesite_aspx
     Private Function __BuildControl__control10() As ListItem
         Dim item As ListItem = New ListItem()
         item.Value = "1"
-        item.Selected = True
         item.Text = "使用绝对路径"
         Return item
     End Function
