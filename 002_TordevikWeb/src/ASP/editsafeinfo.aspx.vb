@@ -215,9 +215,6 @@ Namespace Global.ASP
             box.TemplateControl = Me
             box.ApplyStyleSheetSkin(Me)
             box.ID = "txtPasswordQuestion"
-            ' The question is masked as well. Like the other password boxes, it cannot show an
-            ' existing value because Text is not rendered in this mode.
-            box.TextMode = System.Web.UI.WebControls.TextBoxMode.Password
             Return box
         End Function
 

@@ -389,9 +389,6 @@ Namespace Global.ASP
             box.TemplateControl = Me
             box.ApplyStyleSheetSkin(Me)
             box.ID = "txtPasswordQuestion"
-            ' The question box is masked like the answer box. Because of Password mode, neither
-            ' shows a stored value on load or after a postback.
-            box.TextMode = TextBoxMode.Password
             Return box
         End Function
 
