@@ -60,7 +60,7 @@ Public Class admin_dialog_selectcontentnamerule_aspx
         button.ApplyStyleSheetSkin(Me)
         button.ID = "ButtonCancel"
         button.Text = "返 回"
-        button.OnClientClick = "cancel();return;"
+        button.OnClientClick = "cancel();return false;"
         Return button
     End Function
 

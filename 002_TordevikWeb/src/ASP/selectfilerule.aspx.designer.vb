@@ -67,7 +67,7 @@ Public Class admin_dialog_selectfilerule_aspx
         __ctrl.ApplyStyleSheetSkin(Me)
         __ctrl.ID = "ButtonCancel"
         __ctrl.Text = "返 回"
-        __ctrl.OnClientClick = "cancel();return;"
+        __ctrl.OnClientClick = "cancel();return false;"
         Return __ctrl
     End Function
 
