@@ -18,7 +18,7 @@ Public Class SiteTests
         Assert.EndsWith("/admin/Site/addsite.aspx?returnUrl=sitelist.aspx", client.LastUrl)
         client.PostBack(AddPath, Fields(form, New Dictionary(Of String, String) From {{"txtSiteName", name}, {"txtSiteDomain", "http://127.0.0.1/"}, {"txtPhysicalPath", "/srv/site"}}), "btnSave")
         Assert.Contains("/admin/Dialog/message.aspx", client.LastUrl)
-        Dim siteId = CLng(site.Scalar("SELECT SiteId FROM tordevik_Sites WHERE SiteName = @p0 AND DefaultHtmlPage = 'default.html' AND IsDynamicView = 0", name))
+        Dim siteId = CLng(site.Scalar("SELECT SiteId FROM tordevik_Sites WHERE SiteName = @p0 AND DefaultHtmlPage = 'default.html' AND IsDynamicView = 0 AND IsAbsoluteUrl = 0", name))
 
         Dim list = client.Get("admin/Site/sitelist.aspx")
         Assert.Contains(InstalledSite.SiteTitle, list)

@@ -248,6 +248,9 @@ Public Class UsersTests
         client.Get("admin/profile/editsafeinfo.aspx")
         client.PostBack("admin/profile/editsafeinfo.aspx", New Dictionary(Of String, String) From {{"txtPasswordQuestion", "Pet?"}, {"txtPasswordAnswer", "Cat"}}, "btnOk")
         Assert.Equal("Pet?", site.Scalar("SELECT PasswordQuestion FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
+        Dim safe = client.Get("admin/profile/editsafeinfo.aspx")
+        client.PostBack("admin/profile/editsafeinfo.aspx", Fields(safe, New Dictionary(Of String, String) From {{"txtPasswordAnswer", "Dog"}}), "btnOk")
+        Assert.Equal("Pet?", site.Scalar("SELECT PasswordQuestion FROM tordevik_Users WHERE UserName = @p0", site.AdminName))
     End Sub
 
 End Class
