@@ -345,7 +345,7 @@ Namespace Global.ASP
         Private Sub __RenderContent2(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
             ' Writes a slice of the shared string resource at offset 115790, length 286, with the
             ' opening markup before the pen-name box. Offsets must stay in step with the resource
-            ' read in the constructor. 115790 + 286 = 116076, the start of the slice at 626, so
+            ' read in the constructor. 115790 + 286 = 116076, the start of the next slice (660 long), so
             ' the two slices are contiguous.
             MyBase.WriteUTF8ResourceString(__w, 115790, 286, False)
             parameterContainer.Controls(0).RenderControl(__w)
