@@ -13,7 +13,7 @@ Namespace Tordevik.LogModule.BLL
                 .AddInputParameter("First", (pageIndex - 1) * pageSize + 1).AddInputParameter("Last", pageIndex * pageSize).ToDataTable()
         End Function
 
-        ''' <summary>The entries of the ids given, or every entry when <paramref name="logIds"/> is Nothing, oldest first.</summary>
+        ''' <summary>The entries of the ids given, in that order, or every entry, oldest first, when <paramref name="logIds"/> is Nothing.</summary>
         Public Function GetSystemLogs(ByVal logIds As IEnumerable(Of Integer)) As DataTable
             If logIds Is Nothing Then Return New Data.Database().CustomSql("SELECT * FROM tordevik_SystemLogs ORDER BY LogId").ToDataTable()
             Dim table As DataTable = New Data.Database().CustomSql("SELECT * FROM tordevik_SystemLogs WHERE 0 = 1").ToDataTable()
