@@ -76,9 +76,9 @@ Namespace Tordevik.DAL
 
         ''' <summary>The values of the data row (by field name), or Nothing when the schema has no such row.</summary>
         Public Function GetDataValues(ByVal schemaId As Integer, ByVal dataId As Integer) As Dictionary(Of String, String)
-            Dim row As DataRow() = GetData(schemaId).Select("Id = " & dataId)
-            If row.Length = 0 Then Return Nothing
-            Return row(0).Table.Columns.Cast(Of DataColumn)().ToDictionary(Function(c) c.ColumnName, Function(c) row(0)(c).ToString())
+            Dim matches As DataRow() = GetData(schemaId).Select("Id = " & dataId)
+            If matches.Length = 0 Then Return Nothing
+            Return matches(0).Table.Columns.Cast(Of DataColumn)().ToDictionary(Function(c) c.ColumnName, Function(c) matches(0)(c).ToString())
         End Function
 
         ''' <summary>Saves the values (by field name) as a new data row of the schema (dataId 0) or as row dataId's.</summary>
