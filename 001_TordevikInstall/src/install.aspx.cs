@@ -341,7 +341,7 @@ namespace Tordevik.Install
             }
             // 创建管理员角色
             Roles roles = new Roles();
-            if (!roles.AddRolesToUser(admin.UserId, new int[] { 1 }))
+            if (!roles.AddRolesToUser(admin.UserId, new int[] { Modules.AdministratorsRoleId }))
             {
                 this.errorInfo = "添加帐户到系统管理员角色失败。";
                 return;
