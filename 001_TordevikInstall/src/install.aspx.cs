@@ -339,7 +339,7 @@ namespace Tordevik.Install
                 this.errorInfo = string.Format("创建管理员帐户失败:{0}。", status.ToString());
                 return;
             }
-            // 创建管理员角色
+            // 将管理员帐户加入系统管理员角色
             Roles roles = new Roles();
             if (!roles.AddRolesToUser(admin.UserId, new int[] { Modules.AdministratorsRoleId }))
             {
