@@ -1,4 +1,4 @@
-''' <summary>The columns (admin/Column): list, add, edit, enable and delete; the special topics (admin/Special).</summary>
+''' <summary>The columns (admin/Column): content, link and single-page columns added and edited; the list (disable, delete), move and merge; the dialogs of the column forms.</summary>
 <Collection("site")>
 Public Class ColumnTests
 
