@@ -339,9 +339,9 @@ namespace Tordevik.Install
                 this.errorInfo = string.Format("创建管理员帐户失败:{0}。", status.ToString());
                 return;
             }
-            // 创建管理员角色
+            // 将管理员帐户加入系统管理员角色
             Roles roles = new Roles();
-            if (!roles.AddRolesToUser(admin.UserId, new int[] { 1 }))
+            if (!roles.AddRolesToUser(admin.UserId, new int[] { Modules.AdministratorsRoleId }))
             {
                 this.errorInfo = "添加帐户到系统管理员角色失败。";
                 return;
