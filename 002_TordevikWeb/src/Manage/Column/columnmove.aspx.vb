@@ -15,9 +15,9 @@ Namespace Manage.Column
         Protected ReadOnly Bll As New Tordevik.DAL.NodeBll()
 
         ''' <summary>Fills both lists with the columns, as a tree, after the first items given.</summary>
-        Protected Sub FillLists(ByVal firstSource As ListItem, ByVal firstPurpose As ListItem)
+        Protected Sub FillLists(ByVal firstSource As ListItem, ByVal firstTarget As ListItem)
             dplColumnSource.Items.Add(firstSource)
-            dplColumnPurpose.Items.Add(firstPurpose)
+            dplColumnPurpose.Items.Add(firstTarget)
             For Each node As Tordevik.Entity.Node In Bll.List()
                 Dim text As String = New String("　"c, node.Depth * 2) & node.ColumnName
                 dplColumnSource.Items.Add(New ListItem(text, node.ColumnId.ToString()))
@@ -56,23 +56,23 @@ Namespace Manage.Column
         Protected Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not Page.IsValid Then Return
             Dim source As Tordevik.Entity.Node = Bll.GetNode(CInt(dplColumnSource.SelectedValue))
-            Dim purpose As Tordevik.Entity.Node = Bll.GetNode(CInt(dplColumnPurpose.SelectedValue))
+            Dim target As Tordevik.Entity.Node = Bll.GetNode(CInt(dplColumnPurpose.SelectedValue))
             Dim refusal As String = Nothing
-            If source.ColumnType <> 0 OrElse purpose.ColumnType <> 0 Then
+            If source.ColumnType <> 0 OrElse target.ColumnType <> 0 Then
                 refusal = "链接栏目和单页栏目不能执行合并。"
-            ElseIf source.ColumnId = purpose.ColumnId Then
+            ElseIf source.ColumnId = target.ColumnId Then
                 refusal = "源栏目和目的栏目不能是同一个栏目。"
-            ElseIf IsSelfOrBelow(purpose.ColumnId, source.ColumnId) Then
+            ElseIf IsSelfOrBelow(target.ColumnId, source.ColumnId) Then
                 refusal = "目的栏目不能是源栏目的下级栏目。"
-            ElseIf source.ModelId <> purpose.ModelId Then
+            ElseIf source.ModelId <> target.ModelId Then
                 refusal = "合并的源栏目和目的栏目的内容模型应一致。"
             End If
             If refusal IsNot Nothing Then
                 ShowMessage("合并栏目", refusal, "columnmerge.aspx")
                 Return
             End If
-            Bll.Merge(source.ColumnId, purpose.ColumnId)
-            ShowMessage("合并栏目", "栏目 " & source.ColumnName & " 已合并到 " & purpose.ColumnName & "。", "columnlist.aspx")
+            Bll.Merge(source.ColumnId, target.ColumnId)
+            ShowMessage("合并栏目", "栏目 " & source.ColumnName & " 已合并到 " & target.ColumnName & "。", "columnlist.aspx")
         End Sub
 
     End Class
