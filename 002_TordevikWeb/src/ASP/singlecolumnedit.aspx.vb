@@ -24,8 +24,8 @@ Public Class admin_column_singlecolumnedit_aspx
 
     <DebuggerNonUserCode()>
     Public Sub New()
-        ' Relative paths such as the service path at 50 and the master file at 475 resolve against
-        ' this location.
+        ' Relative paths such as the service path in __BuildControl__control3 and the master file
+        ' set in __BuildControlTree resolve against this location.
         MyBase.AppRelativeVirtualPath = "~/admin/Column/singlecolumnedit.aspx"
         ' Only the first construction reads the string resource and builds the dependency list.
         ' Later pages skip this block.
@@ -147,11 +147,12 @@ Public Class admin_column_singlecolumnedit_aspx
         ValidatorContainer1 = container
         container.ApplyStyleSheetSkin(Me)
         container.ID = "ValidatorContainer1"
-        ' "summary1" must stay equal to the summary control ID set at 409, as must the same value
-        ' at 198.
+        ' "summary1" must stay equal to the summary control ID set in __BuildControlsummary1, as
+        ' must the same value in __BuildControlValidatorContainer7.
         container.ContainerId = "summary1"
         container.Nullable = False
-        ' The target is named by ID string, so renaming the textbox at 102 must be mirrored here.
+        ' The target is named by ID string, so renaming the textbox in
+        ' __BuildControltxtColumnCName must be mirrored here.
         container.ControlToValidate = "txtColumnCName"
         __BuildControl__control4(container.Validators)
         Return container
@@ -226,8 +227,8 @@ Public Class admin_column_singlecolumnedit_aspx
         container.ID = "ValidatorContainer7"
         container.ContainerId = "summary1"
         container.Nullable = False
-        ' Named by ID string, like 128; the number validator is tied to the order box created at
-        ' 164.
+        ' Named by ID string, like the name box in __BuildControlValidatorContainer1; the number
+        ' validator is tied to the order box created in __BuildControltxtShowOrder.
         container.ControlToValidate = "txtShowOrder"
         __BuildControl__control6(container.Validators)
         Return container
@@ -518,7 +519,7 @@ Public Class admin_column_singlecolumnedit_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControlTree(ByVal __ctrl As admin_column_singlecolumnedit_aspx)
         ' Relative to ~/admin/Column/, this is ~/admin/form.master, which matches the dependency
-        ' listed at 27.
+        ' listed in the constructor.
         __ctrl.MasterPageFile = "../form.master"
         __ctrl.Title = "无标题页"
         Me.InitializeCulture()

@@ -99,7 +99,8 @@ Public Class admin_menu_usershortcutlist_aspx
         __w.Write(vbCrLf & "<script type=""text/javascript"">" & vbCrLf & "//<![CDATA[" & vbCrLf & " $(document).ready(function() {" & vbCrLf & "$(""#")
         __w.Write(ShortcutGrid.ClientID)
         ' Writes a slice of the string resource loaded in the constructor, given by offset and
-        ' length. The pairs here and at 516 and 518 must stay in step with that resource.
+        ' length. The pairs here and the two in __RenderContent4 must stay in step with that
+        ' resource.
         MyBase.WriteUTF8ResourceString(__w, 357416, 381, False)
         ' The child indexes follow the order in __BuildControlContent2: 0 is the search box and 1
         ' is the search button. Reordering the adds changes what is rendered here.
