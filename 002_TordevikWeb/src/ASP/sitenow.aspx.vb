@@ -149,7 +149,7 @@ Namespace Global.ASP
             ' holding it. The same rule holds for each ValidatorContainer below.
             ctrl.ControlToValidate = "txtSiteName"
             ' Must equal the ID of the ValidatorSummary built in __BuildControlsumSiteSetting. All
-            ' five ValidatorContainers on this page report into that one summary.
+            ' six ValidatorContainers on this page report into that one summary.
             ctrl.ContainerId = "sumSiteSetting"
             __BuildControl__control4(ctrl.Validators)
             Return ctrl
@@ -720,7 +720,7 @@ Namespace Global.ASP
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ' Every ValidatorContainer's ContainerId refers to this ID, so renaming it means
-            ' changing all five of them.
+            ' changing all six of them.
             ctrl.ID = "sumSiteSetting"
             Return ctrl
         End Function

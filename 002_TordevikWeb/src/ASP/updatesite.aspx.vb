@@ -140,7 +140,7 @@ Public Class admin_site_updatesite_aspx
         ' This must equal the text box ID exactly. Renaming the box without changing this string
         ' unlinks the validator.
         container.ControlToValidate = "txtSiteName"
-        ' Names the ValidatorSummary built in __BuildControlsumSiteSetting. All five containers
+        ' Names the ValidatorSummary built in __BuildControlsumSiteSetting. All six containers
         ' share this one summary.
         container.ContainerId = "sumSiteSetting"
         __BuildControl__control4(container.Validators)
@@ -650,7 +650,7 @@ Public Class admin_site_updatesite_aspx
         summary.TemplateControl = Me
         summary.ApplyStyleSheetSkin(Me)
         ' This ID is the target of every ContainerId "sumSiteSetting" above. Renaming it breaks
-        ' all five links.
+        ' all six links.
         summary.ID = "sumSiteSetting"
         Return summary
     End Function
