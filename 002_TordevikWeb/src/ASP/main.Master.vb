@@ -186,8 +186,8 @@ Public Class admin_main_master
 
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control2() As HtmlHead
-        ' Children render in the order added: the content-type meta first, then the cache tags,
-        ' the stylesheets, and the script slot last.
+        ' Children render in the order added: the content-type meta first, then the title, the
+        ' cache tags, the stylesheets, and the script slot last.
         Dim head As New HtmlHead("head")
         Dim contentTypeMeta As HtmlMeta = __BuildControl__control3()
         Dim parser As IParserAccessor = head
