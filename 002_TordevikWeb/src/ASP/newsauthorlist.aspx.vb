@@ -413,12 +413,11 @@ Public Class admin_news_newsauthorlist_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "grdAuthor"
         ctrl.AutoGenerateColumns = False
-        Dim grid As Global.Tordevik.Control.GridView = ctrl
         Dim keyNames(0) As String
         ' Each row's authorId is kept as its data key, so row commands and checked rows can be
         ' tied back to an author without a visible column.
         keyNames(0) = "authorId"
-        grid.DataKeyNames = keyNames
+        ctrl.DataKeyNames = keyNames
         ctrl.CssClass = "tab"
         ctrl.HeaderStyle.CssClass = "head"
         ctrl.Width = New Unit(100.0R, UnitType.Percentage)

@@ -233,12 +233,11 @@ Public Class admin_news_newspropertieslist_aspx
         ' Only the four columns added below are shown; no columns are generated from the data
         ' source.
         grid.AutoGenerateColumns = False
-        Dim keyGrid As Tordevik.Control.GridView = grid
         ' The array has a single element, so each row keeps exactly one key value, taken from the
         ' propertyId field of the bound data.
         Dim keyNames(0) As String
         keyNames(0) = "propertyId"
-        keyGrid.DataKeyNames = keyNames
+        grid.DataKeyNames = keyNames
         grid.CssClass = "tab"
         grid.HeaderStyle.CssClass = "head"
         grid.Width = New Unit(100.0R, UnitType.Percentage)

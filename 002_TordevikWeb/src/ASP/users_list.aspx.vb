@@ -776,12 +776,11 @@ Public Class admin_users_list_aspx
         ' Only the columns built below are shown. Fields of the data source are not turned into
         ' columns automatically.
         grid.AutoGenerateColumns = False
-        Dim keyedGrid As Global.Tordevik.Control.GridView = grid
         Dim keyNames(0) As String
         keyNames(0) = "UserId"
         ' Each row's DataKey holds its UserId, so the bound data must expose a UserId field. Row
         ' handlers can read a user's key without showing it in a column.
-        keyedGrid.DataKeyNames = keyNames
+        grid.DataKeyNames = keyNames
         grid.CssClass = "tab"
         grid.Width = New Unit(100.0, UnitType.Percentage)
         __BuildControl__control6(grid.Columns)
