@@ -102,9 +102,9 @@ Public Class admin_menu_menuoperationinfo_aspx
     Private Function __BuildControlbtnReturn() As Global.Tordevik.Control.Button
         Dim button As New Global.Tordevik.Control.Button()
         btnReturn = button
-        CType(button, Control).TemplateControl = Me
-        CType(button, Control).ApplyStyleSheetSkin(Me)
-        CType(button, Control).ID = "btnReturn"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnReturn"
         button.Text = "返 回"
         ' Removing before adding leaves exactly one subscription to btnReturn_Click, even if this
         ' builder runs more than once.

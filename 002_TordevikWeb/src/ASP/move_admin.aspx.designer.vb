@@ -114,9 +114,9 @@ Public Class admin_menu_move_admin_aspx
     Private Function __BuildControlbtnMove() As Tordevik.Control.Button
         Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
         btnMove = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "btnMove"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnMove"
         button.Text = "提 交"
         RemoveHandler button.Click, AddressOf MyBase.btnMove_Click
         AddHandler button.Click, AddressOf MyBase.btnMove_Click
@@ -127,9 +127,9 @@ Public Class admin_menu_move_admin_aspx
     Private Function __BuildControlButton1() As Tordevik.Control.Button
         Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
         Button1 = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "Button1"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "Button1"
         button.Text = "返 回"
         RemoveHandler button.Click, AddressOf MyBase.Button1_Click
         AddHandler button.Click, AddressOf MyBase.Button1_Click

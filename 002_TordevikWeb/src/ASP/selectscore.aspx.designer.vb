@@ -84,10 +84,10 @@ Public Class admin_dialog_selectscore_aspx
     Private Function __BuildControltxtScore() As Global.Tordevik.Control.TextBox
         Dim ctrl As Global.Tordevik.Control.TextBox = New Global.Tordevik.Control.TextBox()
         Me.txtScore = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "txtScore"
-        CType(ctrl, Global.System.Web.UI.WebControls.TextBox).Text = "0"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "txtScore"
+        ctrl.Text = "0"
         Return ctrl
     End Function
 
@@ -105,24 +105,24 @@ Public Class admin_dialog_selectscore_aspx
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control3() As Global.Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = New Global.Tordevik.Control.Validator.InputNumberClientValidator()
-        CType(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "积分只能为数字。"
+        validator.ErrorMessage = "积分只能为数字。"
         Return validator
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control2(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control3()
-        __ctrl.Add(CType(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControlValidatorContainer2() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim ctrl As Global.Tordevik.Control.Validator.ValidatorContainer = New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer2 = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
         ctrl.Nullable = False
-        CType(ctrl, Global.System.Web.UI.Control).ID = "ValidatorContainer2"
+        ctrl.ID = "ValidatorContainer2"
         ctrl.Description = "正数为加分，负数为扣分。"
         ctrl.ControlToValidate = "txtScore"
         ctrl.ContainerId = "sumSiteSetting"
@@ -134,12 +134,12 @@ Public Class admin_dialog_selectscore_aspx
     Private Function __BuildControltxtReason() As Global.Tordevik.Control.TextBox
         Dim ctrl As Global.Tordevik.Control.TextBox = New Global.Tordevik.Control.TextBox()
         Me.txtReason = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "txtReason"
-        CType(ctrl, Global.System.Web.UI.WebControls.TextBox).TextMode = Global.System.Web.UI.WebControls.TextBoxMode.MultiLine
-        CType(ctrl, Global.System.Web.UI.WebControls.WebControl).Width = New Global.System.Web.UI.WebControls.Unit(400.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
-        CType(ctrl, Global.System.Web.UI.WebControls.WebControl).Height = New Global.System.Web.UI.WebControls.Unit(90.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "txtReason"
+        ctrl.TextMode = Global.System.Web.UI.WebControls.TextBoxMode.MultiLine
+        ctrl.Width = New Global.System.Web.UI.WebControls.Unit(400.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
+        ctrl.Height = New Global.System.Web.UI.WebControls.Unit(90.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
         Return ctrl
     End Function
 
@@ -147,9 +147,9 @@ Public Class admin_dialog_selectscore_aspx
     Private Function __BuildControlbtnSave() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.btnSave = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "btnSave"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "btnSave"
         ctrl.EnableClientValidate = True
         ctrl.Text = "提 交"
         RemoveHandler ctrl.Click, AddressOf Me.btnSave_Click
@@ -161,9 +161,9 @@ Public Class admin_dialog_selectscore_aspx
     Private Function __BuildControlcancelButton() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.cancelButton = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "cancelButton"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "cancelButton"
         ctrl.Text = "取 消"
         ctrl.OnClientClick = "cancel();"
         Return ctrl
@@ -173,9 +173,9 @@ Public Class admin_dialog_selectscore_aspx
     Private Function __BuildControlsumSiteSetting() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim ctrl As Global.Tordevik.Control.Validator.ValidatorSummary = New Global.Tordevik.Control.Validator.ValidatorSummary()
         Me.sumSiteSetting = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "sumSiteSetting"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "sumSiteSetting"
         Return ctrl
     End Function
 

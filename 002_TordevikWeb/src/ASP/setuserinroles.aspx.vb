@@ -107,10 +107,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnOk() As Tordevik.Control.Button
             Dim ctrl As Tordevik.Control.Button = New Tordevik.Control.Button()
             btnOk = ctrl
-            ' The cast to Control means these members resolve on the base Control type.
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnOk"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnOk"
             ctrl.Text = "设 置"
             ' Removing before adding keeps btnOk_Click attached exactly once. On a control created
             ' a few lines above, the removal finds nothing.
@@ -123,9 +122,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnBack() As Tordevik.Control.Button
             Dim ctrl As Tordevik.Control.Button = New Tordevik.Control.Button()
             btnBack = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnBack"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnBack"
             ctrl.Text = "返 回"
             RemoveHandler ctrl.Click, AddressOf MyBase.btnBack_Click
             AddHandler ctrl.Click, AddressOf MyBase.btnBack_Click
@@ -136,9 +135,9 @@ Namespace Global.ASP
         Private Function __BuildControlsummary1() As Tordevik.Control.Validator.ValidatorSummary
             Dim ctrl As Tordevik.Control.Validator.ValidatorSummary = New Tordevik.Control.Validator.ValidatorSummary()
             summary1 = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "summary1"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "summary1"
             Return ctrl
         End Function
 

@@ -20,7 +20,7 @@ Partial Public Class admin_special_special_add_aspx
     '''</summary>
     Protected ReadOnly Property ApplicationInstance() As System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance,System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 End Class

@@ -49,7 +49,7 @@ Public Class admin_special_specialcontentlist_aspx
     '''</remarks>
     Protected Shadows ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 

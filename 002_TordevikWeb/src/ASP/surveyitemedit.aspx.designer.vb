@@ -80,23 +80,23 @@ Public Class admin_survey_surveyitemedit_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As Global.Tordevik.Control.Validator.InputStringClientValidator
         Dim validator As New Global.Tordevik.Control.Validator.InputStringClientValidator()
-        DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "问题题目不能为空。"
+        validator.ErrorMessage = "问题题目不能为空。"
         Return validator
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control2(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputStringClientValidator = Me.__BuildControl__control3()
-        __ctrl.Add(DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlValidatorContainer2() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim container As New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer2 = container
-        DirectCast(container, Control).TemplateControl = Me
-        DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(container, Control).ID = "ValidatorContainer2"
+        container.TemplateControl = Me
+        container.ApplyStyleSheetSkin(Me)
+        container.ID = "ValidatorContainer2"
         container.ContainerId = "summary1"
         container.ControlToValidate = "txtQuestionTitle"
         container.Nullable = False
@@ -127,23 +127,23 @@ Public Class admin_survey_surveyitemedit_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control5() As Global.Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As New Global.Tordevik.Control.Validator.InputNumberClientValidator()
-        DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "排序序号应为数字。"
+        validator.ErrorMessage = "排序序号应为数字。"
         Return validator
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control4(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control5()
-        __ctrl.Add(DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlValidatorContainer1() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim container As New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer1 = container
-        DirectCast(container, Control).TemplateControl = Me
-        DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(container, Control).ID = "ValidatorContainer1"
+        container.TemplateControl = Me
+        container.ApplyStyleSheetSkin(Me)
+        container.ID = "ValidatorContainer1"
         container.ContainerId = "summary1"
         container.Description = "排序序号值越大越靠后。"
         container.ControlToValidate = "txtShowOrder"
@@ -314,23 +314,23 @@ Public Class admin_survey_surveyitemedit_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control18() As Global.Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As New Global.Tordevik.Control.Validator.InputNumberClientValidator()
-        DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "宽度应为数字。"
+        validator.ErrorMessage = "宽度应为数字。"
         Return validator
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control17(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control18()
-        __ctrl.Add(DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlValidatorContainer4() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim container As New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer4 = container
-        DirectCast(container, Control).TemplateControl = Me
-        DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(container, Control).ID = "ValidatorContainer4"
+        container.TemplateControl = Me
+        container.ApplyStyleSheetSkin(Me)
+        container.ID = "ValidatorContainer4"
         container.Nullable = True
         container.ContainerId = "summary1"
         container.ControlToValidate = "txtWidth"
@@ -361,23 +361,23 @@ Public Class admin_survey_surveyitemedit_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control20() As Global.Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As New Global.Tordevik.Control.Validator.InputNumberClientValidator()
-        DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "高度应为数字。"
+        validator.ErrorMessage = "高度应为数字。"
         Return validator
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control19(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control20()
-        __ctrl.Add(DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlValidatorContainer5() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim container As New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer5 = container
-        DirectCast(container, Control).TemplateControl = Me
-        DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(container, Control).ID = "ValidatorContainer5"
+        container.TemplateControl = Me
+        container.ApplyStyleSheetSkin(Me)
+        container.ID = "ValidatorContainer5"
         container.Nullable = True
         container.ContainerId = "summary1"
         container.ControlToValidate = "txtHeight"
@@ -422,24 +422,24 @@ Public Class admin_survey_surveyitemedit_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control22() As Global.Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As New Global.Tordevik.Control.Validator.InputNumberClientValidator()
-        DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator).ErrorMessage = "请填写正确的选项数目"
+        validator.ErrorMessage = "请填写正确的选项数目"
         Return validator
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control21(ByVal __ctrl As Global.Tordevik.Control.Validator.ClientValidatorCollection)
         Dim validator As Global.Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control22()
-        __ctrl.Add(DirectCast(validator, Global.Tordevik.Control.Validator.ClientValidator))
+        __ctrl.Add(validator)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlValidatorContainer7() As Global.Tordevik.Control.Validator.ValidatorContainer
         Dim container As New Global.Tordevik.Control.Validator.ValidatorContainer()
         Me.ValidatorContainer7 = container
-        DirectCast(container, Control).TemplateControl = Me
-        DirectCast(container, Control).ApplyStyleSheetSkin(Me)
+        container.TemplateControl = Me
+        container.ApplyStyleSheetSkin(Me)
         container.Nullable = True
-        DirectCast(container, Control).ID = "ValidatorContainer7"
+        container.ID = "ValidatorContainer7"
         container.Description = "选项数目,只能是数字"
         container.ControlToValidate = "txtNum"
         container.ContainerId = "summary1"
@@ -506,9 +506,9 @@ Public Class admin_survey_surveyitemedit_aspx
     Private Function __BuildControlbtnOk() As Global.Tordevik.Control.Button
         Dim btn As New Global.Tordevik.Control.Button()
         Me.btnOk = btn
-        DirectCast(btn, Control).TemplateControl = Me
-        DirectCast(btn, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(btn, Control).ID = "btnOk"
+        btn.TemplateControl = Me
+        btn.ApplyStyleSheetSkin(Me)
+        btn.ID = "btnOk"
         btn.EnableClientValidate = True
         btn.Text = "提 交"
         RemoveHandler btn.Click, AddressOf MyBase.btnOk_Click
@@ -520,9 +520,9 @@ Public Class admin_survey_surveyitemedit_aspx
     Private Function __BuildControlbtnBack() As Global.Tordevik.Control.Button
         Dim btn As New Global.Tordevik.Control.Button()
         Me.btnBack = btn
-        DirectCast(btn, Control).TemplateControl = Me
-        DirectCast(btn, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(btn, Control).ID = "btnBack"
+        btn.TemplateControl = Me
+        btn.ApplyStyleSheetSkin(Me)
+        btn.ID = "btnBack"
         btn.Text = "返 回"
         RemoveHandler btn.Click, AddressOf MyBase.btnBack_Click
         AddHandler btn.Click, AddressOf MyBase.btnBack_Click
@@ -533,9 +533,9 @@ Public Class admin_survey_surveyitemedit_aspx
     Private Function __BuildControlsummary1() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim summary As New Global.Tordevik.Control.Validator.ValidatorSummary()
         Me.summary1 = summary
-        DirectCast(summary, Control).TemplateControl = Me
-        DirectCast(summary, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(summary, Control).ID = "summary1"
+        summary.TemplateControl = Me
+        summary.ApplyStyleSheetSkin(Me)
+        summary.ID = "summary1"
         Return summary
     End Function
 

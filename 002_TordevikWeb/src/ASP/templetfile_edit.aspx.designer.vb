@@ -26,7 +26,7 @@ Partial Public Class admin_templetfile_edit_aspx
     '''</remarks>
     Protected Shadows ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance,Global.System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 End Class

@@ -117,9 +117,9 @@ Partial Class admin_templetfile_edit_aspx
     Private Function __BuildControlbtnOk() As Global.Tordevik.Control.Button
         Dim button As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         btnOk = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "btnOk"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnOk"
         button.EnableClientValidate = True
         button.Text = "提 交"
         ' Removing before adding leaves exactly one subscription, so btnOk_Click runs once per
@@ -133,9 +133,9 @@ Partial Class admin_templetfile_edit_aspx
     Private Function __BuildControlbtnReturn() As Global.Tordevik.Control.Button
         Dim button As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         btnReturn = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "btnReturn"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnReturn"
         ' The Return button differs from OK only in this flag, its text and its handler.
         button.EnableClientValidate = False
         button.Text = "返 回"

@@ -48,7 +48,7 @@ Public Class admin_menu_usershortcutlist_aspx
 
     Protected ReadOnly Property ApplicationInstance() As System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance, System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 

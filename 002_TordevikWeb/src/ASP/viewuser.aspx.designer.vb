@@ -591,9 +591,9 @@ Public Class admin_users_viewuser_aspx
     Private Function __BuildControlButton1() As Global.Tordevik.Control.Button
         Dim button As New Global.Tordevik.Control.Button()
         Me.Button1 = button
-        CType(button, Control).TemplateControl = Me
-        CType(button, Control).ApplyStyleSheetSkin(Me)
-        CType(button, Control).ID = "Button1"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "Button1"
         button.Text = "返 回"
         RemoveHandler button.Click, AddressOf MyBase.bntBack_Click
         AddHandler button.Click, AddressOf MyBase.bntBack_Click
@@ -604,9 +604,9 @@ Public Class admin_users_viewuser_aspx
     Private Function __BuildControlsummary1() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim summary As New Global.Tordevik.Control.Validator.ValidatorSummary()
         Me.summary1 = summary
-        CType(summary, Control).TemplateControl = Me
-        CType(summary, Control).ApplyStyleSheetSkin(Me)
-        CType(summary, Control).ID = "summary1"
+        summary.TemplateControl = Me
+        summary.ApplyStyleSheetSkin(Me)
+        summary.ID = "summary1"
         Return summary
     End Function
 

@@ -137,9 +137,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnDel() As Tordevik.Control.Button
             Dim ctrl As Tordevik.Control.Button = New Tordevik.Control.Button()
             btnDel = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnDel"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnDel"
             ' Both buttons turn EnableClientValidate off. The buttons on setuserinroles leave it
             ' at its default.
             ctrl.EnableClientValidate = False
@@ -155,9 +155,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnBack() As Tordevik.Control.Button
             Dim ctrl As Tordevik.Control.Button = New Tordevik.Control.Button()
             btnBack = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnBack"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnBack"
             ctrl.EnableClientValidate = False
             ctrl.Text = "返 回"
             ' Same pattern as the delete button: btnBack_Click ends up attached once.
