@@ -57,7 +57,7 @@ Public Class admin_news_newsauthorlist_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    首页 &gt;作者管理" & vbCrLf))
     End Sub
 
@@ -148,7 +148,7 @@ Public Class admin_news_newsauthorlist_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent2(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div class=""m_contentSearch"">" & vbCrLf & "        <div class=""subject"">" & vbCrLf & "            <a href=""#"" class=""searchBtnFoldUp""></a>" & vbCrLf & "        </div>" & vbCrLf & "        <div class=""content"">" & vbCrLf & "            "))
         Dim searchType As DropDownList = Me.__BuildControldrpSearchType()
         parser.AddParsedSubObject(searchType)
@@ -168,7 +168,7 @@ Public Class admin_news_newsauthorlist_aspx
         ctrl.TemplateControl = Me
         ctrl.ID = "linkAdd"
         ctrl.HRef = "addnewsauthor.aspx?returnUrl=newsauthorlist.aspx"
-        Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        新增"))
         Return ctrl
     End Function
@@ -183,7 +183,7 @@ Public Class admin_news_newsauthorlist_aspx
         ' A false return from confirm cancels the postback, so the batch delete only reaches the
         ' server after the user agrees, when script is on.
         ctrl.OnClientClick = "javascript:return confirm('确定要删除吗？');"
-        Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl("删除"))
         RemoveHandler ctrl.Click, AddressOf MyBase.btnDelete_Click
         AddHandler ctrl.Click, AddressOf MyBase.btnDelete_Click
@@ -192,7 +192,7 @@ Public Class admin_news_newsauthorlist_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent3(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' The select-all box sits outside the grid, so checkFan's search inside the grid table
         ' never includes it.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "     <input type=""checkbox"" id=""checkAll""  onclick=""checkFan(this);""/><label for=""checkAll"">全选</label>┊"))
@@ -219,7 +219,7 @@ Public Class admin_news_newsauthorlist_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control9(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim selectBox As CheckBox = Me.__BuildControl__control10()
         parser.AddParsedSubObject(selectBox)
@@ -311,7 +311,7 @@ Public Class admin_news_newsauthorlist_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control17(ByVal __ctrl As Control)
         Dim emailLiteral As DataBoundLiteralControl = Me.__BuildControl__control18()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(emailLiteral)
     End Sub
 
@@ -335,7 +335,7 @@ Public Class admin_news_newsauthorlist_aspx
         ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "hyperLinkEdit"
-        Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl("修改"))
         Return ctrl
     End Function
@@ -351,14 +351,14 @@ Public Class admin_news_newsauthorlist_aspx
         ctrl.CommandName = "DelItem"
         ' Same confirm as the batch delete; cancelling stops the row command.
         ctrl.OnClientClick = "javascript:return confirm('确定要删除吗？');"
-        Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl("删除"))
         Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control21(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim editLink As HyperLink = Me.__BuildControl__control22()
         parser.AddParsedSubObject(editLink)
@@ -433,7 +433,7 @@ Public Class admin_news_newsauthorlist_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent4(ByVal __ctrl As Control)
         Dim authorGrid As Global.Tordevik.Control.GridView = Me.__BuildControlgrdAuthor()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(authorGrid)
         ' From here on this region is drawn by __RenderContent4, not by rendering its children in
         ' turn.
@@ -471,14 +471,14 @@ Public Class admin_news_newsauthorlist_aspx
         ctrl.UrlPaging = True
         ' 30 rows per page; for example, 95 authors give 4 pages of 30, 30, 30 and 5.
         ctrl.PageSize = 30
-        Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent5(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Dim pager As Global.Wuqi.Webdiyer.AspNetPager = Me.__BuildControlLogPage()
         parser.AddParsedSubObject(pager)
@@ -504,7 +504,7 @@ Public Class admin_news_newsauthorlist_aspx
         Me.AddContentTemplate("menu", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent3)))
         Me.AddContentTemplate("contentlist", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent4)))
         Me.AddContentTemplate("pages", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent5)))
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))

@@ -54,7 +54,7 @@ Public Class admin_dialog_selectadhtmltype_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControlContent1(ByVal __ctrl As Global.System.Web.UI.Control)
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(462388, 457, False))
     End Sub
 

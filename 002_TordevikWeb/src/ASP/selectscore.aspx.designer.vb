@@ -97,7 +97,7 @@ Public Class admin_dialog_selectscore_aspx
         Me.txtScoreTip = ctrl
         ctrl.TemplateControl = Me
         ctrl.ID = "txtScoreTip"
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                    "))
         Return ctrl
     End Function
@@ -181,7 +181,7 @@ Public Class admin_dialog_selectscore_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControlContent1(ByVal __ctrl As Global.System.Web.UI.Control)
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(504908, 410, False))
         Dim usernameLiteral As Global.System.Web.UI.WebControls.Literal = Me.__BuildControlliteralUsername()
         parser.AddParsedSubObject(usernameLiteral)
@@ -220,7 +220,7 @@ Public Class admin_dialog_selectscore_aspx
         __ctrl.MasterPageFile = "../blank.Master"
         Me.InitializeCulture()
         Me.AddContentTemplate("content", New Global.System.Web.UI.CompiledTemplateBuilder(New Global.System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf))
     End Sub
 

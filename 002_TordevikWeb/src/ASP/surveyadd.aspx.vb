@@ -43,7 +43,7 @@ Partial Public Class admin_survey_surveyadd_aspx
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' Breadcrumb for the navigator area. The link to surveylist.aspx is relative, so it
         ' resolves against the admin Survey folder.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div id=""m_position"">" & vbCrLf & "        首页 &gt; <a href=""surveylist.aspx"">问卷调查管理</a> &gt; 新增问卷调查</div>" & vbCrLf))
@@ -761,7 +761,7 @@ Partial Public Class admin_survey_surveyadd_aspx
         ' child 0, its tip 1 and its validator 2, and so on in threes. The last children are the
         ' description box (33), OK (34), Back (35) and the summary (36).
         Dim titleBox As TextBox = __BuildControltxtSurveyTitle()
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(titleBox)
         Dim titleTip As HtmlGenericControl = __BuildControltxtSurveyTitleTip()
         parser.AddParsedSubObject(titleTip)
@@ -975,7 +975,7 @@ Partial Public Class admin_survey_surveyadd_aspx
         ' unmatched name makes the master page reject the content.
         MyBase.AddContentTemplate("navigator", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
         MyBase.AddContentTemplate("content", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' A page with a master page may hold only whitespace outside its content templates. These
         ' two line breaks are the only top-level children.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))

@@ -62,7 +62,7 @@ Partial Class admin_templetfile_edit_aspx
         anchor.TemplateControl = Me
         anchor.HRef = "#"
         anchor.ID = "tempFileA"
-        Dim parser As IParserAccessor = CType(anchor, IParserAccessor)
+        Dim parser As IParserAccessor = anchor
         parser.AddParsedSubObject(New LiteralControl("模板文件管理"))
         Return anchor
     End Function
@@ -78,7 +78,7 @@ Partial Class admin_templetfile_edit_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent1(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' 523566 + 316 = 523882, where the first chunk of __RenderContent2 starts, so this literal
         ' and the script text sit back to back in the resource.
         parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(523566, 316, True))
@@ -95,7 +95,7 @@ Partial Class admin_templetfile_edit_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent3(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub
 
@@ -147,7 +147,7 @@ Partial Class admin_templetfile_edit_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent2(ByVal __ctrl As System.Web.UI.Control)
         Dim textBox As TextBox = Me.__BuildControlTextBoxContent()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(textBox)
         Dim okButton As Global.Tordevik.Control.Button = Me.__BuildControlbtnOk()
         parser.AddParsedSubObject(okButton)
@@ -199,7 +199,7 @@ Partial Class admin_templetfile_edit_aspx
         MyBase.AddContentTemplate("navigator", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
         MyBase.AddContentTemplate("menu", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent3)))
         MyBase.AddContentTemplate("contentlist", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))

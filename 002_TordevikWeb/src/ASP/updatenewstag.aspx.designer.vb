@@ -45,7 +45,7 @@ Public Class admin_news_updatenewstag_aspx
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControlContent1(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    首页 &gt;<a href=""newstaglist.aspx"">关键字管理</a> &gt; 修改关键字" & vbCrLf))
     End Sub
 
@@ -206,7 +206,7 @@ Public Class admin_news_updatenewstag_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControlContent2(ByVal __ctrl As System.Web.UI.Control)
         Dim nameBox As Global.Tordevik.Control.TextBox = Me.__BuildControltxtName()
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(nameBox)
         Dim oldNameField As System.Web.UI.WebControls.HiddenField = Me.__BuildControltxtNameOld()
         parser.AddParsedSubObject(oldNameField)
@@ -264,7 +264,7 @@ Public Class admin_news_updatenewstag_aspx
         Me.InitializeCulture()
         Me.AddContentTemplate("navigator", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
         Me.AddContentTemplate("content", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf))
     End Sub

@@ -48,7 +48,7 @@ Public Class admin_userpic_list_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div id=""m_position"">" & vbCrLf & "        首页 &gt; 用户头像管理</div>" & vbCrLf))
     End Sub
 
@@ -59,7 +59,7 @@ Public Class admin_userpic_list_aspx
         anchor.TemplateControl = Me
         anchor.ID = "AddPic"
         anchor.HRef = "addpic.aspx"
-        Dim parser As IParserAccessor = CType(anchor, IParserAccessor)
+        Dim parser As IParserAccessor = anchor
         parser.AddParsedSubObject(New LiteralControl("添加用户头像"))
         Return anchor
     End Function
@@ -72,7 +72,7 @@ Public Class admin_userpic_list_aspx
         button.ApplyStyleSheetSkin(Me)
         button.ID = "btnDel"
         button.OnClientClick = "return confirm('确定要删除选定的记录吗？')"
-        Dim parser As IParserAccessor = CType(button, IParserAccessor)
+        Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(New LiteralControl("删除用户头像"))
         RemoveHandler button.Click, AddressOf MyBase.btnDel_Click
         AddHandler button.Click, AddressOf MyBase.btnDel_Click
@@ -81,7 +81,7 @@ Public Class admin_userpic_list_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent3(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Dim anchor As HtmlAnchor = __BuildControlAddPic()
         parser.AddParsedSubObject(anchor)
@@ -101,7 +101,7 @@ Public Class admin_userpic_list_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control4(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim checkBox As CheckBox = __BuildControl__control5()
         parser.AddParsedSubObject(checkBox)
@@ -149,7 +149,7 @@ Public Class admin_userpic_list_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control9(ByVal __ctrl As Control)
         Dim literal As DataBoundLiteralControl = __BuildControl__control10()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
     End Sub
 
@@ -192,7 +192,7 @@ Public Class admin_userpic_list_aspx
         button.ApplyStyleSheetSkin(Me)
         button.ID = "LinkEdit"
         button.CommandName = "EditItem"
-        Dim parser As IParserAccessor = CType(button, IParserAccessor)
+        Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(New LiteralControl("修改"))
         Return button
     End Function
@@ -205,14 +205,14 @@ Public Class admin_userpic_list_aspx
         button.ID = "LinkDelete"
         button.CommandName = "DeleteItem"
         button.OnClientClick = "return window.confirm('您将要删除该头像');"
-        Dim parser As IParserAccessor = CType(button, IParserAccessor)
+        Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(New LiteralControl("删除"))
         Return button
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control15(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim editButton As LinkButton = __BuildControl__control16()
         parser.AddParsedSubObject(editButton)
@@ -277,7 +277,7 @@ Public Class admin_userpic_list_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent4(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Dim grid As Tordevik.Control.GridView = __BuildControlpicList()
         parser.AddParsedSubObject(grid)
@@ -304,7 +304,7 @@ Public Class admin_userpic_list_aspx
         MyBase.AddContentTemplate("menu", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent3)))
         MyBase.AddContentTemplate("contentlist", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent4)))
         MyBase.AddContentTemplate("pages", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent5)))
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))

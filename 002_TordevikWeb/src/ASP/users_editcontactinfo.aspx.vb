@@ -231,7 +231,7 @@ Public Class admin_users_editcontactinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' Each resource literal is an offset and a length into the string resource, and the chunks
         ' are contiguous. For example, 536840 + 306 = 537146, which is the next offset, and so on
         ' up to 540155 + 333. Changing markup between the fields shifts every later pair, so these
@@ -296,7 +296,7 @@ Public Class admin_users_editcontactinfo_aspx
         ' These keys must match ContentPlaceHolder IDs in form.master.
         Me.AddContentTemplate("navigator", New CompiledTemplateBuilder(AddressOf Me.__BuildControlContent1))
         Me.AddContentTemplate("content", New CompiledTemplateBuilder(AddressOf Me.__BuildControlContent2))
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub

@@ -123,7 +123,7 @@ Public Class admin_users_viewbaseinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' 552909 and 289 are an offset and a length into the string resource read in the
         ' constructor, and both must match that resource. False marks the text as not ASCII-only.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(552909, 289, False))
@@ -153,7 +153,7 @@ Public Class admin_users_viewbaseinfo_aspx
         ' These keys must match ContentPlaceHolder IDs in form.master.
         Me.AddContentTemplate("navigator", New CompiledTemplateBuilder(AddressOf Me.__BuildControlContent1))
         Me.AddContentTemplate("content", New CompiledTemplateBuilder(AddressOf Me.__BuildControlContent2))
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         ' Only whitespace literals sit outside the Content regions of this content page.
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))

@@ -45,7 +45,7 @@ Namespace Global.ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Private Sub __BuildControlContent1(ByVal __ctrl As Control)
-            Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div id=""m_position"">" & vbCrLf & "        首页 &gt; <a href=""list.aspx"">常量管理</a> &gt; 新增常量" & vbCrLf & "    </div>" & vbCrLf))
         End Sub
 
@@ -203,7 +203,7 @@ Namespace Global.ASP
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Private Sub __BuildControlContent2(ByVal __ctrl As Control)
-            Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(511287, 307, False))
             Dim radioList As WebControls.RadioButtonList = Me.__BuildControlRadioButtonListIsParent()
             parser.AddParsedSubObject(radioList)
@@ -241,7 +241,7 @@ Namespace Global.ASP
             Me.InitializeCulture()
             Me.AddContentTemplate("navigator", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
             Me.AddContentTemplate("content", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-            Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf))
             parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         End Sub

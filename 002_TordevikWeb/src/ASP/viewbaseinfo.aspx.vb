@@ -51,7 +51,7 @@ Public Class admin_profile_viewbaseinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         ' Navigator markup comes from the string resource at offset 364457, length 384.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(364457, 384, False))
     End Sub
@@ -105,7 +105,7 @@ Public Class admin_profile_viewbaseinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         ' 364457 + 384 = 364841, so this block follows the navigator block directly.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(364841, 289, False))
         Dim userNameLabel As System.Web.UI.WebControls.Label = Me.__BuildControllblUserName()
@@ -132,7 +132,7 @@ Public Class admin_profile_viewbaseinfo_aspx
         ' The placeholder names must exist in the master page.
         Me.AddContentTemplate("navigator", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
         Me.AddContentTemplate("content", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf))
     End Sub
 

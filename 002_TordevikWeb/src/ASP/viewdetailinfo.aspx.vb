@@ -58,7 +58,7 @@ Public Class admin_profile_viewdetailinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         ' The navigator area is a single block of static markup taken from the string resource, at
         ' offset 365130 with length 410.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(365130, 410, False))
@@ -265,7 +265,7 @@ Public Class admin_profile_viewdetailinfo_aspx
         Dim cell As New System.Web.UI.HtmlControls.HtmlTableCell("td")
         CType(cell, System.Web.UI.IAttributeAccessor).SetAttribute("class", "textright")
         CType(cell, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 100px")
-        Dim parser As System.Web.UI.IParserAccessor = CType(cell, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = cell
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    签名显示" & vbCrLf & "                "))
         Return cell
     End Function
@@ -284,7 +284,7 @@ Public Class admin_profile_viewdetailinfo_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control4() As System.Web.UI.HtmlControls.HtmlTableCell
         Dim cell As New System.Web.UI.HtmlControls.HtmlTableCell("td")
-        Dim parser As System.Web.UI.IParserAccessor = CType(cell, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = cell
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    "))
         Dim signatureLabel As System.Web.UI.WebControls.Label = Me.__BuildControllblSignatureHTML()
         parser.AddParsedSubObject(signatureLabel)
@@ -327,7 +327,7 @@ Public Class admin_profile_viewdetailinfo_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         ' 365130 + 410 = 365540, so this block starts right where the navigator block ends in the
         ' same resource.
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(365540, 307, False))
@@ -417,7 +417,7 @@ Public Class admin_profile_viewdetailinfo_aspx
         ' page fails to load.
         Me.AddContentTemplate("navigator", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent1)))
         Me.AddContentTemplate("content", New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControlContent2)))
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf))
     End Sub
 

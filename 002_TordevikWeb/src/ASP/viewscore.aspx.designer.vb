@@ -49,7 +49,7 @@ Public Class admin_users_viewscore_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    首页 &gt;<a href=""list.aspx"">用户管理</a> &gt; 积分记录&gt; " & vbCrLf & "    "))
         Dim usernameLiteral As Literal = __BuildControlliteralUsername()
         parser.AddParsedSubObject(usernameLiteral)
@@ -58,13 +58,13 @@ Public Class admin_users_viewscore_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent3(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub
 
@@ -87,7 +87,7 @@ Public Class admin_users_viewscore_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control4(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim scoreNameLiteral As Literal = __BuildControl__control5()
         parser.AddParsedSubObject(scoreNameLiteral)
@@ -174,7 +174,7 @@ Public Class admin_users_viewscore_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control13(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         Dim isSystemLiteral As Literal = __BuildControl__control14()
         parser.AddParsedSubObject(isSystemLiteral)
@@ -238,7 +238,7 @@ Public Class admin_users_viewscore_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent4(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Dim cueLiteral As Literal = __BuildControlLiteralCue()
         parser.AddParsedSubObject(cueLiteral)
@@ -257,14 +257,14 @@ Public Class admin_users_viewscore_aspx
         pager.ID = "scoreLogPage"
         pager.PageSize = 30
         pager.UrlPaging = True
-        Dim parser As IParserAccessor = DirectCast(pager, IParserAccessor)
+        Dim parser As IParserAccessor = pager
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
         Return pager
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent5(__ctrl As Control)
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "  "))
         Dim pager As Global.Wuqi.Webdiyer.AspNetPager = __BuildControlscoreLogPage()
         parser.AddParsedSubObject(pager)
@@ -280,7 +280,7 @@ Public Class admin_users_viewscore_aspx
         MyBase.AddContentTemplate("menu", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControlContent3)))
         MyBase.AddContentTemplate("contentlist", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControlContent4)))
         MyBase.AddContentTemplate("pages", New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControlContent5)))
-        Dim parser As IParserAccessor = DirectCast(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
