@@ -124,10 +124,11 @@ Public Class admin_pointcard_cardcreat_aspx
         container.ApplyStyleSheetSkin(Me)
         container.Nullable = False
         container.ID = "ValidatorContainer1"
-        ' ControlToValidate is matched by ID string, so it must stay equal to the ID set at 79.
+        ' ControlToValidate is matched by ID string, so it must stay equal to the ID set in
+        ' __BuildControltxtGuid.
         container.ControlToValidate = "txtGuid"
-        ' ContainerId must equal the ID given to the summary at 347. Renaming either one breaks
-        ' the link between this field's checks and the summary.
+        ' ContainerId must equal the ID given to the summary in __BuildControlsumSiteSetting.
+        ' Renaming either one breaks the link between this field's checks and the summary.
         container.ContainerId = "sumSiteSetting"
         __BuildControl__control2(container.Validators)
         Return container
@@ -174,7 +175,7 @@ Public Class admin_pointcard_cardcreat_aspx
         container.ApplyStyleSheetSkin(Me)
         container.Nullable = False
         container.ID = "ValidatorContainer2"
-        ' Must stay equal to the txtPwd ID set at 126.
+        ' Must stay equal to the txtPwd ID set in __BuildControltxtPwd.
         container.ControlToValidate = "txtPwd"
         container.ContainerId = "sumSiteSetting"
         __BuildControl__control4(container.Validators)
@@ -205,8 +206,9 @@ Public Class admin_pointcard_cardcreat_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control7() As Tordevik.Control.Validator.InputNumberClientValidator
         Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = New Tordevik.Control.Validator.InputNumberClientValidator()
-        ' The message says the sale price must be a number of 0 or more. The points message at 239
-        ' says points must be above 0, so zero is described as allowed only for the price.
+        ' The message says the sale price must be a number of 0 or more. The points message in
+        ' __BuildControl__control9 says points must be above 0, so zero is described as allowed
+        ' only for the price.
         validator.ErrorMessage = "出售金额不能为空，只能为大于等于0的数字。"
         Return validator
     End Function
@@ -225,7 +227,7 @@ Public Class admin_pointcard_cardcreat_aspx
         container.ApplyStyleSheetSkin(Me)
         container.Nullable = False
         container.ID = "ValidatorContainer3"
-        ' Must stay equal to the txtMoney ID set at 173.
+        ' Must stay equal to the txtMoney ID set in __BuildControltxtMoney.
         container.ControlToValidate = "txtMoney"
         container.ContainerId = "sumSiteSetting"
         __BuildControl__control6(container.Validators)
@@ -274,7 +276,7 @@ Public Class admin_pointcard_cardcreat_aspx
         container.ApplyStyleSheetSkin(Me)
         container.Nullable = False
         container.ID = "ValidatorContainer4"
-        ' Must stay equal to the txtPoint ID set at 221.
+        ' Must stay equal to the txtPoint ID set in __BuildControltxtPoint.
         container.ControlToValidate = "txtPoint"
         container.ContainerId = "sumSiteSetting"
         __BuildControl__control8(container.Validators)
@@ -471,8 +473,8 @@ Public Class admin_pointcard_cardcreat_aspx
     Protected Overrides Sub FrameworkInitialize()
         MyBase.FrameworkInitialize()
         ' The string resource pointer must be set before the control tree is built, because the
-        ' literal added at 354 reads its markup from that resource. File dependencies are added
-        ' last, once the tree exists.
+        ' literal added in __BuildControlContent2 reads its markup from that resource. File
+        ' dependencies are added last, once the tree exists.
         MyBase.SetStringResourcePointer(__stringResource, 0)
         __BuildControlTree(Me)
         MyBase.AddWrappedFileDependencies(__fileDependencies)
