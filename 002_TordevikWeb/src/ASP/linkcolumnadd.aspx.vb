@@ -146,7 +146,7 @@ Public Class admin_column_linkcolumnadd_aspx
         ' changing this string too.
         container.ControlToValidate = "txtColumnCode"
         ' ContainerId must equal the summary's ID "summary1", which is set where summary1 is
-        ' built. All three validator containers report to that summary.
+        ' built. All four validator containers report to that summary.
         container.ContainerId = "summary1"
         __BuildControl__control4(container.Validators)
         Return container
