@@ -1434,9 +1434,9 @@ Public Class admin_column_generalcolumnadd_aspx
     ''' <summary>
     ''' Every Controls(n) index here is the position at which __BuildControlContent2 added that
     ''' child, counting from 0. For example, 0 is txtColumnCode, 8 is dplModel, 41 to 49 are the
-    ''' charge radio buttons and 57 is hidParentId. Adding, removing or reordering a child there
-    ''' shifts every later index, and markup would then be written around the wrong control. Both
-    ''' methods have to change together.
+    ''' charge radio buttons with the hours and times boxes among them (43 and 45), and 57 is
+    ''' hidParentId. Adding, removing or reordering a child there shifts every later index, and
+    ''' markup would then be written around the wrong control. Both methods have to change together.
     ''' </summary>
     Private Sub __RenderContent2(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
         ' Resource chunks are read back to back from one string resource, and each offset equals
