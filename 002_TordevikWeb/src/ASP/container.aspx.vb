@@ -27,8 +27,7 @@ Public Class admin_container_aspx
 
     Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
-            Dim result As System.Web.Profile.DefaultProfile = CType(Context.Profile, System.Web.Profile.DefaultProfile)
-            Return result
+            Return CType(Context.Profile, System.Web.Profile.DefaultProfile)
         End Get
     End Property
 
@@ -38,15 +37,13 @@ Public Class admin_container_aspx
     ''' </summary>
     Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
         Get
-            Dim result As Boolean = False
-            Return result
+            Return False
         End Get
     End Property
 
     Protected ReadOnly Property ApplicationInstance() As System.Web.HttpApplication
         Get
-            Dim result As System.Web.HttpApplication = Context.ApplicationInstance
-            Return result
+            Return Context.ApplicationInstance
         End Get
     End Property
 
@@ -70,8 +67,7 @@ Public Class admin_container_aspx
     <DebuggerNonUserCode()> _
     Public Overrides Function GetTypeHashCode() As Integer
         ' View state posted from an earlier rendering fails to validate if this value changes.
-        Dim result As Integer = 1236230536
-        Return result
+        Return 1236230536
     End Function
 
     <DebuggerNonUserCode()> _

@@ -294,12 +294,11 @@ Public Class admin_personalizedform_datalist_aspx
         grid.CssClass = "tab"
         grid.HeaderStyle.CssClass = "head"
         grid.HeaderStyle.HorizontalAlign = System.Web.UI.WebControls.HorizontalAlign.Center
-        Dim keyGrid As Tordevik.Control.GridView = grid
         ' New String(0) holds one element. Every bound item must expose an Id field or DataBind
         ' fails, and DataKeys then carry each row's Id.
         Dim keyNames As String() = New String(0) {}
         keyNames(0) = "Id"
-        keyGrid.DataKeyNames = keyNames
+        grid.DataKeyNames = keyNames
         __BuildControl__control4(grid.Columns)
         ' This uses the same remove-then-add pattern, so grdNews_RowDataBound is attached once by
         ' this pair.
