@@ -298,25 +298,25 @@ Namespace Global.ASP
         Private Function __BuildControlcontentSurveyItemList() As Tordevik.Control.GridView
             Dim grid As New Tordevik.Control.GridView()
             contentSurveyItemList = grid
-            DirectCast(grid, Control).TemplateControl = Me
-            DirectCast(grid, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(grid, Control).ID = "contentSurveyItemList"
+            grid.TemplateControl = Me
+            grid.ApplyStyleSheetSkin(Me)
+            grid.ID = "contentSurveyItemList"
             ' Without this, the grid would add a column for every data field in addition to the
             ' four defined here.
-            DirectCast(grid, GridView).AutoGenerateColumns = False
+            grid.AutoGenerateColumns = False
             Dim keyNames(0) As String
             keyNames(0) = "ItemId"
             ' ItemId is kept as the row key so row handlers can read the option's id from
             ' DataKeys. The bound data must therefore have an ItemId field.
-            DirectCast(grid, GridView).DataKeyNames = keyNames
-            DirectCast(grid, WebControl).CssClass = "tab"
-            DirectCast(grid, WebControl).Width = New Unit(100.0, UnitType.Percentage)
-            __BuildControl__control2(DirectCast(grid, GridView).Columns)
+            grid.DataKeyNames = keyNames
+            grid.CssClass = "tab"
+            grid.Width = New Unit(100.0, UnitType.Percentage)
+            __BuildControl__control2(grid.Columns)
             ' The remove-then-add pairs keep each grid event bound once to the base-class handler.
-            RemoveHandler DirectCast(grid, GridView).RowCommand, AddressOf MyBase.contentSurveyItemList_RowCommand
-            AddHandler DirectCast(grid, GridView).RowCommand, AddressOf MyBase.contentSurveyItemList_RowCommand
-            RemoveHandler DirectCast(grid, GridView).RowDataBound, AddressOf MyBase.contentSurveyItemList_RowDataBound
-            AddHandler DirectCast(grid, GridView).RowDataBound, AddressOf MyBase.contentSurveyItemList_RowDataBound
+            RemoveHandler grid.RowCommand, AddressOf MyBase.contentSurveyItemList_RowCommand
+            AddHandler grid.RowCommand, AddressOf MyBase.contentSurveyItemList_RowCommand
+            RemoveHandler grid.RowDataBound, AddressOf MyBase.contentSurveyItemList_RowDataBound
+            AddHandler grid.RowDataBound, AddressOf MyBase.contentSurveyItemList_RowDataBound
             Return grid
         End Function
 
@@ -343,7 +343,7 @@ Namespace Global.ASP
             __w.Write(vbCrLf & vbCrLf & "    <script language=""javascript"" type=""text/javascript"">" & vbCrLf & "function checkFan(obj)" & vbCrLf & "     {" & vbCrLf & "        var table =  $get(""")
             ' The client ID is emitted instead of the server ID because the grid sits inside
             ' content placeholders, which prefix its rendered id.
-            __w.Write(DirectCast(contentSurveyItemList, Control).ClientID)
+            __w.Write(contentSurveyItemList.ClientID)
             __w.Write(""");" & vbCrLf & "        $(table).find(""input[type='checkbox']"").each(function() {" & vbCrLf & vbCrLf & "            $(this).attr(""checked"", $(obj).attr(""checked""));" & vbCrLf & "        });" & vbCrLf & "    }" & vbCrLf & "    </script>" & vbCrLf & vbCrLf)
         End Sub
 

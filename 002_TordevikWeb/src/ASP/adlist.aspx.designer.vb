@@ -499,17 +499,17 @@ Public Class admin_advertisement_adlist_aspx
     Private Function __BuildControlgrdAD() As Tordevik.Control.GridView
         Dim grid As New Tordevik.Control.GridView()
         grdAD = grid
-        CType(grid, Control).TemplateControl = Me
-        CType(grid, Control).ApplyStyleSheetSkin(Me)
-        CType(grid, Control).ID = "grdAD"
-        CType(grid, System.Web.UI.WebControls.GridView).AutoGenerateColumns = False
+        grid.TemplateControl = Me
+        grid.ApplyStyleSheetSkin(Me)
+        grid.ID = "grdAD"
+        grid.AutoGenerateColumns = False
         Dim keyNames(0) As String
         keyNames(0) = "AdsId"
-        CType(grid, System.Web.UI.WebControls.GridView).DataKeyNames = keyNames
-        CType(grid, WebControl).CssClass = "tab"
-        CType(grid, System.Web.UI.WebControls.GridView).HeaderStyle.CssClass = "head"
-        CType(grid, WebControl).Width = New Unit(100.0R, UnitType.Percentage)
-        __BuildControlGridColumns(CType(grid, System.Web.UI.WebControls.GridView).Columns)
+        grid.DataKeyNames = keyNames
+        grid.CssClass = "tab"
+        grid.HeaderStyle.CssClass = "head"
+        grid.Width = New Unit(100.0R, UnitType.Percentage)
+        __BuildControlGridColumns(grid.Columns)
         RemoveHandler grid.RowCommand, AddressOf MyBase.grdAD_RowCommand
         AddHandler grid.RowCommand, AddressOf MyBase.grdAD_RowCommand
         RemoveHandler grid.RowDataBound, AddressOf MyBase.grdAD_RowDataBound
@@ -529,7 +529,7 @@ Public Class admin_advertisement_adlist_aspx
         writer.Write(vbCrLf & "    ")
         parameterContainer.Controls(0).RenderControl(writer)
         writer.Write(vbCrLf & vbCrLf & "    <script language=""javascript"" type=""text/javascript"">" & vbCrLf & vbCrLf & "        function checkFan(obj) {" & vbCrLf & "            " & vbCrLf & "            var table = $get(""")
-        writer.Write(CType(grdAD, Control).ClientID)
+        writer.Write(grdAD.ClientID)
         writer.Write(""");" & vbCrLf & "            $(table).find(""input[type='checkbox']"").each(function() {" & vbCrLf & vbCrLf & "                $(this).attr(""checked"", $(obj).attr(""checked""));" & vbCrLf & "            });" & vbCrLf & "        }" & vbCrLf & "    </script>" & vbCrLf & vbCrLf)
     End Sub
 
@@ -537,9 +537,9 @@ Public Class admin_advertisement_adlist_aspx
     Private Function __BuildControladPage() As Wuqi.Webdiyer.AspNetPager
         Dim pager As New Wuqi.Webdiyer.AspNetPager()
         adPage = pager
-        CType(pager, Control).TemplateControl = Me
-        CType(pager, Control).ApplyStyleSheetSkin(Me)
-        CType(pager, Control).ID = "adPage"
+        pager.TemplateControl = Me
+        pager.ApplyStyleSheetSkin(Me)
+        pager.ID = "adPage"
         pager.UrlPaging = True
         pager.PageSize = 30
         Dim parser As IParserAccessor = pager

@@ -457,25 +457,25 @@ Public Class admin_roles_list_aspx
     Private Function __BuildControlroleList() As Tordevik.Control.GridView
         Dim grid As Tordevik.Control.GridView = New Tordevik.Control.GridView()
         Me.roleList = grid
-        CType(grid, System.Web.UI.Control).TemplateControl = Me
-        CType(grid, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(grid, System.Web.UI.Control).ID = "roleList"
+        grid.TemplateControl = Me
+        grid.ApplyStyleSheetSkin(Me)
+        grid.ID = "roleList"
         ' Only the six template columns render. Data fields are not turned into extra columns.
-        CType(grid, System.Web.UI.WebControls.GridView).AutoGenerateColumns = False
+        grid.AutoGenerateColumns = False
         Dim keyNames(0) As String
         ' RoleId is kept as the row key, so row handlers can read the group's id through DataKeys
         ' without a hidden column.
         keyNames(0) = "RoleId"
-        CType(grid, System.Web.UI.WebControls.GridView).DataKeyNames = keyNames
-        CType(grid, System.Web.UI.WebControls.WebControl).CssClass = "tab"
+        grid.DataKeyNames = keyNames
+        grid.CssClass = "tab"
         ' 100 percent width, so the grid fills the content area of list.master.
-        CType(grid, System.Web.UI.WebControls.WebControl).Width = New System.Web.UI.WebControls.Unit(100.0R, System.Web.UI.WebControls.UnitType.Percentage)
-        Me.__BuildControl__control2(CType(grid, System.Web.UI.WebControls.GridView).Columns)
+        grid.Width = New System.Web.UI.WebControls.Unit(100.0R, System.Web.UI.WebControls.UnitType.Percentage)
+        Me.__BuildControl__control2(grid.Columns)
         ' Remove-then-add keeps a single subscription for each grid event.
-        RemoveHandler CType(grid, System.Web.UI.WebControls.GridView).RowCommand, AddressOf Me.roleList_RowCommand
-        AddHandler CType(grid, System.Web.UI.WebControls.GridView).RowCommand, AddressOf Me.roleList_RowCommand
-        RemoveHandler CType(grid, System.Web.UI.WebControls.GridView).RowDataBound, AddressOf Me.roleList_RowDataBound
-        AddHandler CType(grid, System.Web.UI.WebControls.GridView).RowDataBound, AddressOf Me.roleList_RowDataBound
+        RemoveHandler grid.RowCommand, AddressOf Me.roleList_RowCommand
+        AddHandler grid.RowCommand, AddressOf Me.roleList_RowCommand
+        RemoveHandler grid.RowDataBound, AddressOf Me.roleList_RowDataBound
+        AddHandler grid.RowDataBound, AddressOf Me.roleList_RowDataBound
         Return grid
     End Function
 
@@ -502,7 +502,7 @@ Public Class admin_roles_list_aspx
         __w.Write(vbCrLf & "<div style=""text-align:left"">        " & vbCrLf & "    <script language=""javascript"" type=""text/javascript"">" & vbCrLf & " " & vbCrLf & "     function checkFan(obj)" & vbCrLf & "     {" & vbCrLf & "        var table =  $get(""")
         ' The client id carries the prefixes of the content placeholder, so the literal "roleList"
         ' would not find the table in the browser.
-        __w.Write(CType(Me.roleList, System.Web.UI.Control).ClientID)
+        __w.Write(Me.roleList.ClientID)
         ' Every checkbox inside the grid is copied from the header box, including any that the
         ' grid itself might render later.
         __w.Write(""");" & vbCrLf & "        $(table).find(""input[type='checkbox']"").each(function() {" & vbCrLf & vbCrLf & "            $(this).attr(""checked"", $(obj).attr(""checked""));" & vbCrLf & "        });" & vbCrLf & "    }" & vbCrLf & "    </script>" & vbCrLf & vbCrLf)
