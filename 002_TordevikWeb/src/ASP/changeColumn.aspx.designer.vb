@@ -85,9 +85,9 @@ Public Class admin_dialog_changecolumn_aspx
     Private Function __BuildControlokButton() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.okButton = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "okButton"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "okButton"
         ctrl.Text = "提 交"
         ctrl.OnClientClick = "oks();"
         Return ctrl
@@ -97,9 +97,9 @@ Public Class admin_dialog_changecolumn_aspx
     Private Function __BuildControlcancelButton() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.cancelButton = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "cancelButton"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "cancelButton"
         ctrl.Text = "取 消"
         ctrl.OnClientClick = "cancel();"
         Return ctrl
@@ -109,9 +109,9 @@ Public Class admin_dialog_changecolumn_aspx
     Private Function __BuildControlsummary1() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim ctrl As Global.Tordevik.Control.Validator.ValidatorSummary = New Global.Tordevik.Control.Validator.ValidatorSummary()
         Me.summary1 = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "summary1"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "summary1"
         Return ctrl
     End Function
 

@@ -108,9 +108,9 @@ Public Class admin_link_classedit_aspx
     Private Function __BuildControlbtnSave() As Global.Tordevik.Control.Button
         Dim ctrl As New Global.Tordevik.Control.Button()
         Me.btnSave = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "btnSave"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "btnSave"
         ctrl.EnableClientValidate = True
         ctrl.Text = "提 交"
         RemoveHandler ctrl.Click, AddressOf Me.btnSave_Click1
@@ -122,9 +122,9 @@ Public Class admin_link_classedit_aspx
     Private Function __BuildControlbtnReturn() As Global.Tordevik.Control.Button
         Dim ctrl As New Global.Tordevik.Control.Button()
         Me.btnReturn = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "btnReturn"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "btnReturn"
         ctrl.EnableClientValidate = False
         ctrl.Text = "返 回"
         RemoveHandler ctrl.Click, AddressOf Me.btnReturn_Click
@@ -136,9 +136,9 @@ Public Class admin_link_classedit_aspx
     Private Function __BuildControlsumMenu() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim ctrl As New Global.Tordevik.Control.Validator.ValidatorSummary()
         Me.sumMenu = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "sumMenu"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "sumMenu"
         Return ctrl
     End Function
 

@@ -68,9 +68,9 @@ Public Class admin_dialog_creatflashadhtml_aspx
     Private Function __BuildControlokButton() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.okButton = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "okButton"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "okButton"
         ctrl.Text = "提 交"
         ctrl.OnClientClick = "oks();"
         Return ctrl
@@ -80,9 +80,9 @@ Public Class admin_dialog_creatflashadhtml_aspx
     Private Function __BuildControlcancelButton() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         Me.cancelButton = ctrl
-        CType(ctrl, Global.System.Web.UI.Control).TemplateControl = Me
-        CType(ctrl, Global.System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(ctrl, Global.System.Web.UI.Control).ID = "cancelButton"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "cancelButton"
         ctrl.Text = "取 消"
         ctrl.OnClientClick = "cancel(); "
         Return ctrl

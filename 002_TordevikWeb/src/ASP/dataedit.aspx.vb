@@ -127,9 +127,9 @@ Public Class admin_personalizedform_dataedit_aspx
     Private Function __BuildControlbtnSave() As Tordevik.Control.Button
         Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
         btnSave = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "btnSave"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnSave"
         ' Save runs client-side validation before posting, so invalid fields block the submit in
         ' the browser.
         button.EnableClientValidate = True
@@ -143,9 +143,9 @@ Public Class admin_personalizedform_dataedit_aspx
     Private Function __BuildControlbtnReturn() As Tordevik.Control.Button
         Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
         btnReturn = button
-        CType(button, System.Web.UI.Control).TemplateControl = Me
-        CType(button, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(button, System.Web.UI.Control).ID = "btnReturn"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnReturn"
         ' Return skips client validation so the user can go back to the list even when fields hold
         ' invalid input.
         button.EnableClientValidate = False

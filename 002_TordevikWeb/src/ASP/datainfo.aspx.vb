@@ -132,9 +132,9 @@ Public Class admin_personalizedform_datainfo_aspx
     Private Function __BuildControlbtnReturn() As Tordevik.Control.Button
         Dim returnButton As New Tordevik.Control.Button()
         btnReturn = returnButton
-        CType(returnButton, Control).TemplateControl = Me
-        CType(returnButton, Control).ApplyStyleSheetSkin(Me)
-        CType(returnButton, Control).ID = "btnReturn"
+        returnButton.TemplateControl = Me
+        returnButton.ApplyStyleSheetSkin(Me)
+        returnButton.ID = "btnReturn"
         returnButton.EnableClientValidate = False
         returnButton.Text = "返 回"
         RemoveHandler returnButton.Click, AddressOf MyBase.btnReturn_Click

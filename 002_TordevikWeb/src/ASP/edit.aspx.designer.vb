@@ -93,9 +93,9 @@ Public Class admin_accessoriefile_edit_aspx
     Private Function __BuildControlbtnOk() As Tordevik.Control.Button
         Dim button As New Tordevik.Control.Button()
         btnOk = button
-        DirectCast(button, Control).TemplateControl = Me
-        DirectCast(button, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(button, Control).ID = "btnOk"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnOk"
         button.EnableClientValidate = True
         button.Text = "提 交"
         RemoveHandler button.Click, AddressOf btnOk_Click
@@ -107,9 +107,9 @@ Public Class admin_accessoriefile_edit_aspx
     Private Function __BuildControlbtnReturn() As Tordevik.Control.Button
         Dim button As New Tordevik.Control.Button()
         btnReturn = button
-        DirectCast(button, Control).TemplateControl = Me
-        DirectCast(button, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(button, Control).ID = "btnReturn"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnReturn"
         button.EnableClientValidate = False
         button.Text = "返 回"
         RemoveHandler button.Click, AddressOf btnReturn_Click

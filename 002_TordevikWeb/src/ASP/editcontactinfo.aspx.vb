@@ -174,17 +174,13 @@ Public Class admin_profile_editcontactinfo_aspx
         Return textBox
     End Function
 
-    ''' <summary>
-    ''' The type is Tordevik.Control.Button rather than the standard Button, so control members are
-    ''' reached through a cast to Control.
-    ''' </summary>
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtnOk() As Tordevik.Control.Button
         Dim button As New Tordevik.Control.Button()
         btnOk = button
-        CType(button, Control).TemplateControl = Me
-        CType(button, Control).ApplyStyleSheetSkin(Me)
-        CType(button, Control).ID = "btnOk"
+        button.TemplateControl = Me
+        button.ApplyStyleSheetSkin(Me)
+        button.ID = "btnOk"
         ' The text is set after the skin is applied, so the label shown is this one even if a skin
         ' sets Text.
         button.Text = "提 交"
@@ -219,9 +215,9 @@ Public Class admin_profile_editcontactinfo_aspx
     Private Function __BuildControlsummary1() As Tordevik.Control.Validator.ValidatorSummary
         Dim summary As New Tordevik.Control.Validator.ValidatorSummary()
         summary1 = summary
-        CType(summary, Control).TemplateControl = Me
-        CType(summary, Control).ApplyStyleSheetSkin(Me)
-        CType(summary, Control).ID = "summary1"
+        summary.TemplateControl = Me
+        summary.ApplyStyleSheetSkin(Me)
+        summary.ID = "summary1"
         Return summary
     End Function
 

@@ -438,9 +438,9 @@ Public Class admin_profile_editdetailinfo_aspx
     Private Function __BuildControlbtnOk() As Global.Tordevik.Control.Button
         Dim ctrl As Global.Tordevik.Control.Button = New Global.Tordevik.Control.Button()
         btnOk = ctrl
-        DirectCast(ctrl, Control).TemplateControl = Me
-        DirectCast(ctrl, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(ctrl, Control).ID = "btnOk"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "btnOk"
         ctrl.Text = "提 交"
         ctrl.EnableClientValidate = True
         RemoveHandler ctrl.Click, AddressOf MyBase.btnOk_Click
@@ -465,9 +465,9 @@ Public Class admin_profile_editdetailinfo_aspx
     Private Function __BuildControlsummary1() As Global.Tordevik.Control.Validator.ValidatorSummary
         Dim ctrl As Global.Tordevik.Control.Validator.ValidatorSummary = New Global.Tordevik.Control.Validator.ValidatorSummary()
         summary1 = ctrl
-        DirectCast(ctrl, Control).TemplateControl = Me
-        DirectCast(ctrl, Control).ApplyStyleSheetSkin(Me)
-        DirectCast(ctrl, Control).ID = "summary1"
+        ctrl.TemplateControl = Me
+        ctrl.ApplyStyleSheetSkin(Me)
+        ctrl.ID = "summary1"
         Return ctrl
     End Function
 
