@@ -71,7 +71,7 @@ Namespace Global.ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control3() As Tordevik.Control.Validator.InputStringClientValidator
             Dim validator As New Tordevik.Control.Validator.InputStringClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "请选择栏目"
+            validator.ErrorMessage = "请选择栏目"
             Return validator
         End Function
 
@@ -79,7 +79,7 @@ Namespace Global.ASP
         Private Function __BuildControl__control4() As Tordevik.Control.Validator.CustomClientValidator
             Dim validator As New Tordevik.Control.Validator.CustomClientValidator()
             validator.ClientFunction = "validateColumnSource"
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "链接栏目和单页栏目不能执行合并。"
+            validator.ErrorMessage = "链接栏目和单页栏目不能执行合并。"
             Return validator
         End Function
 
@@ -95,9 +95,9 @@ Namespace Global.ASP
         Private Function __BuildControlValidatorContainer1() As Tordevik.Control.Validator.ValidatorContainer
             Dim ctrl As New Tordevik.Control.Validator.ValidatorContainer()
             ValidatorContainer1 = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "ValidatorContainer1"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "ValidatorContainer1"
             ' Both containers report into "summary1", so source and target messages share one
             ' summary box. That box is Controls(9) and is rendered last.
             ctrl.Nullable = False
@@ -132,7 +132,7 @@ Namespace Global.ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control6() As Tordevik.Control.Validator.InputStringClientValidator
             Dim validator As New Tordevik.Control.Validator.InputStringClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "请选择栏目"
+            validator.ErrorMessage = "请选择栏目"
             Return validator
         End Function
 
@@ -140,7 +140,7 @@ Namespace Global.ASP
         Private Function __BuildControl__control7() As Tordevik.Control.Validator.CustomClientValidator
             Dim validator As New Tordevik.Control.Validator.CustomClientValidator()
             validator.ClientFunction = "validateColumnPurpose"
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "链接栏目和单页栏目不能执行合并。"
+            validator.ErrorMessage = "链接栏目和单页栏目不能执行合并。"
             Return validator
         End Function
 
@@ -148,7 +148,7 @@ Namespace Global.ASP
         Private Function __BuildControl__control8() As Tordevik.Control.Validator.CustomClientValidator
             Dim validator As New Tordevik.Control.Validator.CustomClientValidator()
             validator.ClientFunction = "validateColumnPurpose1"
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "合并的源栏目和目的栏目的内容模型应一致。"
+            validator.ErrorMessage = "合并的源栏目和目的栏目的内容模型应一致。"
             Return validator
         End Function
 
@@ -156,7 +156,7 @@ Namespace Global.ASP
         Private Function __BuildControl__control9() As Tordevik.Control.Validator.CustomClientValidator
             Dim validator As New Tordevik.Control.Validator.CustomClientValidator()
             validator.ClientFunction = "validateColumnPurpose2"
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "源栏目和目的栏目不能是同一个栏目。"
+            validator.ErrorMessage = "源栏目和目的栏目不能是同一个栏目。"
             Return validator
         End Function
 
@@ -176,9 +176,9 @@ Namespace Global.ASP
         Private Function __BuildControlValidatorContainer2() As Tordevik.Control.Validator.ValidatorContainer
             Dim ctrl As New Tordevik.Control.Validator.ValidatorContainer()
             ValidatorContainer2 = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "ValidatorContainer2"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "ValidatorContainer2"
             ctrl.Nullable = False
             ctrl.ContainerId = "summary1"
             ctrl.SuccessMessage = "此栏目可以合并。"
@@ -194,9 +194,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnOk() As Tordevik.Control.Button
             Dim ctrl As New Tordevik.Control.Button()
             btnOk = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnOk"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnOk"
             ' Client validation is switched on for submit only. btnBack leaves it unset, so its
             ' click is not gated by these checks.
             ctrl.EnableClientValidate = True
@@ -212,9 +212,9 @@ Namespace Global.ASP
         Private Function __BuildControlbtnBack() As Tordevik.Control.Button
             Dim ctrl As New Tordevik.Control.Button()
             btnBack = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "btnBack"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "btnBack"
             ctrl.Text = "返 回"
             ' Same single-subscription pattern as the submit button, here for btnBack_Click.
             RemoveHandler ctrl.Click, AddressOf MyBase.btnBack_Click
@@ -226,9 +226,9 @@ Namespace Global.ASP
         Private Function __BuildControlValidatorSummary1() As Tordevik.Control.Validator.ValidatorSummary
             Dim ctrl As New Tordevik.Control.Validator.ValidatorSummary()
             ValidatorSummary1 = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "ValidatorSummary1"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "ValidatorSummary1"
             Return ctrl
         End Function
 
@@ -236,9 +236,9 @@ Namespace Global.ASP
         Private Function __BuildControlsummary1() As Tordevik.Control.Validator.ValidatorSummary
             Dim ctrl As New Tordevik.Control.Validator.ValidatorSummary()
             summary1 = ctrl
-            DirectCast(ctrl, System.Web.UI.Control).TemplateControl = Me
-            DirectCast(ctrl, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-            DirectCast(ctrl, System.Web.UI.Control).ID = "summary1"
+            ctrl.TemplateControl = Me
+            ctrl.ApplyStyleSheetSkin(Me)
+            ctrl.ID = "summary1"
             Return ctrl
         End Function
 

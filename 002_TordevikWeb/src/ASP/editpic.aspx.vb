@@ -103,9 +103,8 @@ Public Class admin_userpic_editpic_aspx
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As Tordevik.Control.Validator.InputNumberClientValidator
         Dim numberValidator As New Tordevik.Control.Validator.InputNumberClientValidator()
-        ' The cast reaches ErrorMessage through the ClientValidator type. This text is what the
-        ' user sees when the order value is not a number.
-        CType(numberValidator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "排序顺序应为数字。"
+        ' This text is what the user sees when the order value is not a number.
+        numberValidator.ErrorMessage = "排序顺序应为数字。"
         Return numberValidator
     End Function
 

@@ -135,22 +135,22 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control5() As Tordevik.Control.Validator.InputStringClientValidator
             Dim validator As Tordevik.Control.Validator.InputStringClientValidator = New Tordevik.Control.Validator.InputStringClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "栏目名称不能为空"
+            validator.ErrorMessage = "栏目名称不能为空"
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control4(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.InputStringClientValidator = Me.__BuildControl__control5()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer1() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer1 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer1"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer1"
             container.ContainerId = "summary1"
             container.Description = "栏目名称"
             container.ControlToValidate = "txtColumnCName"
@@ -293,22 +293,22 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control7() As Tordevik.Control.Validator.InputNumberClientValidator
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = New Tordevik.Control.Validator.InputNumberClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "权重应为数字"
+            validator.ErrorMessage = "权重应为数字"
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control6(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control7()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer7() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer7 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer7"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer7"
             container.ContainerId = "summary1"
             container.Nullable = False
             container.ControlToValidate = "txtShowOrder"
@@ -802,22 +802,22 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control37() As Tordevik.Control.Validator.InputNumberClientValidator
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = New Tordevik.Control.Validator.InputNumberClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "积分应为数字"
+            validator.ErrorMessage = "积分应为数字"
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control36(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control37()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer12() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer12 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer12"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer12"
             container.ContainerId = "summary1"
             container.Description = "会员在此栏目发表信息时可以得到的积分"
             container.ControlToValidate = "txtAwardScord"
@@ -879,22 +879,22 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control41() As Tordevik.Control.Validator.InputNumberClientValidator
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = New Tordevik.Control.Validator.InputNumberClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "积分应为数字"
+            validator.ErrorMessage = "积分应为数字"
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control40(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.InputNumberClientValidator = Me.__BuildControl__control41()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer13() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer13 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer13"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer13"
             container.ContainerId = "summary1"
             container.Description = "会员在此栏目下阅读内容时，该内容默认的收费积分数"
             container.ControlToValidate = "txtSpendScore"
@@ -1033,22 +1033,22 @@ Namespace Global.ASP
         Private Function __BuildControl__control43() As Tordevik.Control.Validator.CustomClientValidator
             Dim validator As Tordevik.Control.Validator.CustomClientValidator = New Tordevik.Control.Validator.CustomClientValidator()
             validator.ClientFunction = "ValidateTxtHours"
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = ""
+            validator.ErrorMessage = ""
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control42(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.CustomClientValidator = Me.__BuildControl__control43()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer15() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer15 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer15"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer15"
             container.ContainerId = "summary1"
             container.Description = "距离上次收费时间"
             container.ControlToValidate = "txtHours"
@@ -1085,22 +1085,22 @@ Namespace Global.ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control45() As Tordevik.Control.Validator.InputDecimalClientValidator
             Dim validator As Tordevik.Control.Validator.InputDecimalClientValidator = New Tordevik.Control.Validator.InputDecimalClientValidator()
-            DirectCast(validator, Tordevik.Control.Validator.ClientValidator).ErrorMessage = "分成比例应为数字"
+            validator.ErrorMessage = "分成比例应为数字"
             Return validator
         End Function
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control44(ByVal __ctrl As Tordevik.Control.Validator.ClientValidatorCollection)
             Dim validator As Tordevik.Control.Validator.InputDecimalClientValidator = Me.__BuildControl__control45()
-            __ctrl.Add(DirectCast(validator, Tordevik.Control.Validator.ClientValidator))
+            __ctrl.Add(validator)
         End Sub
 
         <DebuggerNonUserCode()>
         Private Function __BuildControlValidatorContainer14() As Tordevik.Control.Validator.ValidatorContainer
             Dim container As Tordevik.Control.Validator.ValidatorContainer = New Tordevik.Control.Validator.ValidatorContainer()
             Me.ValidatorContainer14 = container
-            DirectCast(container, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(container, Control).ID = "ValidatorContainer14"
+            container.ApplyStyleSheetSkin(Me)
+            container.ID = "ValidatorContainer14"
             container.ContainerId = "summary1"
             container.Description = "会员在此栏目下添加内容时，该内容默认的分成比例"
             container.ControlToValidate = "txtPercentage"
@@ -1126,9 +1126,9 @@ Namespace Global.ASP
         Private Function __BuildControlButton5() As Tordevik.Control.Button
             Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
             Me.Button5 = button
-            DirectCast(button, Control).TemplateControl = Me
-            DirectCast(button, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(button, Control).ID = "Button5"
+            button.TemplateControl = Me
+            button.ApplyStyleSheetSkin(Me)
+            button.ID = "Button5"
             button.Text = "提 交"
             button.EnableClientValidate = True
             RemoveHandler button.Click, AddressOf MyBase.btnOk_Click
@@ -1140,9 +1140,9 @@ Namespace Global.ASP
         Private Function __BuildControlButton6() As Tordevik.Control.Button
             Dim button As Tordevik.Control.Button = New Tordevik.Control.Button()
             Me.Button6 = button
-            DirectCast(button, Control).TemplateControl = Me
-            DirectCast(button, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(button, Control).ID = "Button6"
+            button.TemplateControl = Me
+            button.ApplyStyleSheetSkin(Me)
+            button.ID = "Button6"
             button.Text = "返 回"
             RemoveHandler button.Click, AddressOf MyBase.btnBack_Click
             AddHandler button.Click, AddressOf MyBase.btnBack_Click
@@ -1153,9 +1153,9 @@ Namespace Global.ASP
         Private Function __BuildControlsummary1() As Tordevik.Control.Validator.ValidatorSummary
             Dim summary As Tordevik.Control.Validator.ValidatorSummary = New Tordevik.Control.Validator.ValidatorSummary()
             Me.summary1 = summary
-            DirectCast(summary, Control).TemplateControl = Me
-            DirectCast(summary, Control).ApplyStyleSheetSkin(Me)
-            DirectCast(summary, Control).ID = "summary1"
+            summary.TemplateControl = Me
+            summary.ApplyStyleSheetSkin(Me)
+            summary.ID = "summary1"
             Return summary
         End Function
 
