@@ -620,7 +620,7 @@ Namespace Global.ASP
 
         Protected ReadOnly Property ApplicationInstance() As System.Web.HttpApplication
             Get
-                Return CType(Me.Context.ApplicationInstance, System.Web.HttpApplication)
+                Return Me.Context.ApplicationInstance
             End Get
         End Property
 

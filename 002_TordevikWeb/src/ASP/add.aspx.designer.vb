@@ -48,7 +48,7 @@ Public Class admin_roles_add_aspx
     '''</remarks>
     Protected Overloads ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 

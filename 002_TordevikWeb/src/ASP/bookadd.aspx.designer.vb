@@ -42,7 +42,7 @@ Public Class admin_ebook_bookadd_aspx
     '''</summary>
     Protected ReadOnly Property ApplicationInstance() As System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance, System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 

@@ -52,7 +52,7 @@ Public Class admin_customfields_fieldclassadd_aspx
     '''</remarks>
     Protected ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(MyBase.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return MyBase.Context.ApplicationInstance
         End Get
     End Property
 

@@ -44,7 +44,7 @@ Namespace Global.ASP
         '''</remarks>
         Protected Shadows ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
             Get
-                Return CType(Me.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+                Return Me.Context.ApplicationInstance
             End Get
         End Property
 

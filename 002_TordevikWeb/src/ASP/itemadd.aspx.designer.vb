@@ -43,7 +43,7 @@ Public Class admin_personalizedform_itemadd_aspx
     '''</summary>
     Protected ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(MyBase.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return MyBase.Context.ApplicationInstance
         End Get
     End Property
 
